@@ -1,0 +1,499 @@
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Private Sub SyncFilePair(ByVal ttt, ByVal rrr)
+        If My.Computer.FileSystem.FileExists(rrr) Then
+            ' Paths over 90 characters show only their last 90 so the status text stays readable.
+            If Len(rrr) > 90 Then
+                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & rrr.ToString.Substring(Len(rrr) - 90)
+            Else
+                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & rrr
+            End If
+            If My.Computer.FileSystem.FileExists(ttt) Then
+                _sourceTime = FileDateTime(rrr).ToString
+                _targetTime = FileDateTime(ttt).ToString
+                _sourcePart = ""
+                _targetPart = ""
+                ' The timestamp text is split at its first space into a date part and a time part.
+                ' This assumes the current culture formats it as "date H:mm:ss"; with no space or
+                ' colons the loops run past the end of the string.
+                Do Until _sourceTime.Substring(0, 1) = " "
+                    _sourcePart &= _sourceTime.Substring(0, 1) : _sourceTime = _sourceTime.Substring(1)
+                Loop
+                _sourceTime = _sourceTime.Substring(1)
+                Do Until _targetTime.Substring(0, 1) = " "
+                    _targetPart &= _targetTime.Substring(0, 1) : _targetTime = _targetTime.Substring(1)
+                Loop
+                _targetTime = _targetTime.Substring(1)
+                ' Seconds are only compared when both date parts match. Otherwise the full
+                ' FileDateTime comparison below decides.
+                If _sourcePart = _targetPart Then
+                    _sourcePart = ""
+                    _targetPart = ""
+                    Do Until _sourceTime.Substring(0, 1) = ":"
+                        _sourcePart &= _sourceTime.Substring(0, 1) : _sourceTime = _sourceTime.Substring(1)
+                    Loop
+                    _sourceTime = _sourceTime.Substring(1)
+                    Do Until _targetTime.Substring(0, 1) = ":"
+                        _targetPart &= _targetTime.Substring(0, 1) : _targetTime = _targetTime.Substring(1)
+                    Loop
+                    _targetTime = _targetTime.Substring(1)
+                    _sourceSeconds = CDbl(_sourcePart) * 3600
+                    _targetSeconds = CDbl(_targetPart) * 3600
+                    _sourcePart = ""
+                    _targetPart = ""
+                    Do Until _sourceTime.Substring(0, 1) = ":"
+                        _sourcePart &= _sourceTime.Substring(0, 1) : _sourceTime = _sourceTime.Substring(1)
+                    Loop
+                    _sourceTime = _sourceTime.Substring(1)
+                    Do Until _targetTime.Substring(0, 1) = ":"
+                        _targetPart &= _targetTime.Substring(0, 1) : _targetTime = _targetTime.Substring(1)
+                    Loop
+                    _targetTime = _targetTime.Substring(1)
+                    _sourceSeconds = _sourceSeconds + (CDbl(_sourcePart) * 60) + CDbl(_sourceTime)
+                    _targetSeconds = _targetSeconds + (CDbl(_targetPart) * 60) + CDbl(_targetTime)
+                    ' Changes within 5 seconds either way count as equal and the copy is skipped.
+                    ' Example: 10:15:02 is 36902 and 10:15:05 is 36905; the gap of -3 skips. A gap
+                    ' of exactly 5 does not skip.
+                    If _sourceSeconds - _targetSeconds < 5 And _sourceSeconds - _targetSeconds > -5 Then GoTo Tovabb
+                End If
+                If FileDateTime(rrr) > FileDateTime(ttt) Then
+                    If mindigeeee1 = False Then
+                        Form5.Label2.Text = "(" & rrr & ")"
+                        Form5.Label1.Text = "A célhelyen régebbi fájlt találtam, mint a forráshelyen. Mit tegyek?"
+                        form5m = False
+                        Form5.ShowDialog()
+                    End If
+                    ' eredmeny1 comes from the Form5 dialog, or from the last answer when
+                    ' mindigeeee1 skips it. 1 copies source over target, 2 copies target back over
+                    ' source, and 3 leaves before the progress tokens are added. Any other value
+                    ' copies nothing but still adds progress.
+                    Select Case eredmeny1
+                        Case 1
+                            FileCopy(rrr, ttt)
+                            ' kiment collects every overwritten path, each followed by "|".
+                            kiment &= ttt & "|"
+                        Case 2
+                            FileCopy(ttt, rrr)
+                            kiment &= rrr & "|"
+                        Case 3
+                            Exit Sub
+                    End Select
+                Else
+                    FileCopy(rrr, ttt)
+                    kiment &= ttt & "|"
+                End If
+            Else
+                FileCopy(rrr, ttt)
+                kiment &= ttt & "|"
+            End If
+Tovabb:
+            If ProgressBar2.Value < ProgressBar2.Maximum Then
+                ' The token becomes PVA0 once the bar has reached its maximum.
+                mithajt(4) &= "PVAL" : mithajt(6) = "UPD"
+            Else
+                mithajt(4) &= "PVA0" : mithajt(6) = "UPD"
+            End If
+        End If
+    End Sub
+    Private Sub mappa(ByVal wa)
+        On Error Resume Next
+        MarkerText = wa
+        ' Trims characters until a backslash ends the text, then drops that backslash to leave the
+        ' parent folder. Example: "C:\a\b\c.txt" gives "C:\a\b". wa must contain a backslash.
+        Do Until MarkerText.Substring(Len(MarkerText) - 1) = "\"
+            MarkerText = MarkerText.Substring(0, Len(MarkerText) - 1)
+        Loop
+        MarkerText = MarkerText.Substring(0, Len(MarkerText) - 1)
+        ' This checks for a file, not a folder, so MkDir also runs for an existing folder. On
+        ' Error Resume Next absorbs the resulting error.
+        If Not My.Computer.FileSystem.FileExists(MarkerText) Then
+            MkDir(MarkerText)
+        End If
+    End Sub
+
+    Private Sub CollectFiles(ByVal directory As String)
+        IsPaused = False
+        If mindene Then
+            Dim f As Double
+            IsPaused = True
+            FileList = Nothing
+            ' When mindene is set, every file in every subdirectory is taken, whatever its
+            ' extension.
+            FileList = My.Computer.FileSystem.GetFiles(directory, FileIO.SearchOption.SearchAllSubDirectories, Nothing)
+            For f = 0 To FileList.Count - 1
+                FileList2.Add(FileList.Item(f))
+            Next
+        Else
+            IsPaused = False
+            Dim f, g As Double
+            Dim kiv As String
+            Dim s As String
+            ' IsPaused was set False just above, so this always takes the extension branch.
+            ' ElapsedSeconds serves as the number of entries of vege to use; at 0 nothing is
+            ' added.
+            If IsPaused = False Then
+                g = 0
+                Do Until g > ElapsedSeconds - 1
+                    s = Dir(directory & "\*." & vege(g))
+                    Do While s <> ""
+                        FileList2.Add(directory & "\" & s)
+                        s = Dir()
+                    Loop
+                    g += 1
+                Loop
+            Else
+                s = Dir(directory & "\")
+                Do While s <> ""
+                    FileList2.Add(directory & "\" & s)
+                    s = Dir()
+                Loop
+            End If
+            On Error GoTo Folytat
+            Dim g1 As System.Collections.ObjectModel.ReadOnlyCollection(Of String)
+            g1 = My.Computer.FileSystem.GetDirectories(directory, FileIO.SearchOption.SearchAllSubDirectories, Nothing)
+            ' Scans at most 1001 subdirectories. Reading past the end of g1 raises an error that
+            ' jumps to Folytat and ends the scan.
+            For g = 0 To 1000
+                If IsPaused = False Then
+                    f = 0
+                    Do Until f > ElapsedSeconds - 1
+                        kiv = g1.Item(g)
+                        s = Dir(kiv & "\*." & vege(f))
+                        Do While s <> ""
+                            FileList2.Add(kiv & "\" & s)
+                            s = Dir()
+                        Loop
+                        f += 1
+                    Loop
+                Else
+                    kiv = g1.Item(g) & "\"
+                    s = Dir(kiv)
+                    Do While s <> ""
+                        FileList2.Add(kiv & s)
+                        s = Dir()
+                    Loop
+                End If
+            Next
+Folytat:
+        End If
+    End Sub
+    Public Sub betolt1()
+        filename = ""
+        On Error GoTo e4
+        FolderBrowserDialog1.SelectedPath = "D:\"
+        FolderBrowserDialog1.ShowDialog()
+        filename = FolderBrowserDialog1.SelectedPath
+        ' An unchanged "D:\" counts as no choice, which covers Cancel as well. The preset is
+        ' restored for the next call.
+        If FolderBrowserDialog1.SelectedPath = "D:\" Then filename = ""
+        FolderBrowserDialog1.SelectedPath = "D:\"
+        Exit Sub
+e4:
+        MsgBox("Nem tudom betölteni a fájlt.", MsgBoxStyle.Critical, Nothing)
+    End Sub
+    Private Sub TextBox1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyUp
+        Dim f As Double
+        Select Case e.KeyValue
+            Case Keys.Enter
+                If TextBox1.Text <> "" Then
+                    f = 1
+                    ' Appends into the first empty slot from index 1. A Nothing entry also equals
+                    ' "" here. The array must hold an empty slot after the last item.
+                    Do Until elemek(f) = ""
+                        f += 1
+                    Loop
+                    elemek(f) = TextBox1.Text
+                    elemekch(f) = True
+                    TextBox1.Text = ""
+                    RefreshElementOptions()
+                    If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+                        Button13.Enabled = True
+                    Else
+                        Button13.Enabled = False
+                    End If
+                    If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
+                        If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+                            Button4.Enabled = True
+                            Button3.Enabled = True
+                            Button12.Enabled = True
+                        Else
+                            Button4.Enabled = False
+                            Button3.Enabled = False
+                            Button12.Enabled = False
+                        End If
+                    Else
+                        Button4.Enabled = False
+                        Button3.Enabled = False
+                        Button12.Enabled = False
+                    End If
+                End If
+        End Select
+    End Sub
+    Private Sub TextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
+        If TextBox1.Text <> "" Then
+            Button5.Enabled = True
+        Else
+            Button5.Enabled = False
+        End If
+    End Sub
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        Dim f As Double
+        f = 1
+        Do Until elemek(f) = ""
+            f += 1
+        Loop
+        elemek(f) = TextBox1.Text
+        elemekch(f) = True
+        TextBox1.Text = ""
+        RefreshElementOptions()
+        If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+            Button13.Enabled = True
+        Else
+            Button13.Enabled = False
+        End If
+        If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
+            If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+                Button4.Enabled = True
+                Button3.Enabled = True
+                Button12.Enabled = True
+            Else
+                Button4.Enabled = False
+                Button3.Enabled = False
+                Button12.Enabled = False
+            End If
+        Else
+            Button4.Enabled = False
+            Button3.Enabled = False
+            Button12.Enabled = False
+        End If
+    End Sub
+    ''' <summary>
+    ''' Same enabling rules as TextBox1_KeyUp and Button5_Click; keep all three in step. Button13
+    ''' needs a changed item or CheckBox2 unchecked. Buttons 4, 3 and 12 also need a changed file or
+    ''' path.
+    ''' </summary>
+    Public Sub UpdateButtonStates()
+        If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+            Button13.Enabled = True
+        Else
+            Button13.Enabled = False
+        End If
+        If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
+            If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+                Button4.Enabled = True
+                Button3.Enabled = True
+                Button12.Enabled = True
+            Else
+                Button4.Enabled = False
+                Button3.Enabled = False
+                Button12.Enabled = False
+            End If
+        Else
+            Button4.Enabled = False
+            Button3.Enabled = False
+            Button12.Enabled = False
+        End If
+    End Sub
+    Private Sub feltolt(ByVal cc As String, ByVal dd As String)
+        On Error GoTo Hibakezelo
+        hiba = False
+        ' Sends empty credentials with no progress UI and a timeout of 1000000 ms, about 16.7
+        ' minutes. Callers read hiba to learn of a failure.
+        My.Computer.Network.UploadFile(cc, dd, "", "", False, 1000000)
+        Exit Sub
+Hibakezelo:
+        hiba = True
+        MsgBox("Hiba: Ön valószínűleg rossz adatokat adott meg!" & vbNewLine & "Kérem próbálja újra!", MsgBoxStyle.Critical, Nothing)
+    End Sub
+    Public Sub sfeltolt(ByVal kisz As String, ByVal fn As String, ByVal jelsz As String, ByVal honnan As String, ByVal hova As String)
+        Dim parm As New Jscape.Ssh.SshParameters(kisz, fn, jelsz)
+        Dim sftp As New Jscape.Sftp.Sftp(parm)
+        sftp.LicenseKey = jscape
+        sftp.Connect()
+        sftp.Upload(honnan, hova)
+        sftp.Disconnect()
+    End Sub
+    Public Sub storol(ByVal kisz As String, ByVal fn As String, ByVal jelsz As String, ByVal mit As String)
+        Dim parm As New Jscape.Ssh.SshParameters(kisz, fn, jelsz)
+        Dim sftp As New Jscape.Sftp.Sftp(parm)
+        sftp.LicenseKey = jscape
+        sftp.Connect()
+        sftp.DeleteFile(mit)
+        sftp.Disconnect()
+    End Sub
+    Public Sub mappanyit(ByVal kisz As String, ByVal fn As String, ByVal jelsz As String, ByVal mit As String)
+        Dim parm As New Jscape.Ssh.SshParameters(kisz, fn, jelsz)
+        Dim sftp As New Jscape.Sftp.Sftp(parm)
+        sftp.LicenseKey = jscape
+        sftp.Connect()
+        sftp.MakeDir(mit)
+        sftp.Disconnect()
+    End Sub
+    ''' <summary>
+    ''' Each SFTP helper opens and closes its own connection. honnan is the remote path and hova the
+    ''' local one, matching how toroljee calls Download and Upload.
+    ''' </summary>
+    Public Sub sleltolt(ByVal kisz As String, ByVal fn As String, ByVal jelsz As String, ByVal honnan As String, ByVal hova As String)
+        Dim parm As New Jscape.Ssh.SshParameters(kisz, fn, jelsz)
+        Dim sftp As New Jscape.Sftp.Sftp(parm)
+        sftp.LicenseKey = jscape
+        sftp.Connect()
+        sftp.Download(hova, honnan)
+        sftp.Disconnect()
+    End Sub
+    Public Sub sleltolttorolis(ByVal kisz As String, ByVal fn As String, ByVal jelsz As String, ByVal honnan As String, ByVal hova As String)
+        Dim parm As New Jscape.Ssh.SshParameters(kisz, fn, jelsz)
+        Dim sftp As New Jscape.Sftp.Sftp(parm)
+        sftp.LicenseKey = jscape
+        sftp.Connect()
+        sftp.Download(hova, honnan)
+        If toroljee(sftp, honnan & ".skr", hova & ".skr") Then sftp.DeleteFile(honnan)
+        sftp.Disconnect()
+    End Sub
+    ''' <summary>
+    ''' Unlike sleltolttorolis, this only updates the counter and may delete the remote file;
+    ''' nothing is downloaded.
+    ''' </summary>
+    Public Sub sleltolttorolis1(ByVal kisz As String, ByVal fn As String, ByVal jelsz As String, ByVal honnan As String, ByVal hova As String)
+        Dim parm As New Jscape.Ssh.SshParameters(kisz, fn, jelsz)
+        Dim sftp As New Jscape.Sftp.Sftp(parm)
+        sftp.LicenseKey = jscape
+        sftp.Connect()
+        If toroljee(sftp, honnan & ".skr", hova & ".skr") Then sftp.DeleteFile(honnan)
+        sftp.Disconnect()
+    End Sub
+    ''' <summary>
+    ''' Keeps a per-file download counter in "&lt;path&gt;.skr", whose first line is a number. At 1
+    ''' the counter file is removed and True tells the caller to delete the remote file. Otherwise
+    ''' the count is lowered and uploaded back. Example: 3 becomes 2 and the file stays.
+    ''' </summary>
+    Private Function toroljee(ByRef sftp As Jscape.Sftp.Sftp, ByVal honnan As String, ByVal hova As String)
+        Dim kuku As String
+
+        On Error GoTo Upload
+        sftp.Download(hova, honnan)
+        ' This overwrites the form-wide filename that betolt1 also sets.
+        filename = hova
+        filenum = FreeFile()
+        FileOpen(filenum, filename, OpenMode.Input)
+        kuku = LineInput(filenum)
+        FileClose(filenum)
+        If kuku = 1 Then
+            sftp.DeleteFile(honnan)
+            If My.Computer.FileSystem.FileExists(hova) Then My.Computer.FileSystem.DeleteFile(hova)
+            Return True
+        Else
+            filename = hova
+            ' Open the file.  
+            filenum = FreeFile()
+            FileOpen(filenum, filename, OpenMode.Output)
+            PrintLine(filenum, kuku - 1)
+            FileClose(filenum)
+            sftp.Upload(hova, honnan)
+            If My.Computer.FileSystem.FileExists(hova) Then My.Computer.FileSystem.DeleteFile(hova)
+            Return False
+        End If
+' Any failure, such as a missing or non-numeric counter file, keeps the remote file and removes
+' the local copy.
+Upload:
+        If My.Computer.FileSystem.FileExists(hova) Then My.Computer.FileSystem.DeleteFile(hova)
+        Return False
+    End Function
+    ''' <summary>
+    ''' These scans stop at the first empty entry from index 1, so entries after a gap are never
+    ''' checked.
+    ''' </summary>
+    Public Overloads Function HasAnyItemChanged() As Object
+        HasAnyItemChanged = False
+        Dim f As Double
+        f = 1
+        Do Until elemek(f) = ""
+            If elemekch(f) = True Then HasAnyItemChanged = True
+            f += 1
+        Loop
+    End Function
+    Public Overloads Function HasAnyFileChanged() As Object
+        HasAnyFileChanged = False
+        Dim f As Double
+        f = 1
+        Do Until FileNames(f) = ""
+            If fich(f) = True Then HasAnyFileChanged = True
+            f += 1
+        Loop
+    End Function
+    Public Overloads Function HasAnyEstimateChanged() As Object
+        HasAnyEstimateChanged = False
+        Dim f As Double
+        f = 1
+        Do Until becslist(f) = ""
+            If becslistch(f) = True Then HasAnyEstimateChanged = True
+            f += 1
+        Loop
+    End Function
+    Public Overloads Function HasAnyPathChanged() As Object
+        HasAnyPathChanged = False
+        Dim f As Double
+        f = 1
+        Do Until PathItems(f) = ""
+            If pich(f) = True Then HasAnyPathChanged = True
+            f += 1
+        Loop
+    End Function
+    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
+        Dim f As Integer
+        f = 1
+        Form7.ListBox2.Items.Clear()
+        Do Until Ids(f) = ""
+            Form7.ListBox2.Items.Add(Ids(f))
+            f += 1
+        Loop
+        If Form7.ListBox2.Items.Count > 0 Then
+            Form7.ListBox2.SelectedIndex = 0
+        End If
+        Form7.Show()
+    End Sub
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        ' The form hides on the first tick after timer2enabled is set.
+        If timer2enabled Then
+            Me.Hide()
+            timer2enabled = False
+        End If
+        If SyncWorker1.IsBusy = False And SyncWorker2.IsBusy = False And SyncWorker3.IsBusy = False And SyncWorker4.IsBusy = False And SyncWorker5.IsBusy = False And PackWorker.IsBusy = False And SyncWorker7.IsBusy = False Then
+            If BWale.IsBusy = False And Form9.BW1.IsBusy = False And Form9.BW2.IsBusy = False And kapfile.BW1.IsBusy = False And kapfile.BW2.IsBusy = False And Worker10.IsBusy = False And STARTING.IsBusy = False Then
+                ' This counter advances only while every worker is idle, so timer1ellen runs after
+                ' 200 consecutive idle ticks.
+                tttimer1 += 1
+                If tttimer1 >= 200 Then
+                    tttimer1 = 0
+                    timer1ellen()
+                End If
+            End If
+        End If
+        If Timer3Ticks < 2500 Then
+            Timer3Ticks += 1
+        End If
+        ' Jumping to 5000 stops the counter for good, so this update check runs only once.
+        If Timer3Ticks = 2500 Then
+            Timer3Ticks = 5000
+            CheckForUpdates()
+        End If
+        ThresholdFour += 1
+        If ThresholdFour > 24000 Then
+            CheckForUpdates()
+            ThresholdFour = 0
+        End If
+        WorkDuration += 1
+        If WorkDuration > 8000 Then
+            ' Subtracting keeps any overshoot instead of dropping it. The icon resets only if
+            ' every worker is idle at that tick.
+            WorkDuration -= 8000
+            If SyncWorker1.IsBusy = False And SyncWorker2.IsBusy = False And SyncWorker3.IsBusy = False And SyncWorker4.IsBusy = False And SyncWorker5.IsBusy = False And PackWorker.IsBusy = False And SyncWorker7.IsBusy = False Then
+                If BWale.IsBusy = False And Form9.BW1.IsBusy = False And Form9.BW2.IsBusy = False And kapfile.BW1.IsBusy = False And kapfile.BW2.IsBusy = False And Worker10.IsBusy = False And STARTING.IsBusy = False Then
+                    Icon = My.Resources.PD50
+                End If
+            End If
+        End If
+    End Sub
+
+End Class

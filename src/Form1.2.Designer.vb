@@ -1,0 +1,51 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Button12 As System.Windows.Forms.Button
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents Button13 As System.Windows.Forms.Button
+    Friend WithEvents NotifyIcon1 As System.Windows.Forms.NotifyIcon
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents KilépésToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents BeállításokToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EraseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents autostart As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VisszaállításAlapállapotbaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FűToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MódosításokMentéseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BeállításokToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExtraToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IndexToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ModifyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ValidateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SzinkronizálásToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SzinkronizálásToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MásolásToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FTPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IdőzítésToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SúgóToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents FelülírásMegerősítéseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FullUpdateItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ModeTwoMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FelülírásMegerősítéseToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HistoryClearToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HistoryRestoreToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OlvassElToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NévjegyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents C1 As System.Windows.Forms.CheckBox
+    Friend WithEvents C5 As System.Windows.Forms.CheckBox
+    Friend WithEvents C4 As System.Windows.Forms.CheckBox
+End Class

@@ -1,0 +1,549 @@
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Dim ExtractFolder As String 'Worker10-ben érvényes a kicsomagolásra
+
+    Private Sub ToolStripMenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem11.Click
+        jelezmutat()
+
+    End Sub
+
+    Private Sub ToolStripMenuItem11_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ToolStripMenuItem11.MouseMove
+        jelezmutat()
+    End Sub
+
+    Private Sub ToolStripMenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem16.Click
+        FirstIndex = 1
+        firesit()
+
+    End Sub
+
+    Private Sub ToolStripMenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem19.Click
+        FirstIndex = 2
+        firesit()
+    End Sub
+
+    Private Sub ToolStripMenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem20.Click
+        tor.TextBox2.Text = ""
+        tor.ShowDialog()
+    End Sub
+
+    Private Sub ToolStripMenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem21.Click
+        beallitmutat()
+        beallitgyakori.NumericUpDown1.Value = CheckFrequency
+        beallitgyakori.ShowDialog()
+    End Sub
+
+    Private Sub ToolStripMenuItem15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem15.Click
+        firesit()
+    End Sub
+
+    Private Sub ToolStripMenuItem15_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ToolStripMenuItem15.MouseMove
+        firesit()
+    End Sub
+
+    Private Sub ToolStripMenuItem22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem22.Click
+        If felhasznalonev <> "" Then
+            If My.Computer.Network.IsAvailable Then
+                FadeLevel = 0
+                Me.Opacity = FadeLevel
+                megjelenit.Enabled = True
+                Me.Update()
+                Me.Show()
+                Me.Focus()
+                letoltfileellenoriz()
+
+            End If
+
+        End If
+    End Sub
+
+    Private Sub ToolStripMenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem18.Click
+        FadeLevel = 0
+        Me.Opacity = FadeLevel
+        megjelenit.Enabled = True
+        Me.Update()
+        Me.Show()
+        Me.Focus()
+        bejelentkez.CheckBox1.Checked = False
+        bejelentkez.TextBox1.Text = ""
+        bejelentkez.TextBox2.Text = ""
+        bejelentkez.CheckBox2.Checked = False
+        bejelentkez.CheckBox3.Checked = False
+        bejelentkez.TextBox4.Text = ""
+        bejelentkez.TextBox5.Text = ""
+        bejelentkez.TextBox6.Text = ""
+        bejelentkez.TextBox3.Text = ""
+        bejelentkez.Button2.Enabled = True
+        bejelentkez.ShowDialog()
+    End Sub
+
+    Private Sub STARTING_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles STARTING.DoWork
+        If My.Computer.FileSystem.FileExists(honnanindul & "\Jscape.Ssh.dll") = False Then
+            If My.Computer.Network.IsAvailable Then
+                letolt("http://zenmevex.example/Szinkronizalas/Jscape.Ssh.dll", honnanindul & "\Jscape.Ssh.dll")
+            End If
+        End If
+        If My.Computer.FileSystem.FileExists(honnanindul & "\sajatfelhasznalo.skr") Then 'Bejelentkezés automatikusan
+            Dim filename1 As String
+            Dim ut1 As Double
+            filename1 = honnanindul & "\sajatfelhasznalo.skr"
+            ut1 = FreeFile()
+            FileOpen(ut1, filename1, OpenMode.Input)
+            Dim miegy As String = LineInput(ut1)
+            FileClose(ut1)
+            If miegy = "" Then
+                bejelentkez.CheckBox1.Checked = False
+                bejelentkez.TextBox1.Text = ""
+                bejelentkez.TextBox2.Text = ""
+                bejelentkez.CheckBox2.Checked = False
+                bejelentkez.CheckBox3.Checked = False
+                bejelentkez.TextBox4.Text = ""
+                bejelentkez.TextBox5.Text = ""
+                bejelentkez.TextBox6.Text = ""
+                bejelentkez.TextBox3.Text = ""
+                bejelentkez.Button2.Enabled = True
+                star(5) = "III"
+                felhasznalonev = bejelentkez.fel
+                START.Enabled = True
+                star(3) = bejelentkez.ch
+                star(2) = "s"
+            Else
+                ConfigLine = miegy
+                FileName = ReadFieldToken()
+                Password = ReadFieldToken()
+                OtherText = ConfigLine
+                If My.Computer.Network.IsAvailable Then
+                    If OtherText = "normal<>" Then
+                        LoginViaDefaultFtp()
+                    Else
+                        Protocol = ReadFieldToken()
+                        If Protocol = "FTP" Then
+                            LoginViaFtp()
+                        Else
+                            LoginViaShare()
+                        End If
+                    End If
+                Else
+                    MsgBox("Csatlakozzon az internethez!", MsgBoxStyle.Critical)
+                    star6 = 1
+                End If
+            End If
+
+        End If
+        If My.Computer.FileSystem.FileExists(honnanindul & "\7za.exe") = False Then
+            If My.Computer.Network.IsAvailable Then
+                letolt("http://zenmevex.example/Szinkronizalas/7za.exe", honnanindul & "\7za.exe")
+
+            End If
+
+        End If
+        Dim i As Integer = 1
+        Do Until Ids(i) = ""
+            If RareEnabled(i) Then
+                If utana(i) Then
+
+
+                    ellenoriz(i)
+                End If
+
+
+            End If
+            i = i + 1
+        Loop
+        star(0) = "VEGE"
+        mithajt(0) = "VEG"
+        START.Enabled = True
+
+    End Sub
+
+    Private Sub START_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles START.Tick
+        Dim star1 As String = star(1)
+        Select Case star1
+            Case "egyes"
+                AutoLoginMenuItem.Checked = True
+                Me.Text = "Szinkronizálás  -  Bejelentkezve: " + felhasznalonev
+            Case "kettes"
+                Me.Text = "Szinkronizálás  -  Nincs bejelentkezve"
+        End Select
+        If star(0) = "VEGE" Then
+            star(0) = ""
+            If felhasznalonev <> "" Then
+                Me.Text = "Szinkronizálás  -  Bejelentkezve: " + felhasznalonev
+            Else
+                Me.Text = "Szinkronizálás  -  Nincs bejelentkezve"
+            End If
+            If star6 = 0 Then START.Enabled = False
+        End If
+
+        If star(2) = "s" Then
+            star(2) = ""
+            AutoLoginMenuItem.Checked = star(3)
+        End If
+        If star(5) = "III" Then
+            star(5) = ""
+            bejelentkez.ShowDialog()
+        End If
+        If star6 > 0 Then
+            star6 = star6 + 1
+            If star6 > 1000 Then
+                If My.Computer.Network.IsAvailable Then
+                    star6 = 0
+                    STARTING.RunWorkerAsync()
+                Else
+                    star6 = 1
+                End If
+            End If
+        End If
+
+
+    End Sub
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+        ftpment()
+    End Sub
+
+
+    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
+
+
+        sftpment()
+
+
+    End Sub
+
+    Private Sub UnpackUpdate()
+        If My.Computer.FileSystem.FileExists(honnanindul & "\7za.exe") Then
+            FolderBrowserDialog1.Description = "Válassza ki a célmappát, ahova a program a kicsomagolást végezze!"
+
+            betolt1()
+
+
+            If ExtractFolder <> "" Then
+                Panel4.Visible = True
+                Me.Update()
+                Me.Icon = My.Resources.PD52
+                NotifyIcon1.Icon = My.Resources.PD52
+                Me.Update()
+                ProgressTimer.Enabled = True
+                MenuStrip1.Enabled = False
+                GroupBox1.Enabled = False
+                GroupBox2.Enabled = False
+                GroupBox3.Enabled = False
+                GroupBox4.Enabled = False
+                GroupBox5.Enabled = False
+                Timer2.Enabled = False
+                ContextMenuStrip1.Enabled = False
+                If FullUpdateItem.Checked Or ModeTwoMenuItem.Checked Then
+                    becskerdes = True
+                Else
+                    becskerdes = False
+                End If
+                Worker10.RunWorkerAsync()
+            End If
+
+
+        Else
+            MsgBox("Csatlakozzon az internethez, hogy a program frissíthesse magát!", MsgBoxStyle.Critical)
+
+        End If
+    End Sub
+
+
+    Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
+        UnpackUpdate()
+    End Sub
+
+
+    Private Sub FájlKüldésToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FájlKüldésToolStripMenuItem.Click
+        fajlkuldesmutat()
+
+    End Sub
+
+    Private Sub FTPHelyMegjelenítéseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FTPHelyMegjelenítéseToolStripMenuItem.Click
+        ShowFtpLocation()
+    End Sub
+
+    Private Sub MűveletekToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MűveletekToolStripMenuItem.Click
+        If tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then
+            FTPHelyMegjelenítéseToolStripMenuItem.Enabled = True
+        Else
+            FTPHelyMegjelenítéseToolStripMenuItem.Enabled = False
+        End If
+        If felhasznalonev <> "" Then
+            If My.Computer.Network.IsAvailable Then
+                ÉrkezőFájlokKereséseToolStripMenuItem.Enabled = True
+            Else
+                ÉrkezőFájlokKereséseToolStripMenuItem.Enabled = False
+            End If
+        Else
+            ÉrkezőFájlokKereséseToolStripMenuItem.Enabled = False
+        End If
+    End Sub
+
+    Private Sub MűveletekToolStripMenuItem_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MűveletekToolStripMenuItem.MouseMove
+        If tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then
+            FTPHelyMegjelenítéseToolStripMenuItem.Enabled = True
+        Else
+            FTPHelyMegjelenítéseToolStripMenuItem.Enabled = False
+        End If
+        If felhasznalonev <> "" Then
+            If My.Computer.Network.IsAvailable Then
+                ÉrkezőFájlokKereséseToolStripMenuItem.Enabled = True
+            Else
+                ÉrkezőFájlokKereséseToolStripMenuItem.Enabled = False
+            End If
+        Else
+            ÉrkezőFájlokKereséseToolStripMenuItem.Enabled = False
+        End If
+    End Sub
+
+    Private Sub FeladatÁtnevezéseToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FeladatÁtnevezéseToolStripMenuItem1.Click
+
+        atnevez.ListBox1.Items.Clear()
+        atnevez.Button1.Enabled = False
+        atnevez.mit = "FELADAT"
+        Dim i As Integer = 1
+        Do Until FileNames(i) = ""
+            atnevez.ListBox1.Items.Add(FileNames(i))
+            i = i + 1
+        Loop
+        If atnevez.ListBox1.Items.Count > 0 Then
+            atnevez.ListBox1.SelectedIndex = 0
+        End If
+        atnevez.TextBox1.Text = ""
+        atnevez.ShowDialog()
+
+    End Sub
+
+    Private Sub ProgramMentésÁtnevezéseToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProgramMentésÁtnevezéseToolStripMenuItem1.Click
+
+        atnevez.ListBox1.Items.Clear()
+        atnevez.Button1.Enabled = False
+        atnevez.mit = "PROGRAM"
+        Dim i As Integer = 1
+        Do Until PathItems(i) = ""
+            atnevez.ListBox1.Items.Add(PathItems(i))
+            i = i + 1
+        Loop
+        If atnevez.ListBox1.Items.Count > 0 Then
+            atnevez.ListBox1.SelectedIndex = 0
+        End If
+        atnevez.TextBox1.Text = ""
+        atnevez.ShowDialog()
+    End Sub
+
+    Private Sub ÉrkezőFájlokKereséseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ÉrkezőFájlokKereséseToolStripMenuItem.Click
+        If felhasznalonev <> "" Then
+            If My.Computer.Network.IsAvailable Then
+                letoltfileellenoriz()
+            End If
+
+        End If
+    End Sub
+
+    Private Sub FrissítésekKereséseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FrissítésekKereséseToolStripMenuItem.Click
+        t3szabad = True
+        CheckForUpdates()
+    End Sub
+
+    Private Sub BejelentkezésToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BejelentkezésToolStripMenuItem.Click
+        bejelentkez.CheckBox1.Checked = False
+        bejelentkez.TextBox1.Text = ""
+        bejelentkez.TextBox2.Text = ""
+        bejelentkez.CheckBox2.Checked = False
+        bejelentkez.CheckBox3.Checked = False
+        bejelentkez.TextBox4.Text = ""
+        bejelentkez.TextBox5.Text = ""
+        bejelentkez.TextBox6.Text = ""
+        bejelentkez.TextBox3.Text = ""
+        bejelentkez.Button2.Enabled = True
+        bejelentkez.ShowDialog()
+    End Sub
+
+    Private Sub KilépésToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KilépésToolStripMenuItem2.Click
+        NotifyIcon1.Visible = False
+        SaveConfig(honnanindul & "\szinkronizal.skr")
+        End
+    End Sub
+
+    Private Sub B1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionCheckBox1.CheckedChanged
+        chcang3(1, OptionCheckBox1.Checked)
+    End Sub
+
+    Private Sub B2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionCheckBox2.CheckedChanged
+        chcang3(2, OptionCheckBox2.Checked)
+    End Sub
+
+    Private Sub B3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionCheckBox3.CheckedChanged
+        chcang3(3, OptionCheckBox3.Checked)
+    End Sub
+
+    Private Sub B4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionCheckBox4.CheckedChanged
+        chcang3(4, OptionCheckBox4.Checked)
+    End Sub
+
+    Private Sub VS4_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles PanelVerticalScrollBar.Scroll
+        irog3()
+    End Sub
+
+    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        AddTarget = "BECS"
+        TextBox5.Text = ""
+        Panel6.Visible = True
+        TextBox5.Focus()
+
+    End Sub
+
+    Private Sub BS1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles BS1.LinkClicked
+        szer3(1 + PanelVerticalScrollBar.Value)
+    End Sub
+
+    Private Sub BS2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles BS2.LinkClicked
+        szer3(2 + PanelVerticalScrollBar.Value)
+    End Sub
+
+    Private Sub BS3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles BS3.LinkClicked
+        szer3(3 + PanelVerticalScrollBar.Value)
+    End Sub
+
+    Private Sub BS4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles BS4.LinkClicked
+        szer3(4 + PanelVerticalScrollBar.Value)
+    End Sub
+
+    Private Sub Button17_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
+        AddTarget = "BECS"
+        TextBox5.Text = ""
+        Panel6.Visible = True
+        TextBox5.Focus()
+    End Sub
+
+    Private Sub BTO1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles BTO1.LinkClicked
+        DeleteEstimateEntry(1 + PanelVerticalScrollBar.Value)
+    End Sub
+
+    Private Sub BTO2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles BTO2.LinkClicked
+        DeleteEstimateEntry(2 + PanelVerticalScrollBar.Value)
+    End Sub
+
+    Private Sub BTO3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles BTO3.LinkClicked
+        DeleteEstimateEntry(3 + PanelVerticalScrollBar.Value)
+    End Sub
+
+    Private Sub BTO4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles BTO4.LinkClicked
+        DeleteEstimateEntry(4 + PanelVerticalScrollBar.Value)
+    End Sub
+
+    Private Sub Panel7_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel7.MouseEnter
+        HoverPanel = "p7"
+    End Sub
+
+    Private Sub Panel7_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel7.Paint
+    End Sub
+
+
+    Private Sub BW10_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles Worker10.DoWork
+        ExtractFolder = ExtractFolder & "\"
+        Dim i As Integer = 1
+        Do Until becslist(i) = ""
+            If becslistch(i) = True Then
+                Dim becs As String = becsmi(i)
+                Dim bee As String
+                Do Until Len(becs) = 0
+                    bee = ""
+                    Do Until becs.Substring(0, 1) = "¤"
+                        bee = bee & becs.Substring(0, 1)
+                        becs = becs.Substring(1)
+                    Loop
+                    becs = becs.Substring(1)
+                    Shell("" & Convert.ToChar(34) & "C:\Program Files\zenmevex\7za" & Convert.ToChar(34) & " x " & Convert.ToChar(34) & bee & Convert.ToChar(34) & " -o" & Convert.ToChar(34) & ExtractFolder & Convert.ToChar(34) & " -r -y", AppWinStyle.Hide)
+                Loop
+
+            End If
+            i = i + 1
+        Loop
+        mithajt(0) = "VEGE"
+    End Sub
+
+
+    Private Sub KicsomagolásToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KicsomagolásToolStripMenuItem1.Click
+        UnpackUpdate()
+    End Sub
+
+    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
+        atnevez.ListBox1.Items.Clear()
+        atnevez.Button1.Enabled = False
+        atnevez.mit = "BECS"
+        Dim i As Integer = 1
+        Do Until becslist(i) = ""
+            atnevez.ListBox1.Items.Add(becslist(i))
+            i = i + 1
+        Loop
+        If atnevez.ListBox1.Items.Count > 0 Then
+            atnevez.ListBox1.SelectedIndex = 0
+        End If
+        atnevez.TextBox1.Text = ""
+        atnevez.ShowDialog()
+    End Sub
+
+    Private Sub KicsomagolásToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KicsomagolásToolStripMenuItem2.Click
+        atnevez.ListBox1.Items.Clear()
+        atnevez.Button1.Enabled = False
+        atnevez.mit = "BECS"
+        Dim i As Integer = 1
+        Do Until becslist(i) = ""
+            atnevez.ListBox1.Items.Add(becslist(i))
+            i = i + 1
+        Loop
+        If atnevez.ListBox1.Items.Count > 0 Then
+            atnevez.ListBox1.SelectedIndex = 0
+        End If
+        atnevez.TextBox1.Text = ""
+        atnevez.ShowDialog()
+    End Sub
+
+    Private Sub BejelentkezésiAdatokMentéseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BejelentkezésiAdatokMentéseToolStripMenuItem.Click
+        If felhasznalonev <> "" Then
+            Dim mentettFajl As String
+            Dim ut As Double
+            mentettFajl = honnanindul & "\sajatfelhasznalomentve.skr"
+            ut = FreeFile()
+            FileOpen(ut, mentettFajl, OpenMode.Output)
+
+            If FtpHost = "" Then
+                PrintLine(ut, felhasznalonev & "<>" & Password & "<>" & "normal" & "<>")
+            Else
+                PrintLine(ut, felhasznalonev & "<>" & Password & "<>" & Protocol & "<>" & FtpHost & "<>" & FtpPassword & "<>" & FtpUser & "<>" & alma & "<>")
+            End If
+
+            FileClose(ut)
+
+        Else
+            MsgBox("Nincs bejelentkezve!", MsgBoxStyle.Critical)
+        End If
+    End Sub
+
+    Private Sub BejelentkezésiAdatokTörléseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BejelentkezésiAdatokTörléseToolStripMenuItem.Click
+        If MsgBox("Biztosan törölni akarja a bejelentkezési adatait?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+            If felhasznalonev <> "" Then
+                If My.Computer.FileSystem.FileExists(honnanindul & "\sajatfelhasznalomentve.skr") Then
+                    My.Computer.FileSystem.DeleteFile(honnanindul & "\sajatfelhasznalomentve.skr")
+                End If
+            Else
+                MsgBox("Nincs bejelentkezve!", MsgBoxStyle.Critical)
+            End If
+        End If
+    End Sub
+
+
+    Private Sub bwseg_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwseg.DoWork
+        Do Until SyncWorker5.IsBusy = False
+        Loop
+        mindigeeee = True
+        eredmeny = 1
+        mithajt(89) = "zzz"
+        mitmasol = BackupWorkspace
+        SyncWorker5.RunWorkerAsync(e.Argument)
+    End Sub
+
+End Class

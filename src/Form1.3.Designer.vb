@@ -1,0 +1,49 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SzLinkLabel11 As System.Windows.Forms.LinkLabel
+    Friend WithEvents SzLinkLabel10 As System.Windows.Forms.LinkLabel
+    Friend WithEvents SzLinkLabel9 As System.Windows.Forms.LinkLabel
+    Friend WithEvents FtLinkLabel11 As System.Windows.Forms.LinkLabel
+    Friend WithEvents FtLinkLabel10 As System.Windows.Forms.LinkLabel
+    Friend WithEvents FtLinkLabel9 As System.Windows.Forms.LinkLabel
+    Friend WithEvents FtLinkLabel8 As System.Windows.Forms.LinkLabel
+    Friend WithEvents FtLinkLabel7 As System.Windows.Forms.LinkLabel
+    Friend WithEvents FtLinkLabel6 As System.Windows.Forms.LinkLabel
+    Friend WithEvents FtLinkLabel5 As System.Windows.Forms.LinkLabel
+    Friend WithEvents FtLinkLabel4 As System.Windows.Forms.LinkLabel
+    Friend WithEvents FtLinkLabel3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents FtLinkLabel2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents FtLinkLabel1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents VerticalScrollBar2 As System.Windows.Forms.VScrollBar
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents ItemScrollBar As System.Windows.Forms.VScrollBar
+    Friend WithEvents FdLinkLabel10 As System.Windows.Forms.LinkLabel
+    Friend WithEvents FdLinkLabel9 As System.Windows.Forms.LinkLabel
+    Friend WithEvents FdLinkLabel8 As System.Windows.Forms.LinkLabel
+    Friend WithEvents FdLinkLabel7 As System.Windows.Forms.LinkLabel
+    Friend WithEvents FdLinkLabel6 As System.Windows.Forms.LinkLabel
+    Friend WithEvents FdLinkLabel5 As System.Windows.Forms.LinkLabel
+    Friend WithEvents FdLinkLabel4 As System.Windows.Forms.LinkLabel
+    Friend WithEvents FdLinkLabel3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents FdLinkLabel2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents FdLinkLabel1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents ELinkLabel11 As System.Windows.Forms.LinkLabel
+    Friend WithEvents ELinkLabel10 As System.Windows.Forms.LinkLabel
+    Friend WithEvents ELinkLabel9 As System.Windows.Forms.LinkLabel
+    Friend WithEvents ELinkLabel8 As System.Windows.Forms.LinkLabel
+    Friend WithEvents ELinkLabel7 As System.Windows.Forms.LinkLabel
+    Friend WithEvents ELinkLabel6 As System.Windows.Forms.LinkLabel
+    Friend WithEvents ELinkLabel5 As System.Windows.Forms.LinkLabel
+    Friend WithEvents ELinkLabel4 As System.Windows.Forms.LinkLabel
+    Friend WithEvents ELinkLabel3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents ELinkLabel2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents ELinkLabel1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PCheckBox11 As System.Windows.Forms.CheckBox
+    Friend WithEvents PCheckBox10 As System.Windows.Forms.CheckBox
+    Friend WithEvents PCheckBox9 As System.Windows.Forms.CheckBox
+    Friend WithEvents PCheckBox8 As System.Windows.Forms.CheckBox
+    Friend WithEvents PCheckBox7 As System.Windows.Forms.CheckBox
+    Friend WithEvents PCheckBox6 As System.Windows.Forms.CheckBox
+End Class

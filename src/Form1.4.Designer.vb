@@ -1,0 +1,56 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents FifthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents FourthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents ThirdCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents SecondCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents FirstCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents InfoLinkLabel As System.Windows.Forms.LinkLabel
+    Friend WithEvents BecsomagolásToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ZipMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HetzMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GzipMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Bzip2MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TarMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents BecsomagolásToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents KicsomagolásToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents ProgressBar2 As System.Windows.Forms.ProgressBar
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents folyamat As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents Button9 As System.Windows.Forms.Button
+    Friend WithEvents TextBox5 As System.Windows.Forms.TextBox
+    Friend WithEvents KilépésToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AutoLoginMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ÚjFelhasználóToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem17 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem18 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Jelmod As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents JelszóMódosításaToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SyncWorker1 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents SyncWorker2 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents SyncWorker3 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents SyncWorker4 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents ProgressTimer As System.Windows.Forms.Timer
+    Friend WithEvents SyncWorker5 As System.ComponentModel.BackgroundWorker
+End Class

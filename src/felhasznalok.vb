@@ -1,0 +1,76 @@
+Public Class felhasznalok
+
+    Dim i As Double
+    ''' <summary>
+    ''' 1 file sending, 2 car insurance, 3 tax return; other values make Button1 do nothing.
+    ''' </summary>
+    Public hova As Integer
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If hova = 1 Then 'fájlküldés
+            For i = 0 To ListBox1.SelectedItems.Count - 1
+                fajlkuld.ListBox1.Items.Add(ListBox1.SelectedItems(i))
+            Next
+
+            If fajlkuld.ListBox1.Items.Count > 0 Then
+                ' Nothing equals an empty string here, so the first entry is selected when none
+                ' is.
+                If fajlkuld.ListBox1.SelectedItem = "" Then
+                    fajlkuld.ListBox1.SelectedIndex = 0
+                End If
+            End If
+
+            ' Any runtime error from here jumps to hiba1, so the list is still saved and the
+            ' dialog hidden.
+            On Error GoTo hiba1
+
+            ' Only neighbouring equal entries are removed; duplicates separated by other entries
+            ' stay.
+            For i = 0 To fajlkuld.ListBox1.Items.Count - 2
+                If fajlkuld.ListBox1.Items(i) = fajlkuld.ListBox1.Items(i + 1) Then
+                    fajlkuld.ListBox1.Items.RemoveAt(i)
+                End If
+            Next
+
+hiba1:
+
+            Form1.fajlkuldmentesit()
+            Hide()
+        End If
+
+        If hova = 2 Then 'autóbiztosítás
+            For i = 0 To ListBox1.SelectedItems.Count - 1
+                au.ListBox2.Items.Add(ListBox1.SelectedItems(i))
+            Next
+            Hide()
+        End If
+
+        If hova = 3 Then 'adóbevallás
+            For i = 0 To ListBox1.SelectedItems.Count - 1
+                au.ListBox4.Items.Add(ListBox1.SelectedItems(i))
+            Next
+            Hide()
+        End If
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        If My.Computer.Network.IsAvailable = True Then 'ha van net
+            ' Cleared only when online, so without a connection the current list stays.
+            ListBox1.Items.Clear()
+            If Form1.t4ttt = "" Then 'ha a mézes változó üres..
+                fajlkuld.aaa()
+            ElseIf Form1.mi = "FTP" Then
+                fajlkuld.bbb()
+            Else
+                fajlkuld.ccc()
+            End If
+        Else 'ha nincs net
+            MsgBox("Csatlakozzon az internethez!", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
+    End Sub
+
+    Private Sub felhasznalok_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+    End Sub
+End Class

@@ -1,0 +1,489 @@
+Public Class kapfile
+
+    Public filek1 As New Collection
+    Public filek2 As New Collection
+    Public filek3 As New Collection
+    Public filek4 As New Collection
+    Public filek5 As New Collection
+    Dim filename As String
+    Dim fhely As String
+    Dim aa As String
+    Dim t5 As String
+    Dim t4 As String
+    Dim t6 As String
+    Dim juh(1000) As String
+    Dim hova As String
+    Dim li1selit(1000) As String
+    Dim milegyen As String
+    Dim miii As String
+    Dim am As String
+    Dim hany As Integer
+    Dim holtart As Integer
+    Dim j As Integer
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+
+        Button1.Enabled = False
+        Button2.Enabled = False
+        Button3.Enabled = False
+        ListBox1.Enabled = False
+        CheckBox1.Enabled = False
+        CheckBox2.Enabled = False
+        Panel1.Visible = True
+        Me.Update()
+        If CheckBox2.Checked = False Then
+            If InStr(Label6.Text, ".") = 0 Then
+                hova = Label6.Text.Substring(Len("Letöltés helye: "))
+            Else
+                hova = Label4.Text.Substring(Len("Forráshely: "))
+            End If
+
+        Else
+            hova = Label4.Text.Substring(Len("Forráshely: "))
+        End If
+
+        Dim n As Integer
+        For n = 0 To (ListBox1.SelectedItems.Count - 1)
+            If InStr(ListBox1.SelectedItems(n), ".") = 0 Then
+                li1selit(n) = ListBox1.SelectedItems(n)
+            Else
+                li1selit(n) = ListBox1.SelectedItems(n)
+            End If
+            juh(n) = ListBox1.SelectedItems(n)
+        Next
+        hany = ListBox1.SelectedItems.Count - 1
+        PollTimer.Enabled = True
+        t6 = Form1.FtpUser
+        t5 = Form1.FtpPassword
+        t4 = Form1.FtpHost
+        miii = Form1.Protocol
+        am = Form1.alma
+        FtpDownloadWorker.RunWorkerAsync()
+
+    End Sub
+    Sub hozzaad()
+        For n = 1 To filek1.Count
+            Me.ListBox1.Items.Add(filek1(n))
+        Next
+        ListBox1.SelectedIndex = 0
+    End Sub
+    Private Sub fhelyesit()
+        Dim n As String
+        fhely = filek4(ListBox1.SelectedIndex + 1)
+        n = filek4(ListBox1.SelectedIndex + 1)
+        Do While InStr(n, "\") <> 0
+            n = n.Substring(InStr(n, "\"))
+        Loop
+        fhely = fhely.Substring(0, Len(fhely) - Len(n) - 1)
+    End Sub
+
+    Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
+        If ListBox1.SelectedIndex > -1 Then
+
+            Label2.Text = "Feladó: " & filek2(ListBox1.SelectedIndex + 1)
+            Label3.Text = "Dátum: " & filek3(ListBox1.SelectedIndex + 1)
+            fhelyesit()
+            Label4.Text = "Forráshely: " & fhely
+
+            If Label6.Text = "Letöltés helye:" Then
+                Label6.Text = "Letöltés helye: " & fhely
+            End If
+
+            TextBox1.Text = filek5(ListBox1.SelectedIndex + 1)
+        Else
+            If ListBox1.Items.Count > 0 Then
+                ListBox1.SelectedIndex = 0
+            End If
+        End If
+    End Sub
+
+    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
+        If CheckBox2.Checked = True Then
+            Button1.Enabled = False
+            fhelyesit()
+            Label4.Text = "Forráshely: " & fhely
+        Else
+            Button1.Enabled = True
+        End If
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        filename = ""
+
+        On Error GoTo hiba
+        FolderBrowserDialog1.SelectedPath = "D:\"
+        FolderBrowserDialog1.ShowDialog()
+
+
+        Me.filename = FolderBrowserDialog1.SelectedPath
+        If FolderBrowserDialog1.SelectedPath = "D:\" Then
+            filename = ""
+        End If
+        FolderBrowserDialog1.SelectedPath = "D:\"
+        If filename <> "" Then
+            Label6.Text = "Letöltés helye: " & filename
+        End If
+        Exit Sub
+hiba:
+        MsgBox("Nem tudom betölteni a fájlt.", MsgBoxStyle.Critical)
+
+    End Sub
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Dim n As Integer
+        For n = 0 To (ListBox1.SelectedItems.Count - 1)
+            If InStr(ListBox1.SelectedItems(n), ".") = 0 Then
+                li1selit(n) = ListBox1.SelectedItems(n)
+            Else
+                li1selit(n) = ListBox1.SelectedItems(n)
+            End If
+            juh(n) = ListBox1.SelectedItems(n)
+        Next
+        hany = ListBox1.SelectedItems.Count - 1
+        PollTimer.Enabled = True
+        t6 = Form1.FtpUser
+        t5 = Form1.FtpPassword
+        t4 = Form1.FtpHost
+        miii = Form1.Protocol
+        am = Form1.alma
+        LocalCopyWorker.RunWorkerAsync()
+
+        Dim l As Integer = 0
+        Dim i As Integer
+        For i = 0 To ListBox1.SelectedItems.Count - 1
+            filek1.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(i - l)) + 1)
+            filek2.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(i - l)) + 1)
+            filek3.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(i - l)) + 1)
+            filek4.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(i - l)) + 1)
+            filek5.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(i - l)) + 1)
+            ListBox1.Items.Remove(ListBox1.SelectedItems(i - l))
+            l = l + 1
+        Next
+
+        If ListBox1.Items.Count > 0 Then
+            ListBox1.SelectedIndex = 0
+        End If
+        If ListBox1.Items.Count = 0 Then
+            Me.Hide()
+        End If
+
+        If ListBox1.SelectedIndex > -1 Then
+
+            Label2.Text = "Feladó: " & filek2(ListBox1.SelectedIndex + 1)
+            Label3.Text = "Dátum: " & filek3(ListBox1.SelectedIndex + 1)
+            fhelyesit()
+            Label4.Text = "Forráshely: " & fhely
+            Label6.Text = "Letöltés helye: " & fhely
+            TextBox1.Text = filek5(ListBox1.SelectedIndex + 1)
+        Else
+            If ListBox1.Items.Count > 0 Then
+                ListBox1.SelectedIndex = 0
+            End If
+        End If
+
+    End Sub
+    Private Function ervenyesnev(ByVal nev As String) As Boolean
+        Return Not String.IsNullOrEmpty(nev) AndAlso nev <> "." AndAlso nev <> ".." _
+            AndAlso nev.IndexOfAny(IO.Path.GetInvalidFileNameChars()) = -1
+    End Function
+
+    Private Sub ellenoriz(ByVal nev As String)
+        If Not ervenyesnev(nev) OrElse hova Is Nothing OrElse hova.IndexOfAny(IO.Path.GetInvalidPathChars()) <> -1 Then
+            Err.Raise(5)
+        End If
+    End Sub
+
+    Private Sub FtpDownloadWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles FtpDownloadWorker.DoWork
+        On Error GoTo hiba
+        For j = 0 To hany
+            ellenoriz(li1selit(j))
+            If t4 = "" Then
+                My.Computer.Network.DownloadFile("ftp://" & "ftpuser:<password>" & "@ftp.uw.hu" & "/Szinkronizalas/" & li1selit(j) & ".zip", hova & "\" & li1selit(j) & ".zip", "", "", False, 100000, True)
+            Else
+                If miii = "FTP" Then
+                    My.Computer.Network.DownloadFile("ftp://" & t6 & ":" & t5 & "@" & t4 & "/" & am & "/" & li1selit(j) & ".zip", hova & "\" & li1selit(j) & ".zip", "", "", False, 100000, True)
+                Else
+                    Form1.sleltolttorolis(t4, t6, t5, am & "/" & li1selit(j) & ".zip", hova & "\" & li1selit(j) & ".zip")
+
+                End If
+            End If
+            While ArchiveExtractWorker.IsBusy = True
+            End While
+            holtart = j
+            aa = "LETOLTOTT"
+
+
+        Next
+        Exit Sub
+hiba:
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
+        aa = "VEG"
+    End Sub
+
+    Private Sub PollTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PollTimer.Tick
+        If aa = "LETOLTOTT" Then
+            aa = ""
+
+            If InStr(juh(holtart), ".") = 0 Then
+                If My.Computer.FileSystem.DirectoryExists(hova & "\" & juh(holtart)) = True Then
+                    If MsgBox("Felül akarja írni a már meglévő mappát?", MsgBoxStyle.YesNo) = vbNo Then
+                        If holtart = hany Then aa = "VEG1"
+                        If My.Computer.FileSystem.FileExists(hova & "\" & li1selit(holtart) & ".zip") = True Then
+                            My.Computer.FileSystem.DeleteFile(hova & "\" & li1selit(holtart) & ".zip")
+                        End If
+                        Exit Sub
+                    End If
+                End If
+            Else
+                If My.Computer.FileSystem.FileExists(hova & "\" & juh(holtart)) = True Then
+                    If MsgBox("Felül akarja írni a már meglévő fájlt?", MsgBoxStyle.YesNo) = vbNo Then
+                        If holtart = hany Then aa = "VEG1"
+                        If My.Computer.FileSystem.FileExists(hova & "\" & li1selit(holtart) & ".zip") = True Then
+                            My.Computer.FileSystem.DeleteFile(hova & "\" & li1selit(holtart) & ".zip")
+                        End If
+                        Exit Sub
+                    End If
+                End If
+            End If
+            milegyen = hova & "\"
+            If My.Computer.FileSystem.DirectoryExists(milegyen) = False Then
+                MkDir(milegyen)
+            End If
+            ArchiveExtractWorker.RunWorkerAsync()
+
+        End If
+
+        If aa = "VEG" Then
+            Button1.Enabled = True
+            Button2.Enabled = True
+            Button3.Enabled = True
+            ListBox1.Enabled = True
+            CheckBox1.Enabled = True
+            CheckBox2.Enabled = True
+            Panel1.Visible = False
+            Me.Update()
+            aa = ""
+            PollTimer.Enabled = False
+
+
+            If Form1.jelez = 1 Then
+                If Form1.ablakmeretx = 0 Then
+                    bejelentkez.Opacity = 0
+                    bejelentkez.Visible = True
+                    bejelentkez.MaximizeBox = True
+                    bejelentkez.WindowState = FormWindowState.Maximized
+                    Form1.ablakmeretx = bejelentkez.Size.Width
+                    Form1.ablakmerety = bejelentkez.Size.Height
+                    bejelentkez.Visible = False
+                    bejelentkez.WindowState = FormWindowState.Normal
+                    bejelentkez.Width = 290
+                    bejelentkez.Height = 398
+                    bejelentkez.MaximizeBox = False
+                    bejelentkez.Opacity = 1
+                End If
+                Form1.merre = 1
+                Form1.HeightValue = 0
+                lf.Height = 0
+                lf.Width = 0
+                Form1.LoaderWidth = 0
+                Form1.FadeLevel = 0
+                lf.Top = 10000
+                lf.Left = 10000
+                If ListBox1.SelectedItems.Count = 1 Then
+                    lf.Label1.Text = "A szinkronizálás a következő fájlt töltötte le: " & ListBox1.SelectedItem
+                Else
+                    lf.Label1.Text = "A szinkronizálás a következő fájltokat töltötte le: "
+                    Dim p As Integer
+                    For p = 0 To ListBox1.SelectedItems.Count - 2
+                        lf.Label1.Text = lf.Label1.Text & ListBox1.SelectedItems(p) & ", "
+                    Next
+                    lf.Label1.Text = lf.Label1.Text & ListBox1.SelectedItems(ListBox1.SelectedItems.Count - 1)
+                End If
+                lf.Show()
+                lf.Focus()
+                Form1.LFEL.Enabled = True
+                Form1.AnimationTimer.Enabled = False
+            End If
+
+            If CheckBox1.Checked = True Then
+                Dim dk As Integer
+                dk = 1
+                Do While Form1.autle(dk) <> ""
+                    dk = dk + 1
+                Loop
+                Form1.autle(dk) = ListBox1.SelectedItem
+                Form1.autlehely(dk) = Label6.Text.Substring(Len("Letöltés helye: "))
+                Form1.autlech(dk) = CheckBox2.Checked
+            End If
+
+
+            Dim ii As Integer
+            Dim l As Integer = 0
+            For ii = 0 To ListBox1.SelectedItems.Count - 1
+                filek1.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(ii - l)) + 1)
+                filek2.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(ii - l)) + 1)
+                filek3.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(ii - l)) + 1)
+                filek4.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(ii - l)) + 1)
+                filek5.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(ii - l)) + 1)
+                ListBox1.Items.Remove(ListBox1.SelectedItems(ii - l))
+                l = l + 1
+            Next
+
+            If ListBox1.Items.Count > 0 Then
+                ListBox1.SelectedIndex = 0
+            End If
+            If ListBox1.Items.Count = 0 Then
+                Me.Hide()
+            End If
+            If ListBox1.Items.Count = 0 Then
+                Me.Hide()
+            End If
+        End If
+
+        If aa = "VEG1" Then
+            Button1.Enabled = True
+            Button2.Enabled = True
+            Button3.Enabled = True
+            ListBox1.Enabled = True
+            CheckBox1.Enabled = True
+            CheckBox2.Enabled = True
+            Panel1.Visible = False
+            Me.Update()
+            aa = ""
+            PollTimer.Enabled = False
+            If CheckBox1.Checked = True Then
+                Dim dk As Integer
+                dk = 1
+                Do While Form1.autle(dk) <> ""
+                    dk = dk + 1
+                Loop
+                Form1.autle(dk) = ListBox1.SelectedItem
+                Form1.autlehely(dk) = Label6.Text.Substring(Len("Letöltés helye: "))
+                Form1.autlech(dk) = CheckBox2.Checked
+            End If
+
+
+            Dim ii As Integer
+            Dim l As Integer = 0
+            For ii = 0 To ListBox1.SelectedItems.Count - 1
+                filek1.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(ii - l)) + 1)
+                filek2.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(ii - l)) + 1)
+                filek3.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(ii - l)) + 1)
+                filek4.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(ii - l)) + 1)
+                filek5.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(ii - l)) + 1)
+                ListBox1.Items.Remove(ListBox1.SelectedItems(ii - l))
+                l = l + 1
+            Next
+
+            If ListBox1.Items.Count > 0 Then
+                ListBox1.SelectedIndex = 0
+            End If
+            If ListBox1.Items.Count = 0 Then
+                Me.Hide()
+            End If
+            If ListBox1.Items.Count = 0 Then
+                Me.Hide()
+            End If
+        End If
+
+    End Sub
+
+    Private Sub ArchiveExtractWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles ArchiveExtractWorker.DoWork
+
+        If My.Computer.FileSystem.FileExists(Form1.honnanindul & "\7za.exe") = True Then
+
+            Shell(Chr(34) & Form1.honnanindul & "\7za" & Chr(34) & " x " & Chr(34) & hova & "\" & li1selit(holtart) & ".zip" & Chr(34) & " -o" & Chr(34) & milegyen & Chr(34) & " -r -y", AppWinStyle.Hide, True)
+            If My.Computer.FileSystem.FileExists(hova & "\" & li1selit(holtart) & ".zip") = True Then
+                My.Computer.FileSystem.DeleteFile(hova & "\" & li1selit(holtart) & ".zip")
+            End If
+            If holtart = hany Then aa = "VEG"
+        Else
+            MsgBox("Csatlakozzon az internethez, hogy a program frissíthesse magát, mert hiányzik egy fájl!", MsgBoxStyle.Critical)
+            If My.Computer.Network.IsAvailable Then
+                Form1.letolt("http://downloads.example/Szinkronizalas/7za.exe", Form1.honnanindul & "\7za.exe")
+            End If
+        End If
+    End Sub
+
+    Private Sub LocalCopyWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles LocalCopyWorker.DoWork
+        On Error GoTo hiba
+        For j = 0 To hany
+            ellenoriz(li1selit(j))
+            If t4 = "" Then
+
+            Else
+                If miii = "FTP" Then
+
+                Else
+                    Form1.sleltolttorolis1(t4, t6, t5, am & "/" & li1selit(j) & ".zip", hova & "\" & li1selit(j) & ".zip")
+
+                End If
+            End If
+        Next
+        Exit Sub
+hiba:
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
+    End Sub
+
+    Private Sub kapfile_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Dim i As Integer
+        With ListBox1
+            ListBox1.SelectedItems.Clear()
+            For i = 0 To (.Items.Count - 1)
+                ListBox1.SelectedItems.Add(.Items(i))
+            Next
+        End With
+        Dim n As Integer
+        For n = 0 To (ListBox1.SelectedItems.Count - 1)
+            If InStr(ListBox1.SelectedItems(n), ".") = 0 Then
+                li1selit(n) = ListBox1.SelectedItems(n)
+            Else
+                li1selit(n) = ListBox1.SelectedItems(n)
+            End If
+            juh(n) = ListBox1.SelectedItems(n)
+        Next
+        hany = ListBox1.SelectedItems.Count - 1
+        PollTimer.Enabled = True
+        t6 = Form1.FtpUser
+        t5 = Form1.FtpPassword
+        t4 = Form1.FtpHost
+        miii = Form1.Protocol
+        am = Form1.alma
+        LocalCopyWorker.RunWorkerAsync()
+
+        Dim l As Integer = 0
+        Dim i2 As Integer
+        For i2 = 0 To ListBox1.SelectedItems.Count - 1
+            filek1.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(i2 - l)) + 1)
+            filek2.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(i2 - l)) + 1)
+            filek3.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(i2 - l)) + 1)
+            filek4.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(i2 - l)) + 1)
+            filek5.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(i2 - l)) + 1)
+            ListBox1.Items.Remove(ListBox1.SelectedItems(i2 - l))
+            l = l + 1
+        Next
+
+        If ListBox1.Items.Count > 0 Then
+            ListBox1.SelectedIndex = 0
+        End If
+        If ListBox1.Items.Count = 0 Then
+            Me.Hide()
+        End If
+
+        If ListBox1.SelectedIndex > -1 Then
+
+            Label2.Text = "Feladó: " & filek2(ListBox1.SelectedIndex + 1)
+            Label3.Text = "Dátum: " & filek3(ListBox1.SelectedIndex + 1)
+            fhelyesit()
+            Label4.Text = "Forráshely: " & fhely
+            Label6.Text = "Letöltés helye: " & fhely
+            TextBox1.Text = filek5(ListBox1.SelectedIndex + 1)
+        Else
+            If ListBox1.Items.Count > 0 Then
+                ListBox1.SelectedIndex = 0
+            End If
+        End If
+    End Sub
+
+    Private Sub kapfile_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Form1.honnanindul = Application.StartupPath.ToString
+    End Sub
+End Class
