@@ -71,11 +71,11 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub modm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles modm.Click
+    Private Sub modm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModifyToolStripMenuItem.Click
         SaveConfig(honnanindul & "\szinkronizal.skr")
     End Sub
 
-    Private Sub val_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles val.Click
+    Private Sub val_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ValidateToolStripMenuItem.Click
         Dim valasz As Boolean
         valasz = MsgBox("Biztos benne, hogy visszaállítja mentéseit?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes
         If valasz = True Then

@@ -620,81 +620,81 @@ Partial Public Class Form1
     ''' Sz and FT links pass the entry index, slot plus VerticalScrollBar2.Value, rather than the
     ''' slot number that DeleteElement expects.
     ''' </summary>
-    Private Sub Sz1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Sz1.LinkClicked
+    Private Sub Sz1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SzLinkLabel1.LinkClicked
         ShowTaskSync(1 + VerticalScrollBar2.Value)
     End Sub
-    Private Sub Sz2_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Sz2.LinkClicked
+    Private Sub Sz2_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SzLinkLabel2.LinkClicked
         ShowTaskSync(2 + VerticalScrollBar2.Value)
     End Sub
-    Private Sub Sz3_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Sz3.LinkClicked
+    Private Sub Sz3_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SzLinkLabel3.LinkClicked
         ShowTaskSync(3 + VerticalScrollBar2.Value)
     End Sub
-    Private Sub Sz4_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Sz4.LinkClicked
+    Private Sub Sz4_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SzLinkLabel4.LinkClicked
         ShowTaskSync(4 + VerticalScrollBar2.Value)
     End Sub
-    Private Sub Sz5_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Sz5.LinkClicked
+    Private Sub Sz5_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SzLinkLabel5.LinkClicked
         ShowTaskSync(5 + VerticalScrollBar2.Value)
     End Sub
-    Private Sub Sz6_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Sz6.LinkClicked
+    Private Sub Sz6_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SzLinkLabel6.LinkClicked
         ShowTaskSync(6 + VerticalScrollBar2.Value)
     End Sub
-    Private Sub Sz7_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Sz7.LinkClicked
+    Private Sub Sz7_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SzLinkLabel7.LinkClicked
         ShowTaskSync(7 + VerticalScrollBar2.Value)
     End Sub
-    Private Sub Sz8_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Sz8.LinkClicked
+    Private Sub Sz8_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SzLinkLabel8.LinkClicked
         ShowTaskSync(8 + VerticalScrollBar2.Value)
     End Sub
-    Private Sub Sz9_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Sz9.LinkClicked
+    Private Sub Sz9_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SzLinkLabel9.LinkClicked
         ShowTaskSync(9 + VerticalScrollBar2.Value)
     End Sub
-    Private Sub Sz10_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Sz10.LinkClicked
+    Private Sub Sz10_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SzLinkLabel10.LinkClicked
         ShowTaskSync(10 + VerticalScrollBar2.Value)
     End Sub
-    Private Sub Sz11_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Sz11.LinkClicked
+    Private Sub Sz11_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SzLinkLabel11.LinkClicked
         ShowTaskSync(11 + VerticalScrollBar2.Value)
     End Sub
 
-    Private Sub FT1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FT1.LinkClicked
+    Private Sub FT1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FtLinkLabel1.LinkClicked
         DeleteTaskEntry(1 + VerticalScrollBar2.Value)
     End Sub
 
-    Private Sub FT2_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FT2.LinkClicked
+    Private Sub FT2_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FtLinkLabel2.LinkClicked
         DeleteTaskEntry(2 + VerticalScrollBar2.Value)
     End Sub
 
-    Private Sub FT3_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FT3.LinkClicked
+    Private Sub FT3_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FtLinkLabel3.LinkClicked
         DeleteTaskEntry(3 + VerticalScrollBar2.Value)
     End Sub
 
-    Private Sub FT4_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FT4.LinkClicked
+    Private Sub FT4_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FtLinkLabel4.LinkClicked
         DeleteTaskEntry(4 + VerticalScrollBar2.Value)
     End Sub
 
-    Private Sub FT5_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FT5.LinkClicked
+    Private Sub FT5_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FtLinkLabel5.LinkClicked
         DeleteTaskEntry(5 + VerticalScrollBar2.Value)
     End Sub
 
-    Private Sub FT6_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FT6.LinkClicked
+    Private Sub FT6_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FtLinkLabel6.LinkClicked
         DeleteTaskEntry(6 + VerticalScrollBar2.Value)
     End Sub
 
-    Private Sub FT7_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FT7.LinkClicked
+    Private Sub FT7_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FtLinkLabel7.LinkClicked
         DeleteTaskEntry(7 + VerticalScrollBar2.Value)
     End Sub
 
-    Private Sub FT8_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FT8.LinkClicked
+    Private Sub FT8_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FtLinkLabel8.LinkClicked
         DeleteTaskEntry(8 + VerticalScrollBar2.Value)
     End Sub
 
-    Private Sub FT9_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FT9.LinkClicked
+    Private Sub FT9_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FtLinkLabel9.LinkClicked
         DeleteTaskEntry(9 + VerticalScrollBar2.Value)
     End Sub
 
-    Private Sub FT10_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FT10.LinkClicked
+    Private Sub FT10_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FtLinkLabel10.LinkClicked
         DeleteTaskEntry(10 + VerticalScrollBar2.Value)
     End Sub
 
-    Private Sub FT11_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FT11.LinkClicked
+    Private Sub FT11_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FtLinkLabel11.LinkClicked
         DeleteTaskEntry(11 + VerticalScrollBar2.Value)
     End Sub
 

@@ -8,70 +8,70 @@ Imports Jscape.Util
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub FD7_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FD7.LinkClicked
+    Private Sub FD7_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FdLinkLabel7.LinkClicked
         ' Each link is a fixed row, and the scroll offset turns it into a list index. With
         ' ItemScrollBar.Value = 3, FD7 acts on entry 10.
         Call DeleteProgramEntry(7 + ItemScrollBar.Value)
     End Sub
 
-    Private Sub FD8_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FD8.LinkClicked
+    Private Sub FD8_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FdLinkLabel8.LinkClicked
         Call DeleteProgramEntry(8 + ItemScrollBar.Value)
     End Sub
 
-    Private Sub FD9_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FD9.LinkClicked
+    Private Sub FD9_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FdLinkLabel9.LinkClicked
         Call DeleteProgramEntry(9 + ItemScrollBar.Value)
     End Sub
 
-    Private Sub FD10_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FD10.LinkClicked
+    Private Sub FD10_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FdLinkLabel10.LinkClicked
         Call DeleteProgramEntry(10 + ItemScrollBar.Value)
     End Sub
 
-    Private Sub FD11_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles FD11.LinkClicked
+    Private Sub FD11_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles InfoLinkLabel.LinkClicked
         Call DeleteProgramEntry(11 + ItemScrollBar.Value)
     End Sub
-    Private Sub E1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles E1.LinkClicked
+    Private Sub E1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ELinkLabel1.LinkClicked
         ' Same row-plus-offset mapping as the delete links. With ItemScrollBar.Value = 2, E1 edits
         ' entry 3.
         Call szer1(1 + ItemScrollBar.Value)
     End Sub
 
-    Private Sub E2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles E2.LinkClicked
+    Private Sub E2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ELinkLabel2.LinkClicked
         Call szer1(2 + ItemScrollBar.Value)
     End Sub
 
-    Private Sub E3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles E3.LinkClicked
+    Private Sub E3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ELinkLabel3.LinkClicked
         Call szer1(3 + ItemScrollBar.Value)
     End Sub
 
-    Private Sub E4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles E4.LinkClicked
+    Private Sub E4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ELinkLabel4.LinkClicked
         Call szer1(4 + ItemScrollBar.Value)
     End Sub
 
-    Private Sub E5_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles E5.LinkClicked
+    Private Sub E5_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ELinkLabel5.LinkClicked
         Call szer1(5 + ItemScrollBar.Value)
     End Sub
 
-    Private Sub E6_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles E6.LinkClicked
+    Private Sub E6_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ELinkLabel6.LinkClicked
         Call szer1(6 + ItemScrollBar.Value)
     End Sub
 
-    Private Sub E7_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles E7.LinkClicked
+    Private Sub E7_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ELinkLabel7.LinkClicked
         Call szer1(7 + ItemScrollBar.Value)
     End Sub
 
-    Private Sub E8_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles E8.LinkClicked
+    Private Sub E8_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ELinkLabel8.LinkClicked
         Call szer1(8 + ItemScrollBar.Value)
     End Sub
 
-    Private Sub E9_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles E9.LinkClicked
+    Private Sub E9_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ELinkLabel9.LinkClicked
         Call szer1(9 + ItemScrollBar.Value)
     End Sub
 
-    Private Sub E10_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles E10.LinkClicked
+    Private Sub E10_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ELinkLabel10.LinkClicked
         Call szer1(10 + ItemScrollBar.Value)
     End Sub
 
-    Private Sub E11_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles E11.LinkClicked
+    Private Sub E11_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ELinkLabel11.LinkClicked
         Call szer1(11 + ItemScrollBar.Value)
     End Sub
     Private Sub P2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SecondCheckBox.CheckedChanged
@@ -492,21 +492,21 @@ Errorfelirewfat:
         t3szabad = True
         Call CheckForUpdates()
     End Sub
-    Private Sub BW1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BW1.DoWork
+    Private Sub BW1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles SyncWorker1.DoWork
         Call snk()
         ' Written from the worker thread, and only reached when the job returns without throwing.
         ' BW2 to BW4 follow the same pattern.
         mithajt(0) = "VEG"
     End Sub
-    Private Sub Bw2_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BW2.DoWork
+    Private Sub Bw2_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles SyncWorker2.DoWork
         Call SyncLocalFolders()
         mithajt(0) = "VEG"
     End Sub
-    Private Sub BW3_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BW3.DoWork
+    Private Sub BW3_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles SyncWorker3.DoWork
         Call snkw()
         mithajt(0) = "VEG"
     End Sub
-    Private Sub BW4_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BW4.DoWork
+    Private Sub BW4_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles SyncWorker4.DoWork
         Call snke()
         mithajt(0) = "VEG"
     End Sub

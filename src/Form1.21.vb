@@ -395,19 +395,19 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub BS1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles BS1.LinkClicked
+    Private Sub BS1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles StatusLinkLabel1.LinkClicked
         szer3(1 + PanelVerticalScrollBar.Value)
     End Sub
 
-    Private Sub BS2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles BS2.LinkClicked
+    Private Sub BS2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles StatusLinkLabel2.LinkClicked
         szer3(2 + PanelVerticalScrollBar.Value)
     End Sub
 
-    Private Sub BS3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles BS3.LinkClicked
+    Private Sub BS3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles StatusLinkLabel3.LinkClicked
         szer3(3 + PanelVerticalScrollBar.Value)
     End Sub
 
-    Private Sub BS4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles BS4.LinkClicked
+    Private Sub BS4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles StatusLinkLabel4.LinkClicked
         szer3(4 + PanelVerticalScrollBar.Value)
     End Sub
 
@@ -418,19 +418,19 @@ Partial Public Class Form1
         TextBox5.Focus()
     End Sub
 
-    Private Sub BTO1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles BTO1.LinkClicked
+    Private Sub BTO1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ActionLinkLabel1.LinkClicked
         DeleteEstimateEntry(1 + PanelVerticalScrollBar.Value)
     End Sub
 
-    Private Sub BTO2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles BTO2.LinkClicked
+    Private Sub BTO2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ActionLinkLabel2.LinkClicked
         DeleteEstimateEntry(2 + PanelVerticalScrollBar.Value)
     End Sub
 
-    Private Sub BTO3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles BTO3.LinkClicked
+    Private Sub BTO3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ActionLinkLabel3.LinkClicked
         DeleteEstimateEntry(3 + PanelVerticalScrollBar.Value)
     End Sub
 
-    Private Sub BTO4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles BTO4.LinkClicked
+    Private Sub BTO4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ActionLinkLabel4.LinkClicked
         DeleteEstimateEntry(4 + PanelVerticalScrollBar.Value)
     End Sub
 
@@ -536,7 +536,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub bwseg_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwseg.DoWork
+    Private Sub bwseg_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles SegmentWorker.DoWork
         Do Until SyncWorker5.IsBusy = False
         Loop
         mindigeeee = True

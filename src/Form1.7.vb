@@ -6,8 +6,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
 
-    Public idozit$(), perc#(), Hours#(), lastmentdate$()
-    Dim OffsetValue#, PageValue#
+    Dim OffsetValue#
 
 
     Private Sub UpdateLastRun(ByVal idi)

@@ -18,7 +18,7 @@ Public Class Form7
 
 
         idbe.ComboBox1.Text = Form1.idozit(idbe.mi)
-        idbe.ComboBox2.Text = Form1.ora(idbe.mi) & ":00"
+        idbe.ComboBox2.Text = Form1.Hours(idbe.mi) & ":00"
         ' Minutes below 10 get a leading zero, e.g. 5 becomes "05".
         If Form1.perc(idbe.mi) < 10 Then : idbe.ComboBox3.Text = "0" & Form1.perc(idbe.mi)
         Else : idbe.ComboBox3.Text = Form1.perc(idbe.mi) : End If
@@ -32,34 +32,34 @@ Public Class Form7
         idbe.Label5.Text = "Mentés helye: " & Form1.hovamentritka(idbe.mi)
         idbe.Label1.Text = "Mentés helye: " & Form1.hovamentgyakori(idbe.mi)
 
-        If Form1.gyakgyak(idbe.mi) = 0 Then : Form1.gyakgyak(idbe.mi) = 1 : End If
-        idbe.NumericUpDown1.Value = Form1.gyakgyak(idbe.mi)
-        If Form1.gyakidoz(idbe.mi) = "" Then : Form1.gyakidoz(idbe.mi) = "Óránként" : End If
-        idbe.ComboBox6.Text = Form1.gyakidoz(idbe.mi)
+        If Form1.FrequencyCounts(idbe.mi) = 0 Then : Form1.FrequencyCounts(idbe.mi) = 1 : End If
+        idbe.NumericUpDown1.Value = Form1.FrequencyCounts(idbe.mi)
+        If Form1.FrequentActions(idbe.mi) = "" Then : Form1.FrequentActions(idbe.mi) = "Óránként" : End If
+        idbe.ComboBox6.Text = Form1.FrequentActions(idbe.mi)
 
-        idbe.CheckBox2.Checked = Form1.bekapcsritka(idbe.mi)
-        idbe.CheckBox3.Checked = Form1.bekapcsgyakori(idbe.mi)
+        idbe.CheckBox2.Checked = Form1.RareEnabled(idbe.mi)
+        idbe.CheckBox3.Checked = Form1.FrequentEnabled(idbe.mi)
         idbe.CheckBox1.Checked = Form1.utana(idbe.mi)
 
         ' The filter is built only when none is stored. Checked elemek entries are joined, each
         ' ending in ";", e.g. "*.txt" and "*.doc;" give "*.txt;*.doc;". If Form1.CheckBox2 is
         ' unchecked, everything is matched with "*.*;".
-        If Form1.szuro(idbe.mi) = "" Then : Form1.szuro(idbe.mi) = "" : If Form1.CheckBox2.Checked = True Then
+        If Form1.Filters(idbe.mi) = "" Then : Form1.Filters(idbe.mi) = "" : If Form1.CheckBox2.Checked = True Then
                 Dim iii As Integer = 1
                 ' elemek is read from slot 1 up to the first empty entry.
                 Do While Form1.elemek(iii) <> ""
                     If Form1.elemekch(iii) = True Then
                         Dim ze As String = Form1.elemek(iii)
-                        If ze.Substring(Len(ze) - 1, 1) = ";" Then : Form1.szuro(idbe.mi) = Form1.szuro(idbe.mi) & Form1.elemek(iii)
-                        Else : Form1.szuro(idbe.mi) = Form1.szuro(idbe.mi) & Form1.elemek(iii) & ";" : End If
+                        If ze.Substring(Len(ze) - 1, 1) = ";" Then : Form1.Filters(idbe.mi) = Form1.Filters(idbe.mi) & Form1.elemek(iii)
+                        Else : Form1.Filters(idbe.mi) = Form1.Filters(idbe.mi) & Form1.elemek(iii) & ";" : End If
                     End If
                     iii += 1
                 Loop
-            Else : Form1.szuro(idbe.mi) = "*.*;" : End If
-            idbe.Label6.Text = Form1.szuro(idbe.mi)
+            Else : Form1.Filters(idbe.mi) = "*.*;" : End If
+            idbe.Label6.Text = Form1.Filters(idbe.mi)
         End If
 
-        idbe.Label6.Text = Form1.szuro(idbe.mi)
+        idbe.Label6.Text = Form1.Filters(idbe.mi)
         idbe.Show()
     End Sub
 
@@ -87,8 +87,8 @@ Public Class Form7
         el = 1
         ' Takes the first empty id slot from 1 up. The new name is appended to ListBox2, so slots
         ' must have no gaps for the list index to keep matching.
-        Do While Form1.id(el) <> "" : el = el + 1 : Loop
-        Form1.id(el) = TextBox5.Text : ListBox2.Items.Add(TextBox5.Text) : ListBox2.SelectedItem = TextBox5.Text
+        Do While Form1.Ids(el) <> "" : el = el + 1 : Loop
+        Form1.Ids(el) = TextBox5.Text : ListBox2.Items.Add(TextBox5.Text) : ListBox2.SelectedItem = TextBox5.Text
         TextBox5.Text = "" : Panel6.Visible = False : TextBox5.Text = ""
     End Sub
 
@@ -250,12 +250,12 @@ Err:    MsgBox("A program nem tudja megjeleníteni a kívánt helyet.", MsgBoxSt
         Dim b As Boolean = False
         Do While b = False
             ' The search starts at slot 0 and stops at the first id equal to the selected name.
-            If Form1.id(el) = ListBox2.SelectedItem Then : b = True : Else : el = el + 1 : End If
+            If Form1.Ids(el) = ListBox2.SelectedItem Then : b = True : Else : el = el + 1 : End If
         Loop
-        Form1.id(el) = TextBox1.Text : TextBox1.Text = Form1.id(el)
+        Form1.Ids(el) = TextBox1.Text : TextBox1.Text = Form1.Ids(el)
         el = 1
         ListBox2.Items.Clear()
-        Do While Form1.id(el) <> "" : ListBox2.Items.Add(Form1.id(el)) : el = el + 1 : Loop
+        Do While Form1.Ids(el) <> "" : ListBox2.Items.Add(Form1.Ids(el)) : el = el + 1 : Loop
         If ListBox2.Items.Count > 0 Then : ListBox2.SelectedIndex = 0 : End If
     End Sub
 
@@ -271,31 +271,31 @@ Err:    MsgBox("A program nem tudja megjeleníteni a kívánt helyet.", MsgBoxSt
             ' keep their position relative to ListBox2. Any new per-task array has to be shifted
             ' here too.
             For i = ListBox2.SelectedIndex + 1 To 98
-                Form1.id(i) = Form1.id(i + 1)
+                Form1.Ids(i) = Form1.Ids(i + 1)
                 Form1.idtart(i) = Form1.idtart(i + 1)
                 Form1.idozit(i) = Form1.idozit(i + 1)
-                Form1.ora(i) = Form1.ora(i + 1)
+                Form1.Hours(i) = Form1.Hours(i + 1)
                 Form1.perc(i) = Form1.perc(i + 1)
                 Form1.utana(i) = Form1.utana(i + 1)
                 Form1.lastment(i) = Form1.lastment(i + 1)
                 Form1.lastmentdate(i) = Form1.lastmentdate(i + 1)
-                Form1.bekapcsgyakori(i) = Form1.bekapcsgyakori(i + 1)
-                Form1.bekapcsritka(i) = Form1.bekapcsritka(i + 1)
+                Form1.FrequentEnabled(i) = Form1.FrequentEnabled(i + 1)
+                Form1.RareEnabled(i) = Form1.RareEnabled(i + 1)
                 Form1.hovamentgyakori(i) = Form1.hovamentgyakori(i + 1)
                 Form1.hovamentritka(i) = Form1.hovamentritka(i + 1)
-                Form1.gyakgyak(i) = Form1.gyakgyak(i + 1)
-                Form1.gyakidoz(i) = Form1.gyakidoz(i + 1)
+                Form1.FrequencyCounts(i) = Form1.FrequencyCounts(i + 1)
+                Form1.FrequentActions(i) = Form1.FrequentActions(i + 1)
             Next i
             Dim el As Integer = 1
             ListBox2.Items.Clear()
-            Do While Form1.id(el) <> "" : ListBox2.Items.Add(Form1.id(el)) : el = el + 1 : Loop
+            Do While Form1.Ids(el) <> "" : ListBox2.Items.Add(Form1.Ids(el)) : el = el + 1 : Loop
             If ListBox2.Items.Count > 0 Then : ListBox2.SelectedIndex = 0 : End If
         End If
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim f As Integer = 1
-        While Form1.fi(f) <> ""
+        While Form1.FileNames(f) <> ""
             If Form1.fich(f) = True Then
                 ' szink and szinkprogram are appended as they are, so they must already be
                 ' "¤"-terminated. fi and pi are read from slot 1 up to the first empty entry.
@@ -305,7 +305,7 @@ Err:    MsgBox("A program nem tudja megjeleníteni a kívánt helyet.", MsgBoxSt
         End While
 
         f = 1
-        While Form1.pi(f) <> ""
+        While Form1.PathItems(f) <> ""
             If Form1.pich(f) = True Then
                 Form1.idtart(ListBox2.SelectedIndex + 1) = Form1.idtart(ListBox2.SelectedIndex + 1) & Form1.szinkprogram(f)
 

@@ -437,79 +437,79 @@ Luk:
             VScrollBar2.Enabled = False
         End If
     End Sub
-    Private Sub P1_Click() Handles P1.Click
+    Private Sub P1_Click() Handles FirstPreview.Click
         SelectPageEntries(1)
     End Sub
-    Private Sub P2_Click() Handles P2.Click
+    Private Sub P2_Click() Handles SecondPreview.Click
         SelectPageEntries(2)
     End Sub
-    Private Sub P3_Click() Handles P3.Click
+    Private Sub P3_Click() Handles PhotoBox3.Click
         SelectPageEntries(3)
     End Sub
-    Private Sub P4_Click() Handles P4.Click
+    Private Sub P4_Click() Handles PhotoBox4.Click
         SelectPageEntries(4)
     End Sub
-    Private Sub P5_Click() Handles P5.Click
+    Private Sub P5_Click() Handles PhotoBox5.Click
         SelectPageEntries(5)
     End Sub
-    Private Sub P6_Click() Handles P6.Click
+    Private Sub P6_Click() Handles PhotoBox6.Click
         SelectPageEntries(6)
     End Sub
-    Private Sub P7_Click() Handles P7.Click
+    Private Sub P7_Click() Handles PhotoBox7.Click
         SelectPageEntries(7)
     End Sub
-    Private Sub P8_Click() Handles P8.Click
+    Private Sub P8_Click() Handles PhotoBox8.Click
         SelectPageEntries(8)
     End Sub
-    Private Sub P9_Click() Handles P9.Click
+    Private Sub P9_Click() Handles PhotoBox9.Click
         SelectPageEntries(9)
     End Sub
-    Private Sub P10_Click() Handles P10.Click
+    Private Sub P10_Click() Handles PhotoBox10.Click
         SelectPageEntries(10)
     End Sub
-    Private Sub P11_Click() Handles P11.Click
+    Private Sub P11_Click() Handles PhotoBox11.Click
         SelectPageEntries(11)
     End Sub
-    Private Sub P12_Click() Handles P12.Click
+    Private Sub P12_Click() Handles PhotoBox12.Click
         SelectPageEntries(12)
     End Sub
-    Private Sub P13_Click() Handles P13.Click
+    Private Sub P13_Click() Handles PhotoBox13.Click
         SelectPageEntries(13)
     End Sub
-    Private Sub P14_Click() Handles P14.Click
+    Private Sub P14_Click() Handles PhotoBox14.Click
         SelectPageEntries(14)
     End Sub
-    Private Sub P15_Click() Handles P15.Click
+    Private Sub P15_Click() Handles PhotoBox15.Click
         SelectPageEntries(15)
     End Sub
-    Private Sub P16_Click() Handles P16.Click
+    Private Sub P16_Click() Handles PhotoBox16.Click
         SelectPageEntries(16)
     End Sub
-    Private Sub P17_Click() Handles P17.Click
+    Private Sub P17_Click() Handles PhotoBox17.Click
         SelectPageEntries(17)
     End Sub
-    Private Sub P18_Click() Handles P18.Click
+    Private Sub P18_Click() Handles PhotoBox18.Click
         SelectPageEntries(18)
     End Sub
-    Private Sub P19_Click() Handles P19.Click
+    Private Sub P19_Click() Handles PhotoBox19.Click
         SelectPageEntries(19)
     End Sub
-    Private Sub P20_Click() Handles P20.Click
+    Private Sub P20_Click() Handles PhotoBox20.Click
         SelectPageEntries(20)
     End Sub
-    Private Sub P21_Click() Handles P21.Click
+    Private Sub P21_Click() Handles PhotoBox21.Click
         SelectPageEntries(21)
     End Sub
-    Private Sub P22_Click() Handles P22.Click
+    Private Sub P22_Click() Handles PhotoBox22.Click
         SelectPageEntries(22)
     End Sub
-    Private Sub P23_Click() Handles P23.Click
+    Private Sub P23_Click() Handles PhotoBox23.Click
         SelectPageEntries(23)
     End Sub
-    Private Sub P24_Click() Handles P24.Click
+    Private Sub P24_Click() Handles PhotoBox24.Click
         SelectPageEntries(24)
     End Sub
-    Private Sub P25_Click() Handles P25.Click
+    Private Sub P25_Click() Handles PhotoBox25.Click
         SelectPageEntries(25)
     End Sub
     ''' <summary>

@@ -391,7 +391,7 @@ hiba:   MsgBox("Nem tudom betölteni a fájlt.", MsgBoxStyle.Critical)
         RebalanceEntries()
     End Sub
 
-    Private Sub mj_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mj.Click
+    Private Sub mj_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ModeJMenuItem.Click
         minjob()
     End Sub
     ''' <summary>
@@ -462,7 +462,7 @@ hiba:   MsgBox("Nem tudom betölteni a fájlt.", MsgBoxStyle.Critical)
         End If
     End Sub
 
-    Private Sub mb_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mb.Click
+    Private Sub mb_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ModeBMenuItem.Click
         minbal()
     End Sub
 End Class

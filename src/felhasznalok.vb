@@ -40,14 +40,14 @@ hiba1:
 
         If hova = 2 Then 'autóbiztosítás
             For i = 0 To ListBox1.SelectedItems.Count - 1
-                au.ListBox2.Items.Add(ListBox1.SelectedItems(i))
+                AutoDownloadListForm.ListBox2.Items.Add(ListBox1.SelectedItems(i))
             Next
             Hide()
         End If
 
         If hova = 3 Then 'adóbevallás
             For i = 0 To ListBox1.SelectedItems.Count - 1
-                au.ListBox4.Items.Add(ListBox1.SelectedItems(i))
+                AutoDownloadListForm.ListBox4.Items.Add(ListBox1.SelectedItems(i))
             Next
             Hide()
         End If
@@ -57,9 +57,9 @@ hiba1:
         If My.Computer.Network.IsAvailable = True Then 'ha van net
             ' Cleared only when online, so without a connection the current list stays.
             ListBox1.Items.Clear()
-            If Form1.t4ttt = "" Then 'ha a mézes változó üres..
+            If Form1.FtpHost = "" Then 'ha a mézes változó üres..
                 fajlkuld.aaa()
-            ElseIf Form1.mi = "FTP" Then
+            ElseIf Form1.Protocol = "FTP" Then
                 fajlkuld.bbb()
             Else
                 fajlkuld.ccc()

@@ -1,0 +1,90 @@
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Runs the program's forms on one UI thread, as the started program does: its default form
+''' instances (Form1, Form5, ...) belong to the thread that first names them.
+''' </summary>
+Public Module Ui
+    Private marshal As Control
+
+    Private Sub Begin()
+        If marshal IsNot Nothing Then Return
+        Dim ready As New ManualResetEventSlim(False)
+        Dim t As New Thread(Sub()
+                                Global.Szinkronizalas.My.MyApplication.MagyarDatumok()
+                                marshal = New Control()
+                                Dim h = marshal.Handle
+                                ready.Set()
+                                Application.Run()
+                            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.IsBackground = True
+        t.Start()
+        ready.Wait()
+    End Sub
+
+    ''' <summary>Runs f on the UI thread and waits for its result.</summary>
+    Public Function Run(Of T)(ByVal f As Func(Of T)) As T
+        Begin()
+        Return CType(marshal.Invoke(f), T)
+    End Function
+
+    Public Sub Run(ByVal a As Action)
+        Begin()
+        marshal.Invoke(a)
+    End Sub
+
+    ''' <summary>Starts a on the UI thread without waiting: for what opens a modal dialog.</summary>
+    Public Sub Later(ByVal a As Action)
+        Begin()
+        marshal.BeginInvoke(a)
+    End Sub
+
+    ''' <summary>Waits until cond (checked on the UI thread) holds; False after the time is up.</summary>
+    Public Function WaitFor(ByVal cond As Func(Of Boolean), Optional ByVal seconds As Integer = 30) As Boolean
+        Dim until = DateTime.Now.AddSeconds(seconds)
+        Do
+            If Run(cond) Then Return True
+            Thread.Sleep(100)
+        Loop While DateTime.Now < until
+        Return False
+    End Function
+
+    ''' <summary>The main window, started as the application framework starts it.</summary>
+    Public ReadOnly Property Main As Global.Szinkronizalas.Form1
+        Get
+            Return Run(Function() Global.Szinkronizalas.My.MyProject.Forms.Form1)
+        End Get
+    End Property
+
+    ''' <summary>Shows Form1 (the default instance) and waits until it has loaded.</summary>
+    Public Function StartProgram() As Global.Szinkronizalas.Form1
+        Run(Sub() Global.Szinkronizalas.My.MyProject.Forms.Form1.Show())
+        Return Main
+    End Function
+
+    ''' <summary>The text of an open message box, or Nothing.</summary>
+    Public Function MessageText(ByVal f As Form) As String
+        Dim field = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        If field Is Nothing Then Return Nothing
+        Return CStr(field.GetValue(f))
+    End Function
+
+    ''' <summary>Waits for a message box whose text holds part, answers it and returns its text.</summary>
+    Public Function Answer(ByVal part As String, ByVal result As DialogResult, Optional ByVal seconds As Integer = 30) As String
+        Dim text As String = Nothing
+        WaitFor(Function()
+                    For Each f As Form In Application.OpenForms
+                        Dim t = MessageText(f)
+                        If t IsNot Nothing AndAlso t.Contains(part) Then
+                            text = t
+                            f.DialogResult = result
+                            Return True
+                        End If
+                    Next
+                    Return False
+                End Function, seconds)
+        Return text
+    End Function
+End Module
