@@ -5,11 +5,58 @@ Imports Jscape.Ssh
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Copies the checked jobs into the local target in filename. Nothing is copied when filename
-    ''' is empty, but kim() still runs at the end.
-    ''' </summary>
     Private Sub SyncLocalFolders()
+        SyncLocalFolders(AddressOf masolasq, AddressOf mappamasolq)
+    End Sub
+
+    Private Sub snk()
+        SyncLocalFolders(AddressOf masolas, AddressOf mappamasol)
+    End Sub
+
+    Private Sub snkw()
+        SyncLocalFolders(AddressOf masolasw, AddressOf mappamasolw)
+    End Sub
+
+    Private Sub snke()
+        SyncLocalFolders(AddressOf masolase, AddressOf mappamasole)
+    End Sub
+
+    ''' <summary>
+    ''' First empty slot of elemek from 1, that is the count of extension entries plus one.
+    ''' </summary>
+    Public Function sza() As Double
+        sza = 1
+        Do Until elemek(sza) = ""
+            sza += 1
+        Loop
+    End Function
+
+    ''' <summary>
+    ''' Takes the first extension of LastValue, the text before its first ";" without the leading
+    ''' "*.", and leaves the rest in LastValue. "*.tex;*.bib;" gives "tex", then "bib".
+    ''' </summary>
+    Private Function bt1() As String
+        bt1 = LastValue.Substring(0, InStr(LastValue, ";") - 1).Substring(2)
+        LastValue = LastValue.Substring(InStr(LastValue, ";"))
+    End Function
+
+    ''' <summary>
+    ''' Writes the list of files the last copy wrote (kiment, "path|" each) to files.txt in the
+    ''' program's folder.
+    ''' </summary>
+    Private Sub kim()
+        Dim szam As Double
+        szam = FreeFile()
+        FileOpen(szam, honnanindul & "\files.txt", OpenMode.Output)
+        PrintLine(szam, kiment)
+        FileClose(szam)
+    End Sub
+
+    ''' <summary>
+    ''' Copies the checked jobs into the local target in filename, files with fajlmasolo and folders
+    ''' with mappamasolo. Nothing is copied when filename is empty, but kim() still runs at the end.
+    ''' </summary>
+    Private Sub SyncLocalFolders(ByVal fajlmasolo As Action(Of String, String), ByVal mappamasolo As Action(Of String, String))
         kiment = ""
         If filename <> "" Then
             If CheckBox2.Checked = False Then
@@ -124,9 +171,9 @@ Partial Public Class Form1
                             talalte = True
                         End If
                         If talalte = True Then
-                            masolasq(masol1, filename)
+                            fajlmasolo(masol1, filename)
                         Else
-                            mappamasolq(masol1, filename)
+                            mappamasolo(masol1, filename)
                         End If
                         ' The token appended for each item depends on whether the progress bar has
                         ' reached its Maximum.
@@ -184,9 +231,9 @@ Partial Public Class Form1
                             talalte = True
                         End If
                         If talalte = True Then
-                            masolasq(masol1, filename)
+                            fajlmasolo(masol1, filename)
                         Else
-                            mappamasolq(masol1, filename)
+                            mappamasolo(masol1, filename)
                         End If
                         If ProgressBar1.Value < ProgressBar1.Maximum Then
                             mithajt(5) = mithajt(5) & "PVAL"
@@ -222,6 +269,7 @@ Partial Public Class Form1
                             vege(jj + NewValue) = bt1()
                             NewValue += 1
                         Loop
+                        NewValue -= 1
                         jj += 1
                     Else
                         vege(jj + NewValue) = elemek(BaseCount).Substring(2)
@@ -433,6 +481,7 @@ Partial Public Class Form1
                             vege(jj + NewValue) = bt1()
                             NewValue += 1
                         Loop
+                        NewValue -= 1
                         jj += 1
                     Else
                         vege(jj + NewValue) = elemek(BaseCount).Substring(2)

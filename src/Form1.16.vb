@@ -306,6 +306,58 @@ Hibakezelo:
         hiba = True
         MsgBox("Hiba: Ön valószínűleg rossz adatokat adott meg!" & vbNewLine & "Kérem próbálja újra!", MsgBoxStyle.Critical, Nothing)
     End Sub
+    ''' <summary>
+    ''' Where a file of the file exchange lies: in /Szinkronizalas/ on the central server when host is
+    ''' "", else in the folder (mappa) of the user's own FTP or SFTP server. FTP places are URLs,
+    ''' SFTP ones paths.
+    ''' </summary>
+    Public Function cserehely(ByVal fajl As String, ByVal protokoll As String, ByVal host As String, ByVal ftpjelszo As String, ByVal ftpuser As String, ByVal mappa As String) As String
+        If host = "" Then
+            Return "ftp://FTP_USER:FTP_PASSWORD@ftp.uw.hu/Szinkronizalas/" & fajl
+        ElseIf protokoll = "FTP" Then
+            Return "ftp://" & ftpuser & ":" & ftpjelszo & "@" & host & mappa & "/" & fajl
+        End If
+        Return mappa & "/" & fajl
+    End Function
+    Public Sub cserefeltolt(ByVal helyi As String, ByVal fajl As String, ByVal protokoll As String, ByVal host As String, ByVal ftpjelszo As String, ByVal ftpuser As String, ByVal mappa As String)
+        If host <> "" And protokoll <> "FTP" Then
+            sfeltolt(host, ftpuser, ftpjelszo, helyi, cserehely(fajl, protokoll, host, ftpjelszo, ftpuser, mappa))
+        Else
+            My.Computer.Network.UploadFile(helyi, cserehely(fajl, protokoll, host, ftpjelszo, ftpuser, mappa), "", "", False, 100000)
+        End If
+    End Sub
+    Public Sub csereletolt(ByVal fajl As String, ByVal helyi As String, ByVal protokoll As String, ByVal host As String, ByVal ftpjelszo As String, ByVal ftpuser As String, ByVal mappa As String)
+        If host <> "" And protokoll <> "FTP" Then
+            sleltolt(host, ftpuser, ftpjelszo, cserehely(fajl, protokoll, host, ftpjelszo, ftpuser, mappa), helyi)
+        Else
+            My.Computer.Network.DownloadFile(cserehely(fajl, protokoll, host, ftpjelszo, ftpuser, mappa), helyi, "", "", False, 100000, True)
+        End If
+    End Sub
+    Public Sub cseretorol(ByVal fajl As String, ByVal protokoll As String, ByVal host As String, ByVal ftpjelszo As String, ByVal ftpuser As String, ByVal mappa As String)
+        If host <> "" And protokoll <> "FTP" Then
+            storol(host, ftpuser, ftpjelszo, cserehely(fajl, protokoll, host, ftpjelszo, ftpuser, mappa))
+        Else
+            Dim keres As Net.FtpWebRequest = CType(Net.WebRequest.Create(cserehely(fajl, protokoll, host, ftpjelszo, ftpuser, mappa)), Net.FtpWebRequest)
+            keres.Method = Net.WebRequestMethods.Ftp.DeleteFile
+            If host = "" Then keres.Credentials = New Net.NetworkCredential("FTP_USER", "FTP_PASSWORD") Else keres.Credentials = New Net.NetworkCredential(ftpuser, ftpjelszo)
+            keres.GetResponse().Close()
+        End If
+    End Sub
+    ''' <summary>
+    ''' Writes a user's "<nev>.skr", whose first line is the password, to where login reads it.
+    ''' </summary>
+    Public Sub jelszofeltolt(ByVal nev As String, ByVal jelszo As String, ByVal protokoll As String, ByVal host As String, ByVal ftpjelszo As String, ByVal ftpuser As String, ByVal mappa As String)
+        Dim helyi As String = honnanindul & "\" & nev & ".skr"
+        Dim fnum As Integer = FreeFile()
+        FileOpen(fnum, helyi, OpenMode.Output)
+        PrintLine(fnum, jelszo)
+        FileClose(fnum)
+        Try
+            cserefeltolt(helyi, nev & ".skr", protokoll, host, ftpjelszo, ftpuser, mappa)
+        Finally
+            My.Computer.FileSystem.DeleteFile(helyi)
+        End Try
+    End Sub
     Public Sub sfeltolt(ByVal kisz As String, ByVal fn As String, ByVal jelsz As String, ByVal honnan As String, ByVal hova As String)
         Dim parm As New Jscape.Ssh.SshParameters(kisz, fn, jelsz)
         Dim sftp As New Jscape.Sftp.Sftp(parm)
@@ -494,6 +546,82 @@ Upload:
                 End If
             End If
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Starts the due scheduled backups (Időzítés). A rare one is due on its day (every day, or
+    ''' its weekday) from its hour and minute on, once that day; a frequent one when its interval
+    ''' has passed since its last run. Times are UTC, as in ellenoriz and UpdateLastRun.
+    ''' </summary>
+    Private Sub timer1ellen()
+        Dim napok() As String = {"Vasárnaponként", "Hétfőnként", "Keddenként", "Szerdánként", "Csütörtökönként", "Péntekenként", "Szombatonként"}
+        Dim most As Date = Date.UtcNow
+        Dim i As Integer = 1
+        Do Until Ids(i) = ""
+            If RareEnabled(i) And (idozit(i) = "Naponta" Or idozit(i) = napok(most.DayOfWeek)) Then
+                If (most.Hour > Hours(i) Or (most.Hour = Hours(i) And most.Minute >= perc(i))) And Not lastmentdate(i).StartsWith(most.ToString("yyyy.MM.dd.")) Then
+                    lastmentdate(i) = most.ToString("yyyy.MM.dd. H:mm")
+                    RunSyncWorker(i, True)
+                    Exit Sub
+                End If
+            End If
+            If FrequentEnabled(i) Then
+                Dim perc1 As Double = FrequencyCounts(i)
+                If FrequentActions(i) = "Óránként" Then perc1 = perc1 * 60
+                If FrequentActions(i) = "Naponta" Then perc1 = perc1 * 1440
+                If lastment(i) = "" OrElse most.Subtract(CDate(lastment(i))).TotalMinutes >= perc1 Then
+                    lastment(i) = most.ToString
+                    RunSyncWorker(i, False)
+                    Exit Sub
+                End If
+            End If
+            i = i + 1
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' Runs the scheduled backup of entry idi (ritka: the rare one's place, else the frequent one's)
+    ''' through SegmentWorker and SyncWorker5.
+    ''' </summary>
+    Private Sub RunSyncWorker(ByVal idi As Integer, ByVal ritka As Boolean)
+        If SegmentWorker.IsBusy Or SyncWorker5.IsBusy Then Exit Sub
+        BackupWorkspace = ritka
+        BeginInvoke(New MethodInvoker(Sub() ProgressTimer.Enabled = True))
+        SegmentWorker.RunWorkerAsync(idi)
+    End Sub
+
+    ''' <summary>
+    ''' Copies the files and folders of scheduled entry e.Argument (idtart) to its place, through
+    ''' its filter (Filters; "*.*;" or none takes every file).
+    ''' </summary>
+    Private Sub SyncWorker5_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles SyncWorker5.DoWork
+        Dim idi As Integer = e.Argument
+        Dim hova As String = IIf(mitmasol, hovamentritka(idi), hovamentgyakori(idi))
+        Dim k As Integer = 0
+        If Filters(idi) = "" Or Filters(idi) = "*.*;" Then
+            mindene = True
+        Else
+            mindene = False
+            LastValue = Filters(idi)
+            Do Until LastValue = ""
+                vege(k) = bt1()
+                k = k + 1
+            Loop
+            vege(k) = ""
+            ElapsedSeconds = k
+        End If
+        mithajt(1) = "L2|Feladat: " & Ids(idi)
+        masol = idtart(idi)
+        Do While Len(masol) <> 0
+            masol1 = masol.Substring(0, InStr(masol, "¤") - 1)
+            masol = masol.Substring(InStr(masol, "¤"))
+            If My.Computer.FileSystem.DirectoryExists(masol1) Then
+                mappamasol(masol1, hova)
+            Else
+                masolas(masol1, hova)
+            End If
+        Loop
+        mithajt(0) = "VEG"
     End Sub
 
 End Class

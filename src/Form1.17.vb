@@ -54,7 +54,7 @@ Partial Public Class Form1
 
 #End Region
 
-    Private Sub hi1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtraToolStripMenuItem.Click
+    Private Sub hi1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtraToolStripMenuItem.Click, EraseToolStripMenuItem.Click
         If ExtraToolStripMenuItem.Checked = True Then ExtraToolStripMenuItem.Checked = False : EraseToolStripMenuItem.Checked = False Else : ExtraToolStripMenuItem.Checked = True : EraseToolStripMenuItem.Checked = True
     End Sub
 
@@ -66,7 +66,7 @@ Partial Public Class Form1
         HistoryRestoreToolStripMenuItem.Checked = ModeTwoMenuItem.Checked
     End Sub
 
-    Private Sub aind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndexToolStripMenuItem.Click
+    Private Sub aind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndexToolStripMenuItem.Click, autostart.Click
         If CheckBox1.Checked = True Then CheckBox1.Checked = False Else : CheckBox1.Checked = True
 
     End Sub
@@ -111,7 +111,7 @@ Partial Public Class Form1
         HistoryRestoreToolStripMenuItem.Checked = ModeTwoMenuItem.Checked
     End Sub
 
-    Private Sub BeállításokToolStripMenuItem_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles BeállításokToolStripMenuItem.MouseMove
+    Private Sub BeállításokToolStripMenuItem_MouseMove(ByVal sender As Object, ByVal e As System.EventArgs) Handles BeállításokToolStripMenuItem.MouseMove, BeállításokToolStripMenuItem.Click
         autostart.Checked = CheckBox1.Checked
         If felhasznalonev <> "" Then
             AutoLoginMenuItem.Enabled = True
@@ -124,7 +124,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub SzinkronizálásToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SzinkronizálásToolStripMenuItem1.Click
+    Private Sub SzinkronizálásToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SzinkronizálásToolStripMenuItem1.Click, Button13.Click
         szinkron()
     End Sub
 
@@ -147,6 +147,14 @@ Partial Public Class Form1
         ftpment()
     End Sub
 
+    ''' <summary>
+    ''' Opens the compare window (Form9) in place of the main window.
+    ''' </summary>
+    Private Sub szinkron()
+        Form9.Show()
+        Me.Hide()
+    End Sub
+
     Private Sub ftpment()
         mindigeeee = False
         If tebo6teftp <> "" Then almappa = tebo6teftp Else almappa = ""
@@ -165,6 +173,39 @@ Partial Public Class Form1
         Panel5.Visible = True
         ProgressTimer.Enabled = True
         SyncWorkerEight.RunWorkerAsync()
+    End Sub
+
+    ''' <summary>
+    ''' The SFTP twin of ftpment: uploads to the tebo*tesftp server on SyncWorkerNine.
+    ''' </summary>
+    Private Sub sftpment()
+        mindigeeee = False
+        If tebo6tesftp <> "" Then almappa = tebo6tesftp Else almappa = ""
+        MenuStrip1.Enabled = False
+        GroupBox1.Enabled = False
+        GroupBox2.Enabled = False
+        GroupBox3.Enabled = False
+        GroupBox4.Enabled = False
+        GroupBox5.Enabled = False
+        Timer2.Enabled = False
+        ContextMenuStrip1.Enabled = False
+        Me.Icon = My.Resources.PD52
+        NotifyIcon1.Icon = My.Resources.PD52
+
+        Me.Update()
+        Panel5.Visible = True
+        ProgressTimer.Enabled = True
+        SyncWorkerNine.RunWorkerAsync()
+    End Sub
+
+    Private Sub SyncWorkerEight_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles SyncWorkerEight.DoWork
+        SyncLocalFoldersChecked()
+        mithajt(0) = "VEG"
+    End Sub
+
+    Private Sub SyncWorkerNine_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles SyncWorkerNine.DoWork
+        SyncRemoteFolders()
+        mithajt(0) = "VEG"
     End Sub
 
     Private Sub IdőzítésToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IdőzítésToolStripMenuItem.Click

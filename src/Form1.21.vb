@@ -3,42 +3,42 @@ Partial Public Class Form1
 
     Dim ExtractFolder As String 'Worker10-ben érvényes a kicsomagolásra
 
-    Private Sub ToolStripMenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem11.Click
+    Private Sub ToolStripMenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem11.Click, FájlLetöltésToolStripMenuItem.Click
         jelezmutat()
 
     End Sub
 
-    Private Sub ToolStripMenuItem11_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ToolStripMenuItem11.MouseMove
+    Private Sub ToolStripMenuItem11_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ToolStripMenuItem11.MouseMove, FájlLetöltésToolStripMenuItem.MouseMove
         jelezmutat()
     End Sub
 
-    Private Sub ToolStripMenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem16.Click
+    Private Sub ToolStripMenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem16.Click, ÍrjaFelülACélhelyenLévőtToolStripMenuItem.Click
         FirstIndex = 1
         firesit()
 
     End Sub
 
-    Private Sub ToolStripMenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem19.Click
+    Private Sub ToolStripMenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem19.Click, NeÍrjaFelülACélhelyenLévőtToolStripMenuItem.Click
         FirstIndex = 2
         firesit()
     End Sub
 
-    Private Sub ToolStripMenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem20.Click
+    Private Sub ToolStripMenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem20.Click, FELTOR.Click
         tor.TextBox2.Text = ""
         tor.ShowDialog()
     End Sub
 
-    Private Sub ToolStripMenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem21.Click
+    Private Sub ToolStripMenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem21.Click, letoltkapottfile.Click
         beallitmutat()
         beallitgyakori.NumericUpDown1.Value = CheckFrequency
         beallitgyakori.ShowDialog()
     End Sub
 
-    Private Sub ToolStripMenuItem15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem15.Click
+    Private Sub ToolStripMenuItem15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem15.Click, AutomatikusFájlLetöltéseEseténToolStripMenuItem.Click
         firesit()
     End Sub
 
-    Private Sub ToolStripMenuItem15_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ToolStripMenuItem15.MouseMove
+    Private Sub ToolStripMenuItem15_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ToolStripMenuItem15.MouseMove, AutomatikusFájlLetöltéseEseténToolStripMenuItem.MouseMove
         firesit()
     End Sub
 
@@ -109,25 +109,7 @@ Partial Public Class Form1
                 star(3) = bejelentkez.ch
                 star(2) = "s"
             Else
-                ConfigLine = miegy
-                FileName = ReadFieldToken()
-                Password = ReadFieldToken()
-                OtherText = ConfigLine
-                If My.Computer.Network.IsAvailable Then
-                    If OtherText = "normal<>" Then
-                        LoginViaDefaultFtp()
-                    Else
-                        Protocol = ReadFieldToken()
-                        If Protocol = "FTP" Then
-                            LoginViaFtp()
-                        Else
-                            LoginViaShare()
-                        End If
-                    End If
-                Else
-                    MsgBox("Csatlakozzon az internethez!", MsgBoxStyle.Critical)
-                    star6 = 1
-                End If
+                bejelentkezes(miegy)
             End If
 
         End If
@@ -155,6 +137,33 @@ Partial Public Class Form1
         mithajt(0) = "VEG"
         START.Enabled = True
 
+    End Sub
+
+    ''' <summary>
+    ''' Logs in with a sajatfelhasznalo.skr line: "user<>password<>normal<>" for the central server,
+    ''' or "user<>password<>FTP|SFTP<>host<>FTP password<>FTP user<>folder<>" for an own server.
+    ''' On success felhasznalonev holds the user.
+    ''' </summary>
+    Public Sub bejelentkezes(ByVal miegy As String)
+        ConfigLine = miegy
+        FileName = ReadFieldToken()
+        Password = ReadFieldToken()
+        OtherText = ConfigLine
+        If My.Computer.Network.IsAvailable Then
+            If OtherText = "normal<>" Then
+                LoginViaDefaultFtp()
+            Else
+                Protocol = ReadFieldToken()
+                If Protocol = "FTP" Then
+                    LoginViaFtp()
+                Else
+                    LoginViaShare()
+                End If
+            End If
+        Else
+            MsgBox("Csatlakozzon az internethez!", MsgBoxStyle.Critical)
+            star6 = 1
+        End If
     End Sub
 
     Private Sub START_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles START.Tick
@@ -203,7 +212,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
+    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click, SFTPMentésToolStripMenuItem.Click
 
 
         sftpment()
@@ -216,7 +225,7 @@ Partial Public Class Form1
             FolderBrowserDialog1.Description = "Válassza ki a célmappát, ahova a program a kicsomagolást végezze!"
 
             betolt1()
-
+            ExtractFolder = filename
 
             If ExtractFolder <> "" Then
                 Panel4.Visible = True
@@ -297,7 +306,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub FeladatÁtnevezéseToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FeladatÁtnevezéseToolStripMenuItem1.Click
+    Private Sub FeladatÁtnevezéseToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FeladatÁtnevezéseToolStripMenuItem1.Click, Button10.Click
 
         atnevez.ListBox1.Items.Clear()
         atnevez.Button1.Enabled = False
@@ -315,7 +324,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ProgramMentésÁtnevezéseToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProgramMentésÁtnevezéseToolStripMenuItem1.Click
+    Private Sub ProgramMentésÁtnevezéseToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProgramMentésÁtnevezéseToolStripMenuItem1.Click, Button11.Click
 
         atnevez.ListBox1.Items.Clear()
         atnevez.Button1.Enabled = False
@@ -360,7 +369,7 @@ Partial Public Class Form1
         bejelentkez.ShowDialog()
     End Sub
 
-    Private Sub KilépésToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KilépésToolStripMenuItem2.Click
+    Private Sub KilépésToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KilépésToolStripMenuItem2.Click, KilépésToolStripMenuItem.Click, KilépésToolStripMenuItem1.Click
         NotifyIcon1.Visible = False
         SaveConfig(honnanindul & "\szinkronizal.skr")
         End
@@ -438,7 +447,7 @@ Partial Public Class Form1
         HoverPanel = "p7"
     End Sub
 
-    Private Sub Panel7_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel7.Paint
+    Private Sub Panel7_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel7.Paint, Panel1.Paint, Panel2.Paint, Panel3.Paint
     End Sub
 
 
@@ -456,7 +465,7 @@ Partial Public Class Form1
                         becs = becs.Substring(1)
                     Loop
                     becs = becs.Substring(1)
-                    Shell("" & Convert.ToChar(34) & "C:\Program Files\zenmevex\7za" & Convert.ToChar(34) & " x " & Convert.ToChar(34) & bee & Convert.ToChar(34) & " -o" & Convert.ToChar(34) & ExtractFolder & Convert.ToChar(34) & " -r -y", AppWinStyle.Hide)
+                    Shell("" & Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " x " & Convert.ToChar(34) & bee & Convert.ToChar(34) & " -o" & Convert.ToChar(34) & ExtractFolder & Convert.ToChar(34) & " -r -y", AppWinStyle.Hide)
                 Loop
 
             End If
@@ -466,7 +475,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub KicsomagolásToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KicsomagolásToolStripMenuItem1.Click
+    Private Sub KicsomagolásToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KicsomagolásToolStripMenuItem1.Click, KicsomagolásToolStripMenuItem.Click
         UnpackUpdate()
     End Sub
 
@@ -504,23 +513,27 @@ Partial Public Class Form1
 
     Private Sub BejelentkezésiAdatokMentéseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BejelentkezésiAdatokMentéseToolStripMenuItem.Click
         If felhasznalonev <> "" Then
-            Dim mentettFajl As String
-            Dim ut As Double
-            mentettFajl = honnanindul & "\sajatfelhasznalomentve.skr"
-            ut = FreeFile()
-            FileOpen(ut, mentettFajl, OpenMode.Output)
-
-            If FtpHost = "" Then
-                PrintLine(ut, felhasznalonev & "<>" & Password & "<>" & "normal" & "<>")
-            Else
-                PrintLine(ut, felhasznalonev & "<>" & Password & "<>" & Protocol & "<>" & FtpHost & "<>" & FtpPassword & "<>" & FtpUser & "<>" & alma & "<>")
-            End If
-
-            FileClose(ut)
-
+            sajatfelhasznalomentes(honnanindul & "\sajatfelhasznalomentve.skr")
         Else
             MsgBox("Nincs bejelentkezve!", MsgBoxStyle.Critical)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Writes the login line of the logged-in user, the form bejelentkezes reads, to mentettFajl.
+    ''' </summary>
+    Public Sub sajatfelhasznalomentes(ByVal mentettFajl As String)
+        Dim ut As Double
+        ut = FreeFile()
+        FileOpen(ut, mentettFajl, OpenMode.Output)
+
+        If FtpHost = "" Then
+            PrintLine(ut, felhasznalonev & "<>" & Password & "<>" & "normal" & "<>")
+        Else
+            PrintLine(ut, felhasznalonev & "<>" & Password & "<>" & Protocol & "<>" & FtpHost & "<>" & FtpPassword & "<>" & FtpUser & "<>" & alma & "<>")
+        End If
+
+        FileClose(ut)
     End Sub
 
     Private Sub BejelentkezésiAdatokTörléseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BejelentkezésiAdatokTörléseToolStripMenuItem.Click

@@ -50,8 +50,8 @@ Partial Public Class Form1
         Loop
         i = i - 1
         buffer = buffer & i & "<>"
-        ' All 400 slots are written whatever the count, so this section always has a fixed length.
-        For SubtotalOne = 1 To 400 Step 1
+        ' Exactly the counted entries follow the count, as betolt reads them.
+        For SubtotalOne = 1 To i Step 1
             buffer = buffer & elemek(SubtotalOne) & "<>" & elemekch(SubtotalOne) & "<>"
         Next
         buffer = buffer & CheckBox2.Checked & "<>"
@@ -61,7 +61,7 @@ Partial Public Class Form1
         Loop
         i = i - 1
         buffer = buffer & i & "<>"
-        For SubtotalOne = 1 To 400 Step 1
+        For SubtotalOne = 1 To i Step 1
             buffer = buffer & FileNames(SubtotalOne) & "<>" & fich(SubtotalOne) & "<>"
         Next
         i = 1
@@ -70,7 +70,7 @@ Partial Public Class Form1
         Loop
         i = i - 1
         buffer = buffer & i & "<>"
-        For SubtotalOne = 1 To 400 Step 1
+        For SubtotalOne = 1 To i Step 1
             buffer = buffer & PathItems(SubtotalOne) & "<>" & pich(SubtotalOne) & "<>"
         Next
         i = 1
@@ -79,8 +79,8 @@ Partial Public Class Form1
         Loop
         i = i - 1
         buffer = buffer & i & "<>"
-        ' Each of the 1000 task slots always takes 16 fields.
-        For SubtotalOne = 1 To 1000 Step 1
+        ' Each counted task takes 16 fields.
+        For SubtotalOne = 1 To i Step 1
             buffer = buffer & Ids(SubtotalOne) & "<>" & utora(SubtotalOne) & "<>" & idozit(SubtotalOne) & "<>" & utana(SubtotalOne) & "<>" & Hours(SubtotalOne) & "<>" & perc(SubtotalOne) & "<>" & lastment(SubtotalOne) & "<>" & hovamentritka(SubtotalOne) & "<>" & Filters(SubtotalOne) & "<>" & lastmentdate(SubtotalOne) & "<>" & feladat(SubtotalOne) & "<>" & hovamentgyakori(SubtotalOne) & "<>" & FrequencyCounts(SubtotalOne) & "<>" & FrequentActions(SubtotalOne) & "<>" & RareEnabled(SubtotalOne) & "<>" & FrequentEnabled(SubtotalOne) & "<>"
         Next
         i = 1
@@ -89,7 +89,7 @@ Partial Public Class Form1
         Loop
         i = i - 1
         buffer = buffer & i & "<>"
-        For SubtotalOne = 1 To 1000 Step 1
+        For SubtotalOne = 1 To i Step 1
             buffer = buffer & becslist(SubtotalOne) & "<>" & becslistch(SubtotalOne) & "<>"
         Next
         ' These four sections follow their parent list only while it is non-empty, and each ends
@@ -183,18 +183,22 @@ Partial Public Class Form1
         ' The user-profile dialog opens only when sajatfelhasznalo.skr does not exist, with its
         ' fields cleared first.
         If Not My.Computer.FileSystem.FileExists(honnanindul & "\sajatfelhasznalo.skr") Then
-            ujfelhasznalo.TextBox1.Text = ""
-            ujfelhasznalo.TextBox2.Text = ""
-            ujfelhasznalo.TextBox3.Text = ""
-            ujfelhasznalo.TextBox4.Text = ""
-            ujfelhasznalo.TextBox5.Text = ""
-            ujfelhasznalo.TextBox6.Text = ""
-            ujfelhasznalo.TextBox7.Text = ""
-            ujfelhasznalo.CheckBox1.Checked = False
-            ujfelhasznalo.CheckBox2.Checked = False
-            ujfelhasznalo.Button2.Enabled = True
-            ujfelhasznalo.ShowDialog()
+            ujfelhasznalomutat()
         End If
+    End Sub
+
+    Private Sub ujfelhasznalomutat()
+        ujfelhasznalo.TextBox1.Text = ""
+        ujfelhasznalo.TextBox2.Text = ""
+        ujfelhasznalo.TextBox3.Text = ""
+        ujfelhasznalo.TextBox4.Text = ""
+        ujfelhasznalo.TextBox5.Text = ""
+        ujfelhasznalo.TextBox6.Text = ""
+        ujfelhasznalo.TextBox7.Text = ""
+        ujfelhasznalo.CheckBox1.Checked = False
+        ujfelhasznalo.CheckBox2.Checked = False
+        ujfelhasznalo.Button2.Enabled = True
+        ujfelhasznalo.ShowDialog()
     End Sub
     Private Sub ellenoriz(ByVal idi)
         Dim s, sbuf As String

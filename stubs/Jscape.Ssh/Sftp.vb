@@ -37,6 +37,14 @@ Namespace Jscape.Sftp
             client.CreateDirectory(remoteFolder)
         End Sub
 
+        Public Function GetNameListing(ByVal remoteFolder As String) As String()
+            Dim nevek As New List(Of String)
+            For Each f In client.ListDirectory(remoteFolder)
+                If f.IsRegularFile Then nevek.Add(f.Name)
+            Next
+            Return nevek.ToArray()
+        End Function
+
         Public Sub DeleteFile(ByVal remoteFile As String)
             client.DeleteFile(remoteFile)
         End Sub

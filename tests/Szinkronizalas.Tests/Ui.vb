@@ -8,11 +8,17 @@ Imports System.Threading
 Public Module Ui
     Private marshal As Control
 
+    ''' <summary>Exceptions that reached the UI thread's message loop, as the program would report them.</summary>
+    Public ReadOnly Errors As New List(Of Exception)
+
     Private Sub Begin()
         If marshal IsNot Nothing Then Return
         Dim ready As New ManualResetEventSlim(False)
         Dim t As New Thread(Sub()
+                                ' As the application framework starts: Windows user, Hungarian dates.
+                                Global.Szinkronizalas.My.MyProject.User.InitializeWithWindowsUser()
                                 Global.Szinkronizalas.My.MyApplication.MagyarDatumok()
+                                AddHandler Application.ThreadException, Sub(s, e) Errors.Add(e.Exception)
                                 marshal = New Control()
                                 Dim h = marshal.Handle
                                 ready.Set()

@@ -1,0 +1,33 @@
+''' <summary>
+''' Asks what to do with a file that already exists at the target. Form1's copy workers show it,
+''' and on their threads "Form1" would be a new, empty instance, so the answer goes to the running
+''' Form1 found among the open forms. 1 copies the source over the target, 2 copies the target
+''' back, 3 skips the file. form5m tells which question it is: True for a newer target (eredmeny),
+''' False for an older one (eredmeny1).
+''' </summary>
+Public Class Form5
+
+    Private Sub valasz(ByVal mit As Integer)
+        Dim fo As Form1 = CType(Application.OpenForms("Form1"), Form1)
+        If fo.form5m Then
+            fo.eredmeny = mit
+        Else
+            fo.eredmeny1 = mit
+            fo.mindigeeee1 = CheckBox1.Checked
+        End If
+        fo.mindigeeee = CheckBox1.Checked
+        Me.Hide()
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        valasz(1)
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        valasz(2)
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        valasz(3)
+    End Sub
+End Class
