@@ -64,11 +64,38 @@ Public Module Ui
         End Get
     End Property
 
-    ''' <summary>Shows Form1 (the default instance) and waits until it has loaded.</summary>
-    Public Function StartProgram() As Global.Szinkronizalas.Form1
-        Run(Sub() Global.Szinkronizalas.My.MyProject.Forms.Form1.Show())
-        Return Main
-    End Function
+    ''' <summary>The program's folder, where it keeps its settings.</summary>
+    Public ReadOnly Property Folder As String
+        Get
+            Return AppDomain.CurrentDomain.BaseDirectory
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Starts the program afresh, as the application framework does, with the given files of its
+    ''' folder (name, content; Nothing removes the file): the running Form1, if any, is dropped
+    ''' without closing, and a new default instance is shown. Doesn't wait for the start to end,
+    ''' since the start may open a dialog.
+    ''' </summary>
+    Public Sub Restart(ParamArray ByVal files() As String)
+        Run(Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                    If f.Modal Then f.DialogResult = DialogResult.Cancel
+                Next
+            End Sub)
+        Run(Sub()
+                Dim forms = Global.Szinkronizalas.My.MyProject.Forms
+                forms.Form1.Hide()
+                forms.Form1.Dispose()
+                forms.Form1 = Nothing
+            End Sub)
+        For i As Integer = 0 To files.Length - 2 Step 2
+            Dim path = IO.Path.Combine(Folder, files(i))
+            If files(i + 1) Is Nothing Then IO.File.Delete(path) Else IO.File.WriteAllText(path, files(i + 1))
+        Next
+        Errors.Clear()
+        Later(Sub() Global.Szinkronizalas.My.MyProject.Forms.Form1.Show())
+    End Sub
 
     ''' <summary>The text of an open message box, or Nothing.</summary>
     Public Function MessageText(ByVal f As Form) As String
