@@ -454,8 +454,12 @@ Partial Public Class Form1
             bmit = bmit.Substring(InStr(bmit, "\"))
         End While
 
-        ' The folder almappa/bmit is created before any upload into it.
-        sftp.MakeDir(almappa & "/" & bmit)
+        ' The folder almappa/bmit is created before any upload into it; one left by an earlier
+        ' backup is kept (MakeDir fails on it).
+        Try
+            sftp.MakeDir(almappa & "/" & bmit)
+        Catch
+        End Try
         Dim i As Integer
         For i = 1 To FileList2.Count
             _sourcePath = FileList2(i)

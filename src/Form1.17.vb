@@ -157,6 +157,9 @@ Partial Public Class Form1
 
     Private Sub ftpment()
         mindigeeee = False
+        ' An earlier run's failure (hiba) and extension list (vege) must not stop or thin this one.
+        hiba = False
+        Array.Clear(vege, 0, vege.Length)
         If tebo6teftp <> "" Then almappa = tebo6teftp Else almappa = ""
         MenuStrip1.Enabled = False
         GroupBox1.Enabled = False
@@ -180,6 +183,8 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub sftpment()
         mindigeeee = False
+        hiba = False
+        Array.Clear(vege, 0, vege.Length)
         If tebo6tesftp <> "" Then almappa = tebo6tesftp Else almappa = ""
         MenuStrip1.Enabled = False
         GroupBox1.Enabled = False
@@ -215,8 +220,8 @@ Partial Public Class Form1
     Private Sub SzinkronizálásToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SzinkronizálásToolStripMenuItem.Click
         SzinkronizálásToolStripMenuItem1.Enabled = Button13.Enabled
         MásolásToolStripMenuItem.Enabled = Button4.Enabled
-        If Button4.Enabled = True And tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then FTPToolStripMenuItem.Enabled = True Else : FTPToolStripMenuItem.Enabled = False
-        If Button4.Enabled = True And tebo2tesftp <> "" And tebo3tesftp <> "" And tebo4tesftp <> "" Then SFTPMentésToolStripMenuItem.Enabled = True Else : SFTPMentésToolStripMenuItem.Enabled = False
+        If Button4.Enabled = True And tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then FTPToolStripMenuItem.Enabled = True Else FTPToolStripMenuItem.Enabled = False
+        If Button4.Enabled = True And tebo2tesftp <> "" And tebo3tesftp <> "" And tebo4tesftp <> "" Then SFTPMentésToolStripMenuItem.Enabled = True Else SFTPMentésToolStripMenuItem.Enabled = False
         IdőzítésToolStripMenuItem.Enabled = Button12.Enabled
         BecsomagolásToolStripMenuItem1.Enabled = Button3.Enabled
         KicsomagolásToolStripMenuItem1.Enabled = HasAnyEstimateChanged()
@@ -225,8 +230,8 @@ Partial Public Class Form1
     Private Sub SzinkronizálásToolStripMenuItem_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SzinkronizálásToolStripMenuItem.MouseMove
         SzinkronizálásToolStripMenuItem1.Enabled = Button13.Enabled
         MásolásToolStripMenuItem.Enabled = Button4.Enabled
-        If Button4.Enabled = True And tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then FTPToolStripMenuItem.Enabled = True Else : FTPToolStripMenuItem.Enabled = False
-        If Button4.Enabled = True And tebo2tesftp <> "" And tebo3tesftp <> "" And tebo4tesftp <> "" Then SFTPMentésToolStripMenuItem.Enabled = True Else : SFTPMentésToolStripMenuItem.Enabled = False
+        If Button4.Enabled = True And tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then FTPToolStripMenuItem.Enabled = True Else FTPToolStripMenuItem.Enabled = False
+        If Button4.Enabled = True And tebo2tesftp <> "" And tebo3tesftp <> "" And tebo4tesftp <> "" Then SFTPMentésToolStripMenuItem.Enabled = True Else SFTPMentésToolStripMenuItem.Enabled = False
         IdőzítésToolStripMenuItem.Enabled = Button12.Enabled
         BecsomagolásToolStripMenuItem1.Enabled = Button3.Enabled
         KicsomagolásToolStripMenuItem1.Enabled = HasAnyEstimateChanged()
