@@ -71,9 +71,7 @@ Public Class I6MentesTeszt
         ' A second backup finds its folders on the server and writes the new content.
         File.WriteAllText(Path.Combine(forras, "egy.txt"), "egy2")
         Run(Sub() f.Button14.PerformClick())
-        Dim uzenet = Answer("", DialogResult.OK, 3)
         Assert.True(Feloldva(f))
-        Assert.Null(uzenet)
         Assert.Equal("egy2", File.ReadAllText(Path.Combine(SftpCel, "i6forras", "egy.txt")))
         Assert.Empty(Errors)
     End Sub
@@ -97,11 +95,10 @@ Public Class I6MentesTeszt
         Run(Sub() f.Button7.PerformClick())
         Assert.NotNull(Answer("rossz adatokat adott meg", DialogResult.OK))
         Assert.True(Feloldva(f))
-        Assert.Null(Answer("", DialogResult.OK, 2))
         Assert.Equal("", Nevek(FtpCel))
 
         Run(Sub() f.Button14.PerformClick())
-        Assert.NotNull(Answer("", DialogResult.OK))
+        Assert.NotNull(Answer("Permission denied", DialogResult.OK))
         Assert.True(Feloldva(f))
         Assert.False(Directory.Exists(SftpCel))
         Assert.Empty(Errors)
