@@ -12,7 +12,8 @@ Public Class I6MentesTeszt
 
     ''' <summary>
     ''' Starts the program with one ticked task (the folder i6forras with egy.txt and ketto.pdf,
-    ''' and the file i6egyedul.doc), the extensions *.txt and *.pdf ticked, and the backup servers.
+    ''' and the file i6egyedul.doc), the extension entries "*.txt;*.xls;" and "*.pdf" ticked, and
+    ''' the backup servers.
     ''' </summary>
     Private Function Indit(ByVal ftpJelszo As String, ByVal sftpJelszo As String, ByVal szures As Boolean) As Global.Szinkronizalas.Form1
         Directory.CreateDirectory(forras)
@@ -25,7 +26,7 @@ Public Class I6MentesTeszt
         Dim feladat = forras.Replace("/", "\") & "¤" & egyedul.Replace("/", "\") & "¤"
         Restart("sajatfelhasznalo.skr", Nothing, "szinkronizal.skr",
                 "0<>1<>2<>0<>0<>1<>True<>False<>False<>False<>False<>1<><>" & String.Concat(Enumerable.Repeat("<>", 14)) &
-                "False<>True<>False<>127.0.0.1<>sajat<>" & ftpJelszo & "<>2<>*.txt<>True<>*.pdf<>True<>" & szures &
+                "False<>True<>False<>127.0.0.1<>sajat<>" & ftpJelszo & "<>2<>*.txt;*.xls;<>True<>*.pdf<>True<>" & szures &
                 "<>1<>i6feladat<>True<>0<>0<>0<>" & feladat & "<>____False<>/i6mentes<>127.0.0.1<>sftpteszt<>" &
                 sftpJelszo & "<>" & SftpCel & "<>")
         Dim f = Main
@@ -122,7 +123,7 @@ Public Class I6MentesTeszt
         Menubol(f.SzinkronizálásToolStripMenuItem, f.FTPToolStripMenuItem)
         Assert.True(Feloldva(f))
         Assert.Equal("egy.txt,ketto.pdf", Nevek(FtpCel))
-        ' *.txt unticked: the next backup takes *.pdf only.
+        ' "*.txt;*.xls;" unticked: the next backup takes *.pdf only.
         Directory.Delete(FtpCel, True)
         Directory.CreateDirectory(FtpCel)
         Run(Sub() f.C1.Checked = False)
