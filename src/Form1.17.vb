@@ -157,6 +157,9 @@ Partial Public Class Form1
 
     Private Sub ftpment()
         mindigeeee = False
+        ' An earlier run's failure (hiba) and extension list (vege) must not stop or thin this one.
+        hiba = False
+        Array.Clear(vege, 0, vege.Length)
         If tebo6teftp <> "" Then almappa = tebo6teftp Else almappa = ""
         MenuStrip1.Enabled = False
         GroupBox1.Enabled = False
@@ -180,6 +183,8 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub sftpment()
         mindigeeee = False
+        hiba = False
+        Array.Clear(vege, 0, vege.Length)
         If tebo6tesftp <> "" Then almappa = tebo6tesftp Else almappa = ""
         MenuStrip1.Enabled = False
         GroupBox1.Enabled = False
