@@ -59,7 +59,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub BeállításokToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BeállításokToolStripMenuItem1.Click
-        ToolStripMenuItem7.Checked = CheckBox1.Checked
+        ToolStripMenuItem7.Checked = AutoLoginMenuItem.Checked
         ExtraToolStripMenuItem.Checked = EraseToolStripMenuItem.Checked
         IndexToolStripMenuItem.Checked = CheckBox1.Checked
         HistoryClearToolStripMenuItem.Checked = FullUpdateItem.Checked

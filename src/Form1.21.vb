@@ -93,20 +93,11 @@ Partial Public Class Form1
             Dim miegy As String = LineInput(ut1)
             FileClose(ut1)
             If miegy = "" Then
-                bejelentkez.CheckBox1.Checked = False
-                bejelentkez.TextBox1.Text = ""
-                bejelentkez.TextBox2.Text = ""
-                bejelentkez.CheckBox2.Checked = False
-                bejelentkez.CheckBox3.Checked = False
-                bejelentkez.TextBox4.Text = ""
-                bejelentkez.TextBox5.Text = ""
-                bejelentkez.TextBox6.Text = ""
-                bejelentkez.TextBox3.Text = ""
-                bejelentkez.Button2.Enabled = True
+                ' The login dialog is a form of the UI thread: START_Tick clears and shows it.
                 star(5) = "III"
-                felhasznalonev = bejelentkez.fel
+                felhasznalonev = ""
                 START.Enabled = True
-                star(3) = bejelentkez.ch
+                star(3) = False
                 star(2) = "s"
             Else
                 bejelentkezes(miegy)
@@ -151,6 +142,7 @@ Partial Public Class Form1
         OtherText = ConfigLine
         If My.Computer.Network.IsAvailable Then
             If OtherText = "normal<>" Then
+                FtpHost = ""
                 LoginViaDefaultFtp()
             Else
                 Protocol = ReadFieldToken()
@@ -191,7 +183,7 @@ Partial Public Class Form1
         End If
         If star(5) = "III" Then
             star(5) = ""
-            bejelentkez.ShowDialog()
+            BejelentkezésToolStripMenuItem_Click(Nothing, Nothing)
         End If
         If star6 > 0 Then
             star6 = star6 + 1

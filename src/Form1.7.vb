@@ -344,7 +344,7 @@ ujraindul:
 
         Exit Sub
 hibas1:
-        If Err.Description = "A távoli kiszolgáló a következő hibát küldte vissza: (550) Nem használható a fájl (pl. nem található a fájl, nem férhető hozzá)." Then
+        If InStr(Err.Description, "(550)") > 0 Then
             star(1) = "kettes"
 
             filename2 = honnanindul & "\sajatfelhasznalo.skr"
@@ -356,7 +356,7 @@ hibas1:
 
             MsgBox("Hibás felhasználónév!", MsgBoxStyle.Critical)
         End If
-        If Err.Description.Substring(0, 12) = "A távoli név" Then
+        If Err.Description.StartsWith("A távoli név") Or Err.Description.StartsWith("The remote name") Then
             star(1) = "kettes"
 
 
@@ -484,7 +484,7 @@ hiba:
 
         Exit Sub
 hibas:
-        If Err.Description = "A távoli kiszolgáló a következő hibát küldte vissza: (550) Nem használható a fájl (pl. nem található a fájl, nem férhető hozzá)." Then
+        If InStr(Err.Description, "(550)") > 0 Then
             star(1) = "kettes"
             MsgBox("Hibás felhasználónév!", MsgBoxStyle.Critical)
             filename2 = honnanindul & "\sajatfelhasznalo.skr"

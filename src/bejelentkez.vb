@@ -35,13 +35,13 @@ Public Class bejelentkez
             FileClose(ut)
             Form1.AutoLoginMenuItem.Checked = ch
             Form1.Text = "Szinkronizálás  -  Bejelentkezve: " + fel
-            Me.Hide()
+            Me.Close()
         Else
             Form1.Text = "Szinkronizálás  -  Nincs bejelentkezve"
         End If
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

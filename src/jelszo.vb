@@ -21,10 +21,10 @@ Public Class jelszo
         End Try
         Form1.Password = TextBox2.Text
         If Form1.AutoLoginMenuItem.Checked Then Form1.sajatfelhasznalomentes(Form1.honnanindul & "\sajatfelhasznalo.skr")
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

@@ -27,10 +27,10 @@ Public Class tor
         FileClose(ut)
         Form1.AutoLoginMenuItem.Checked = False
         Form1.Text = "Szinkronizálás  -  Nincs bejelentkezve"
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

@@ -52,11 +52,11 @@ Public Class ujfelhasznalo
             FileClose(ut)
             Form1.AutoLoginMenuItem.Checked = True
             Form1.Text = "Szinkronizálás  -  Bejelentkezve: " + Form1.felhasznalonev
-            Me.Hide()
+            Me.Close()
         End If
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

@@ -1,5 +1,6 @@
 ' Stand-in for Jscape.Sftp.Sftp: an SFTP session with the members the program calls, run by SSH.NET.
-' LicenseKey is only kept; no key is made or checked here.
+' LicenseKey is only kept; no key is made or checked here. A missing remote file fails with a
+' message that begins "File or directory", which the program's login looks for.
 Imports System.IO
 Imports Renci.SshNet
 
@@ -28,7 +29,11 @@ Namespace Jscape.Sftp
 
         Public Sub Download(ByVal localFile As String, ByVal remoteFile As String)
             Using stream As New MemoryStream()
-                client.DownloadFile(remoteFile, stream)
+                Try
+                    client.DownloadFile(remoteFile, stream)
+                Catch ex As Common.SftpPathNotFoundException
+                    Throw New IOException("File or directory not found: " & remoteFile, ex)
+                End Try
                 File.WriteAllBytes(localFile, stream.ToArray())
             End Using
         End Sub
