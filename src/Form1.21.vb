@@ -181,7 +181,8 @@ Partial Public Class Form1
             star(2) = ""
             AutoLoginMenuItem.Checked = star(3)
         End If
-        If star(5) = "III" Then
+        ' Only once the start has ended (START off): Mono fires no timer tick during the dialog.
+        If star(5) = "III" And Not START.Enabled Then
             star(5) = ""
             BejelentkezésToolStripMenuItem_Click(Nothing, Nothing)
         End If
