@@ -1,5 +1,3 @@
-Imports Forms = Szinkronizalas.My.MyProject
-
 ''' <summary>
 ''' Issue 4: new user, log in, automatic login, login data, delete user, password change, against
 ''' the stand-in servers (central ftp.uw.hu, own FTP sajat/sajat, SFTP sftpteszt).
@@ -10,6 +8,13 @@ Public Class FelhasznaloTeszt
     ' The first-start settings (ment1) with the window left visible.
     Const Beallitas = "0<>1<>2<>0<>0<>1<>True<>False<>False<>False<>False<>1<><><><><><><><><><><><><><><><>True<>True<>False<><><><>11<>*.exe<>False<>*.pdf<>True<>*.tex;*.bib;*.dvi;<>False<>*.bib<>False<>*.tex<>False<>*.jpg<>False<>*.dvi<>False<>*.txt<>False<>*.rtf<>False<>*.sml<>False<>*.doc;*.docx;*.xls;*.xlsx;*.trf;<>True<>False<>1<>1. feladat<>True<>4<>Outlook Express<>False<>Outlook<>False<>Mozilla Firefox<>False<>Internet Explorer<>False<>0<>0<><>_a¤<>b¤<>c¤<>d¤<>___True<><><><><><>"
     Const Ki = "Szinkronizálás  -  Nincs bejelentkezve", Be = "Szinkronizálás  -  Bejelentkezve: "
+
+    ''' <summary>The program's default form instances of the calling (UI) thread.</summary>
+    Private Shared ReadOnly Property Ablak As Global.Szinkronizalas.My.MyProject.MyForms
+        Get
+            Return Global.Szinkronizalas.My.MyProject.Forms
+        End Get
+    End Property
 
     ''' <summary>Starts the program with the given sajatfelhasznalo.skr (Nothing: none) and waits for the start's title.</summary>
     Private Function Indit(ByVal sajat As String, ByVal cim As String) As Global.Szinkronizalas.Form1
@@ -32,14 +37,14 @@ Public Class FelhasznaloTeszt
     Private Sub Belep(ByVal menu As ToolStripMenuItem, ByVal sor As String, Optional ByVal auto As Boolean = False)
         Dim m = Split(sor, "<>")
         Later(Sub() menu.PerformClick())
-        Assert.True(WaitFor(Function() Forms.Forms.bejelentkez.Visible))
+        Assert.True(WaitFor(Function() Ablak.bejelentkez.Visible))
         Run(Sub()
-                Dim d = Forms.Forms.bejelentkez
+                Dim d = Ablak.bejelentkez
                 d.TextBox1.Text = m(0) : d.TextBox2.Text = m(1) : d.CheckBox1.Checked = auto
                 d.CheckBox2.Checked = m(2) <> "normal" : d.CheckBox3.Checked = m(2) = "SFTP"
                 If m(2) <> "normal" Then d.TextBox3.Text = m(3) : d.TextBox5.Text = m(4) : d.TextBox4.Text = m(5) : d.TextBox6.Text = m(6)
             End Sub)
-        Later(Sub() Forms.Forms.bejelentkez.Button2.PerformClick())
+        Later(Sub() Ablak.bejelentkez.Button2.PerformClick())
     End Sub
 
     Private Sub Becsuk(ByVal d As Form)
@@ -51,12 +56,12 @@ Public Class FelhasznaloTeszt
     Public Sub UjFelhasznaloElsoInditaskorAKozpontiSzerveren()
         IO.File.Delete(Kozponti & "i4uj.skr")
         Restart("szinkronizal.skr", Nothing, "sajatfelhasznalo.skr", Nothing)
-        Assert.True(WaitFor(Function() Forms.Forms.ujfelhasznalo.Visible))
+        Assert.True(WaitFor(Function() Ablak.ujfelhasznalo.Visible))
         Run(Sub()
-                Dim d = Forms.Forms.ujfelhasznalo
+                Dim d = Ablak.ujfelhasznalo
                 d.TextBox1.Text = "i4uj" : d.TextBox2.Text = "uj1" : d.TextBox3.Text = "uj1"
             End Sub)
-        Later(Sub() Forms.Forms.ujfelhasznalo.Button2.PerformClick())
+        Later(Sub() Ablak.ujfelhasznalo.Button2.PerformClick())
         Dim f = Main
         Assert.True(WaitFor(Function() f.Text = Be & "i4uj" And f.Enabled), f.Text)
         Assert.Equal("uj1", IO.File.ReadAllLines(Kozponti & "i4uj.skr")(0))
@@ -72,16 +77,16 @@ Public Class FelhasznaloTeszt
         For Each menu In {f.ÚjFelhasználóToolStripMenuItem, f.ToolStripMenuItem8}
             Dim m = menu
             Later(Sub() m.PerformClick())
-            Assert.True(WaitFor(Function() Forms.Forms.ujfelhasznalo.Visible))
+            Assert.True(WaitFor(Function() Ablak.ujfelhasznalo.Visible))
             Run(Sub()
-                    Dim d = Forms.Forms.ujfelhasznalo
+                    Dim d = Ablak.ujfelhasznalo
                     d.TextBox1.Text = "i4sftpuj" : d.TextBox2.Text = "s1" : d.TextBox3.Text = "s1" : d.CheckBox1.Checked = True : d.CheckBox2.Checked = True
                     d.TextBox4.Text = "localhost" : d.TextBox5.Text = "sftpteszt" : d.TextBox6.Text = "sftpjelszo" : d.TextBox7.Text = "/home/sftpteszt"
                 End Sub)
-            Later(Sub() Forms.Forms.ujfelhasznalo.Button2.PerformClick())
+            Later(Sub() Ablak.ujfelhasznalo.Button2.PerformClick())
             If menu Is f.ToolStripMenuItem8 Then
                 Assert.NotNull(Answer("Ez a felhasználónév már foglalt!", DialogResult.OK))
-                Becsuk(Run(Function() CType(Forms.Forms.ujfelhasznalo, Form)))
+                Becsuk(Run(Function() CType(Ablak.ujfelhasznalo, Form)))
             Else
                 Assert.True(WaitFor(Function() f.Text = Be & "i4sftpuj"), f.Text)
                 Assert.Equal("s1", IO.File.ReadAllLines(Sftp & "i4sftpuj.skr")(0))
@@ -100,7 +105,7 @@ Public Class FelhasznaloTeszt
                          ({f.BejelentkezésToolStripMenuItem, Felhasznalo(Sftp, "i4be", "t1") & SftpSor})}
             Run(Sub() f.Text = "")
             Belep(eset(0), eset(1))
-            Assert.True(WaitFor(Function() f.Text = Be & "i4be" And Not Forms.Forms.bejelentkez.Visible And f.Enabled), eset(1))
+            Assert.True(WaitFor(Function() f.Text = Be & "i4be" And Not Ablak.bejelentkez.Visible And f.Enabled), eset(1))
         Next
         For Each hely In {Kozponti, Sajat, Sftp}
             IO.File.Delete(hely & "i4be.skr")
@@ -118,9 +123,9 @@ Public Class FelhasznaloTeszt
             IO.File.WriteAllText(IO.Path.Combine(Folder, "sajatfelhasznalo.skr"), k & "<>normal<>")
             Belep(f.BejelentkezésToolStripMenuItem, eset(0), True)
             Assert.Equal(eset(1), Answer(eset(1), DialogResult.OK))
-            Assert.True(WaitFor(Function() f.Text = Ki And Forms.Forms.bejelentkez.Button2.Enabled))
+            Assert.True(WaitFor(Function() f.Text = Ki And Ablak.bejelentkez.Button2.Enabled))
             Assert.Equal("", SajatSkr())
-            Becsuk(Run(Function() CType(Forms.Forms.bejelentkez, Form)))
+            Becsuk(Run(Function() CType(Ablak.bejelentkez, Form)))
         Next
         IO.File.Delete(Kozponti & "i4hiba.skr")
         Assert.Empty(Errors)
@@ -140,11 +145,11 @@ Public Class FelhasznaloTeszt
         Assert.True(Run(Function() f.ToolStripMenuItem7.Checked))
 
         ' An empty line: the start shows the login dialog, emptied, on the UI thread.
-        Run(Sub() Forms.Forms.bejelentkez.TextBox1.Text = "i4regi")
+        Run(Sub() Ablak.bejelentkez.TextBox1.Text = "i4regi")
         f = Indit(vbCrLf, Ki)
-        Assert.True(WaitFor(Function() Forms.Forms.bejelentkez.Visible))
-        Assert.Equal("", Run(Function() Forms.Forms.bejelentkez.TextBox1.Text))
-        Becsuk(Run(Function() CType(Forms.Forms.bejelentkez, Form)))
+        Assert.True(WaitFor(Function() Ablak.bejelentkez.Visible))
+        Assert.Equal("", Run(Function() Ablak.bejelentkez.TextBox1.Text))
+        Becsuk(Run(Function() CType(Ablak.bejelentkez, Form)))
         Assert.True(Run(Function() f.Enabled))
         IO.File.Delete(Sajat & "i4auto.skr")
         Assert.Empty(Errors)
@@ -167,7 +172,7 @@ Public Class FelhasznaloTeszt
         Dim f = Indit(Felhasznalo(Sajat, "i4adat", "s1") & SajatSor, Be & "i4adat")
         Dim sor = Felhasznalo(Kozponti, "i4adat", "k1") & "<>normal<>"
         Belep(f.BejelentkezésToolStripMenuItem, sor)
-        Assert.True(WaitFor(Function() Not Forms.Forms.bejelentkez.Visible))
+        Assert.True(WaitFor(Function() Not Ablak.bejelentkez.Visible))
         Run(Sub() f.BejelentkezésiAdatokMentéseToolStripMenuItem.PerformClick())
         Dim mentve = IO.Path.Combine(Folder, "sajatfelhasznalomentve.skr")
         Assert.Equal(sor, IO.File.ReadAllText(mentve).TrimEnd())
@@ -185,16 +190,16 @@ Public Class FelhasznaloTeszt
             Dim f = Indit(Felhasznalo(eset(0), "i4tor", "t1") & eset(1), Be & "i4tor")
             Dim menu = If(eset(0) = Sftp, f.ToolStripMenuItem20, f.FELTOR)
             Later(Sub() menu.PerformClick())
-            Assert.True(WaitFor(Function() Forms.Forms.tor.Visible))
+            Assert.True(WaitFor(Function() Ablak.tor.Visible))
             For Each jelszo In {"rossz", "t1"}
-                Run(Sub() Forms.Forms.tor.TextBox2.Text = jelszo)
-                Later(Sub() Forms.Forms.tor.Button1.PerformClick())
+                Run(Sub() Ablak.tor.TextBox2.Text = jelszo)
+                Later(Sub() Ablak.tor.Button1.PerformClick())
                 If jelszo = "rossz" Then
                     Assert.NotNull(Answer("A jelszó hibás!", DialogResult.OK))
                 Else
                     Assert.NotNull(Answer("Biztosan törli a(z) i4tor felhasználót?", DialogResult.Yes))
                 End If
-                Assert.True(WaitFor(Function() Forms.Forms.tor.Visible = (jelszo = "rossz")))
+                Assert.True(WaitFor(Function() Ablak.tor.Visible = (jelszo = "rossz")))
                 Assert.Equal(jelszo = "rossz", IO.File.Exists(eset(0) & "i4tor.skr"))
             Next
             Assert.True(WaitFor(Function() f.Text = Ki And f.felhasznalonev = "" And f.Enabled))
@@ -207,15 +212,15 @@ Public Class FelhasznaloTeszt
     Public Sub JelszoModositasaARegiJelszoEllenorzesevel()
         Dim f = Indit(Felhasznalo(Sajat, "i4jelszo", "j1") & SajatSor, Be & "i4jelszo")
         Later(Sub() f.Jelmod.PerformClick())
-        Assert.True(WaitFor(Function() Forms.Forms.jelszo.Visible))
+        Assert.True(WaitFor(Function() Ablak.jelszo.Visible))
         For Each regi In {"rossz", "j1"}
             Run(Sub()
-                    Dim d = Forms.Forms.jelszo
+                    Dim d = Ablak.jelszo
                     d.TextBox1.Text = regi : d.TextBox2.Text = "j2" : d.TextBox3.Text = "j2"
                 End Sub)
-            Later(Sub() Forms.Forms.jelszo.Button1.PerformClick())
+            Later(Sub() Ablak.jelszo.Button1.PerformClick())
             If regi = "rossz" Then Assert.NotNull(Answer("A jelszó hibás!", DialogResult.OK))
-            Assert.True(WaitFor(Function() Forms.Forms.jelszo.Visible = (regi = "rossz")))
+            Assert.True(WaitFor(Function() Ablak.jelszo.Visible = (regi = "rossz")))
         Next
         Assert.Equal("j2", IO.File.ReadAllLines(Sajat & "i4jelszo.skr")(0))
         Assert.Equal("i4jelszo<>j2" & SajatSor, SajatSkr())
