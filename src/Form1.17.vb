@@ -331,8 +331,8 @@ hiba:
     End Sub
 
     Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
-        If CheckBox2.Checked = True Then Panel1.Enabled = True Else : Panel1.Enabled = False
-        If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then Button13.Enabled = True Else : Button13.Enabled = False
+        If CheckBox2.Checked = True Then Panel1.Enabled = True Else Panel1.Enabled = False
+        If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then Button13.Enabled = True Else Button13.Enabled = False
         If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
             If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
                 Button4.Enabled = True

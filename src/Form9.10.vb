@@ -432,7 +432,7 @@ Partial Public Class Form9
     ''' Leaving the panel also clears the details, which covers the mouse exiting the list area
     ''' directly.
     ''' </summary>
-    Private Sub Panel1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel1.MouseLeave
+    Private Sub Panel1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel1.MouseLeave, Panel2.MouseLeave
         HidePreview()
     End Sub
 
@@ -504,9 +504,21 @@ Partial Public Class Form9
     ''' positive when rolled away from the user and negative toward the user. Smooth-scrolling
     ''' devices may send smaller values.
     ''' </summary>
-    Private Sub Form9_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseWheel
+    Private Sub Form9_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseWheel, Panel1.MouseWheel, Panel2.MouseWheel, StatusStrip1.MouseWheel
 
         golyo(e.Delta)
 
+    End Sub
+
+    ''' <summary>
+    ''' One wheel notch moves both lists by the bars' small step, within the values a drag can reach.
+    ''' </summary>
+    Private Sub golyo(ByVal delta As Integer)
+        If VScrollBar1.Enabled Then
+            val = Math.Max(0, Math.Min(val - Math.Sign(delta) * VScrollBar1.SmallChange, VScrollBar1.Maximum - VScrollBar1.LargeChange + 1))
+            VScrollBar1.Value = val
+            VScrollBar2.Value = val
+            RefreshBoard()
+        End If
     End Sub
 End Class

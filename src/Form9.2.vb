@@ -128,6 +128,55 @@ Partial Public Class Form9
     End Sub
 
 
+    Private Sub CopyWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles CopyWorker.DoWork
+        osszhas()
+    End Sub
+
+    Private Sub ScanWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles ScanWorker.DoWork
+        masolas()
+    End Sub
+
+    ''' <summary>
+    ''' Follows the workers through ProgressLines: 2 = "FO|" status text, 3 = one "PP" per copied
+    ''' row, 0 = "VEG" when the comparison's scan is done, 1 = "VEG" when the copying is done. The
+    ''' end of either shows the result and unlocks the window.
+    ''' </summary>
+    Private Sub ProgressTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProgressTimer.Tick
+        If Len(ProgressLines(2)) > 3 Then
+            folyamat.Text = ProgressLines(2).Substring(3)
+            ProgressLines(2) = ""
+        End If
+        ProgressBar1.Value = Math.Min(Len(ProgressLines(3)) \ 2, ProgressBar1.Maximum)
+        If ProgressLines(0) = "VEG" Then
+            ProgressLines(0) = ""
+            ' Without the extension filter vege is empty and would remove every name.
+            If mindene = False Then
+                ellenkellorizni()
+                ellenkellorizni1()
+            End If
+            kitorol()
+            kitorol1()
+            BuildResultTable()
+        ElseIf ProgressLines(1) = "VEG" Then
+            ProgressLines(1) = ""
+            ProgressLines(3) = ""
+            ExportOutputToFile()
+        Else
+            Exit Sub
+        End If
+        ProgressTimer.Enabled = False
+        Panel4.Visible = False
+        folyamat.Text = ""
+        GroupBox1.Enabled = True
+        GroupBox2.Enabled = True
+        GroupBox3.Enabled = True
+        Panel1.Enabled = True
+        Panel2.Enabled = True
+        Panel3.Enabled = True
+        Button3.Enabled = True
+        ShowResult()
+    End Sub
+
     Private Sub osszhas()
         Dim i As Integer = 0
         Do Until vege(i) = ""

@@ -284,10 +284,10 @@ Partial Public Class Form9
             For szöamol = 0 To ReadOnlyEntries.Count - 1
                 ' Len(directory) + 1 also drops the separator after the folder name, so directory
                 ' is expected without a trailing backslash.
-                If InStr(ReadOnlyEntries(szöamol).Substring(Len(directory) + 1), "\") > 0 Then
-                    listbox5.Items.Add(ReadOnlyEntries(szöamol).Substring(Len(directory) + 1) & "@J")
+                If InStr(Replace(ReadOnlyEntries(szöamol), "/", "\").Substring(Len(directory) + 1), "\") > 0 Then
+                    listbox5.Items.Add(Replace(ReadOnlyEntries(szöamol), "/", "\").Substring(Len(directory) + 1) & "@J")
                 Else
-                    listbox3.Items.Add(ReadOnlyEntries(szöamol).Substring(Len(directory) + 1) & "@J")
+                    listbox3.Items.Add(Replace(ReadOnlyEntries(szöamol), "/", "\").Substring(Len(directory) + 1) & "@J")
                 End If
             Next
         Else
@@ -333,7 +333,7 @@ Partial Public Class Form9
                 If osszes = False Then
                     szamol2 = 0
                     Do While szamol2 <= _sourcePath - 1
-                        almap = almappak(szamol1)
+                        almap = Replace(almappak(szamol1), "/", "\")
                         dd = Dir(almap & "\*." & vege(szamol2), vbNormal)
                         Do While dd <> ""
                             teljes = almap & "\" & dd
@@ -347,7 +347,7 @@ Partial Public Class Form9
                         szamol2 = szamol2 + 1
                     Loop
                 Else
-                    almap = almappak(szamol1) & "\"
+                    almap = Replace(almappak(szamol1), "/", "\") & "\"
                     dd = Dir(almap, vbNormal)
                     Do While dd <> ""
                         teljes = almap & dd
@@ -380,10 +380,10 @@ jajj:
             directory, Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories)
             Dim szöamol As Double
             For szöamol = 0 To ReadOnlyEntries.Count - 1
-                If InStr(ReadOnlyEntries(szöamol).Substring(Len(directory) + 1), "\") > 0 Then
-                    listbox5.Items.Add(ReadOnlyEntries(szöamol).Substring(Len(directory) + 1) & "@B")
+                If InStr(Replace(ReadOnlyEntries(szöamol), "/", "\").Substring(Len(directory) + 1), "\") > 0 Then
+                    listbox5.Items.Add(Replace(ReadOnlyEntries(szöamol), "/", "\").Substring(Len(directory) + 1) & "@B")
                 Else
-                    listbox3.Items.Add(ReadOnlyEntries(szöamol).Substring(Len(directory) + 1) & "@B")
+                    listbox3.Items.Add(Replace(ReadOnlyEntries(szöamol), "/", "\").Substring(Len(directory) + 1) & "@B")
                 End If
             Next
         Else
@@ -425,7 +425,7 @@ jajj:
                 If osszes = False Then
                     szamol2 = 0
                     Do While szamol2 <= _sourcePath - 1
-                        almap = almappak(szamol1)
+                        almap = Replace(almappak(szamol1), "/", "\")
                         dd = Dir(almap & "\*." & vege(szamol2), vbNormal)
                         Do While dd <> ""
                             teljes = almap & "\" & dd
@@ -439,7 +439,7 @@ jajj:
                         szamol2 = szamol2 + 1
                     Loop
                 Else
-                    almap = almappak(szamol1) & "\"
+                    almap = Replace(almappak(szamol1), "/", "\") & "\"
                     dd = Dir(almap, vbNormal)
                     Do While dd <> ""
                         teljes = almap & dd

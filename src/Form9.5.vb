@@ -47,6 +47,59 @@ hibakezelo:
         MsgBox("Nem tudom betölteni a fájlt.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
     End Sub
 
+    ''' <summary>
+    ''' The recently used folders come back from the settings, the most recent of each side chosen.
+    ''' </summary>
+    Private Sub Form9_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        For i = 1 To 99
+            If Form1.balot(i) <> "" Then ListBox1.Items.Add(Form1.balot(i))
+            If Form1.jobbot(i) <> "" Then ListBox2.Items.Add(Form1.jobbot(i))
+        Next
+        If ListBox1.Items.Count > 0 Then ListBox1.SelectedIndex = 0
+        If ListBox2.Items.Count > 0 Then ListBox2.SelectedIndex = 0
+        valtszabad = True
+    End Sub
+
+    ''' <summary>
+    ''' Drops the last result, so the board is empty until the next comparison.
+    ''' </summary>
+    Private Sub ResetState()
+        Dim i As Integer = 1
+        Do While FileTable(2, i) <> ""
+            FileTable(1, i) = ""
+            FileTable(2, i) = ""
+            FileTable(3, i) = ""
+            i = i + 1
+        Loop
+        ShowResult()
+    End Sub
+
+    ''' <summary>
+    ''' Shows FileTable from its first row with nothing selected, sets the scroll range as the
+    ''' filter boxes do, and lets Szinkronizálás start only when there is something to copy.
+    ''' </summary>
+    Private Sub ShowResult()
+        val = 0
+        VScrollBar1.Value = 0
+        VScrollBar2.Value = 0
+        For i = 1 To 100000
+            _selectedLeft(i) = False
+            _selectedRight(i) = False
+        Next
+        hollenyom = 0
+        ApplyPlaceholderImages()
+        RefreshBoard()
+        Dim n As Integer = 1
+        Do Until ListEntries(2, n) = ""
+            n = n + 1
+        Loop
+        VScrollBar1.Enabled = n - 1 + 9 - 25 > 0
+        VScrollBar2.Enabled = VScrollBar1.Enabled
+        VScrollBar1.Maximum = Math.Max(n - 1 + 9 - 25, 0)
+        VScrollBar2.Maximum = VScrollBar1.Maximum
+        If BSlot1.Text <> "" Or InfoLabel1.Text <> "" Then Button4.Enabled = True Else Button4.Enabled = False
+    End Sub
+
     Private Sub ListBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListBox1.KeyDown
         ' KeyValue 16 is the Shift key; lenyom records whether it is held.
         If e.KeyValue = 16 Then lenyom = True
@@ -93,6 +146,8 @@ hibakezelo:
                 For ii = 0 To ListBox1.Items.Count - 1
                     Form1.balot(ii + 1) = ListBox1.Items(ii)
                 Next
+                ' After a Törlés the list is one shorter, so its old last slot is emptied.
+                Form1.balot(ListBox1.Items.Count + 1) = ""
             End If
 
             valtszabad = True
@@ -143,6 +198,8 @@ hibakezelo:
                 For ii = 0 To ListBox2.Items.Count - 1
                     Form1.jobbot(ii + 1) = ListBox2.Items(ii)
                 Next
+                ' After a Törlés the list is one shorter, so its old last slot is emptied.
+                Form1.jobbot(ListBox2.Items.Count + 1) = ""
             End If
 
             valtszabad = True

@@ -519,7 +519,7 @@ Luk:
     Private Sub ExportOutputToFile()
         Dim a As String
         Dim szam As Double
-        a = "C:\Program Files\zenmevex\files.txt"
+        a = Form1.honnanindul & "\files.txt"
         szam = FreeFile()
         FileOpen(szam, a, OpenMode.Output)
         PrintLine(szam, kiment)

@@ -137,39 +137,11 @@ Partial Public Class Form9
     End Sub
 
     Private Sub ÖsszehasonlításToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ÖsszehasonlításToolStripMenuItem.Click
-        StartSync()
-        ' Synchronising is allowed only when either label shows text after the comparison.
-        If BSlot1.Text <> "" Or InfoLabel1.Text <> "" Then
-            Button4.Enabled = True
-        Else
-            Button4.Enabled = False
-        End If
+        Button3_Click(sender, e)
     End Sub
 
     Private Sub SzinkronizálásToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SzinkronizálásToolStripMenuItem1.Click
-        masolas()
-        If BSlot1.Text <> "" Or InfoLabel1.Text <> "" Then
-            Button4.Enabled = True
-        Else
-            Button4.Enabled = False
-        End If
-        ApplyPlaceholderImages()
-        For i = 1 To 100000
-            _selectedLeft(i) = False
-            _selectedRight(i) = False
-        Next i
-        hollenyom = 0
-        befekete()
-        VScrollBar1.Enabled = False
-        VScrollBar2.Enabled = False
-        VScrollBar1.Maximum = 0
-        VScrollBar2.Maximum = 0
-        VScrollBar1.Enabled = False
-        VScrollBar2.Enabled = False
-        ' Value is reset only after Maximum has been set to 0, so both bars end at the top.
-        VScrollBar1.Value = 0
-        VScrollBar2.Value = 0
-        RefreshBoard()
+        Button4_Click()
     End Sub
 
     ''' <summary>
@@ -195,8 +167,8 @@ Partial Public Class Form9
         Form1.FolderBrowserDialog1.ShowDialog()
         a = Form1.FolderBrowserDialog1.SelectedPath
         If a <> "" Then
-            ListBox1.Items.Add(a)
-            ListBox1.SelectedIndex = 0
+            If Not ListBox1.Items.Contains(a) Then ListBox1.Items.Add(a)
+            ListBox1.SelectedItem = a
             ' Button3 needs equal item counts on both sides and a non-empty selected item in each
             ' list. And evaluates all three operands.
             If (ListBox1.Items.Count = ListBox2.Items.Count) And (ListBox1.SelectedItem <> "") And (ListBox2.SelectedItem <> "") Then
@@ -241,8 +213,8 @@ hiba:   MsgBox("Nem tudom betölteni a fájlt.", MsgBoxStyle.Critical)
         Form1.FolderBrowserDialog1.ShowDialog()
         a = Form1.FolderBrowserDialog1.SelectedPath
         If a <> "" Then
-            ListBox2.Items.Add(a)
-            ListBox2.SelectedIndex = 0
+            If Not ListBox2.Items.Contains(a) Then ListBox2.Items.Add(a)
+            ListBox2.SelectedItem = a
             If (ListBox1.Items.Count = ListBox2.Items.Count) And (ListBox1.SelectedItem <> "") And (ListBox2.SelectedItem <> "") Then
                 Button3.Enabled = True
             Else
