@@ -534,79 +534,79 @@ Partial Public Class Form9
         ' The same date and size text for the second set of labels; blank labels are skipped the
         ' same way.
         If InfoLabel1.Text <> "" Then
-            mm(1) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & InfoLabel1.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & InfoLabel1.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(1) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & InfoLabel1.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & InfoLabel1.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If InfoLabel2.Text <> "" Then
-            mm(2) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & InfoLabel2.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & InfoLabel2.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(2) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & InfoLabel2.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & InfoLabel2.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If InfoLabel3.Text <> "" Then
-            mm(3) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & InfoLabel3.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & InfoLabel3.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(3) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & InfoLabel3.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & InfoLabel3.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If InfoLabel4.Text <> "" Then
-            mm(4) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & InfoLabel4.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & InfoLabel4.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(4) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & InfoLabel4.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & InfoLabel4.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If InfoLabel5.Text <> "" Then
-            mm(5) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & InfoLabel5.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & InfoLabel5.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(5) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & InfoLabel5.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & InfoLabel5.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If InfoLabel6.Text <> "" Then
-            mm(6) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & InfoLabel6.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & InfoLabel6.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(6) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & InfoLabel6.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & InfoLabel6.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If InfoLabel7.Text <> "" Then
-            mm(7) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & InfoLabel7.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & InfoLabel7.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(7) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & InfoLabel7.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & InfoLabel7.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If InfoLabel8.Text <> "" Then
-            mm(8) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & InfoLabel8.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & InfoLabel8.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(8) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & InfoLabel8.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & InfoLabel8.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If InfoLabel9.Text <> "" Then
-            mm(9) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & InfoLabel9.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & InfoLabel9.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(9) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & InfoLabel9.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & InfoLabel9.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If InfoLabel10.Text <> "" Then
-            mm(10) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & InfoLabel10.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & InfoLabel10.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(10) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & InfoLabel10.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & InfoLabel10.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If InfoLabel11.Text <> "" Then
-            mm(11) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & InfoLabel11.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & InfoLabel11.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(11) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & InfoLabel11.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & InfoLabel11.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If InfoLabel12.Text <> "" Then
-            mm(12) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & InfoLabel12.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & InfoLabel12.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(12) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & InfoLabel12.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & InfoLabel12.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If InfoLabel13.Text <> "" Then
-            mm(13) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & InfoLabel13.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & InfoLabel13.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(13) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & InfoLabel13.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & InfoLabel13.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If InfoLabel14.Text <> "" Then
-            mm(14) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & InfoLabel14.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & InfoLabel14.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(14) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & InfoLabel14.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & InfoLabel14.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If InfoLabel15.Text <> "" Then
-            mm(15) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & InfoLabel15.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & InfoLabel15.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(15) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & InfoLabel15.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & InfoLabel15.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If InfoLabel16.Text <> "" Then
-            mm(16) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & InfoLabel16.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & InfoLabel16.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(16) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & InfoLabel16.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & InfoLabel16.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If InfoLabel17.Text <> "" Then
-            mm(17) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & InfoLabel17.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & InfoLabel17.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(17) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & InfoLabel17.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & InfoLabel17.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If InfoLabel18.Text <> "" Then
-            mm(18) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & InfoLabel18.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & InfoLabel18.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(18) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & InfoLabel18.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & InfoLabel18.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If InfoLabel19.Text <> "" Then
-            mm(19) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & InfoLabel19.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & InfoLabel19.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(19) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & InfoLabel19.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & InfoLabel19.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If ExtraLabel20.Text <> "" Then
-            mm(20) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & ExtraLabel20.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & ExtraLabel20.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(20) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & ExtraLabel20.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & ExtraLabel20.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If ExtraLabel21.Text <> "" Then
-            mm(21) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & ExtraLabel21.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & ExtraLabel21.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(21) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & ExtraLabel21.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & ExtraLabel21.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If ExtraLabel22.Text <> "" Then
-            mm(22) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & ExtraLabel22.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & ExtraLabel22.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(22) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & ExtraLabel22.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & ExtraLabel22.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If ExtraLabel23.Text <> "" Then
-            mm(23) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & ExtraLabel23.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & ExtraLabel23.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(23) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & ExtraLabel23.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & ExtraLabel23.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If ExtraLabel24.Text <> "" Then
-            mm(24) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & ExtraLabel24.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & ExtraLabel24.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(24) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & ExtraLabel24.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & ExtraLabel24.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
         If ExtraLabel25.Text <> "" Then
-            mm(25) = "          Módosítva: " + FileDateTime(ListBox1.SelectedItem & "\" & ExtraLabel25.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox1.SelectedItem & "\" & ExtraLabel25.Text).Length / 1024 * 1000) / 1000) + " KB"
+            mm(25) = "          Módosítva: " + FileDateTime(ListBox2.SelectedItem & "\" & ExtraLabel25.Text).ToString() + "          Méret: " + CStr(Math.Round(My.Computer.FileSystem.GetFileInfo(ListBox2.SelectedItem & "\" & ExtraLabel25.Text).Length / 1024 * 1000) / 1000) + " KB"
         End If
 
         ' Every slot's tooltip is reset on each refresh. A blank slot gets an empty tooltip, which

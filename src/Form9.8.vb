@@ -170,6 +170,9 @@ hiba:
         PictureBox4.BorderStyle = BorderStyle.Fixed3D
     End Sub
     Private Sub PictureBox4_MouseLeave() Handles PictureBox4.MouseLeave
+        ' Mono makes the box anew for a new border, which reports a leave while the mouse stays on
+        ' it; without this the two handlers would swap the border for ever.
+        If PictureBox4.ClientRectangle.Contains(PictureBox4.PointToClient(Cursor.Position)) Then Exit Sub
         PictureBox4.BorderStyle = BorderStyle.FixedSingle
     End Sub
     ''' <summary>

@@ -55,7 +55,7 @@ Public Class OsszehasonlitasTeszt
         File.SetLastWriteTime(p, ido)
     End Sub
 
-    ''' <summary>Clicks c (a control or menu item) and waits until the worker it starts has finished.</summary>
+    ''' <summary>Runs katt (a click that compares or copies) and waits until the window is unlocked.</summary>
     Private Sub Vegig(ByVal f As Global.Szinkronizalas.Form9, ByVal katt As Action)
         Run(katt)
         Assert.True(WaitFor(Function() Not f.ProgressTimer.Enabled AndAlso f.Button3.Enabled))
@@ -75,6 +75,7 @@ Public Class OsszehasonlitasTeszt
                    End Function)
     End Function
 
+    ''' <summary>Raises c's event nev (OnClick, OnMouseWheel, ...) as the user's mouse does.</summary>
     Private Sub Esemeny(ByVal c As Control, ByVal nev As String, ByVal e As EventArgs)
         Run(Sub() GetType(Control).GetMethod(nev, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e}))
     End Sub
@@ -210,6 +211,168 @@ Public Class OsszehasonlitasTeszt
         Dim f = Nyit(f1, bal, jobb)
         Vegig(f, Sub() f.Button3.PerformClick())
         Assert.Equal({"level.txt|J|", "|B|al\jegyzet.txt"}, Sorok(f))
+        Assert.Empty(Errors)
+    End Sub
+
+    <Fact>
+    Public Sub NyilakValtoztatasa_SorKijeloltekMindenEsSzures()
+        Dim root = Mappak("nyilak")
+        Dim bal = Path.Combine(root, "bal"), jobb = Path.Combine(root, "jobb")
+        Dim t = DateTime.Now.AddHours(-1)
+        Fajl(Path.Combine(bal, "a.txt"), t)
+        Fajl(Path.Combine(bal, "b.txt"), t)
+        Fajl(Path.Combine(jobb, "c.txt"), t)
+        Fajl(Path.Combine(bal, "d.txt"), t.AddMinutes(1))
+        Fajl(Path.Combine(jobb, "d.txt"), t)
+        Dim f1 = Indit()
+        Dim f = Nyit(f1, bal, jobb)
+        Vegig(f, Sub() f.Button3.PerformClick())
+        Assert.Equal({"a.txt|J|", "b.txt|J|", "|B|c.txt", "d.txt|J|d.txt"}, Sorok(f))
+        ' One row: its arrow box steps → none ← →, skipping the side that has no file.
+        Esemeny(f.FirstPreview, "OnClick", EventArgs.Empty)
+        Esemeny(f.PhotoBox4, "OnClick", EventArgs.Empty)
+        Assert.Equal({"a.txt|S|", "b.txt|J|", "|B|c.txt", "d.txt|S|d.txt"}, Sorok(f))
+        Esemeny(f.FirstPreview, "OnClick", EventArgs.Empty)
+        Esemeny(f.PhotoBox4, "OnClick", EventArgs.Empty)
+        Assert.Equal({"a.txt|J|", "b.txt|J|", "|B|c.txt", "d.txt|B|d.txt"}, Sorok(f))
+        ' The selected rows (a left and a right name): Kijelölt › Üres, Balra, Jobbra, Megfordít.
+        Esemeny(f.BSlot2, "OnClick", EventArgs.Empty)
+        Esemeny(f.InfoLabel3, "OnClick", EventArgs.Empty)
+        Run(Sub() f.ÜresToolStripMenuItem.PerformClick())
+        Assert.Equal({"a.txt|J|", "b.txt|S|", "|S|c.txt", "d.txt|B|d.txt"}, Sorok(f))
+        Run(Sub() f.BalraToolStripMenuItem.PerformClick())
+        Assert.Equal({"a.txt|J|", "b.txt|S|", "|B|c.txt", "d.txt|B|d.txt"}, Sorok(f))
+        Run(Sub() f.JobbraToolStripMenuItem.PerformClick())
+        Assert.Equal({"a.txt|J|", "b.txt|J|", "|B|c.txt", "d.txt|B|d.txt"}, Sorok(f))
+        Esemeny(f, "OnClick", EventArgs.Empty)
+        Esemeny(f.InfoLabel4, "OnClick", EventArgs.Empty)
+        Run(Sub() f.MegfordítToolStripMenuItem.PerformClick())
+        Assert.Equal({"a.txt|J|", "b.txt|J|", "|B|c.txt", "d.txt|J|d.txt"}, Sorok(f))
+        ' All rows: Mindent balra, then Mindent jobbra.
+        Run(Sub() f.ModeBMenuItem.PerformClick())
+        Assert.Equal({"a.txt|S|", "b.txt|S|", "|B|c.txt", "d.txt|B|d.txt"}, Sorok(f))
+        Run(Sub() f.ModeJMenuItem.PerformClick())
+        Assert.Equal({"a.txt|J|", "b.txt|J|", "|S|c.txt", "d.txt|J|d.txt"}, Sorok(f))
+        ' The → box hides the → rows; the menu item shows them again.
+        Esemeny(f.PictureBox1, "OnClick", EventArgs.Empty)
+        Assert.Equal({"|S|c.txt"}, Sorok(f))
+        Assert.Equal("c.txt", Run(Function() f.InfoLabel1.Text))
+        Run(Sub() f.JobbNyílToolStripMenuItem.PerformClick())
+        Assert.Equal(4, Sorok(f).Length)
+        Assert.Empty(Errors)
+    End Sub
+
+    <Fact>
+    Public Sub Szinkronizalas_NyilSzerintMasolMajdUresATabla()
+        Dim root = Mappak("szinkron")
+        Dim bal = Path.Combine(root, "bal"), jobb = Path.Combine(root, "jobb")
+        Dim t = DateTime.Now.AddHours(-1)
+        Fajl(Path.Combine(bal, "a.txt"), t)
+        Fajl(Path.Combine(bal, "al", "m.txt"), t)
+        Fajl(Path.Combine(jobb, "c.txt"), t)
+        Fajl(Path.Combine(bal, "d.txt"), t.AddMinutes(1))
+        Fajl(Path.Combine(jobb, "d.txt"), t)
+        Fajl(Path.Combine(bal, "e.txt"), t)
+        Fajl(Path.Combine(jobb, "e.txt"), t.AddMinutes(1))
+        Fajl(Path.Combine(bal, "marad.txt"), t)
+        Dim f1 = Indit()
+        Dim f = Nyit(f1, bal, jobb)
+        Vegig(f, Sub() f.Button3.PerformClick())
+        Assert.Equal({"a.txt|J|", "|B|c.txt", "d.txt|J|d.txt", "e.txt|B|e.txt", "marad.txt|J|", "al\m.txt|J|"}, Sorok(f))
+        Esemeny(f.PhotoBox5, "OnClick", EventArgs.Empty)
+        Vegig(f, Sub() f.SzinkronizálásToolStripMenuItem1.PerformClick())
+        Assert.Equal(Path.Combine(bal, "a.txt"), File.ReadAllText(Path.Combine(jobb, "a.txt")))
+        Assert.Equal(Path.Combine(bal, "al", "m.txt"), File.ReadAllText(Path.Combine(jobb, "al", "m.txt")))
+        Assert.Equal(Path.Combine(jobb, "c.txt"), File.ReadAllText(Path.Combine(bal, "c.txt")))
+        Assert.Equal(Path.Combine(bal, "d.txt"), File.ReadAllText(Path.Combine(jobb, "d.txt")))
+        Assert.Equal(Path.Combine(jobb, "e.txt"), File.ReadAllText(Path.Combine(bal, "e.txt")))
+        Assert.False(File.Exists(Path.Combine(jobb, "marad.txt")))
+        Assert.Empty(Sorok(f))
+        Assert.Equal("", Run(Function() f.BSlot1.Text))
+        Assert.False(Run(Function() f.Button4.Enabled))
+        Assert.False(Run(Function() f.Panel4.Visible))
+        Assert.Contains(jobb & "\a.txt|", File.ReadAllText(Path.Combine(Folder, "files.txt")))
+        ' The copies keep their dates, so a new comparison finds only the row left out.
+        Vegig(f, Sub() f.Button3.PerformClick())
+        Assert.Equal({"marad.txt|J|"}, Sorok(f))
+        Assert.Empty(Errors)
+    End Sub
+
+    <Fact>
+    Public Sub KijeloltFajlokTorlese_KerdesUtan()
+        Dim root = Mappak("torles")
+        Dim bal = Path.Combine(root, "bal"), jobb = Path.Combine(root, "jobb")
+        Dim t = DateTime.Now.AddHours(-1)
+        Fajl(Path.Combine(bal, "a.txt"), t)
+        Fajl(Path.Combine(bal, "b.txt"), t.AddMinutes(1))
+        Fajl(Path.Combine(jobb, "b.txt"), t)
+        Dim f1 = Indit()
+        Dim f = Nyit(f1, bal, jobb)
+        Vegig(f, Sub() f.Button3.PerformClick())
+        Esemeny(f.BSlot1, "OnClick", EventArgs.Empty)
+        Later(Sub() Esemeny(f.PictureBox4, "OnClick", EventArgs.Empty))
+        Assert.NotNull(Answer("Biztosan törölni kívánja a kijelölt fájlokat?", DialogResult.No))
+        Assert.True(WaitFor(Function() Not Application.OpenForms.Cast(Of Form).Any(Function(d) d.Modal)))
+        Assert.True(File.Exists(Path.Combine(bal, "a.txt")))
+        Later(Sub() Esemeny(f.PictureBox4, "OnClick", EventArgs.Empty))
+        Answer("Biztosan törölni", DialogResult.Yes)
+        Assert.True(WaitFor(Function() Sorok(f).Length = 1))
+        Assert.False(File.Exists(Path.Combine(bal, "a.txt")))
+        Assert.Equal({"b.txt|J|b.txt"}, Sorok(f))
+        ' The right name of the remaining row, through the menu: the row keeps its left file.
+        Esemeny(f.InfoLabel1, "OnClick", EventArgs.Empty)
+        Later(Sub() f.KijelöltFájlokTörléseToolStripMenuItem.PerformClick())
+        Answer("Biztosan törölni", DialogResult.Yes)
+        Assert.True(WaitFor(Function() Sorok(f)(0) = "b.txt|J|"))
+        Assert.False(File.Exists(Path.Combine(jobb, "b.txt")))
+        Assert.True(File.Exists(Path.Combine(bal, "b.txt")))
+        Assert.Empty(Errors)
+    End Sub
+
+    <Fact>
+    Public Sub GorgetesRamutatasEsDatumMegjelenites()
+        Dim root = Mappak("gorget")
+        Dim bal = Path.Combine(root, "bal"), jobb = Path.Combine(root, "jobb")
+        For i = 1 To 40
+            Fajl(Path.Combine(bal, "f" & i.ToString("00") & ".txt"), DateTime.Now)
+        Next
+        Fajl(Path.Combine(jobb, "zz.txt"), DateTime.Now)
+        Dim f1 = Indit()
+        Dim f = Nyit(f1, bal, jobb)
+        Vegig(f, Sub() f.Button3.PerformClick())
+        Assert.True(Run(Function() f.VScrollBar1.Enabled))
+        Assert.Equal(25, Run(Function() f.VScrollBar2.Maximum))
+        Esemeny(f.Panel1, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 5, 5, -120))
+        Assert.Equal("f06.txt", Run(Function() f.BSlot1.Text))
+        Assert.Equal(5, Run(Function() f.VScrollBar2.Value))
+        ' The wheel stops where the last row is in the last place.
+        For i = 1 To 5
+            Esemeny(f.StatusStrip1, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 5, 5, -120))
+        Next
+        Assert.Equal("f17.txt", Run(Function() f.BSlot1.Text))
+        Assert.Equal("zz.txt", Run(Function() f.ExtraLabel25.Text))
+        ' The right name's tooltip tells its own date and size.
+        Assert.StartsWith("zz.txt          Módosítva: ", Run(Function() f.ToolTip1.GetToolTip(f.ExtraLabel25)))
+        For i = 1 To 5
+            Esemeny(f.Panel2, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 5, 5, 120))
+        Next
+        Assert.Equal("f01.txt", Run(Function() f.BSlot1.Text))
+        ' Hover shows the date and size in the status bar; leaving the right list clears it.
+        Esemeny(f.BSlot1, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 5, 5, 0))
+        Assert.StartsWith("Módosítva: " & File.GetLastWriteTime(Path.Combine(bal, "f01.txt")).ToString() & "  -  nincs fájl", Run(Function() f.folyamat.Text))
+        Esemeny(f.Panel2, "OnMouseLeave", EventArgs.Empty)
+        Assert.Equal("", Run(Function() f.folyamat.Text))
+        ' Rámutatásnál: the date pops up by the name; Mindig: it stands after every name; Soha: never.
+        Run(Sub() f.SecondMenuItem.PerformClick())
+        Esemeny(f.BSlot1, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 5, 5, 0))
+        Assert.True(Run(Function() f.modpan.Visible))
+        Esemeny(f.Panel2, "OnMouseLeave", EventArgs.Empty)
+        Assert.False(Run(Function() f.modpan.Visible))
+        Run(Sub() f.ThirdMenuItem.PerformClick())
+        Assert.StartsWith("f01.txt       Módosítva: ", Run(Function() f.BSlot1.Text))
+        Run(Sub() f.FirstMenuItem.PerformClick())
+        Assert.Equal("f01.txt", Run(Function() f.BSlot1.Text))
+        Assert.Equal(0, Run(Function() f1.megjelen))
         Assert.Empty(Errors)
     End Sub
 End Class
