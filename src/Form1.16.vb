@@ -559,7 +559,7 @@ Upload:
         Dim i As Integer = 1
         Do Until Ids(i) = ""
             If RareEnabled(i) And (idozit(i) = "Naponta" Or idozit(i) = napok(most.DayOfWeek)) Then
-                If (most.Hour > Hours(i) Or (most.Hour = Hours(i) And most.Minute >= perc(i))) And Not lastmentdate(i).StartsWith(most.ToString("yyyy.MM.dd.")) Then
+                If (most.Hour > Hours(i) Or (most.Hour = Hours(i) And most.Minute >= perc(i))) And InStr(lastmentdate(i), most.ToString("yyyy.MM.dd.")) <> 1 Then
                     lastmentdate(i) = most.ToString("yyyy.MM.dd. H:mm")
                     RunSyncWorker(i, True)
                     Exit Sub
@@ -581,10 +581,11 @@ Upload:
 
     ''' <summary>
     ''' Runs the scheduled backup of entry idi (ritka: the rare one's place, else the frequent one's)
-    ''' through SegmentWorker and SyncWorker5.
+    ''' through SegmentWorker, which waits for SyncWorker5 to end the previous one.
     ''' </summary>
     Private Sub RunSyncWorker(ByVal idi As Integer, ByVal ritka As Boolean)
-        If SegmentWorker.IsBusy Or SyncWorker5.IsBusy Then Exit Sub
+        Do While SegmentWorker.IsBusy
+        Loop
         BackupWorkspace = ritka
         BeginInvoke(New MethodInvoker(Sub() ProgressTimer.Enabled = True))
         SegmentWorker.RunWorkerAsync(idi)

@@ -209,7 +209,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub IdőzítésToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IdőzítésToolStripMenuItem.Click
-        Form7.ShowDialog()
+        Button12_Click(sender, e)
     End Sub
 
     Private Sub SzinkronizálásToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SzinkronizálásToolStripMenuItem.Click

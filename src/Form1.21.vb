@@ -120,6 +120,8 @@ Partial Public Class Form1
             End If
 
         End If
+        ' The start's end is told before the catch-up backups begin, so it can't unlock their run.
+        mithajt(0) = "VEG"
         Dim i As Integer = 1
         Do Until Ids(i) = ""
             If RareEnabled(i) Then
@@ -134,7 +136,6 @@ Partial Public Class Form1
             i = i + 1
         Loop
         star(0) = "VEGE"
-        mithajt(0) = "VEG"
         START.Enabled = True
 
     End Sub

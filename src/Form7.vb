@@ -132,7 +132,7 @@ Public Class Form7
         If OpenFileDialog1.FileName = "*.*" Then : Exit Sub : End If
         Dim j As Integer
         For j = 0 To OpenFileDialog1.FileNames.Length - 1
-            filename = OpenFileDialog1.FileNames.GetValue(j)
+            filename = OpenFileDialog1.FileNames(j).Replace("/", "\")
 
             If filename <> "" Then
                 ListBox1.Items.Add(filename)
@@ -163,7 +163,7 @@ Err:
 
         ' SelectedPath is reset to "D:\" after each use, so a result of "D:\" is treated as no
         ' selection.
-        filename = FolderBrowserDialog1.SelectedPath
+        filename = FolderBrowserDialog1.SelectedPath.Replace("/", "\")
         If FolderBrowserDialog1.SelectedPath = "D:\" Then : filename = ""
 
         End If
@@ -214,8 +214,8 @@ Err:
 
         sz2 = ""
         ' Copies the entries before the selected one into sz2, then drops the selected entry and
-        ' its "¤". This assumes entry k of idtart is item k of ListBox1.
-        While i <> ListBox1.SelectedIndex
+        ' its "¤". ListBox1 is sorted, so the entry is found by its text, not by its list index.
+        While Not sz.StartsWith(ListBox1.SelectedItem & "¤", StringComparison.Ordinal)
             While sz.Substring(0, 1) <> "¤" : sz2 = sz2 & sz.Substring(0, 1) : sz = sz.Substring(1) : End While
             sz2 = sz2 & "¤"
             sz = sz.Substring(1)
@@ -285,6 +285,7 @@ Err:    MsgBox("A program nem tudja megjeleníteni a kívánt helyet.", MsgBoxSt
                 Form1.hovamentritka(i) = Form1.hovamentritka(i + 1)
                 Form1.FrequencyCounts(i) = Form1.FrequencyCounts(i + 1)
                 Form1.FrequentActions(i) = Form1.FrequentActions(i + 1)
+                Form1.Filters(i) = Form1.Filters(i + 1)
             Next i
             Dim el As Integer = 1
             ListBox2.Items.Clear()

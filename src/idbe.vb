@@ -27,6 +27,8 @@ Public Class idbe
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Dim szuro As String = InputBox("Szűrő, például *.txt;*.doc;", "Szűrő", Label6.Text)
+        ' Every pattern ends in ";", as the copy reads them (Form1.bt1).
+        If szuro <> "" And Not szuro.EndsWith(";") Then szuro = szuro & ";"
         If szuro <> "" Then Label6.Text = szuro
     End Sub
 
