@@ -55,11 +55,11 @@ Partial Public Class Form1
 #End Region
 
     Private Sub hi1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtraToolStripMenuItem.Click, EraseToolStripMenuItem.Click
-        If ExtraToolStripMenuItem.Checked = True Then ExtraToolStripMenuItem.Checked = False : EraseToolStripMenuItem.Checked = False Else : ExtraToolStripMenuItem.Checked = True : EraseToolStripMenuItem.Checked = True
+        If EraseToolStripMenuItem.Checked = True Then ExtraToolStripMenuItem.Checked = False : EraseToolStripMenuItem.Checked = False Else ExtraToolStripMenuItem.Checked = True : EraseToolStripMenuItem.Checked = True
     End Sub
 
     Private Sub BeállításokToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BeállításokToolStripMenuItem1.Click
-        ToolStripMenuItem7.Checked = CheckBox1.Checked
+        ToolStripMenuItem7.Checked = AutoLoginMenuItem.Checked
         ExtraToolStripMenuItem.Checked = EraseToolStripMenuItem.Checked
         IndexToolStripMenuItem.Checked = CheckBox1.Checked
         HistoryClearToolStripMenuItem.Checked = FullUpdateItem.Checked
@@ -67,7 +67,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub aind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndexToolStripMenuItem.Click, autostart.Click
-        If CheckBox1.Checked = True Then CheckBox1.Checked = False Else : CheckBox1.Checked = True
+        If CheckBox1.Checked = True Then CheckBox1.Checked = False Else CheckBox1.Checked = True
 
     End Sub
 
@@ -215,8 +215,8 @@ Partial Public Class Form1
     Private Sub SzinkronizálásToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SzinkronizálásToolStripMenuItem.Click
         SzinkronizálásToolStripMenuItem1.Enabled = Button13.Enabled
         MásolásToolStripMenuItem.Enabled = Button4.Enabled
-        If Button4.Enabled = True And tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then FTPToolStripMenuItem.Enabled = True Else : FTPToolStripMenuItem.Enabled = False
-        If Button4.Enabled = True And tebo2tesftp <> "" And tebo3tesftp <> "" And tebo4tesftp <> "" Then SFTPMentésToolStripMenuItem.Enabled = True Else : SFTPMentésToolStripMenuItem.Enabled = False
+        If Button4.Enabled = True And tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then FTPToolStripMenuItem.Enabled = True Else FTPToolStripMenuItem.Enabled = False
+        If Button4.Enabled = True And tebo2tesftp <> "" And tebo3tesftp <> "" And tebo4tesftp <> "" Then SFTPMentésToolStripMenuItem.Enabled = True Else SFTPMentésToolStripMenuItem.Enabled = False
         IdőzítésToolStripMenuItem.Enabled = Button12.Enabled
         BecsomagolásToolStripMenuItem1.Enabled = Button3.Enabled
         KicsomagolásToolStripMenuItem1.Enabled = HasAnyEstimateChanged()
@@ -225,8 +225,8 @@ Partial Public Class Form1
     Private Sub SzinkronizálásToolStripMenuItem_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SzinkronizálásToolStripMenuItem.MouseMove
         SzinkronizálásToolStripMenuItem1.Enabled = Button13.Enabled
         MásolásToolStripMenuItem.Enabled = Button4.Enabled
-        If Button4.Enabled = True And tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then FTPToolStripMenuItem.Enabled = True Else : FTPToolStripMenuItem.Enabled = False
-        If Button4.Enabled = True And tebo2tesftp <> "" And tebo3tesftp <> "" And tebo4tesftp <> "" Then SFTPMentésToolStripMenuItem.Enabled = True Else : SFTPMentésToolStripMenuItem.Enabled = False
+        If Button4.Enabled = True And tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then FTPToolStripMenuItem.Enabled = True Else FTPToolStripMenuItem.Enabled = False
+        If Button4.Enabled = True And tebo2tesftp <> "" And tebo3tesftp <> "" And tebo4tesftp <> "" Then SFTPMentésToolStripMenuItem.Enabled = True Else SFTPMentésToolStripMenuItem.Enabled = False
         IdőzítésToolStripMenuItem.Enabled = Button12.Enabled
         BecsomagolásToolStripMenuItem1.Enabled = Button3.Enabled
         KicsomagolásToolStripMenuItem1.Enabled = HasAnyEstimateChanged()
@@ -241,19 +241,19 @@ hiba:
     End Sub
 
     Private Sub uf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FullUpdateItem.Click
-        If FullUpdateItem.Checked = True Then FullUpdateItem.Checked = False Else : FullUpdateItem.Checked = True
+        If FullUpdateItem.Checked = True Then FullUpdateItem.Checked = False Else FullUpdateItem.Checked = True
     End Sub
 
     Private Sub rf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModeTwoMenuItem.Click
-        If ModeTwoMenuItem.Checked = True Then ModeTwoMenuItem.Checked = False Else : ModeTwoMenuItem.Checked = True
+        If ModeTwoMenuItem.Checked = True Then ModeTwoMenuItem.Checked = False Else ModeTwoMenuItem.Checked = True
     End Sub
 
     Private Sub hcu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HistoryClearToolStripMenuItem.Click
-        If FullUpdateItem.Checked = True Then FullUpdateItem.Checked = False : HistoryClearToolStripMenuItem.Checked = False Else : FullUpdateItem.Checked = True : HistoryClearToolStripMenuItem.Checked = True
+        If FullUpdateItem.Checked = True Then FullUpdateItem.Checked = False : HistoryClearToolStripMenuItem.Checked = False Else FullUpdateItem.Checked = True : HistoryClearToolStripMenuItem.Checked = True
     End Sub
 
     Private Sub hcr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HistoryRestoreToolStripMenuItem.Click
-        If ModeTwoMenuItem.Checked = True Then ModeTwoMenuItem.Checked = False : HistoryRestoreToolStripMenuItem.Checked = False Else : ModeTwoMenuItem.Checked = True : HistoryRestoreToolStripMenuItem.Checked = True
+        If ModeTwoMenuItem.Checked = True Then ModeTwoMenuItem.Checked = False : HistoryRestoreToolStripMenuItem.Checked = False Else ModeTwoMenuItem.Checked = True : HistoryRestoreToolStripMenuItem.Checked = True
     End Sub
 
     Private Sub NévjegyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NévjegyToolStripMenuItem.Click
@@ -331,8 +331,8 @@ hiba:
     End Sub
 
     Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
-        If CheckBox2.Checked = True Then Panel1.Enabled = True Else : Panel1.Enabled = False
-        If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then Button13.Enabled = True Else : Button13.Enabled = False
+        If CheckBox2.Checked = True Then Panel1.Enabled = True Else Panel1.Enabled = False
+        If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then Button13.Enabled = True Else Button13.Enabled = False
         If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
             If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
                 Button4.Enabled = True
