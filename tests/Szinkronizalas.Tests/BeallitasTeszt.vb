@@ -242,11 +242,13 @@ Public Class BeallitasTeszt
                 ablak.NumericUpDown1.Value = 45
                 ablak.Button1.PerformClick()
             End Sub)
+        ' The dialog is over and the main window works again.
+        Assert.True(WaitFor(Function() Not ablak.Visible And f.Enabled))
         f = Indit(Mentett(f.MódosításokMentéseToolStripMenuItem))
         Later(Sub() f.letoltkapottfile.PerformClick())
         Assert.True(WaitFor(Function() ablak.Visible AndAlso ablak.NumericUpDown1.Value = 45))
         Run(Sub() ablak.Button2.PerformClick())
-        Assert.True(WaitFor(Function() Not ablak.Visible))
+        Assert.True(WaitFor(Function() Not ablak.Visible And f.Enabled))
         Assert.Equal(45, Run(Function() f.CheckFrequency))
         Assert.Empty(Errors)
     End Sub
