@@ -49,6 +49,19 @@ Public Class BeallitasTeszt
         Return File.ReadAllText(Beallitasok).TrimEnd()
     End Function
 
+    ''' <summary>Puts the user i3teszt (password i3jelszo) on the central server, or deletes it.</summary>
+    Private Shared Sub KozpontiFelhasznalo(ByVal mit As String)
+        Dim ftp = CType(Net.WebRequest.Create("ftp://ftp.uw.hu/Szinkronizalas/i3teszt.skr"), Net.FtpWebRequest)
+        ftp.Method = mit
+        ftp.Credentials = New Net.NetworkCredential("FTP_USER", "FTP_PASSWORD")
+        If mit = Net.WebRequestMethods.Ftp.UploadFile Then
+            Using s = ftp.GetRequestStream(), w As New StreamWriter(s)
+                w.WriteLine("i3jelszo")
+            End Using
+        End If
+        ftp.GetResponse().Close()
+    End Sub
+
     <Fact>
     Public Sub IndulasBeallitasfajllal()
         Dim f = Indit(Teljes)
@@ -59,17 +72,12 @@ Public Class BeallitasTeszt
         Assert.Equal({"i3anna", "i3bela"}, Run(Function() Global.Szinkronizalas.My.MyProject.Forms.fajlkuld.ListBox1.Items.Cast(Of String).ToArray()))
 
         ' A saved login: STARTING logs in on the central server, START_Tick names the user.
-        Dim ftp = CType(Net.WebRequest.Create("ftp://ftp.uw.hu/Szinkronizalas/i3teszt.skr"), Net.FtpWebRequest)
-        ftp.Method = Net.WebRequestMethods.Ftp.UploadFile
-        ftp.Credentials = New Net.NetworkCredential("FTP_USER", "FTP_PASSWORD")
-        Using s = ftp.GetRequestStream(), w As New StreamWriter(s)
-            w.WriteLine("i3jelszo")
-        End Using
-        ftp.GetResponse().Close()
+        KozpontiFelhasznalo(Net.WebRequestMethods.Ftp.UploadFile)
         f = Indit(Teljes, "i3teszt<>i3jelszo<>normal<>")
+        KozpontiFelhasznalo(Net.WebRequestMethods.Ftp.DeleteFile)
         Assert.Equal(Cim & "Bejelentkezve: i3teszt", Run(Function() f.Text))
 
-        ' "Fájl küldés" shows the recipients kept with the settings; one removed there is not saved again.
+        ' "Fájl küldés" shows the recipients kept with the settings; one removed there is left out of the saved file.
         Dim kuld = Run(Function() Global.Szinkronizalas.My.MyProject.Forms.fajlkuld)
         Run(Sub()
                 f.Button6.PerformClick()
