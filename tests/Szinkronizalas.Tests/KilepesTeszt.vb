@@ -31,16 +31,19 @@ Public Class KilepesTeszt
             If f.EndsWith(".dll") Or Path.GetFileName(f).StartsWith("Szinkronizalas.exe") Or f.EndsWith("version.txt") Then File.Copy(f, Path.Combine(mappa, Path.GetFileName(f)), True)
         Next
         File.WriteAllText(Path.Combine(mappa, "szinkronizal.skr"), beallitas)
+        ' Its main window is the one of that title that was not there before (this process has one too).
+        Dim cim = "--name ""Nincs bejelentkezve"""
+        Dim elotte = Xdotool("search " & cim).Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
         Dim indito As New ProcessStartInfo("mono", "Szinkronizalas.exe") With {.WorkingDirectory = mappa, .UseShellExecute = False}
         indito.EnvironmentVariables("HOME") = mappa ' its own registry store
         program = Process.Start(indito)
-        Dim ablak = ""
+        Dim ablak As String = Nothing
         Dim hatar = DateTime.Now.AddSeconds(30)
-        Do While ablak = "" And DateTime.Now < hatar
+        Do While ablak Is Nothing And DateTime.Now < hatar
             Threading.Thread.Sleep(300)
-            ablak = Xdotool("search --onlyvisible --pid " & program.Id & " --name ""Nincs bejelentkezve""")
+            ablak = Xdotool("search --onlyvisible " & cim).Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Except(elotte).FirstOrDefault()
         Loop
-        Assert.NotEqual("", ablak)
+        Assert.NotNull(ablak)
         Threading.Thread.Sleep(1000)
         File.Delete(Path.Combine(mappa, "szinkronizal.skr"))
         Return ablak
