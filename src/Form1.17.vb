@@ -55,7 +55,7 @@ Partial Public Class Form1
 #End Region
 
     Private Sub hi1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtraToolStripMenuItem.Click, EraseToolStripMenuItem.Click
-        If ExtraToolStripMenuItem.Checked = True Then ExtraToolStripMenuItem.Checked = False : EraseToolStripMenuItem.Checked = False Else ExtraToolStripMenuItem.Checked = True : EraseToolStripMenuItem.Checked = True
+        If EraseToolStripMenuItem.Checked = True Then ExtraToolStripMenuItem.Checked = False : EraseToolStripMenuItem.Checked = False Else ExtraToolStripMenuItem.Checked = True : EraseToolStripMenuItem.Checked = True
     End Sub
 
     Private Sub BeállításokToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BeállításokToolStripMenuItem1.Click
