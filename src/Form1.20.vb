@@ -226,6 +226,10 @@ Partial Public Class Form1
             For se As Integer = 1 To JumpIndex
                 If FileSelected(se) Then
                     kapfile.filek1.Remove(se - II)
+                    kapfile.filek2.Remove(se - II)
+                    kapfile.filek3.Remove(se - II)
+                    kapfile.filek4.Remove(se - II)
+                    kapfile.filek5.Remove(se - II)
                     II += 1
                 End If
             Next

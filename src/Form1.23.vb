@@ -12,8 +12,21 @@ Partial Public Class Form1
             LogLines.Add(elem)
         Next
         mittoltfel = ""
+        ' The bar steps once per packed item (slot 21) and once at the end (slot 20).
+        Dim db As Integer = 1
+        If fajlok Then db = db + LogLines.Count
+        Dim i As Integer = 1
+        Do Until Not feladatok Or FileNames(i) = ""
+            If fich(i) Then db = db + Split(szink(i), "¤").Length - 1
+            i = i + 1
+        Loop
+        i = 1
+        Do Until Not feladatok Or PathItems(i) = ""
+            If pich(i) Then db = db + Split(szinkprogram(i), "¤").Length - 1
+            i = i + 1
+        Loop
         fajlkuld.P.Value = 0
-        fajlkuld.P.Maximum = 1000
+        fajlkuld.P.Maximum = db
         fajlkuld.alulir.Text = "Küldés folyamatban..."
         fajlkuld.GroupBox1.Enabled = False
         fajlkuld.GroupBox2.Enabled = False
@@ -133,7 +146,6 @@ hiba:
             bwalehely(se) = kapfile.filek4(se)
             bwalefel(se) = kapfile.filek2(se)
         Next
-        Timer2.Enabled = False
         ProgressTimer.Enabled = True
         BWale.RunWorkerAsync()
     End Sub

@@ -20,6 +20,8 @@ Public Class kapfile
     Dim hany As Integer
     Dim holtart As Integer
     Dim j As Integer
+    ' The running Form1, taken on the UI thread: on a worker "Form1" is a new, empty instance.
+    Dim f1 As Form1
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
         Button1.Enabled = False
@@ -57,6 +59,7 @@ Public Class kapfile
         t4 = Form1.FtpHost
         miii = Form1.Protocol
         am = Form1.alma
+        f1 = Form1
         FtpDownloadWorker.RunWorkerAsync()
 
     End Sub
@@ -144,6 +147,7 @@ hiba:
         t4 = Form1.FtpHost
         miii = Form1.Protocol
         am = Form1.alma
+        f1 = Form1
         LocalCopyWorker.RunWorkerAsync()
 
         Dim l As Integer = 0
@@ -201,7 +205,7 @@ hiba:
                 If miii = "FTP" Then
                     My.Computer.Network.DownloadFile("ftp://" & t6 & ":" & t5 & "@" & t4 & "/" & am & "/" & li1selit(j) & ".zip", hova & "\" & li1selit(j) & ".zip", "", "", False, 100000, True)
                 Else
-                    Form1.sleltolttorolis(t4, t6, t5, am & "/" & li1selit(j) & ".zip", hova & "\" & li1selit(j) & ".zip")
+                    f1.sleltolttorolis(t4, t6, t5, am & "/" & li1selit(j) & ".zip", hova & "\" & li1selit(j) & ".zip")
 
                 End If
             End If
@@ -388,9 +392,9 @@ hiba:
 
     Private Sub ArchiveExtractWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles ArchiveExtractWorker.DoWork
 
-        If My.Computer.FileSystem.FileExists(Form1.honnanindul & "\7za.exe") = True Then
+        If My.Computer.FileSystem.FileExists(f1.honnanindul & "\7za.exe") = True Then
 
-            Shell(Chr(34) & Form1.honnanindul & "\7za" & Chr(34) & " x " & Chr(34) & hova & "\" & li1selit(holtart) & ".zip" & Chr(34) & " -o" & Chr(34) & milegyen & Chr(34) & " -r -y", AppWinStyle.Hide, True)
+            Shell(Chr(34) & f1.honnanindul & "\7za" & Chr(34) & " x " & Chr(34) & hova & "\" & li1selit(holtart) & ".zip" & Chr(34) & " -o" & Chr(34) & milegyen & Chr(34) & " -r -y", AppWinStyle.Hide, True)
             If My.Computer.FileSystem.FileExists(hova & "\" & li1selit(holtart) & ".zip") = True Then
                 My.Computer.FileSystem.DeleteFile(hova & "\" & li1selit(holtart) & ".zip")
             End If
@@ -398,13 +402,15 @@ hiba:
         Else
             MsgBox("Csatlakozzon az internethez, hogy a program frissíthesse magát, mert hiányzik egy fájl!", MsgBoxStyle.Critical)
             If My.Computer.Network.IsAvailable Then
-                Form1.letolt("http://downloads.example/Szinkronizalas/7za.exe", Form1.honnanindul & "\7za.exe")
+                f1.letolt("http://downloads.example/Szinkronizalas/7za.exe", f1.honnanindul & "\7za.exe")
             End If
         End If
     End Sub
 
     Private Sub LocalCopyWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles LocalCopyWorker.DoWork
         On Error GoTo hiba
+        ' Nothing is downloaded here: the counter of a rejected file is fetched into the program's folder.
+        hova = f1.honnanindul
         For j = 0 To hany
             ellenoriz(li1selit(j))
             If t4 = "" Then
@@ -413,7 +419,7 @@ hiba:
                 If miii = "FTP" Then
 
                 Else
-                    Form1.sleltolttorolis1(t4, t6, t5, am & "/" & li1selit(j) & ".zip", hova & "\" & li1selit(j) & ".zip")
+                    f1.sleltolttorolis1(t4, t6, t5, am & "/" & li1selit(j) & ".zip", hova & "\" & li1selit(j) & ".zip")
 
                 End If
             End If
@@ -447,6 +453,7 @@ hiba:
         t4 = Form1.FtpHost
         miii = Form1.Protocol
         am = Form1.alma
+        f1 = Form1
         LocalCopyWorker.RunWorkerAsync()
 
         Dim l As Integer = 0

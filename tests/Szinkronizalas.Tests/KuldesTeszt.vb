@@ -1,0 +1,126 @@
+Imports Szinkronizalas
+
+''' <summary>
+''' Issue 8: sending files to other users and receiving them, between users i8anna, i8bela and
+''' i8cili on the central server, an own FTP server and an SFTP server.
+''' </summary>
+Public Class KuldesTeszt
+    Private Shared ReadOnly Kozpont() As String = {"", "", "", "", ""}
+    Private Shared ReadOnly SajatFtp() As String = {"FTP", "localhost", "sajat", "sajat", "/i8"}
+    Private Shared ReadOnly Sftp() As String = {"SFTP", "localhost", "sftpjelszo", "sftpteszt", "/home/sftpteszt/i8"}
+    Private Const Gyoker As String = "/tmp/i8teszt"
+
+    Private Shared Function Forms() As Global.Szinkronizalas.My.MyProject.MyForms
+        Return Global.Szinkronizalas.My.MyProject.Forms
+    End Function
+
+    ''' <summary>
+    ''' Starts the program afresh, makes the place's users (a "&lt;user&gt;.skr" each), removes what
+    ''' earlier runs left there and logs in the first user. Local folders start empty.
+    ''' </summary>
+    Private Function Indit(ByVal hely() As String, ParamArray ByVal nevek() As String) As Form1
+        Restart("szinkronizal.skr", Nothing, "sajatfelhasznalo.skr", Nothing)
+        Assert.True(WaitFor(Function() Forms().ujfelhasznalo.Visible))
+        Run(Sub() Forms().ujfelhasznalo.DialogResult = DialogResult.Cancel)
+        Dim f = Main
+        Assert.True(WaitFor(Function() f.Text = "Szinkronizálás  -  Nincs bejelentkezve" And Not f.Visible))
+        Run(Sub() f.FűToolStripMenuItem.PerformClick())
+        If Not WaitFor(Function() f.Button6.CanSelect) Then Throw New Exception(Run(Function() f.Visible & " " & f.GroupBox3.Enabled & " " & f.GroupBox3.Visible & " " & f.Button6.Visible & f.Button6.Enabled & f.Opacity & f.MenuStrip1.Enabled & String.Join(";", Errors)))
+        If hely(0) = "FTP" Then
+            Try
+                Dim k = CType(Net.WebRequest.Create("ftp://localhost" & hely(4)), Net.FtpWebRequest)
+                k.Method = Net.WebRequestMethods.Ftp.MakeDirectory
+                k.Credentials = New Net.NetworkCredential(hely(3), hely(2))
+                k.GetResponse().Close()
+            Catch ex As Net.WebException
+            End Try
+        ElseIf hely(0) = "SFTP" Then
+            Try
+                f.mappanyit(hely(1), hely(3), hely(2), hely(4))
+            Catch ex As Exception
+            End Try
+        End If
+        For Each nev In nevek
+            f.jelszofeltolt(nev, "jelszo", hely(0), hely(1), hely(2), hely(3), hely(4))
+            For Each maradek In {nev & ".kapott.skr", "i8a.txt.zip", "i8a.txt.zip.skr", "i8mappa.zip", "i8mappa.zip.skr", "i8c.txt.zip", "i8d.txt.zip"}
+                Try
+                    f.cseretorol(maradek, hely(0), hely(1), hely(2), hely(3), hely(4))
+                Catch ex As Exception
+                End Try
+            Next
+        Next
+        If IO.Directory.Exists(Gyoker) Then IO.Directory.Delete(Gyoker, True)
+        Belep(hely, nevek(0))
+        Return f
+    End Function
+
+    Private Sub Belep(ByVal hely() As String, ByVal nev As String)
+        Dim sor = nev & "<>jelszo<>" & If(hely(0) = "", "normal<>", String.Join("<>", hely) & "<>")
+        Run(Sub() Main.bejelentkezes(sor))
+        Assert.Equal(nev, Main.felhasznalonev)
+    End Sub
+
+    ''' <summary>A file of the place's file exchange, or Nothing.</summary>
+    Private Function Szerveren(ByVal hely() As String, ByVal nev As String) As String
+        Dim helyi = IO.Path.Combine(Folder, "i8szerver.tmp")
+        Try
+            Main.csereletolt(nev, helyi, hely(0), hely(1), hely(2), hely(3), hely(4))
+            Return IO.File.ReadAllText(helyi)
+        Catch ex As Exception
+            Return Nothing
+        Finally
+            IO.File.Delete(helyi)
+        End Try
+    End Function
+
+    ''' <summary>Writes a local file and returns its path as the program writes paths.</summary>
+    Private Function Fajl(ByVal ut As String, ByVal tartalom As String) As String
+        ut = Gyoker & "/" & ut
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(ut))
+        IO.File.WriteAllText(ut, tartalom)
+        Return ut.Replace("/", "\")
+    End Function
+
+    ''' <summary>Sends the items to the recipients from "Fájl küldés", as the user does, and waits for the end.</summary>
+    Private Sub Kuld(ByVal cimzettek() As String, ByVal uzenet As String, ParamArray ByVal utak() As String)
+        Dim k = Run(Function() Forms().fajlkuld)
+        Run(Sub()
+                Main.Button6.PerformClick()
+                k.ListBox1.Items.Clear()
+                k.ListBox1.Items.AddRange(cimzettek)
+                k.ListBox2.Items.Clear()
+                k.ListBox2.Items.AddRange(utak)
+                k.TextBox1.Text = uzenet
+                k.Button1.PerformClick()
+            End Sub)
+        If Not WaitFor(Function() k.alulir.Text = "Készen van!") Then Throw New Exception(Run(Function() String.Join(" | ", Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name & ":" & MessageText(x)))) & " / " & Run(Function() k.alulir.Text & Main.Button6.CanSelect & Main.GroupBox3.Enabled & Main.Visible & Main.Button6.Visible & k.Visible & String.Join(";", Errors)))
+        Assert.Equal(Run(Function() k.P.Maximum), Run(Function() k.P.Value))
+        Run(Sub() k.Hide())
+    End Sub
+
+    ''' <summary>Looks for incoming files from the Műveletek menu; True when kapfile opens.</summary>
+    Private Function Keres() As Boolean
+        Run(Sub() Main.ÉrkezőFájlokKereséseToolStripMenuItem.PerformClick())
+        Return WaitFor(Function() Forms().kapfile.Visible, 5)
+    End Function
+
+    <Fact>
+    Public Sub KuldesFajltEsMappat()
+        Dim f = Indit(Kozpont, "i8anna", "i8bela")
+        Dim a = Fajl("k/i8a.txt", "alma")
+        Fajl("k/i8mappa/b.txt", "banan")
+        Kuld({"i8bela"}, "Szia" & vbCrLf & "Bela", a, Gyoker.Replace("/", "\") & "\k\i8mappa")
+
+        Dim sorok = Szerveren(Kozpont, "i8bela.kapott.skr").Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        Assert.Equal(2, sorok.Length)
+        Dim t = sorok(0).Split({"<>"}, StringSplitOptions.None)
+        Assert.Equal({"i8a.txt", "i8anna"}, t.Take(2))
+        Assert.Equal({a, "Szia Bela", ""}, t.Skip(3))
+        Assert.True(Date.Now.Subtract(Date.Parse(t(2))).TotalMinutes < 5)
+        Assert.StartsWith("i8mappa<>i8anna<>", sorok(1))
+        Assert.Equal("1", Szerveren(Kozpont, "i8a.txt.zip.skr").Trim())
+        Assert.NotNull(Szerveren(Kozpont, "i8mappa.zip"))
+        Assert.False(IO.File.Exists(IO.Path.Combine(Folder, "i8a.txt.zip")))
+        Assert.Empty(Errors)
+    End Sub
+End Class
