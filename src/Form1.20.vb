@@ -146,12 +146,14 @@ Partial Public Class Form1
             Timer2.Enabled = True
             ContextMenuStrip1.Enabled = True
         End If
-        ' Slot 20 reports the end of a fajlkuld run. Its bar is stepped once more and its controls
-        ' are re-enabled. GroupBox3 follows CheckBox2 instead of always turning on.
+        ' Slot 20 reports the end of a fajlkuld run. Its bar is filled, and a step still waiting in
+        ' slot 21 dropped (a step is lost or late when items are packed faster than the ticks);
+        ' its controls are re-enabled. GroupBox3 follows CheckBox2 instead of always turning on.
         If mithajt(20) = "VEG" Then
             mithajt(20) = ""
+            mithajt(21) = ""
             ProgressTimer.Enabled = False
-            fajlkuld.P.Value = fajlkuld.P.Value + 1
+            fajlkuld.P.Value = fajlkuld.P.Maximum
             fajlkuld.alulir.Text = "Készen van!"
             fajlkuld.Timer1.Enabled = True
             fajlkuld.Update()

@@ -35,21 +35,22 @@ Public Class felhasznalok
 hiba1:
 
             Form1.fajlkuldmentesit()
-            Hide()
+            ' Closed, not hidden: under Mono a modal window ended by Hide leaves the others disabled.
+            Close()
         End If
 
         If hova = 2 Then 'autóbiztosítás
             For i = 0 To ListBox1.SelectedItems.Count - 1
                 AutoDownloadListForm.ListBox2.Items.Add(ListBox1.SelectedItems(i))
             Next
-            Hide()
+            Close()
         End If
 
         If hova = 3 Then 'adóbevallás
             For i = 0 To ListBox1.SelectedItems.Count - 1
                 AutoDownloadListForm.ListBox4.Items.Add(ListBox1.SelectedItems(i))
             Next
-            Hide()
+            Close()
         End If
     End Sub
 

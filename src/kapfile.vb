@@ -80,7 +80,9 @@ Public Class kapfile
     End Sub
 
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
-        If ListBox1.SelectedIndex > -1 Then
+        ' Under Mono an item being removed is still listed while the selection changes, after its
+        ' filek entries are gone.
+        If ListBox1.SelectedIndex > -1 And ListBox1.SelectedIndex < filek1.Count Then
 
             Label2.Text = "Feladó: " & filek2(ListBox1.SelectedIndex + 1)
             Label3.Text = "Dátum: " & filek3(ListBox1.SelectedIndex + 1)
@@ -166,7 +168,7 @@ hiba:
             ListBox1.SelectedIndex = 0
         End If
         If ListBox1.Items.Count = 0 Then
-            Me.Hide()
+            Me.Close()
         End If
 
         If ListBox1.SelectedIndex > -1 Then
@@ -335,10 +337,10 @@ hiba:
                 ListBox1.SelectedIndex = 0
             End If
             If ListBox1.Items.Count = 0 Then
-                Me.Hide()
+                Me.Close()
             End If
             If ListBox1.Items.Count = 0 Then
-                Me.Hide()
+                Me.Close()
             End If
         End If
 
@@ -381,10 +383,10 @@ hiba:
                 ListBox1.SelectedIndex = 0
             End If
             If ListBox1.Items.Count = 0 Then
-                Me.Hide()
+                Me.Close()
             End If
             If ListBox1.Items.Count = 0 Then
-                Me.Hide()
+                Me.Close()
             End If
         End If
 
@@ -429,7 +431,10 @@ hiba:
         MsgBox(Err.Description, MsgBoxStyle.Critical)
     End Sub
 
+    ' The window is closed, not hidden, when its list is done: under Mono a modal window ended by
+    ' Hide leaves the other windows disabled. Closing it then rejects nothing.
     Private Sub kapfile_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If ListBox1.Items.Count = 0 Then Exit Sub
         Dim i As Integer
         With ListBox1
             ListBox1.SelectedItems.Clear()

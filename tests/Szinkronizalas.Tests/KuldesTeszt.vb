@@ -19,13 +19,13 @@ Public Class KuldesTeszt
     ''' earlier runs left there and logs in the first user. Local folders start empty.
     ''' </summary>
     Private Function Indit(ByVal hely() As String, ParamArray ByVal nevek() As String) As Form1
-        Restart("szinkronizal.skr", Nothing, "sajatfelhasznalo.skr", Nothing)
+        Restart("szinkronizal.skr", Nothing, "sajatfelhasznalo.skr", Nothing, "version.txt", "2")
         Assert.True(WaitFor(Function() Forms().ujfelhasznalo.Visible))
         Run(Sub() Forms().ujfelhasznalo.DialogResult = DialogResult.Cancel)
         Dim f = Main
         Assert.True(WaitFor(Function() f.Text = "Szinkronizálás  -  Nincs bejelentkezve" And Not f.Visible))
         Run(Sub() f.FűToolStripMenuItem.PerformClick())
-        If Not WaitFor(Function() f.Button6.CanSelect) Then Throw New Exception(Run(Function() f.Visible & " " & f.GroupBox3.Enabled & " " & f.GroupBox3.Visible & " " & f.Button6.Visible & f.Button6.Enabled & f.Opacity & f.MenuStrip1.Enabled & String.Join(";", Errors)))
+        Assert.True(WaitFor(Function() f.Button6.CanSelect))
         If hely(0) = "FTP" Then
             Try
                 Dim k = CType(Net.WebRequest.Create("ftp://localhost" & hely(4)), Net.FtpWebRequest)
@@ -52,6 +52,11 @@ Public Class KuldesTeszt
         If IO.Directory.Exists(Gyoker) Then IO.Directory.Delete(Gyoker, True)
         Belep(hely, nevek(0))
         Return f
+    End Function
+
+    ''' <summary>The open windows and message boxes, and the errors, for a failing wait.</summary>
+    Private Function Nyitott() As String
+        Return Run(Function() String.Join(" | ", Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name & ":" & x.Visible & x.Enabled & ":" & MessageText(x)))) & " / " & String.Join(";", Errors)
     End Function
 
     Private Sub Belep(ByVal hely() As String, ByVal nev As String)
@@ -93,8 +98,8 @@ Public Class KuldesTeszt
                 k.TextBox1.Text = uzenet
                 k.Button1.PerformClick()
             End Sub)
-        If Not WaitFor(Function() k.alulir.Text = "Készen van!") Then Throw New Exception(Run(Function() String.Join(" | ", Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name & ":" & MessageText(x)))) & " / " & Run(Function() k.alulir.Text & Main.Button6.CanSelect & Main.GroupBox3.Enabled & Main.Visible & Main.Button6.Visible & k.Visible & String.Join(";", Errors)))
-        Assert.Equal(Run(Function() k.P.Maximum), Run(Function() k.P.Value))
+        Assert.True(WaitFor(Function() k.alulir.Text = "Készen van!"), Nyitott())
+        Assert.Equal({utak.Length + 1, utak.Length + 1}, Run(Function() {k.P.Maximum, k.P.Value}))
         Run(Sub() k.Hide())
     End Sub
 
@@ -121,6 +126,94 @@ Public Class KuldesTeszt
         Assert.Equal("1", Szerveren(Kozpont, "i8a.txt.zip.skr").Trim())
         Assert.NotNull(Szerveren(Kozpont, "i8mappa.zip"))
         Assert.False(IO.File.Exists(IO.Path.Combine(Folder, "i8a.txt.zip")))
+        Assert.Empty(Errors)
+    End Sub
+
+    <Fact>
+    Public Sub ErkezoFajlLetolteseValasztottHelyre()
+        Dim f = Indit(Kozpont, "i8anna", "i8bela")
+        Kuld({"i8bela"}, "Szia", Fajl("k/i8a.txt", "alma"))
+        Belep(Kozpont, "i8bela")
+        Assert.True(Keres(), Nyitott())
+        Dim k = Run(Function() Forms().kapfile)
+        Assert.Equal({"i8a.txt", "Feladó: i8anna", "Forráshely: \tmp\i8teszt\k", "Szia"}, Run(Function() {k.ListBox1.SelectedItem, k.Label2.Text, k.Label4.Text, k.TextBox1.Text}))
+        Run(Sub()
+                k.Label6.Text = "Letöltés helye: " & Gyoker & "/le"
+                k.Button2.PerformClick()
+            End Sub)
+        Assert.True(WaitFor(Function() Not k.Visible), Nyitott())
+        Assert.Equal("alma", IO.File.ReadAllText(Gyoker & "/le/i8a.txt"))
+        Assert.False(IO.File.Exists(Gyoker & "/le/i8a.txt.zip"))
+        Assert.Null(Szerveren(Kozpont, "i8bela.kapott.skr"))
+        Assert.False(Keres())
+        Assert.Empty(Errors)
+    End Sub
+
+    ''' <summary>Picks users for a rule's sender list from the address book ("Lista frissítése").</summary>
+    Private Sub Kuldok(ByVal gomb As Button, ByVal nev As String)
+        Dim fh = Run(Function() Forms().felhasznalok)
+        Dim kesz = False
+        Later(Sub()
+                  gomb.PerformClick()
+                  kesz = True
+              End Sub)
+        Assert.True(WaitFor(Function() fh.Visible), Nyitott())
+        Run(Sub()
+                fh.Button2.PerformClick()
+                fh.ListBox1.SetSelected(fh.ListBox1.Items.IndexOf(nev), True)
+                fh.Button1.PerformClick()
+            End Sub)
+        Assert.True(WaitFor(Function() kesz And Main.Enabled))
+    End Sub
+
+    <Fact>
+    Public Sub AutomatikusLetoltesSzabalyokSzerint()
+        Dim f = Indit(Kozpont, "i8anna", "i8bela", "i8cili")
+        Dim c = Fajl("k/c/i8c.txt", "cekla")
+        Dim d = Fajl("k/d/i8d.txt", "dinnye")
+        Dim e = Fajl("k/e/i8e.txt", "eper")
+        Kuld({"i8bela"}, "", c, d, e)
+        ' Bela's machine: c is missing at its source place, e holds an older text.
+        IO.File.Delete(Gyoker & "/k/c/i8c.txt")
+        IO.File.WriteAllText(Gyoker & "/k/e/i8e.txt", "regi")
+        Belep(Kozpont, "i8bela")
+
+        Dim a = Run(Function() Forms().AutoDownloadListForm)
+        Run(Sub()
+                f.AutomatikusanLetöltendőFájlokListájaToolStripMenuItem.PerformClick()
+                f.ÍrjaFelülACélhelyenLévőtToolStripMenuItem.PerformClick()
+                For Each nev In {"i8c.txt", "i8d.txt"}
+                    a.TextBox1.Text = nev
+                    a.Button2.PerformClick()
+                Next
+                a.ListBox1.SelectedItem = "i8c.txt"
+                a.CheckBox1.Checked = True
+                a.CheckBox2.Checked = True
+            End Sub)
+        Kuldok(a.Button4, "i8anna")
+        Run(Sub()
+                a.ListBox1.SelectedItem = "i8d.txt"
+                a.CheckBox1.Checked = True
+                a.CheckBox2.Checked = True
+            End Sub)
+        Kuldok(a.Button4, "i8cili")
+        Run(Sub()
+                a.TextBox2.Text = Gyoker.Replace("/", "\") & "\k\e"
+                a.Button5.PerformClick()
+                a.CheckBox3.Checked = True
+                a.Hide()
+            End Sub)
+        Assert.Equal({"i8anna|", "i8cili|"}, {f.autlefelh(1), f.autlefelh(2)})
+
+        Assert.True(Keres(), Nyitott())
+        Dim k = Run(Function() Forms().kapfile)
+        Assert.Equal({"i8d.txt"}, Run(Function() k.ListBox1.Items.Cast(Of String).ToArray()))
+        Assert.Equal({"Feladó: i8anna", "Forráshely: \tmp\i8teszt\k\d"}, Run(Function() {k.Label2.Text, k.Label4.Text}))
+        Assert.Equal("cekla", IO.File.ReadAllText(Gyoker & "/k/c/i8c.txt"))
+        Assert.Equal("eper", IO.File.ReadAllText(Gyoker & "/k/e/i8e.txt"))
+        Assert.Equal("A szinkronizálás a következő fájlokat töltötte le: i8c.txt, i8e.txt", Run(Function() Forms().lf.Label1.Text))
+        Run(Sub() k.Close())
+        Assert.True(WaitFor(Function() Not k.Visible))
         Assert.Empty(Errors)
     End Sub
 End Class
