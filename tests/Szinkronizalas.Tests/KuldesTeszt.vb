@@ -1,5 +1,3 @@
-Imports Szinkronizalas
-
 ''' <summary>
 ''' Issue 8: sending files to other users and receiving them, between users i8anna, i8bela and
 ''' i8cili on the central server, an own FTP server and an SFTP server.
@@ -15,10 +13,11 @@ Public Class KuldesTeszt
     End Function
 
     ''' <summary>
-    ''' Starts the program afresh, makes the place's users (a "&lt;user&gt;.skr" each), removes what
-    ''' earlier runs left there and logs in the first user. Local folders start empty.
+    ''' Starts the program afresh and shows its window, makes the place's users (a "&lt;user&gt;.skr"
+    ''' each) without records left by earlier runs, and logs in the first user. Local files start
+    ''' afresh.
     ''' </summary>
-    Private Function Indit(ByVal hely() As String, ParamArray ByVal nevek() As String) As Form1
+    Private Function Indit(ByVal hely() As String, ParamArray ByVal nevek() As String) As Global.Szinkronizalas.Form1
         Restart("szinkronizal.skr", Nothing, "sajatfelhasznalo.skr", Nothing, "version.txt", "2")
         Assert.True(WaitFor(Function() Forms().ujfelhasznalo.Visible))
         Run(Sub() Forms().ujfelhasznalo.DialogResult = DialogResult.Cancel)
@@ -42,12 +41,10 @@ Public Class KuldesTeszt
         End If
         For Each nev In nevek
             f.jelszofeltolt(nev, "jelszo", hely(0), hely(1), hely(2), hely(3), hely(4))
-            For Each maradek In {nev & ".kapott.skr", "i8a.txt.zip", "i8a.txt.zip.skr", "i8mappa.zip", "i8mappa.zip.skr", "i8c.txt.zip", "i8d.txt.zip"}
-                Try
-                    f.cseretorol(maradek, hely(0), hely(1), hely(2), hely(3), hely(4))
-                Catch ex As Exception
-                End Try
-            Next
+            Try
+                f.cseretorol(nev & ".kapott.skr", hely(0), hely(1), hely(2), hely(3), hely(4))
+            Catch ex As Exception
+            End Try
         Next
         If IO.Directory.Exists(Gyoker) Then IO.Directory.Delete(Gyoker, True)
         Belep(hely, nevek(0))
@@ -86,13 +83,18 @@ Public Class KuldesTeszt
         Return ut.Replace("/", "\")
     End Function
 
-    ''' <summary>Sends the items to the recipients from "Fájl küldés", as the user does, and waits for the end.</summary>
+    ''' <summary>
+    ''' Sends the items from "Fájl küldés" to the recipients (Nothing: those chosen in the address
+    ''' book), as the user does, and waits for the end.
+    ''' </summary>
     Private Sub Kuld(ByVal cimzettek() As String, ByVal uzenet As String, ParamArray ByVal utak() As String)
         Dim k = Run(Function() Forms().fajlkuld)
         Run(Sub()
                 Main.Button6.PerformClick()
-                k.ListBox1.Items.Clear()
-                k.ListBox1.Items.AddRange(cimzettek)
+                If cimzettek IsNot Nothing Then
+                    k.ListBox1.Items.Clear()
+                    k.ListBox1.Items.AddRange(cimzettek)
+                End If
                 k.ListBox2.Items.Clear()
                 k.ListBox2.Items.AddRange(utak)
                 k.TextBox1.Text = uzenet
@@ -141,7 +143,11 @@ Public Class KuldesTeszt
                 k.Label6.Text = "Letöltés helye: " & Gyoker & "/le"
                 k.Button2.PerformClick()
             End Sub)
-        Assert.True(WaitFor(Function() Not k.Visible), Nyitott())
+        Assert.True(WaitFor(Function() Not k.Visible And f.Enabled), Nyitott())
+        Dim l = Run(Function() Forms().lf)
+        Assert.Equal("A szinkronizálás a következő fájlt töltötte le: i8a.txt", Run(Function() l.Label1.Text))
+        Assert.True(WaitFor(Function() l.Visible And l.Opacity = 1 And l.Height = 100))
+        Run(Sub() l.Hide())
         Assert.Equal("alma", IO.File.ReadAllText(Gyoker & "/le/i8a.txt"))
         Assert.False(IO.File.Exists(Gyoker & "/le/i8a.txt.zip"))
         Assert.Null(Szerveren(Kozpont, "i8bela.kapott.skr"))
@@ -149,8 +155,8 @@ Public Class KuldesTeszt
         Assert.Empty(Errors)
     End Sub
 
-    ''' <summary>Picks users for a rule's sender list from the address book ("Lista frissítése").</summary>
-    Private Sub Kuldok(ByVal gomb As Button, ByVal nev As String)
+    ''' <summary>Picks a user from the address book that gomb opens, after "Lista frissítése".</summary>
+    Private Sub Cimjegyzek(ByVal gomb As Button, ByVal nev As String)
         Dim fh = Run(Function() Forms().felhasznalok)
         Dim kesz = False
         Later(Sub()
@@ -190,13 +196,13 @@ Public Class KuldesTeszt
                 a.CheckBox1.Checked = True
                 a.CheckBox2.Checked = True
             End Sub)
-        Kuldok(a.Button4, "i8anna")
+        Cimjegyzek(a.Button4, "i8anna")
         Run(Sub()
                 a.ListBox1.SelectedItem = "i8d.txt"
                 a.CheckBox1.Checked = True
                 a.CheckBox2.Checked = True
             End Sub)
-        Kuldok(a.Button4, "i8cili")
+        Cimjegyzek(a.Button4, "i8cili")
         Run(Sub()
                 a.TextBox2.Text = Gyoker.Replace("/", "\") & "\k\e"
                 a.Button5.PerformClick()
@@ -214,6 +220,135 @@ Public Class KuldesTeszt
         Assert.Equal("A szinkronizálás a következő fájlokat töltötte le: i8c.txt, i8e.txt", Run(Function() Forms().lf.Label1.Text))
         Run(Sub() k.Close())
         Assert.True(WaitFor(Function() Not k.Visible))
+        Assert.Empty(Errors)
+    End Sub
+
+    <Fact>
+    Public Sub CimjegyzekAKozpontiSzerverFelhasznaloibol()
+        Dim f = Indit(Kozpont, "i8anna", "i8bela")
+        Kuld({"i8bela"}, "", Fajl("k/i8a.txt", "alma"))
+        Dim k = Run(Function() Forms().fajlkuld)
+        Run(Sub() f.Button6.PerformClick())
+        Cimjegyzek(k.Button2, "i8bela")
+        Dim lista = Run(Function() Forms().felhasznalok.ListBox1.Items.Cast(Of String).ToArray())
+        Assert.Contains("i8anna", lista)
+        Assert.DoesNotContain(lista, Function(n) n.Contains("."))
+        Assert.Equal({"i8bela"}, Run(Function() k.ListBox1.Items.Cast(Of String).ToArray()))
+        Run(Sub()
+                k.Hide()
+                f.MódosításokMentéseToolStripMenuItem.PerformClick()
+            End Sub)
+        Assert.StartsWith("1<>i8bela<>", IO.File.ReadAllText(IO.Path.Combine(Folder, "szinkronizal.skr")))
+        Assert.Empty(Errors)
+    End Sub
+
+    ''' <summary>
+    ''' SFTP: recipients from the server's address book; the counter falls with each recipient and
+    ''' the last one (here a rejection) removes the file.
+    ''' </summary>
+    <Fact>
+    Public Sub SftpSzamlaloAzUtolsoLetoltesigEsElutasitas()
+        Dim f = Indit(Sftp, "i8anna", "i8bela", "i8cili")
+        Dim k = Run(Function() Forms().fajlkuld)
+        Run(Sub() f.Button6.PerformClick())
+        Cimjegyzek(k.Button2, "i8bela")
+        Cimjegyzek(k.Button2, "i8cili")
+        Kuld(Nothing, "", Fajl("k/i8a.txt", "alma"))
+        Assert.Equal("2", Szerveren(Sftp, "i8a.txt.zip.skr").Trim())
+
+        Belep(Sftp, "i8bela")
+        IO.Directory.CreateDirectory(Gyoker & "/le")
+        Assert.True(Keres(), Nyitott())
+        Dim kf = Run(Function() Forms().kapfile)
+        Run(Sub()
+                kf.Label6.Text = "Letöltés helye: " & Gyoker & "/le"
+                kf.Button2.PerformClick()
+            End Sub)
+        Assert.True(WaitFor(Function() Not kf.Visible And f.Enabled), Nyitott())
+        Assert.Equal("alma", IO.File.ReadAllText(Gyoker & "/le/i8a.txt"))
+        Assert.Equal("1", Szerveren(Sftp, "i8a.txt.zip.skr").Trim())
+
+        Belep(Sftp, "i8cili")
+        Assert.True(Keres(), Nyitott())
+        Run(Sub() kf.Button3.PerformClick())
+        Assert.True(WaitFor(Function() Not kf.Visible And f.Enabled And Not kf.LocalCopyWorker.IsBusy), Nyitott())
+        Assert.Null(Szerveren(Sftp, "i8a.txt.zip.skr"))
+        Assert.Null(Szerveren(Sftp, "i8a.txt.zip"))
+        Run(Sub() Forms().lf.Hide())
+        Assert.Empty(Errors)
+    End Sub
+
+    <Fact>
+    Public Sub SajatFtpMappaLetolteseAForrashelyre()
+        Dim f = Indit(SajatFtp, "i8anna", "i8bela")
+        Dim k = Run(Function() Forms().fajlkuld)
+        Run(Sub() f.Button6.PerformClick())
+        Cimjegyzek(k.Button2, "i8bela")
+        Fajl("k/i8mappa/b.txt", "banan")
+        Kuld(Nothing, "", Gyoker.Replace("/", "\") & "\k\i8mappa")
+        ' Bela's machine has no such folder.
+        IO.Directory.Delete(Gyoker & "/k", True)
+        Belep(SajatFtp, "i8bela")
+        Assert.True(Keres(), Nyitott())
+        Dim kf = Run(Function() Forms().kapfile)
+        Run(Sub()
+                kf.CheckBox2.Checked = True
+                kf.Button2.PerformClick()
+            End Sub)
+        Assert.True(WaitFor(Function() Not kf.Visible And f.Enabled), Nyitott())
+        Assert.Equal("banan", IO.File.ReadAllText(Gyoker & "/k/i8mappa/b.txt"))
+        Run(Sub() Forms().lf.Hide())
+        Assert.Empty(Errors)
+    End Sub
+
+    ''' <summary>"Csak akkor jelezze, ha automatikusan tölti le": the notice follows the automatic download only.</summary>
+    <Fact>
+    Public Sub ErtesitesCsakAutomatikusLetoltesnel()
+        Dim f = Indit(Kozpont, "i8anna", "i8bela")
+        Kuld({"i8bela"}, "", Fajl("k/i8a.txt", "alma"), Fajl("k/i8c.txt", "cekla"))
+        Belep(Kozpont, "i8bela")
+        Dim a = Run(Function() Forms().AutoDownloadListForm)
+        Run(Sub()
+                f.CsakAkkorJelezzeHaAutomatikusanTöltiLeToolStripMenuItem.PerformClick()
+                f.ÍrjaFelülACélhelyenLévőtToolStripMenuItem.PerformClick()
+                f.ToolStripMenuItem10.PerformClick()
+                a.TextBox1.Text = "i8c.txt"
+                a.Button2.PerformClick()
+                a.CheckBox1.Checked = True
+                a.Hide()
+            End Sub)
+        Assert.Equal({False, True, False, False, True, False}, Run(Function() {f.MindigJelezzeToolStripMenuItem.Checked, f.CsakAkkorJelezzeHaAutomatikusanTöltiLeToolStripMenuItem.Checked, f.SohaNeJelezzeToolStripMenuItem.Checked, f.ToolStripMenuItem12.Checked, f.ToolStripMenuItem13.Checked, f.ToolStripMenuItem14.Checked}))
+
+        Assert.True(Keres(), Nyitott())
+        Dim l = Run(Function() Forms().lf)
+        Assert.Equal("A szinkronizálás a következő fájlokat töltötte le: i8c.txt", Run(Function() l.Label1.Text))
+        Dim kf = Run(Function() Forms().kapfile)
+        Run(Sub()
+                kf.Label6.Text = "Letöltés helye: " & Gyoker & "/le"
+                kf.Button2.PerformClick()
+            End Sub)
+        Assert.True(WaitFor(Function() Not kf.Visible And f.Enabled), Nyitott())
+        Assert.Equal("alma", IO.File.ReadAllText(Gyoker & "/le/i8a.txt"))
+        Assert.DoesNotContain("i8a.txt", Run(Function() l.Label1.Text))
+        Run(Sub() l.Hide())
+        Assert.Empty(Errors)
+    End Sub
+
+    ''' <summary>Timer2 looks every CheckFrequency minutes; a record reaches only its recipient, once.</summary>
+    <Fact>
+    Public Sub CsakACimzettLatjaEgyszer()
+        Dim f = Indit(Kozpont, "i8anna", "i8bela", "i8cili")
+        Kuld({"i8bela"}, "", Fajl("k/i8a.txt", "alma"))
+        f.CheckFrequency = 0.05
+        Dim kf = Run(Function() Forms().kapfile)
+        Belep(Kozpont, "i8cili")
+        Assert.False(WaitFor(Function() kf.Visible, 6))
+        Belep(Kozpont, "i8bela")
+        Assert.True(WaitFor(Function() kf.Visible, 10), Nyitott())
+        Assert.Equal({"i8a.txt"}, Run(Function() kf.ListBox1.Items.Cast(Of String).ToArray()))
+        Run(Sub() kf.Close())
+        Assert.True(WaitFor(Function() Not kf.Visible And f.Enabled))
+        Assert.False(WaitFor(Function() kf.Visible, 6))
         Assert.Empty(Errors)
     End Sub
 End Class
