@@ -268,8 +268,11 @@ Public Class KuldesTeszt
         Assert.Equal("alma", IO.File.ReadAllText(Gyoker & "/le/i8a.txt"))
         Assert.Equal("1", Szerveren(Sftp, "i8a.txt.zip.skr").Trim())
 
+        ' Cili's program has its own kapfile, which has downloaded nothing yet.
+        Run(Sub() Forms().kapfile = Nothing)
         Belep(Sftp, "i8cili")
         Assert.True(Keres(), Nyitott())
+        kf = Run(Function() Forms().kapfile)
         Run(Sub() kf.Button3.PerformClick())
         Assert.True(WaitFor(Function() Not kf.Visible And f.Enabled And Not kf.LocalCopyWorker.IsBusy), Nyitott())
         Assert.Null(Szerveren(Sftp, "i8a.txt.zip.skr"))
@@ -334,7 +337,10 @@ Public Class KuldesTeszt
         Assert.Empty(Errors)
     End Sub
 
-    ''' <summary>Timer2 looks every CheckFrequency minutes; a record reaches only its recipient, once.</summary>
+    ''' <summary>
+    ''' Timer2 looks every CheckFrequency minutes (here 3 seconds): a record reaches only its
+    ''' recipient, once, and later records are found too.
+    ''' </summary>
     <Fact>
     Public Sub CsakACimzettLatjaEgyszer()
         Dim f = Indit(Kozpont, "i8anna", "i8bela", "i8cili")
@@ -349,6 +355,15 @@ Public Class KuldesTeszt
         Run(Sub() kf.Close())
         Assert.True(WaitFor(Function() Not kf.Visible And f.Enabled))
         Assert.False(WaitFor(Function() kf.Visible, 6))
+        ' A new record, as another sender leaves it, is found by the next look.
+        Dim uj = IO.Path.Combine(Folder, "i8uj.tmp")
+        IO.File.WriteAllText(uj, "i8b.txt<>i8cili<>2026.01.02. 3:04:05<>\tmp\i8b.txt<><>" & vbCrLf)
+        f.cserefeltolt(uj, "i8bela.kapott.skr", "", "", "", "", "")
+        IO.File.Delete(uj)
+        Assert.True(WaitFor(Function() kf.Visible, 10), Nyitott())
+        Assert.Equal("Feladó: i8cili", Run(Function() kf.Label2.Text))
+        Run(Sub() kf.Close())
+        Assert.True(WaitFor(Function() Not kf.Visible And f.Enabled))
         Assert.Empty(Errors)
     End Sub
 End Class
