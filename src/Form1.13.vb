@@ -282,8 +282,8 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Like masolas, but an older target also triggers a prompt. Newer targets are answered through
-    ''' eredmeny and older ones through eredmeny1, so with mindigeeee set each case keeps its own
-    ''' remembered answer.
+    ''' eredmeny (mindigeeee) and older ones through eredmeny1 (mindigeeee1), so each case keeps its
+    ''' own remembered answer.
     ''' </summary>
     Private Sub masolasw(ByVal honnan As String, ByVal hova As String)
         Dim ff As String = honnan
@@ -372,7 +372,7 @@ Partial Public Class Form1
                         ' Reached only after the five-second check, so "older" here means more
                         ' than five seconds older or on a different date text.
                         If FileDateTime(honnan) > FileDateTime(MessageText) Then
-                            If mindigeeee = False Then
+                            If mindigeeee1 = False Then
                                 Form5.Label2.Text = "(" & honnan & ")"
                                 form5m = False
                                 Form5.Label1.Text = "A célhelyen régebbi fájlt találtam, mint a forráshelyen. Mit tegyek?"
@@ -441,7 +441,7 @@ Partial Public Class Form1
                         ' Same order as the newer case: szabademasolni gates the prompt, then
                         ' gates each chosen copy again.
                         If FileDateTime(honnan) > FileDateTime(MessageText) Then
-                            If mindigeeee = False Then
+                            If mindigeeee1 = False Then
                                 mostigennem = False
                                 szabademasolni(MessageText)
                                 If mostigennem = True Then

@@ -89,9 +89,9 @@ Partial Public Class Form1
 
                 If mindene Then
                     If FileDateTime(honnan) > FileDateTime(MessageText) Then
-                        ' When mindigeeee is True the dialog is skipped and the previous eredmeny1
+                        ' When mindigeeee1 is True the dialog is skipped and the previous eredmeny1
                         ' answer is applied again.
-                        If mindigeeee = False Then
+                        If mindigeeee1 = False Then
                             Form5.Label2.Text = "(" & honnan & ")"
                             form5m = False
                             Form5.Label1.Text = "A célhelyen régebbi fájlt találtam, mint a forráshelyen. Mit tegyek?"
@@ -128,15 +128,12 @@ Partial Public Class Form1
                     FileCopy(honnan, MessageText)
                     kiment = kiment & MessageText & "|"
                 End If
-
-                FileCopy(honnan, MessageText)
-                kiment = kiment & MessageText & "|"
             End If
 
             If mindene = False Then
                 If My.Computer.FileSystem.FileExists(MessageText) Then
                     If FileDateTime(honnan) > FileDateTime(MessageText) Then
-                        If mindigeeee = False Then
+                        If mindigeeee1 = False Then
                             mostigennem = False
                             ' The dialog is shown only for files that pass the vege check.
                             szabademasolni(MessageText)

@@ -105,11 +105,11 @@ Partial Public Class Form1
                     End Select
                 Else
                     FileCopy(sourcePath, targetPath)
-                    kiment = kiment & MessageText & "|"
+                    kiment = kiment & targetPath & "|"
                 End If
             Else
                 FileCopy(sourcePath, targetPath)
-                kiment = kiment & MessageText & "|"
+                kiment = kiment & targetPath & "|"
 
             End If
 ooo:

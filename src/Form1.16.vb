@@ -119,10 +119,10 @@ Tovabb:
             IsPaused = True
             FileList = Nothing
             ' When mindene is set, every file in every subdirectory is taken, whatever its
-            ' extension.
+            ' extension. Mono joins the found paths with "/"; the callers split them on "\".
             FileList = My.Computer.FileSystem.GetFiles(directory, FileIO.SearchOption.SearchAllSubDirectories, Nothing)
             For f = 0 To FileList.Count - 1
-                FileList2.Add(FileList.Item(f))
+                FileList2.Add(FileList.Item(f).Replace("/", "\"))
             Next
         Else
             IsPaused = False
@@ -183,7 +183,7 @@ Folytat:
         On Error GoTo e4
         FolderBrowserDialog1.SelectedPath = "D:\"
         FolderBrowserDialog1.ShowDialog()
-        filename = FolderBrowserDialog1.SelectedPath
+        filename = FolderBrowserDialog1.SelectedPath.Replace("/", "\")
         ' An unchanged "D:\" counts as no choice, which covers Cancel as well. The preset is
         ' restored for the next call.
         If FolderBrowserDialog1.SelectedPath = "D:\" Then filename = ""

@@ -128,21 +128,6 @@ Partial Public Class Form1
         szinkron()
     End Sub
 
-    Private Sub MásolásToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MásolásToolStripMenuItem.Click
-        Dim z As Double
-        z = 0
-        While vege(z) <> ""
-            vege(z) = ""
-            z = z + 1
-        End While
-        mindigeeee = False
-        filename = ""
-        If FullUpdateItem.Checked = True And ModeTwoMenuItem.Checked = False Then snk()
-        If FullUpdateItem.Checked = False And ModeTwoMenuItem.Checked = True Then SyncLocalFolders()
-        If FullUpdateItem.Checked = True And ModeTwoMenuItem.Checked = True Then snkw()
-        If FullUpdateItem.Checked = False And ModeTwoMenuItem.Checked = False Then snke()
-    End Sub
-
     Private Sub FTPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FTPToolStripMenuItem.Click
         ftpment()
     End Sub
@@ -241,19 +226,19 @@ hiba:
     End Sub
 
     Private Sub uf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FullUpdateItem.Click
-        If FullUpdateItem.Checked = True Then FullUpdateItem.Checked = False Else : FullUpdateItem.Checked = True
+        If FullUpdateItem.Checked = True Then FullUpdateItem.Checked = False Else FullUpdateItem.Checked = True
     End Sub
 
     Private Sub rf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModeTwoMenuItem.Click
-        If ModeTwoMenuItem.Checked = True Then ModeTwoMenuItem.Checked = False Else : ModeTwoMenuItem.Checked = True
+        If ModeTwoMenuItem.Checked = True Then ModeTwoMenuItem.Checked = False Else ModeTwoMenuItem.Checked = True
     End Sub
 
     Private Sub hcu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HistoryClearToolStripMenuItem.Click
-        If FullUpdateItem.Checked = True Then FullUpdateItem.Checked = False : HistoryClearToolStripMenuItem.Checked = False Else : FullUpdateItem.Checked = True : HistoryClearToolStripMenuItem.Checked = True
+        If FullUpdateItem.Checked = True Then FullUpdateItem.Checked = False : HistoryClearToolStripMenuItem.Checked = False Else FullUpdateItem.Checked = True : HistoryClearToolStripMenuItem.Checked = True
     End Sub
 
     Private Sub hcr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HistoryRestoreToolStripMenuItem.Click
-        If ModeTwoMenuItem.Checked = True Then ModeTwoMenuItem.Checked = False : HistoryRestoreToolStripMenuItem.Checked = False Else : ModeTwoMenuItem.Checked = True : HistoryRestoreToolStripMenuItem.Checked = True
+        If ModeTwoMenuItem.Checked = True Then ModeTwoMenuItem.Checked = False : HistoryRestoreToolStripMenuItem.Checked = False Else ModeTwoMenuItem.Checked = True : HistoryRestoreToolStripMenuItem.Checked = True
     End Sub
 
     Private Sub NévjegyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NévjegyToolStripMenuItem.Click
@@ -331,8 +316,8 @@ hiba:
     End Sub
 
     Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
-        If CheckBox2.Checked = True Then Panel1.Enabled = True Else : Panel1.Enabled = False
-        If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then Button13.Enabled = True Else : Button13.Enabled = False
+        If CheckBox2.Checked = True Then Panel1.Enabled = True Else Panel1.Enabled = False
+        If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then Button13.Enabled = True Else Button13.Enabled = False
         If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
             If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
                 Button4.Enabled = True

@@ -147,7 +147,7 @@ Partial Public Class Form1
         TarMenuItem.Checked = True
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click, BecsomagolásToolStripMenuItem1.Click
         ' Packing depends on the bundled 7za.exe. When it is missing, the message asks the user to
         ' go online so the program can update itself.
         Dim l As Boolean = My.Computer.FileSystem.FileExists(honnanindul & "\7za.exe")
@@ -184,15 +184,6 @@ Partial Public Class Form1
                 ' RunWorkerAsync throws if PackWorker is still busy from an earlier run.
                 PackWorker.RunWorkerAsync()
             End If
-        Else
-            MsgBox("Csatlakozzon az internethez, hogy a program frissíthesse magát!", MsgBoxStyle.Critical)
-        End If
-    End Sub
-
-    Private Sub BecsomagolásToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BecsomagolásToolStripMenuItem1.Click
-        Dim o As Boolean = My.Computer.FileSystem.FileExists(honnanindul & "\7za.exe")
-        If o = True Then
-            Call becsomagol()
         Else
             MsgBox("Csatlakozzon az internethez, hogy a program frissíthesse magát!", MsgBoxStyle.Critical)
         End If
@@ -384,6 +375,18 @@ Errorfelirewfat:
         End If
     End Sub
 
+    ''' <summary>
+    ''' Enter in the two add boxes adds (their KeyUp) instead of starting Másolás, the window's
+    ''' AcceptButton.
+    ''' </summary>
+    Private Sub TextBox5_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox5.Enter, TextBox1.Enter
+        AcceptButton = Nothing
+    End Sub
+
+    Private Sub TextBox5_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox5.Leave, TextBox1.Leave
+        AcceptButton = Button4
+    End Sub
+
     Private Sub TextBox5_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox5.TextChanged
         ' Empty text must never be added, because the slot searches treat "" as a free slot.
         If TextBox5.Text <> "" Then
@@ -491,6 +494,9 @@ Errorfelirewfat:
         ' t3szabad is set before CheckForUpdates runs.
         t3szabad = True
         Call CheckForUpdates()
+    End Sub
+    Private Sub PackWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles PackWorker.DoWork
+        Call becsomagol()
     End Sub
     Private Sub BW1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles SyncWorker1.DoWork
         Call snk()

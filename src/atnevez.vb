@@ -37,6 +37,6 @@ Public Class atnevez
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class
