@@ -83,7 +83,7 @@ Partial Public Class Form1
         If Len(mithajt(5)) > 3 Then
             Do While mithajt(5) <> ""
                 If mithajt(5).Substring(0, 4) = "PVAL" Then
-                    ProgressBar1.Value += 1
+                    If ProgressBar1.Maximum > ProgressBar1.Value Then ProgressBar1.Value += 1
                     ProgressBar1.Update()
                     mithajt(5) = mithajt(5).Substring(4)
                     Me.Update()
