@@ -336,12 +336,14 @@ Public Class ListakMasolasTeszt
     Public Sub Felulirás_AKetBeallitasEsAMindig()
         Dim d = Mappa("ket", "src/u1.txt=s", "src/u2.txt=s", "src/r1.txt=s", "src/r2.txt=s", "src/m/u3.txt=s", "src/m/r3.txt=s",
                       "cel/u1.txt=c", "cel/u2.txt=c", "cel/r1.txt=c", "cel/r2.txt=c", "cel/m/u3.txt=c", "cel/m/r3.txt=c")
-        For Each n In {"u1", "u2", "m/u3"}
-            File.SetLastWriteTime(d & "/cel/" & n & ".txt", DateTime.Now.AddHours(1))
-        Next
-        For Each n In {"r1", "r2", "m/r3"}
-            File.SetLastWriteTime(d & "/cel/" & n & ".txt", DateTime.Now.AddHours(-1))
-        Next
+        Dim ido = Sub(nevek As String(), orak As Integer)
+                      For Each n In nevek
+                          File.SetLastWriteTime(d & "/cel/" & n & ".txt", File.GetLastWriteTime(d & "/src/" & n & ".txt").AddHours(orak))
+                      Next
+                  End Sub
+        Dim cel = Function() {"u1", "u2", "m/u3", "r1", "r2", "m/r3"}.Select(Function(n) File.ReadAllText(d & "/cel/" & n & ".txt")).ToArray()
+        ido({"u1", "u2", "m/u3"}, 1)
+        ido({"r1", "r2", "m/r3"}, -1)
         Dim f = Indit(Beallitas({}, False, {"i5 ket|True|" & d & "/src/u1.txt|" & d & "/src/r1.txt|" & d & "/src/u2.txt|" & d & "/src/r2.txt|" & d & "/src/m"}, {}, {}, False, False))
         ' The two settings switch on and off from their menu items.
         Run(Sub()
@@ -355,14 +357,13 @@ Public Class ListakMasolasTeszt
         ' the older question to be asked, whose own "always" answers the other older ones.
         Later(Sub() f.Button4.PerformClick())
         MappaValaszt(d & "/cel")
-        Assert.Equal("A célhelyen újabb fájlt találtam, mint a forráshelyen. Mit tegyek?", Kerdes(1, True))
-        Assert.Equal("A célhelyen régebbi fájlt találtam, mint a forráshelyen. Mit tegyek?", Kerdes(3, True))
+        Assert.Equal("A célhelyen újabb fájlt találtam, mint a forráshelyen. Mit tegyek?", Kerdes(3, True))
+        Assert.Equal("A célhelyen régebbi fájlt találtam, mint a forráshelyen. Mit tegyek?", Kerdes(1, True))
         Vege(f)
-        Assert.Equal({"s", "s", "c", "c", "s", "c"}, {"u1", "u2", "r1", "r2", "m/u3", "m/r3"}.Select(Function(n) File.ReadAllText(d & "/cel/" & n & ".txt")).ToArray())
+        Assert.Equal({"c", "c", "c", "s", "s", "s"}, cel())
         ' A new run asks again.
-        For Each n In {"u1", "u2", "m/u3"}
-            File.SetLastWriteTime(d & "/cel/" & n & ".txt", File.GetLastWriteTime(d & "/src/" & n & ".txt"))
-        Next
+        ido({"u1", "u2", "m/u3"}, 0)
+        ido({"r1", "r2", "m/r3"}, -1)
         Later(Sub() f.Button4.PerformClick())
         MappaValaszt(d & "/cel")
         Assert.Equal("A célhelyen régebbi fájlt találtam, mint a forráshelyen. Mit tegyek?", Kerdes(3))
@@ -370,8 +371,7 @@ Public Class ListakMasolasTeszt
         Vege(f)
         Assert.False(VanKerdes())
         ' Both off (snke): nothing is asked, a newer target is overwritten too.
-        File.WriteAllText(d & "/cel/u1.txt", "c")
-        File.SetLastWriteTime(d & "/cel/u1.txt", DateTime.Now.AddHours(1))
+        ido({"u1"}, 1)
         Run(Sub()
                 f.FullUpdateItem.PerformClick()
                 f.ModeTwoMenuItem.PerformClick()
@@ -380,7 +380,7 @@ Public Class ListakMasolasTeszt
         MappaValaszt(d & "/cel")
         Vege(f)
         Assert.False(VanKerdes())
-        Assert.Equal({"s", "s", "s", "s"}, {"u1", "r1", "r2", "m/r3"}.Select(Function(n) File.ReadAllText(d & "/cel/" & n & ".txt")).ToArray())
+        Assert.Equal({"s", "c", "c", "s", "s", "s"}, cel())
         Assert.Empty(Errors)
     End Sub
 
