@@ -386,23 +386,29 @@ Public Class ListakMasolasTeszt
 
     <Fact>
     Public Sub Becsomagolas_KerdesreEsSzurovel()
-        Dim d = Mappa("csomagszuro", "src/d/a.tex=a", "src/d/c.pdf=c", "src/d/al/b.tex=b", "src/e.txt=e", "cel/.keep=")
-        Dim f = Indit(Beallitas({"*.tex|True"}, True, {"i5 csomag|True|" & d & "/src/d|" & d & "/src/e.txt"}, {}, {}, True, False, "tar"))
-        Later(Sub() f.Button3.PerformClick())
-        MappaValaszt(d & "/cel")
-        Assert.NotNull(Answer("A célhelyen már van ilyen fájl. Felülírjam?", DialogResult.Yes))
-        Vege(f)
-        Archivum(d & "/cel/d.tar", "d/a.tex", "d/al/b.tex")
-        Assert.False(File.Exists(d & "/cel/e.txt.tar"))
-        ' Without the filter each path is asked about: No keeps the old archive.
-        Run(Sub() f.CheckBox2.Checked = False)
-        Later(Sub() f.Button3.PerformClick())
-        MappaValaszt(d & "/cel")
-        Assert.NotNull(Answer("A célhelyen már van ilyen fájl. Felülírjam?", DialogResult.No))
-        Assert.NotNull(Answer("A célhelyen már van ilyen fájl. Felülírjam?", DialogResult.Yes))
-        Vege(f)
-        Archivum(d & "/cel/e.txt.tar", "e.txt")
-        Archivum(d & "/cel/d.tar", "d/a.tex", "d/al/b.tex")
-        Assert.Empty(Errors)
+        ' Packing through the filter moves the process's current folder (7za's patterns are relative).
+        Dim mostani = Environment.CurrentDirectory
+        Try
+            Dim d = Mappa("csomagszuro", "src/d/a.tex=a", "src/d/c.pdf=c", "src/d/al/b.tex=b", "src/e.txt=e", "cel/.keep=")
+            Dim f = Indit(Beallitas({"*.tex|True"}, True, {"i5 csomag|True|" & d & "/src/d|" & d & "/src/e.txt"}, {}, {}, True, False, "tar"))
+            Later(Sub() f.Button3.PerformClick())
+            MappaValaszt(d & "/cel")
+            Assert.NotNull(Answer("A célhelyen már van ilyen fájl. Felülírjam?", DialogResult.Yes))
+            Vege(f)
+            Archivum(d & "/cel/d.tar", "d/a.tex", "d/al/b.tex")
+            Assert.False(File.Exists(d & "/cel/e.txt.tar"))
+            ' Without the filter each path is asked about: No keeps the old archive.
+            Run(Sub() f.CheckBox2.Checked = False)
+            Later(Sub() f.Button3.PerformClick())
+            MappaValaszt(d & "/cel")
+            Assert.NotNull(Answer("A célhelyen már van ilyen fájl. Felülírjam?", DialogResult.No))
+            Assert.NotNull(Answer("A célhelyen már van ilyen fájl. Felülírjam?", DialogResult.Yes))
+            Vege(f)
+            Archivum(d & "/cel/e.txt.tar", "e.txt")
+            Archivum(d & "/cel/d.tar", "d/a.tex", "d/al/b.tex")
+            Assert.Empty(Errors)
+        Finally
+            Environment.CurrentDirectory = mostani
+        End Try
     End Sub
 End Class
