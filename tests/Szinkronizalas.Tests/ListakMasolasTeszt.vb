@@ -135,9 +135,11 @@ Public Class ListakMasolasTeszt
         ' Add a task with Enter in the name box (not Másolás, the window's AcceptButton), a program
         ' backup and an unpack entry with OK: all come ticked.
         Run(Sub()
+                f.Activate()
                 f.Button1.PerformClick()
                 f.TextBox5.Text = "i5 uj feladat"
             End Sub)
+        Assert.True(WaitFor(Function() f.TextBox5.Focused AndAlso f.AcceptButton Is Nothing, 5), Run(Function() f.TextBox5.Focused & " " & (f.AcceptButton Is Nothing)))
         Later(Sub()
                   GetType(Control).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.TextBox5, {Keys.Enter})
                   GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.TextBox5, {New KeyEventArgs(Keys.Enter)})
