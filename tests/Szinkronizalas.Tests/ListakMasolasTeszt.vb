@@ -1,7 +1,3 @@
-Imports System.IO
-Imports System.Reflection
-Imports Szinkronizalas
-
 ''' <summary>
 ''' Issue 5: the main window's lists, and Copy, Pack and Unpack, on folders under /tmp/i5teszt_*.
 ''' </summary>
@@ -24,7 +20,7 @@ Public Class ListakMasolasTeszt
     End Function
 
     ''' <summary>Starts the program afresh with these settings and waits for its start to end.</summary>
-    Private Shared Function Indit(ByVal beall As String) As Form1
+    Private Shared Function Indit(ByVal beall As String) As Global.Szinkronizalas.Form1
         Restart("szinkronizal.skr", beall, "sajatfelhasznalo.skr", Nothing, "version.txt", "2", "files.txt", Nothing)
         Dim f = Main
         Assert.True(WaitFor(Function() f.Text = "Szinkronizálás  -  Nincs bejelentkezve" AndAlso Not f.ProgressTimer.Enabled))
@@ -33,19 +29,19 @@ Public Class ListakMasolasTeszt
 
     ''' <summary>A fresh folder /tmp/i5teszt_nev with the files given as "relative path=content".</summary>
     Private Shared Function Mappa(ByVal nev As String, ParamArray ByVal fajlok() As String) As String
-        Dim d = Path.Combine(Path.GetTempPath(), "i5teszt_" & nev)
-        If Directory.Exists(d) Then Directory.Delete(d, True)
-        Directory.CreateDirectory(d)
+        Dim d = IO.Path.Combine(IO.Path.GetTempPath(), "i5teszt_" & nev)
+        If IO.Directory.Exists(d) Then IO.Directory.Delete(d, True)
+        IO.Directory.CreateDirectory(d)
         For Each f In fajlok
-            Dim p = Path.Combine(d, f.Split("="c)(0))
-            Directory.CreateDirectory(Path.GetDirectoryName(p))
-            File.WriteAllText(p, f.Split("="c)(1))
+            Dim p = IO.Path.Combine(d, f.Split("="c)(0))
+            IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(p))
+            IO.File.WriteAllText(p, f.Split("="c)(1))
         Next
         Return d
     End Function
 
     Private Shared Function Fajlok(ByVal d As String) As String()
-        Return Directory.GetFiles(d, "*", SearchOption.AllDirectories).Select(Function(p) p.Substring(d.Length + 1)).OrderBy(Function(p) p, StringComparer.Ordinal).ToArray()
+        Return IO.Directory.GetFiles(d, "*", IO.SearchOption.AllDirectories).Select(Function(p) p.Substring(d.Length + 1)).OrderBy(Function(p) p, StringComparer.Ordinal).ToArray()
     End Function
 
     Private Shared Function Dialogus(ByVal cim As String) As Form
@@ -61,7 +57,7 @@ Public Class ListakMasolasTeszt
     Private Shared Sub MappaValaszt(ByVal ut As String)
         Dim d = Dialogus("Browse For Folder")
         Run(Sub()
-                CType(d.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d), FolderBrowserDialog).SelectedPath = ut
+                CType(d.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(d), FolderBrowserDialog).SelectedPath = ut
                 d.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
             End Sub)
         Assert.True(WaitFor(Function() Not d.Modal))
@@ -77,8 +73,13 @@ Public Class ListakMasolasTeszt
         Assert.True(WaitFor(Function() Not d.Modal))
     End Sub
 
+    ''' <summary>Calls a control's protected event method, as the window system would.</summary>
+    Private Shared Sub Hiv(ByVal c As Control, ByVal nev As String, ByVal arg As Object)
+        c.GetType().GetMethod(nev, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {arg})
+    End Sub
+
     Private Shared Sub Kattint(ByVal link As LinkLabel)
-        Run(Sub() GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))}))
+        Run(Sub() Hiv(link, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(link.Links(0))))
     End Sub
 
     ''' <summary>
@@ -86,9 +87,9 @@ Public Class ListakMasolasTeszt
     ''' (Felülírás), 2 (Megtartás) or 3 (Kihagyás), "always" ticked or not; returns its question.
     ''' </summary>
     Private Shared Function Kerdes(ByVal gomb As Integer, Optional ByVal mindig As Boolean = False) As String
-        Dim k As Form5 = Nothing
+        Dim k As Global.Szinkronizalas.Form5 = Nothing
         Assert.True(WaitFor(Function()
-                                k = Application.OpenForms.OfType(Of Form5).FirstOrDefault(Function(x) x.Visible AndAlso x.Label2.Text <> "")
+                                k = Application.OpenForms.OfType(Of Global.Szinkronizalas.Form5).FirstOrDefault(Function(x) x.Visible AndAlso x.Label2.Text <> "")
                                 Return k IsNot Nothing
                             End Function), "Nincs kérdés")
         Return CStr(k.Invoke(Function()
@@ -106,11 +107,11 @@ Public Class ListakMasolasTeszt
     End Function
 
     Private Shared Function VanKerdes() As Boolean
-        Return Run(Function() Application.OpenForms.OfType(Of Form5).Any(Function(x) x.Visible AndAlso x.Label2.Text <> ""))
+        Return Run(Function() Application.OpenForms.OfType(Of Global.Szinkronizalas.Form5).Any(Function(x) x.Visible AndAlso x.Label2.Text <> ""))
     End Function
 
     ''' <summary>Waits until the copy, pack or unpack job has ended and unlocked the window.</summary>
-    Private Shared Sub Vege(ByVal f As Form1)
+    Private Shared Sub Vege(ByVal f As Global.Szinkronizalas.Form1)
         Assert.True(WaitFor(Function() Not (f.SyncWorker1.IsBusy Or f.SyncWorker2.IsBusy Or f.SyncWorker3.IsBusy Or f.SyncWorker4.IsBusy Or f.PackWorker.IsBusy Or f.Worker10.IsBusy) AndAlso Not f.ProgressTimer.Enabled AndAlso f.MenuStrip1.Enabled AndAlso f.GroupBox3.Enabled))
     End Sub
 
@@ -118,7 +119,7 @@ Public Class ListakMasolasTeszt
     Private Shared Sub Archivum(ByVal archiv As String, ParamArray ByVal elvart() As String)
         Dim van() As String = {}
         WaitFor(Function()
-                    If Not File.Exists(archiv) Then Return False
+                    If Not IO.File.Exists(archiv) Then Return False
                     Dim p = Process.Start(New ProcessStartInfo("7za", "l -slt """ & archiv & """") With {.RedirectStandardOutput = True, .UseShellExecute = False})
                     van = p.StandardOutput.ReadToEnd().Split({vbLf}, StringSplitOptions.None).Where(Function(l) l.StartsWith("Path = ") AndAlso l <> "Path = " & archiv).Select(Function(l) l.Substring(7)).OrderBy(Function(x) x, StringComparer.Ordinal).ToArray()
                     p.WaitForExit()
@@ -141,8 +142,8 @@ Public Class ListakMasolasTeszt
             End Sub)
         Assert.True(WaitFor(Function() f.TextBox5.Focused AndAlso f.AcceptButton Is Nothing, 5), Run(Function() f.TextBox5.Focused & " " & (f.AcceptButton Is Nothing)))
         Later(Sub()
-                  GetType(Control).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.TextBox5, {Keys.Enter})
-                  GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.TextBox5, {New KeyEventArgs(Keys.Enter)})
+                  Hiv(f.TextBox5, "ProcessDialogKey", Keys.Enter)
+                  Hiv(f.TextBox5, "OnKeyUp", New KeyEventArgs(Keys.Enter))
               End Sub)
         Assert.True(WaitFor(Function() f.FileNames(13) = "i5 uj feladat" AndAlso Not f.Panel6.Visible, 5))
         For Each t In {New Tuple(Of Button, String)(f.Button2, "i5 uj program"), New Tuple(Of Button, String)(f.Button17, "i5 uj becs")}
@@ -158,9 +159,9 @@ Public Class ListakMasolasTeszt
         Assert.Equal("i5 uj becs", Run(Function() f.OptionCheckBox1.Text))
         ' The wheel over the task list scrolls it one row a notch.
         Run(Sub()
-                GetType(Control).GetMethod("OnMouseEnter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.Panel2, {EventArgs.Empty})
+                Hiv(f.Panel2, "OnMouseEnter", EventArgs.Empty)
                 For i = 1 To 2
-                    GetType(Control).GetMethod("OnMouseWheel", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {New MouseEventArgs(MouseButtons.None, 0, 0, 0, -120)})
+                    Hiv(f, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 0, 0, -120))
                 Next
             End Sub)
         Assert.Equal("i5 feladat 3", Run(Function() f.FlagCheckBox1.Text))
@@ -217,7 +218,7 @@ Public Class ListakMasolasTeszt
         Assert.Equal(w & "\m¤" & w & "\m\b.txt¤", Run(Function() f.szink(1)))
         Assert.Equal("i5 szerkesztett", Run(Function() f.FlagCheckBox1.Text))
         Run(Sub() f.MódosításokMentéseToolStripMenuItem.PerformClick())
-        Dim mentett = File.ReadAllText(Path.Combine(Folder, "szinkronizal.skr"))
+        Dim mentett = IO.File.ReadAllText(IO.Path.Combine(Folder, "szinkronizal.skr"))
         Assert.Contains("<>i5 szerkesztett<>True<>", mentett)
         Assert.Contains("<>" & w & "\m¤" & w & "\m\b.txt¤<>_", mentett)
         Assert.Empty(Errors)
@@ -255,7 +256,7 @@ Public Class ListakMasolasTeszt
         Vege(f)
         Assert.Equal({".keep", "docs/a.tex", "docs/sub/b.bib", "note.txt", "prog/p.ini"}, Fajlok(d & "/cel"))
         Dim w = d.Replace("/", "\") & "\cel\"
-        Dim irt = File.ReadAllText(Path.Combine(Folder, "files.txt")).Trim().Split({"|"c}, StringSplitOptions.RemoveEmptyEntries)
+        Dim irt = IO.File.ReadAllText(IO.Path.Combine(Folder, "files.txt")).Trim().Split({"|"c}, StringSplitOptions.RemoveEmptyEntries)
         Assert.Equal({w & "docs\a.tex", w & "docs\sub\b.bib", w & "note.txt", w & "prog\p.ini"}, irt.OrderBy(Function(p) p, StringComparer.Ordinal))
         Assert.Empty(Errors)
     End Sub
@@ -291,7 +292,7 @@ Public Class ListakMasolasTeszt
     <Fact>
     Public Sub Folyamat_APanelMutatjaEsAVegenFeloldja()
         Dim d = Mappa("folyamat", "src/a.txt=uj", "cel/a.txt=regi")
-        File.SetLastWriteTime(d & "/cel/a.txt", DateTime.Now.AddHours(1))
+        IO.File.SetLastWriteTime(d & "/cel/a.txt", DateTime.Now.AddHours(1))
         Dim f = Indit(Beallitas({}, False, {"i5 folyamat|True|" & d & "/src/a.txt"}, {}, {}, True, False))
         Later(Sub() f.Button4.PerformClick())
         MappaValaszt(d & "/cel")
@@ -319,7 +320,7 @@ Public Class ListakMasolasTeszt
     Public Sub Felulirás_AHaromValasz()
         Dim d = Mappa("harom", "src/1.txt=forras1", "src/2.txt=forras2", "src/3.txt=forras3", "cel/1.txt=cel1", "cel/2.txt=cel2", "cel/3.txt=cel3")
         For i = 1 To 3
-            File.SetLastWriteTime(d & "/cel/" & i & ".txt", DateTime.Now.AddHours(1))
+            IO.File.SetLastWriteTime(d & "/cel/" & i & ".txt", DateTime.Now.AddHours(1))
         Next
         Dim f = Indit(Beallitas({}, False, {"i5 harom|True|" & d & "/src/1.txt|" & d & "/src/2.txt|" & d & "/src/3.txt"}, {}, {}, True, False))
         Later(Sub() f.Button4.PerformClick())
@@ -328,8 +329,8 @@ Public Class ListakMasolasTeszt
             Assert.Equal("A célhelyen újabb fájlt találtam, mint a forráshelyen. Mit tegyek?", Kerdes(i))
         Next
         Vege(f)
-        Assert.Equal({"forras1", "cel2", "cel3"}, {1, 2, 3}.Select(Function(i) File.ReadAllText(d & "/cel/" & i & ".txt")).ToArray())
-        Assert.Equal({"forras1", "cel2", "forras3"}, {1, 2, 3}.Select(Function(i) File.ReadAllText(d & "/src/" & i & ".txt")).ToArray())
+        Assert.Equal({"forras1", "cel2", "cel3"}, {1, 2, 3}.Select(Function(i) IO.File.ReadAllText(d & "/cel/" & i & ".txt")).ToArray())
+        Assert.Equal({"forras1", "cel2", "forras3"}, {1, 2, 3}.Select(Function(i) IO.File.ReadAllText(d & "/src/" & i & ".txt")).ToArray())
         Assert.True(Run(Function() f.Enabled))
         Assert.Empty(Errors)
     End Sub
@@ -340,10 +341,10 @@ Public Class ListakMasolasTeszt
                       "cel/u1.txt=c", "cel/u2.txt=c", "cel/r1.txt=c", "cel/r2.txt=c", "cel/m/u3.txt=c", "cel/m/r3.txt=c")
         Dim ido = Sub(nevek As String(), orak As Integer)
                       For Each n In nevek
-                          File.SetLastWriteTime(d & "/cel/" & n & ".txt", File.GetLastWriteTime(d & "/src/" & n & ".txt").AddHours(orak))
+                          IO.File.SetLastWriteTime(d & "/cel/" & n & ".txt", IO.File.GetLastWriteTime(d & "/src/" & n & ".txt").AddHours(orak))
                       Next
                   End Sub
-        Dim cel = Function() {"u1", "u2", "m/u3", "r1", "r2", "m/r3"}.Select(Function(n) File.ReadAllText(d & "/cel/" & n & ".txt")).ToArray()
+        Dim cel = Function() {"u1", "u2", "m/u3", "r1", "r2", "m/r3"}.Select(Function(n) IO.File.ReadAllText(d & "/cel/" & n & ".txt")).ToArray()
         ido({"u1", "u2", "m/u3"}, 1)
         ido({"r1", "r2", "m/r3"}, -1)
         Dim f = Indit(Beallitas({}, False, {"i5 ket|True|" & d & "/src/u1.txt|" & d & "/src/r1.txt|" & d & "/src/u2.txt|" & d & "/src/r2.txt|" & d & "/src/m"}, {}, {}, False, False))
@@ -398,7 +399,7 @@ Public Class ListakMasolasTeszt
             Assert.NotNull(Answer("A célhelyen már van ilyen fájl. Felülírjam?", DialogResult.Yes))
             Vege(f)
             Archivum(d & "/cel/d.tar", "d/a.tex", "d/al/b.tex")
-            Assert.False(File.Exists(d & "/cel/e.txt.tar"))
+            Assert.False(IO.File.Exists(d & "/cel/e.txt.tar"))
             ' Without the filter each path is asked about: No keeps the old archive.
             Run(Sub() f.CheckBox2.Checked = False)
             Later(Sub() f.Button3.PerformClick())
