@@ -128,21 +128,6 @@ Partial Public Class Form1
         szinkron()
     End Sub
 
-    Private Sub MásolásToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MásolásToolStripMenuItem.Click
-        Dim z As Double
-        z = 0
-        While vege(z) <> ""
-            vege(z) = ""
-            z = z + 1
-        End While
-        mindigeeee = False
-        filename = ""
-        If FullUpdateItem.Checked = True And ModeTwoMenuItem.Checked = False Then snk()
-        If FullUpdateItem.Checked = False And ModeTwoMenuItem.Checked = True Then SyncLocalFolders()
-        If FullUpdateItem.Checked = True And ModeTwoMenuItem.Checked = True Then snkw()
-        If FullUpdateItem.Checked = False And ModeTwoMenuItem.Checked = False Then snke()
-    End Sub
-
     Private Sub FTPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FTPToolStripMenuItem.Click
         ftpment()
     End Sub
