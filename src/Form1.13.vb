@@ -19,9 +19,9 @@ Partial Public Class Form1
             ' Long paths are cut to their last 90 characters. The percent uses Math.Round, which
             ' rounds halves to even: Value 1 of Maximum 8 gives 12.5 and shows 12.
             If Len(honnan) > 90 Then
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
             Else
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan
             End If
             If My.Computer.FileSystem.FileExists(MessageText) = True Then
                 ' The parsing below expects the culture string to be the date, one space, then
@@ -193,9 +193,9 @@ Partial Public Class Form1
         MessageText = hova & "\" & ff
         If My.Computer.FileSystem.FileExists(honnan) = True Then
             If Len(honnan) > 90 Then
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
             Else
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan
             End If
             If My.Computer.FileSystem.FileExists(MessageText) = True Then
                 _sourceTime = FileDateTime(honnan).ToString
@@ -293,9 +293,9 @@ Partial Public Class Form1
         MessageText = hova & "\" & ff
         If My.Computer.FileSystem.FileExists(honnan) = True Then
             If Len(honnan) > 90 Then
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
             Else
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan
             End If
             If My.Computer.FileSystem.FileExists(MessageText) = True Then
                 _sourceTime = FileDateTime(honnan).ToString

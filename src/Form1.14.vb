@@ -24,9 +24,9 @@ Partial Public Class Form1
 
             ' Longer paths show only their last 90 characters in the status label.
             If Len(honnan) > 90 Then
-                folyamat.Text = Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
             Else
-                folyamat.Text = Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & honnan
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & honnan
             End If
 
             If My.Computer.FileSystem.FileExists(MessageText) Then
@@ -206,9 +206,9 @@ Partial Public Class Form1
 
         If My.Computer.FileSystem.FileExists(honnan) Then
             If Len(honnan) > 90 Then
-                folyamat.Text = Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
             Else
-                folyamat.Text = Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & honnan
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & honnan
             End If
 
             If mindene Then
@@ -241,9 +241,9 @@ Partial Public Class Form1
 
         If My.Computer.FileSystem.FileExists(honnan) Then
             If Len(honnan) > 90 Then
-                folyamat.Text = Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
             Else
-                folyamat.Text = Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & honnan
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & honnan
             End If
 
             If mindene Then
@@ -473,9 +473,9 @@ Partial Public Class Form1
     Private Sub UploadItemToFtp(ByVal ttt, ByVal rrr)
         If My.Computer.FileSystem.FileExists(rrr) Then
             If Len(rrr) > 90 Then
-                folyamat.Text = Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & rrr.ToString.Substring(Len(rrr) - 90)
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & rrr.ToString.Substring(Len(rrr) - 90)
             Else
-                folyamat.Text = Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & rrr
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & rrr
             End If
 
             feltolt(rrr, "ftp://" & tebo3teftp & ":" & tebo4teftp & "@" & tebo2teftp & almappa & "/" & ttt)
@@ -497,9 +497,9 @@ Partial Public Class Form1
     Private Sub sqwef(ByVal ttt As String, ByVal rrr As String, ByVal juh As String, ByRef sftp As Sftp)
         If My.Computer.FileSystem.FileExists(rrr) Then
             If Len(rrr) > 90 Then
-                folyamat.Text = Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & rrr.ToString.Substring(Len(rrr) - 90)
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & rrr.ToString.Substring(Len(rrr) - 90)
             Else
-                folyamat.Text = Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & rrr
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & rrr
             End If
 
             sftp.Upload(rrr, almappa & "/" & juh & "/" & ttt)

@@ -12,9 +12,9 @@ Partial Public Class Form1
                 ' Only the last 90 characters of a long path are shown so the status text stays
                 ' readable. The percentage is Value/Maximum rounded, for example 37 of 120 gives
                 ' 31%.
-                folyamat.Text = Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & sourcePath.ToString.Substring(Len(sourcePath) - 90)
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & sourcePath.ToString.Substring(Len(sourcePath) - 90)
             Else
-                folyamat.Text = Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & sourcePath
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & sourcePath
             End If
             If My.Computer.FileSystem.FileExists(targetPath) Then
                 _sourceTime = FileDateTime(sourcePath).ToString
@@ -133,9 +133,9 @@ ooo:
     Private Sub SyncFileWithoutPrompt(ByVal targetPath, ByVal sourcePath)
         If My.Computer.FileSystem.FileExists(sourcePath) Then
             If Len(sourcePath) > 90 Then
-                folyamat.Text = Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & sourcePath.ToString.Substring(Len(sourcePath) - 90)
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & sourcePath.ToString.Substring(Len(sourcePath) - 90)
             Else
-                folyamat.Text = Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & sourcePath
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & sourcePath
             End If
             If My.Computer.FileSystem.FileExists(targetPath) Then
                 _sourceTime = FileDateTime(sourcePath).ToString
@@ -208,9 +208,9 @@ ooo:
     Private Sub SyncFileBothWays(ByVal targetPath, ByVal sourcePath)
         If My.Computer.FileSystem.FileExists(sourcePath) Then
             If Len(sourcePath) > 90 Then
-                folyamat.Text = Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & sourcePath.ToString.Substring(Len(sourcePath) - 90)
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & sourcePath.ToString.Substring(Len(sourcePath) - 90)
             Else
-                folyamat.Text = Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & sourcePath
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & sourcePath
             End If
             If My.Computer.FileSystem.FileExists(targetPath) Then
                 _sourceTime = FileDateTime(sourcePath).ToString

@@ -5,9 +5,9 @@ Partial Public Class Form1
         If My.Computer.FileSystem.FileExists(rrr) Then
             ' Paths over 90 characters show only their last 90 so the status text stays readable.
             If Len(rrr) > 90 Then
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & rrr.ToString.Substring(Len(rrr) - 90)
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & rrr.ToString.Substring(Len(rrr) - 90)
             Else
-                folyamat.Text = Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & rrr
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & rrr
             End If
             If My.Computer.FileSystem.FileExists(ttt) Then
                 _sourceTime = FileDateTime(rrr).ToString

@@ -15,6 +15,14 @@ Partial Public Class Form1
                 mithajt(1) = ""
             End If
         End If
+        ' The copy engines tell their status text here: they run on workers, and the status
+        ' strip is the UI thread's.
+        If Len(mithajt(7)) > 3 Then
+            If mithajt(7).Substring(0, 3) = "FO|" Then
+                folyamat.Text = mithajt(7).Substring(3)
+                mithajt(7) = ""
+            End If
+        End If
         If Len(mithajt(2)) > 3 Then
             If mithajt(2).Substring(0, 3) = "PM|" Then
                 ' The text after "PM|" is converted implicitly to the Integer Maximum. Non-numeric

@@ -7,6 +7,21 @@
 ''' </summary>
 Public Class Form5
 
+    ''' <summary>
+    ''' The copy workers ask on their own threads; the question is shown with their texts on the
+    ''' running Form1's thread, since Mono's drawing library cannot draw from two threads at once.
+    ''' </summary>
+    Public Shadows Function ShowDialog() As DialogResult
+        Dim fo As Form1 = CType(Application.OpenForms("Form1"), Form1)
+        If fo Is Nothing OrElse Not fo.InvokeRequired Then Return MyBase.ShowDialog()
+        Return CType(fo.Invoke(Function()
+                                   Dim kerdes As Form5 = My.Forms.Form5
+                                   kerdes.Label1.Text = Label1.Text
+                                   kerdes.Label2.Text = Label2.Text
+                                   Return kerdes.ShowDialog()
+                               End Function), DialogResult)
+    End Function
+
     Private Sub valasz(ByVal mit As Integer)
         Dim fo As Form1 = CType(Application.OpenForms("Form1"), Form1)
         If fo.form5m Then

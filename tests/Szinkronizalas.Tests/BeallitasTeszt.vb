@@ -253,6 +253,7 @@ Public Class BeallitasTeszt
         ' The dialog is over and the main window works again.
         Assert.True(WaitFor(Function() Not ablak.Visible And f.Enabled))
         f = Indit(Mentett(f.MódosításokMentéseToolStripMenuItem))
+        ablak = Run(Function() Global.Szinkronizalas.My.MyProject.Forms.beallitgyakori)
         Later(Sub() f.letoltkapottfile.PerformClick())
         Assert.True(WaitFor(Function() ablak.Visible AndAlso ablak.NumericUpDown1.Value = 45))
         Run(Sub() ablak.Button2.PerformClick())

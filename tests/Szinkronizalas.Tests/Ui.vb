@@ -83,11 +83,17 @@ Public Module Ui
                     If f.Modal Then f.DialogResult = DialogResult.Cancel
                 Next
             End Sub)
+        ' A new process has none of the old one's windows: every default form instance goes.
         Run(Sub()
                 Dim forms = Global.Szinkronizalas.My.MyProject.Forms
-                forms.Form1.Hide()
-                forms.Form1.Dispose()
-                forms.Form1 = Nothing
+                For Each mezo In forms.GetType().GetFields(BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance)
+                    Dim f = TryCast(mezo.GetValue(forms), Form)
+                    If f IsNot Nothing Then
+                        f.Hide()
+                        f.Dispose()
+                        mezo.SetValue(forms, Nothing)
+                    End If
+                Next
             End Sub)
         For i As Integer = 0 To files.Length - 2 Step 2
             Dim path = IO.Path.Combine(Folder, files(i))
