@@ -107,9 +107,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub gorget(ByVal sav As ScrollBar, ByVal delta As Integer)
         If sav.Enabled Then
-            Dim v As Integer = sav.Value - Math.Sign(delta)
-            v = Math.Max(sav.Minimum, Math.Min(v, sav.Maximum - sav.LargeChange + 1))
-            sav.Value = Math.Max(sav.Minimum, v)
+            sav.Value = Math.Max(sav.Minimum, Math.Min(sav.Value - Math.Sign(delta), sav.Maximum - sav.LargeChange + 1))
         End If
     End Sub
 
