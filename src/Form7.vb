@@ -77,6 +77,10 @@ Public Class Form7
       
     End Sub
 
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Panel6.Visible = False
+    End Sub
+
     Private Sub TextBox5_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox5.TextChanged
         If TextBox5.Text <> "" Then : Button3.Enabled = True
         Else : Button3.Enabled = False : End If
