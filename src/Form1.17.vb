@@ -141,36 +141,25 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ftpment()
-        mindigeeee = False
-        ' An earlier run's failure (hiba) and extension list (vege) must not stop or thin this one.
-        hiba = False
-        Array.Clear(vege, 0, vege.Length)
-        If tebo6teftp <> "" Then almappa = tebo6teftp Else almappa = ""
-        MenuStrip1.Enabled = False
-        GroupBox1.Enabled = False
-        GroupBox2.Enabled = False
-        GroupBox3.Enabled = False
-        GroupBox4.Enabled = False
-        GroupBox5.Enabled = False
-        Timer2.Enabled = False
-        ContextMenuStrip1.Enabled = False
-        Me.Icon = My.Resources.PD52
-        NotifyIcon1.Icon = My.Resources.PD52
-
-        Me.Update()
-        Panel5.Visible = True
-        ProgressTimer.Enabled = True
-        SyncWorkerEight.RunWorkerAsync()
+        ment(tebo6teftp, SyncWorkerEight)
     End Sub
 
     ''' <summary>
     ''' The SFTP twin of ftpment: uploads to the tebo*tesftp server on SyncWorkerNine.
     ''' </summary>
     Private Sub sftpment()
+        ment(tebo6tesftp, SyncWorkerNine)
+    End Sub
+
+    ''' <summary>
+    ''' Locks the window and starts the backup worker that uploads into the folder mappa.
+    ''' </summary>
+    Private Sub ment(ByVal mappa As String, ByVal munkas As System.ComponentModel.BackgroundWorker)
         mindigeeee = False
+        ' An earlier run's failure (hiba) and extension list (vege) must not stop or thin this one.
         hiba = False
         Array.Clear(vege, 0, vege.Length)
-        If tebo6tesftp <> "" Then almappa = tebo6tesftp Else almappa = ""
+        If mappa <> "" Then almappa = mappa Else almappa = ""
         MenuStrip1.Enabled = False
         GroupBox1.Enabled = False
         GroupBox2.Enabled = False
@@ -185,7 +174,7 @@ Partial Public Class Form1
         Me.Update()
         Panel5.Visible = True
         ProgressTimer.Enabled = True
-        SyncWorkerNine.RunWorkerAsync()
+        munkas.RunWorkerAsync()
     End Sub
 
     Private Sub SyncWorkerEight_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles SyncWorkerEight.DoWork

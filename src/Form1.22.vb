@@ -48,11 +48,19 @@ Partial Public Class Form1
         If AutoLoginMenuItem.Checked Then
             sajatfelhasznalomentes(honnanindul & "\sajatfelhasznalo.skr")
         Else
-            Dim ut As Integer = FreeFile()
-            FileOpen(ut, honnanindul & "\sajatfelhasznalo.skr", OpenMode.Output)
-            PrintLine(ut, "")
-            FileClose(ut)
+            sajatfelhasznaloir("")
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Writes the line the start logs in with (sajatfelhasznalo.skr); an empty line shows the login
+    ''' dialog at the start.
+    ''' </summary>
+    Public Sub sajatfelhasznaloir(ByVal sor As String)
+        Dim ut As Integer = FreeFile()
+        FileOpen(ut, honnanindul & "\sajatfelhasznalo.skr", OpenMode.Output)
+        PrintLine(ut, sor)
+        FileClose(ut)
     End Sub
 
     Private Sub ÚjFelhasználóToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ÚjFelhasználóToolStripMenuItem.Click, ToolStripMenuItem8.Click

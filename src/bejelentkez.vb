@@ -29,10 +29,7 @@ Public Class bejelentkez
         If Form1.felhasznalonev = TextBox1.Text Then
             fel = TextBox1.Text
             ch = CheckBox1.Checked
-            Dim ut As Integer = FreeFile()
-            FileOpen(ut, Form1.honnanindul & "\sajatfelhasznalo.skr", OpenMode.Output)
-            PrintLine(ut, IIf(ch, sor, ""))
-            FileClose(ut)
+            Form1.sajatfelhasznaloir(IIf(ch, sor, ""))
             Form1.AutoLoginMenuItem.Checked = ch
             Form1.Text = "Szinkronizálás  -  Bejelentkezve: " + fel
             Me.Close()

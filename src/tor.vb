@@ -21,10 +21,7 @@ Public Class tor
             Exit Sub
         End Try
         Form1.felhasznalonev = ""
-        Dim ut As Integer = FreeFile()
-        FileOpen(ut, Form1.honnanindul & "\sajatfelhasznalo.skr", OpenMode.Output)
-        PrintLine(ut, "")
-        FileClose(ut)
+        Form1.sajatfelhasznaloir("")
         Form1.AutoLoginMenuItem.Checked = False
         Form1.Text = "Szinkronizálás  -  Nincs bejelentkezve"
         Me.Close()

@@ -46,10 +46,7 @@ Public Class ujfelhasznalo
         End If
         Form1.bejelentkezes(sor)
         If Form1.felhasznalonev = TextBox1.Text Then
-            Dim ut As Integer = FreeFile()
-            FileOpen(ut, Form1.honnanindul & "\sajatfelhasznalo.skr", OpenMode.Output)
-            PrintLine(ut, sor)
-            FileClose(ut)
+            Form1.sajatfelhasznaloir(sor)
             Form1.AutoLoginMenuItem.Checked = True
             Form1.Text = "Szinkronizálás  -  Bejelentkezve: " + Form1.felhasznalonev
             Me.Close()
