@@ -89,7 +89,10 @@ Public Class KuldesTeszt
     ''' </summary>
     Private Sub Kuld(ByVal cimzettek() As String, ByVal uzenet As String, ParamArray ByVal utak() As String)
         Dim k = Run(Function() Forms().fajlkuld)
+        ' fajlkuld's Timer1 clears the text 3 s after the end, so every text it shows is kept.
+        Dim szovegek As New List(Of String)
         Run(Sub()
+                AddHandler k.alulir.TextChanged, Sub() szovegek.Add(k.alulir.Text)
                 Main.Button6.PerformClick()
                 If cimzettek IsNot Nothing Then
                     k.ListBox1.Items.Clear()
@@ -100,7 +103,7 @@ Public Class KuldesTeszt
                 k.TextBox1.Text = uzenet
                 k.Button1.PerformClick()
             End Sub)
-        Assert.True(WaitFor(Function() k.alulir.Text = "Készen van!"), Nyitott())
+        Assert.True(WaitFor(Function() szovegek.Contains("Készen van!")), Nyitott())
         Assert.Equal({utak.Length + 1, utak.Length + 1}, Run(Function() {k.P.Maximum, k.P.Value}))
         Run(Sub() k.Hide())
     End Sub
