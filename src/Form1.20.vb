@@ -129,7 +129,9 @@ Partial Public Class Form1
             GroupBox5.Enabled = True
             ContextMenuStrip1.Enabled = True
             Panel5.Visible = False
-            ProgressTimer.Enabled = False
+            ' A send (SyncWorker7) tells its end through the same slots, so the polling goes on
+            ' while one runs.
+            ProgressTimer.Enabled = SyncWorker7.IsBusy
             ProgressBar1.Value = 0
             ProgressBar2.Value = 0
             mithajt(0) = ""
@@ -143,7 +145,7 @@ Partial Public Class Form1
             NotifyIcon1.Icon = My.Resources.PD50
             Me.Update()
             FolderBrowserDialog1.Description = ""
-            ProgressTimer.Enabled = False
+            ProgressTimer.Enabled = SyncWorker7.IsBusy
             mithajt(0) = ""
             MenuStrip1.Enabled = True
             GroupBox1.Enabled = True
@@ -157,10 +159,11 @@ Partial Public Class Form1
         ' Slot 20 reports the end of a fajlkuld run. Its bar is filled, and a step still waiting in
         ' slot 21 dropped (a step is lost or late when items are packed faster than the ticks);
         ' its controls are re-enabled. GroupBox3 follows CheckBox2 instead of always turning on.
+        ' The polling goes on while the start or a run of the locked window has yet to tell its end.
         If mithajt(20) = "VEG" Then
             mithajt(20) = ""
             mithajt(21) = ""
-            ProgressTimer.Enabled = False
+            ProgressTimer.Enabled = STARTING.IsBusy Or Not MenuStrip1.Enabled
             fajlkuld.P.Value = fajlkuld.P.Maximum
             fajlkuld.alulir.Text = "Készen van!"
             fajlkuld.Timer1.Enabled = True

@@ -89,6 +89,15 @@ Public Class KuldesTeszt
     ''' </summary>
     Private Sub Kuld(ByVal cimzettek() As String, ByVal uzenet As String, ParamArray ByVal utak() As String)
         Dim k = Run(Function() Forms().fajlkuld)
+        Dim szovegek = KuldesInditasa(cimzettek, uzenet, utak)
+        Assert.True(WaitFor(Function() szovegek.Contains("Készen van!")), Nyitott())
+        Assert.Equal({utak.Length + 1, utak.Length + 1}, Run(Function() {k.P.Maximum, k.P.Value}))
+        Run(Sub() k.Hide())
+    End Sub
+
+    ''' <summary>Starts a send as Kuld does; returns the list that gathers the texts fajlkuld shows.</summary>
+    Private Function KuldesInditasa(ByVal cimzettek() As String, ByVal uzenet As String, ByVal utak() As String) As List(Of String)
+        Dim k = Run(Function() Forms().fajlkuld)
         ' fajlkuld's Timer1 clears the text 3 s after the end, so every text it shows is kept.
         Dim szovegek As New List(Of String)
         Run(Sub()
@@ -103,9 +112,30 @@ Public Class KuldesTeszt
                 k.TextBox1.Text = uzenet
                 k.Button1.PerformClick()
             End Sub)
+        Return szovegek
+    End Function
+
+    ''' <summary>
+    ''' A send that stops on an error (the own server no longer answers) ends too, though the
+    ''' program's start, which START runs again when the network comes back, tells its own end while
+    ''' the error is shown.
+    ''' </summary>
+    <Fact>
+    Public Sub HibasKuldesVegeAzIndulasVegeUtan()
+        Dim f = Indit(SajatFtp, "i8anna", "i8bela")
+        f.FtpHost = "localhost:1"
+        Dim szovegek = KuldesInditasa({"i8bela"}, "", {Fajl("k/i8a.txt", "alma")})
+        Dim hiba As Form = Nothing
+        Assert.True(WaitFor(Function()
+                                hiba = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) MessageText(x) IsNot Nothing)
+                                Return hiba IsNot Nothing
+                            End Function), Nyitott())
+        Run(Sub() f.STARTING.RunWorkerAsync())
+        ' The start's end gives Timer2 back.
+        Assert.True(WaitFor(Function() Not f.STARTING.IsBusy And f.Timer2.Enabled))
+        Run(Sub() hiba.DialogResult = DialogResult.OK)
         Assert.True(WaitFor(Function() szovegek.Contains("Készen van!")), Nyitott())
-        Assert.Equal({utak.Length + 1, utak.Length + 1}, Run(Function() {k.P.Maximum, k.P.Value}))
-        Run(Sub() k.Hide())
+        Assert.Empty(Errors)
     End Sub
 
     ''' <summary>Looks for incoming files from the Műveletek menu; True when kapfile opens.</summary>

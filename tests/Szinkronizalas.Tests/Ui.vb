@@ -78,11 +78,16 @@ Public Module Ui
     ''' since the start may open a dialog.
     ''' </summary>
     Public Sub Restart(ParamArray ByVal files() As String)
-        Run(Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                    If f.Modal Then f.DialogResult = DialogResult.Cancel
-                Next
-            End Sub)
+        ' Open dialogs end first: a form disposed under one stays among the open forms for good
+        ' under Mono, where the program's Form5 and MsgBox would find it first.
+        Dim zarva = WaitFor(Function()
+                                Dim dialogok = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList()
+                                For Each f In dialogok
+                                    f.DialogResult = DialogResult.Cancel
+                                Next
+                                Return dialogok.Count = 0
+                            End Function)
+        If Not zarva Then Throw New TimeoutException("A dialog stays open.")
         ' A new process has none of the old one's windows: every default form instance goes.
         Run(Sub()
                 Dim forms = Global.Szinkronizalas.My.MyProject.Forms
