@@ -263,14 +263,14 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Sets mostigennem to True when a ends with any of the first ElapsedSeconds entries of vege.
-    ''' It never sets it back to False, so callers reset it first. With ElapsedSeconds at zero no
-    ''' entry is tested. a must be at least as long as each entry tested.
+    ''' Sets mostigennem to True when the extension of a is any of the first ElapsedSeconds entries
+    ''' of vege. It never sets it back to False, so callers reset it first. With ElapsedSeconds at
+    ''' zero no entry is tested.
     ''' </summary>
     Private Sub szabademasolni(ByVal a As String)
         BaseCount = 0
         While BaseCount <> ElapsedSeconds
-            If a.Substring(Len(a) - Len(vege(BaseCount))) = vege(BaseCount) Then
+            If a.EndsWith("." & vege(BaseCount), StringComparison.Ordinal) Then
                 mostigennem = True
             End If
             BaseCount = BaseCount + 1

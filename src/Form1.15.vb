@@ -93,10 +93,10 @@ Partial Public Class Form1
                             FileCopy(sourcePath, targetPath)
                             kiment = kiment & targetPath & "|"
                         Case 2
-                            ' This copies the target back over the source. In this method the
-                            ' target path is what gets recorded.
+                            ' This copies the target back over the source, so the source is
+                            ' what gets recorded.
                             FileCopy(targetPath, sourcePath)
-                            kiment = kiment & targetPath & "|"
+                            kiment = kiment & sourcePath & "|"
                         Case 3
                             ' Exit Sub returns before the ooo block, so a file skipped this way
                             ' adds no marker to mithajt(4). Any other eredmeny value outside 1 to
@@ -271,8 +271,8 @@ ooo:
                             kiment = kiment & targetPath & "|"
                         Case 2
                             FileCopy(targetPath, sourcePath)
-                            ' Unlike SyncFileAskTargetNewer, this records the source path, because
-                            ' that is the file that was overwritten.
+                            ' This records the source path, because that is the file that was
+                            ' overwritten.
                             kiment = kiment & sourcePath & "|"
                         Case 3
                             Exit Sub

@@ -227,6 +227,7 @@ e4:
                         Button3.Enabled = False
                         Button12.Enabled = False
                     End If
+                    UpdateUnpackAndBackupButtons()
                 End If
         End Select
     End Sub
@@ -267,6 +268,7 @@ e4:
             Button3.Enabled = False
             Button12.Enabled = False
         End If
+        UpdateUnpackAndBackupButtons()
     End Sub
     ''' <summary>
     ''' Same enabling rules as TextBox1_KeyUp and Button5_Click; keep all three in step. Button13
@@ -293,6 +295,28 @@ e4:
             Button4.Enabled = False
             Button3.Enabled = False
             Button12.Enabled = False
+        End If
+        UpdateUnpackAndBackupButtons()
+    End Sub
+    ''' <summary>
+    ''' The buttons that follow the ticks besides 4, 3 and 12, as at betolt: Kicsomagolás (Button15)
+    ''' needs a ticked unpack entry, FTP and SFTP mentés (Button7, Button14) need Button4 and their
+    ''' settings. Called wherever the window sets Button4 after a change.
+    ''' </summary>
+    Private Sub UpdateUnpackAndBackupButtons()
+        Button15.Enabled = HasAnyEstimateChanged()
+        ' Must come after Button4 is set. FTP needs Button4 plus all three FTP fields non-empty;
+        ' the SFTP check below is the same.
+        If Button4.Enabled = True And tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then
+            Button7.Enabled = True
+        Else
+            Button7.Enabled = False
+        End If
+        If Button4.Enabled = True And tebo2tesftp <> "" And tebo3tesftp <> "" And tebo4tesftp <> "" Then
+            Button14.Enabled = True
+        Else
+            Button14.Enabled = False
+
         End If
     End Sub
     Private Sub feltolt(ByVal cc As String, ByVal dd As String)
@@ -511,7 +535,7 @@ Upload:
             Me.Hide()
             timer2enabled = False
         End If
-        If SyncWorker1.IsBusy = False And SyncWorker2.IsBusy = False And SyncWorker3.IsBusy = False And SyncWorker4.IsBusy = False And SyncWorker5.IsBusy = False And PackWorker.IsBusy = False And SyncWorker7.IsBusy = False Then
+        If SyncWorker1.IsBusy = False And SyncWorker2.IsBusy = False And SyncWorker3.IsBusy = False And SyncWorker4.IsBusy = False And SyncWorker5.IsBusy = False And PackWorker.IsBusy = False And SyncWorker7.IsBusy = False And SyncWorkerEight.IsBusy = False And SyncWorkerNine.IsBusy = False Then
             If BWale.IsBusy = False And Form9.CopyWorker.IsBusy = False And Form9.ScanWorker.IsBusy = False And kapfile.FtpDownloadWorker.IsBusy = False And kapfile.ArchiveExtractWorker.IsBusy = False And Worker10.IsBusy = False And STARTING.IsBusy = False Then
                 ' This counter advances only while every worker is idle, so timer1ellen runs after
                 ' 200 consecutive idle ticks.
@@ -540,7 +564,7 @@ Upload:
             ' Subtracting keeps any overshoot instead of dropping it. The icon resets only if
             ' every worker is idle at that tick.
             WorkDuration -= 8000
-            If SyncWorker1.IsBusy = False And SyncWorker2.IsBusy = False And SyncWorker3.IsBusy = False And SyncWorker4.IsBusy = False And SyncWorker5.IsBusy = False And PackWorker.IsBusy = False And SyncWorker7.IsBusy = False Then
+            If SyncWorker1.IsBusy = False And SyncWorker2.IsBusy = False And SyncWorker3.IsBusy = False And SyncWorker4.IsBusy = False And SyncWorker5.IsBusy = False And PackWorker.IsBusy = False And SyncWorker7.IsBusy = False And SyncWorkerEight.IsBusy = False And SyncWorkerNine.IsBusy = False Then
                 If BWale.IsBusy = False And Form9.CopyWorker.IsBusy = False And Form9.ScanWorker.IsBusy = False And kapfile.FtpDownloadWorker.IsBusy = False And kapfile.ArchiveExtractWorker.IsBusy = False And Worker10.IsBusy = False And STARTING.IsBusy = False Then
                     Icon = My.Resources.PD50
                 End If

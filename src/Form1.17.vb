@@ -327,6 +327,7 @@ hiba:
             Button3.Enabled = False
             Button12.Enabled = False
         End If
+        UpdateUnpackAndBackupButtons()
     End Sub
 
     Private Sub szamolgat()

@@ -341,6 +341,7 @@ Partial Public Class Form1
             Button3.Enabled = False
             Button12.Enabled = False
         End If
+        UpdateUnpackAndBackupButtons()
 
     End Sub
 
@@ -436,6 +437,7 @@ Partial Public Class Form1
                 Button3.Enabled = False
                 Button12.Enabled = False
             End If
+            UpdateUnpackAndBackupButtons()
         End If
     End Sub
     ''' <summary>
@@ -465,6 +467,7 @@ Partial Public Class Form1
                 Button3.Enabled = False
                 Button12.Enabled = False
             End If
+            UpdateUnpackAndBackupButtons()
         End If
     End Sub
     ''' <summary>
@@ -506,6 +509,7 @@ Partial Public Class Form1
                 Button3.Enabled = False
                 Button12.Enabled = False
             End If
+            UpdateUnpackAndBackupButtons()
         End If
     End Sub
 

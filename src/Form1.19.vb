@@ -224,6 +224,7 @@ Partial Public Class Form1
             Me.Button3.Enabled = False
             Me.Button12.Enabled = False
         End If
+        UpdateUnpackAndBackupButtons()
     End Sub
     Private Sub ShowFtpLocation()
         ' Any failure starting explorer shows the message instead of throwing.

@@ -73,8 +73,8 @@ hiba:
     Sub beallitmutat()
         Dim z As Double
         PathLink = fajlkuldment
-        ' Unlike fajlkuldmutat, this adds to the list without clearing it first.
         Dim a As Double = CDbl(ReadPlkToken())
+        fajlkuld.ListBox1.Items.Clear()
         For z = 0 To a - 1
             fajlkuld.ListBox1.Items.Add(ReadPlkToken())
         Next

@@ -241,13 +241,13 @@ Partial Public Class Form1
             '-----------------------------------------------
             Select Case idozit(idi)
                 Case "Naponta"
-                    ' Daily schedule: nab is 1 when the stored last-run time of day is before the
-                    ' scheduled hour and minute, otherwise 0. Any schedule name not listed leaves
-                    ' nab at 0, i.e. today.
-                    If OffsetValue < Hours(idi) Then
+                    ' Daily schedule: nab is 1 when the current time of day is before the scheduled
+                    ' hour and minute, otherwise 0. Any schedule name not listed leaves nab at 0,
+                    ' i.e. today.
+                    If DateTime.UtcNow.Hour < Hours(idi) Then
                         nab = 1
-                    ElseIf OffsetValue = Hours(idi) Then
-                        If PageValue < perc(idi) Then
+                    ElseIf DateTime.UtcNow.Hour = Hours(idi) Then
+                        If DateTime.UtcNow.Minute < perc(idi) Then
                             nab = 1
                         Else
                             nab = 0

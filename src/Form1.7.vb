@@ -13,11 +13,11 @@ Partial Public Class Form1
         Dim legrovidebbmultdatum#
 
         If idozit(idi) = "Naponta" Then
-            If OffsetValue < Hours(idi) Then
+            If Date.UtcNow.Hour < Hours(idi) Then
                 legrovidebbmultdatum = 1
 
-            ElseIf OffsetValue = Hours(idi) Then
-                If PageValue < perc(idi) Then
+            ElseIf Date.UtcNow.Hour = Hours(idi) Then
+                If Date.UtcNow.Minute < perc(idi) Then
                     legrovidebbmultdatum = 1
                 Else
                     legrovidebbmultdatum = 0

@@ -243,20 +243,7 @@ Partial Public Class Form1
             Button3.Enabled = False
             Button12.Enabled = False
         End If
-        Button15.Enabled = HasAnyEstimateChanged()
-        ' Must come after Button4 is set. FTP needs Button4 plus all three FTP fields non-empty;
-        ' the SFTP check below is the same.
-        If Button4.Enabled = True And tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then
-            Button7.Enabled = True
-        Else
-            Button7.Enabled = False
-        End If
-        If Button4.Enabled = True And tebo2tesftp <> "" And tebo3tesftp <> "" And tebo4tesftp <> "" Then
-            Button14.Enabled = True
-        Else
-            Button14.Enabled = False
-
-        End If
+        UpdateUnpackAndBackupButtons()
 
 
     End Sub
@@ -443,6 +430,7 @@ Partial Public Class Form1
                 Button3.Enabled = False
                 Button12.Enabled = False
             End If
+            UpdateUnpackAndBackupButtons()
 
         End If
 
@@ -465,7 +453,7 @@ Partial Public Class Form1
 
             End If
             irog3()
-
+            UpdateUnpackAndBackupButtons()
 
         End If
 
@@ -508,6 +496,7 @@ Partial Public Class Form1
                 Button3.Enabled = False
                 Button12.Enabled = False
             End If
+            UpdateUnpackAndBackupButtons()
 
         End If
 

@@ -1,9 +1,11 @@
 ''' <summary>
-''' The read-me window of the Súgó menu.
+''' The read-me window of the Súgó menu. Its text is in the box from the start, so that the
+''' menu's Select(0, 0) finds it.
 ''' </summary>
 Public Class olvass_el
 
-    Private Sub olvass_el_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Public Sub New()
+        InitializeComponent()
         TextBox1.Text = "Szinkronizálás" & vbNewLine & vbNewLine & _
             "Feladatok: fájlok és mappák csoportjai. A kijelölt feladatokat és programmentéseket a Másolás egy választott mappába másolja, a Becsomagolás a választott formátumban (zip, 7z, gzip, bzip2, tar) becsomagolja, az FTP és az SFTP mentés a beállított kiszolgálóra tölti fel." & vbNewLine & vbNewLine & _
             "Kiterjesztési szűrés: bekapcsolva csak a kijelölt kiterjesztésű fájlok kerülnek át, például *.pdf vagy *.tex;*.bib;" & vbNewLine & vbNewLine & _

@@ -231,7 +231,7 @@ Public Class BeallitasTeszt
                 f.OlvassElToolStripMenuItem.PerformClick()
                 f.NévjegyToolStripMenuItem.PerformClick()
             End Sub)
-        Assert.True(Run(Function() forms.olvass_el.Visible And Not forms.olvass_el.Modal And forms.olvass_el.TextBox1.Text.Contains("szinkronizal.skr")))
+        Assert.True(Run(Function() forms.olvass_el.Visible And Not forms.olvass_el.Modal And forms.olvass_el.TextBox1.Text.Contains("szinkronizal.skr") And forms.olvass_el.TextBox1.SelectionLength = 0))
         Assert.True(Run(Function() forms.nevjegy.Visible And Not forms.nevjegy.Modal))
         Run(Sub()
                 forms.olvass_el.Hide()
@@ -259,6 +259,8 @@ Public Class BeallitasTeszt
         Run(Sub() ablak.Button2.PerformClick())
         Assert.True(WaitFor(Function() Not ablak.Visible And f.Enabled))
         Assert.Equal(45, Run(Function() f.CheckFrequency))
+        ' The dialog shows the saved recipients without adding them to the list again.
+        Assert.Equal({"i3anna", "i3bela"}, Run(Function() Global.Szinkronizalas.My.MyProject.Forms.fajlkuld.ListBox1.Items.Cast(Of String).ToArray()))
         Assert.Empty(Errors)
     End Sub
 End Class

@@ -56,6 +56,11 @@ Public Class I6MentesTeszt
     <Fact>
     Public Sub FtpMentesAzFtpMappabaTolt()
         Dim f = Indit("sajat", "sftpjelszo", False)
+        ' FTP and SFTP mentés follow the task's tick.
+        Run(Sub() f.FlagCheckBox1.Checked = False)
+        Assert.False(Run(Function() f.Button7.Enabled Or f.Button14.Enabled))
+        Run(Sub() f.FlagCheckBox1.Checked = True)
+        Assert.True(Run(Function() f.Button7.Enabled And f.Button14.Enabled))
         Run(Sub() f.Button7.PerformClick())
         Assert.True(Feloldva(f))
         Assert.Equal("egy.txt,i6egyedul.doc,ketto.pdf", Nevek(FtpCel))

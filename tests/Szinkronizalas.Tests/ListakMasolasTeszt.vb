@@ -154,7 +154,7 @@ Public Class ListakMasolasTeszt
                     Assert.False(f.Panel6.Visible)
                 End Sub)
         Next
-        Assert.True(Run(Function() f.fich(13) AndAlso f.Button4.Enabled AndAlso f.Button3.Enabled))
+        Assert.True(Run(Function() f.fich(13) AndAlso f.Button4.Enabled AndAlso f.Button3.Enabled AndAlso f.Button15.Enabled))
         Assert.Equal("i5 uj program", Run(Function() f.FirstCheckBox.Text))
         Assert.Equal("i5 uj becs", Run(Function() f.OptionCheckBox1.Text))
         ' The wheel over the task list scrolls it one row a notch.
@@ -178,6 +178,10 @@ Public Class ListakMasolasTeszt
         Assert.False(Run(Function() f.Button15.Enabled))
         Run(Sub() f.OptionCheckBox1.Checked = True)
         Assert.True(Run(Function() f.Button15.Enabled))
+        ' Deleting the only unpack entry turns Kicsomagolás off.
+        Later(Sub() Kattint(f.ActionLinkLabel1))
+        Assert.NotNull(Answer("Biztos benne, törli ezt az elemet?", DialogResult.Yes))
+        Assert.True(WaitFor(Function() Not f.Button15.Enabled))
         ' The filter on opens its list; with no extension ticked nothing can be copied.
         Run(Sub() f.CheckBox2.Checked = True)
         Assert.True(Run(Function() f.Panel1.Enabled AndAlso Not f.Button4.Enabled AndAlso Not f.Button13.Enabled))
@@ -306,9 +310,10 @@ Public Class ListakMasolasTeszt
 
     <Fact>
     Public Sub Szuro_TobbKiterjesztesesBejegyzesEsKozvetlenFajlok()
-        Dim d = Mappa("szuro", "src/d/a.tex=a", "src/d/b.bib=b", "src/d/c.pdf=c", "src/d/e.txt=e", "src/d/al/f.tex=f", "src/d/al/g.pdf=g", "src/h.pdf=h", "src/i.txt=i", "cel/.keep=")
+        Dim d = Mappa("szuro", "src/d/a.tex=a", "src/d/b.bib=b", "src/d/c.pdf=c", "src/d/e.txt=e", "src/d/al/f.tex=f", "src/d/al/g.pdf=g", "src/h.pdf=h", "src/i.txt=i", "src/j.latex=j", "cel/.keep=")
         ' "Ha a célhelyen régebbi fájl van" alone: SyncLocalFolders with masolasq and mappamasolq.
-        Dim f = Indit(Beallitas({"*.tex;*.bib;|True", "*.pdf|False", "*.txt|True"}, True, {"i5 szuro|True|" & d & "/src/d|" & d & "/src/h.pdf|" & d & "/src/i.txt"}, {}, {}, False, True))
+        ' A file goes by its extension: j.latex is not a .tex file.
+        Dim f = Indit(Beallitas({"*.tex;*.bib;|True", "*.pdf|False", "*.txt|True"}, True, {"i5 szuro|True|" & d & "/src/d|" & d & "/src/h.pdf|" & d & "/src/i.txt|" & d & "/src/j.latex"}, {}, {}, False, True))
         Later(Sub() f.Button4.PerformClick())
         MappaValaszt(d & "/cel")
         Vege(f)
@@ -318,19 +323,24 @@ Public Class ListakMasolasTeszt
 
     <Fact>
     Public Sub Felulirás_AHaromValasz()
-        Dim d = Mappa("harom", "src/1.txt=forras1", "src/2.txt=forras2", "src/3.txt=forras3", "cel/1.txt=cel1", "cel/2.txt=cel2", "cel/3.txt=cel3")
-        For i = 1 To 3
-            IO.File.SetLastWriteTime(d & "/cel/" & i & ".txt", DateTime.Now.AddHours(1))
+        ' The second file is in a folder of the task (mappamasol).
+        Dim nevek = {"1.txt", "m/2.txt", "3.txt"}
+        Dim d = Mappa("harom", "src/1.txt=forras1", "src/m/2.txt=forras2", "src/3.txt=forras3", "cel/1.txt=cel1", "cel/m/2.txt=cel2", "cel/3.txt=cel3")
+        For Each n In nevek
+            IO.File.SetLastWriteTime(d & "/cel/" & n, DateTime.Now.AddHours(1))
         Next
-        Dim f = Indit(Beallitas({}, False, {"i5 harom|True|" & d & "/src/1.txt|" & d & "/src/2.txt|" & d & "/src/3.txt"}, {}, {}, True, False))
+        Dim f = Indit(Beallitas({}, False, {"i5 harom|True|" & d & "/src/1.txt|" & d & "/src/m|" & d & "/src/3.txt"}, {}, {}, True, False))
         Later(Sub() f.Button4.PerformClick())
         MappaValaszt(d & "/cel")
         For i = 1 To 3
             Assert.Equal("A célhelyen újabb fájlt találtam, mint a forráshelyen. Mit tegyek?", Kerdes(i))
         Next
         Vege(f)
-        Assert.Equal({"forras1", "cel2", "cel3"}, {1, 2, 3}.Select(Function(i) IO.File.ReadAllText(d & "/cel/" & i & ".txt")).ToArray())
-        Assert.Equal({"forras1", "cel2", "forras3"}, {1, 2, 3}.Select(Function(i) IO.File.ReadAllText(d & "/src/" & i & ".txt")).ToArray())
+        Assert.Equal({"forras1", "cel2", "cel3"}, nevek.Select(Function(n) IO.File.ReadAllText(d & "/cel/" & n)).ToArray())
+        Assert.Equal({"forras1", "cel2", "forras3"}, nevek.Select(Function(n) IO.File.ReadAllText(d & "/src/" & n)).ToArray())
+        ' files.txt names the files written: the target of Felülírás, the source of Megtartás.
+        Dim w = d.Replace("/", "\")
+        Assert.Equal(w & "\cel\1.txt|" & w & "\src\m\2.txt|", IO.File.ReadAllText(IO.Path.Combine(Folder, "files.txt")).Trim())
         Assert.True(Run(Function() f.Enabled))
         Assert.Empty(Errors)
     End Sub

@@ -115,20 +115,23 @@ Public Module Ui
         Return CStr(field.GetValue(f))
     End Function
 
+    ''' <summary>Waits for a message box whose text holds part and returns it unanswered, or Nothing.</summary>
+    Public Function MessageBoxOf(ByVal part As String, Optional ByVal seconds As Integer = 30) As Form
+        Dim box As Form = Nothing
+        WaitFor(Function()
+                    box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) MessageText(f) IsNot Nothing AndAlso MessageText(f).Contains(part))
+                    Return box IsNot Nothing
+                End Function, seconds)
+        Return box
+    End Function
+
     ''' <summary>Waits for a message box whose text holds part, answers it and returns its text.</summary>
     Public Function Answer(ByVal part As String, ByVal result As DialogResult, Optional ByVal seconds As Integer = 30) As String
-        Dim text As String = Nothing
-        WaitFor(Function()
-                    For Each f As Form In Application.OpenForms
-                        Dim t = MessageText(f)
-                        If t IsNot Nothing AndAlso t.Contains(part) Then
-                            text = t
-                            f.DialogResult = result
-                            Return True
-                        End If
-                    Next
-                    Return False
-                End Function, seconds)
-        Return text
+        Dim box = MessageBoxOf(part, seconds)
+        If box Is Nothing Then Return Nothing
+        Return Run(Function()
+                       box.DialogResult = result
+                       Return MessageText(box)
+                   End Function)
     End Function
 End Module
