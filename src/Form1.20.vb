@@ -215,6 +215,9 @@ Partial Public Class Form1
                     bejelentkez.Height = 398
                     bejelentkez.MaximizeBox = False
                     bejelentkez.Opacity = 1
+                    ' Under Mono a form once shown modelessly stays disabled in a later ShowDialog,
+                    ' so the login dialog is made anew.
+                    bejelentkez.Dispose()
                 End If
                 merre = 1
                 HeightValue = 0

@@ -152,17 +152,7 @@ hiba:
         f1 = Form1
         LocalCopyWorker.RunWorkerAsync()
 
-        Dim l As Integer = 0
-        Dim i As Integer
-        For i = 0 To ListBox1.SelectedItems.Count - 1
-            filek1.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(i - l)) + 1)
-            filek2.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(i - l)) + 1)
-            filek3.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(i - l)) + 1)
-            filek4.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(i - l)) + 1)
-            filek5.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(i - l)) + 1)
-            ListBox1.Items.Remove(ListBox1.SelectedItems(i - l))
-            l = l + 1
-        Next
+        kijeloltektorol()
 
         If ListBox1.Items.Count > 0 Then
             ListBox1.SelectedIndex = 0
@@ -186,6 +176,24 @@ hiba:
         End If
 
     End Sub
+    ''' <summary>
+    ''' Removes the chosen items and their filek1..5 entries. The choice is copied first: after
+    ''' Items.Remove the selection shifts on Windows but stays where it was under Mono.
+    ''' </summary>
+    Private Sub kijeloltektorol()
+        Dim valasztottak(ListBox1.SelectedItems.Count - 1) As Object
+        ListBox1.SelectedItems.CopyTo(valasztottak, 0)
+        For Each valasztott As Object In valasztottak
+            Dim n As Integer = ListBox1.Items.IndexOf(valasztott) + 1
+            filek1.Remove(n)
+            filek2.Remove(n)
+            filek3.Remove(n)
+            filek4.Remove(n)
+            filek5.Remove(n)
+            ListBox1.Items.Remove(valasztott)
+        Next
+    End Sub
+
     Private Function ervenyesnev(ByVal nev As String) As Boolean
         Return Not String.IsNullOrEmpty(nev) AndAlso nev <> "." AndAlso nev <> ".." _
             AndAlso nev.IndexOfAny(IO.Path.GetInvalidFileNameChars()) = -1
@@ -211,7 +219,9 @@ hiba:
 
                 End If
             End If
-            While ArchiveExtractWorker.IsBusy = True
+            ' The previous file is handed on only after PollTimer has taken it and it is unpacked
+            ' (or declined): aa is "" again.
+            While ArchiveExtractWorker.IsBusy = True Or aa <> ""
             End While
             holtart = j
             aa = "LETOLTOTT"
@@ -226,12 +236,12 @@ hiba:
 
     Private Sub PollTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PollTimer.Tick
         If aa = "LETOLTOTT" Then
-            aa = ""
+            aa = "KIBONT"
 
             If InStr(juh(holtart), ".") = 0 Then
                 If My.Computer.FileSystem.DirectoryExists(hova & "\" & juh(holtart)) = True Then
                     If MsgBox("Felül akarja írni a már meglévő mappát?", MsgBoxStyle.YesNo) = vbNo Then
-                        If holtart = hany Then aa = "VEG1"
+                        If holtart = hany Then aa = "VEG1" Else aa = ""
                         If My.Computer.FileSystem.FileExists(hova & "\" & li1selit(holtart) & ".zip") = True Then
                             My.Computer.FileSystem.DeleteFile(hova & "\" & li1selit(holtart) & ".zip")
                         End If
@@ -241,7 +251,7 @@ hiba:
             Else
                 If My.Computer.FileSystem.FileExists(hova & "\" & juh(holtart)) = True Then
                     If MsgBox("Felül akarja írni a már meglévő fájlt?", MsgBoxStyle.YesNo) = vbNo Then
-                        If holtart = hany Then aa = "VEG1"
+                        If holtart = hany Then aa = "VEG1" Else aa = ""
                         If My.Computer.FileSystem.FileExists(hova & "\" & li1selit(holtart) & ".zip") = True Then
                             My.Computer.FileSystem.DeleteFile(hova & "\" & li1selit(holtart) & ".zip")
                         End If
@@ -284,6 +294,9 @@ hiba:
                     bejelentkez.Height = 398
                     bejelentkez.MaximizeBox = False
                     bejelentkez.Opacity = 1
+                    ' Under Mono a form once shown modelessly stays disabled in a later ShowDialog,
+                    ' so the login dialog is made anew.
+                    bejelentkez.Dispose()
                 End If
                 Form1.merre = 1
                 Form1.HeightValue = 0
@@ -321,17 +334,7 @@ hiba:
             End If
 
 
-            Dim ii As Integer
-            Dim l As Integer = 0
-            For ii = 0 To ListBox1.SelectedItems.Count - 1
-                filek1.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(ii - l)) + 1)
-                filek2.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(ii - l)) + 1)
-                filek3.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(ii - l)) + 1)
-                filek4.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(ii - l)) + 1)
-                filek5.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(ii - l)) + 1)
-                ListBox1.Items.Remove(ListBox1.SelectedItems(ii - l))
-                l = l + 1
-            Next
+            kijeloltektorol()
 
             If ListBox1.Items.Count > 0 Then
                 ListBox1.SelectedIndex = 0
@@ -367,17 +370,7 @@ hiba:
             End If
 
 
-            Dim ii As Integer
-            Dim l As Integer = 0
-            For ii = 0 To ListBox1.SelectedItems.Count - 1
-                filek1.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(ii - l)) + 1)
-                filek2.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(ii - l)) + 1)
-                filek3.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(ii - l)) + 1)
-                filek4.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(ii - l)) + 1)
-                filek5.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(ii - l)) + 1)
-                ListBox1.Items.Remove(ListBox1.SelectedItems(ii - l))
-                l = l + 1
-            Next
+            kijeloltektorol()
 
             If ListBox1.Items.Count > 0 Then
                 ListBox1.SelectedIndex = 0
@@ -407,6 +400,8 @@ hiba:
                 f1.letolt("http://downloads.example/Szinkronizalas/7za.exe", f1.honnanindul & "\7za.exe")
             End If
         End If
+        ' Done with this file: the download worker may hand on the next.
+        If aa = "KIBONT" Then aa = ""
     End Sub
 
     Private Sub LocalCopyWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles LocalCopyWorker.DoWork
@@ -461,17 +456,7 @@ hiba:
         f1 = Form1
         LocalCopyWorker.RunWorkerAsync()
 
-        Dim l As Integer = 0
-        Dim i2 As Integer
-        For i2 = 0 To ListBox1.SelectedItems.Count - 1
-            filek1.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(i2 - l)) + 1)
-            filek2.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(i2 - l)) + 1)
-            filek3.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(i2 - l)) + 1)
-            filek4.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(i2 - l)) + 1)
-            filek5.Remove(ListBox1.Items.IndexOf(ListBox1.SelectedItems(i2 - l)) + 1)
-            ListBox1.Items.Remove(ListBox1.SelectedItems(i2 - l))
-            l = l + 1
-        Next
+        kijeloltektorol()
 
         If ListBox1.Items.Count > 0 Then
             ListBox1.SelectedIndex = 0

@@ -125,11 +125,8 @@ Public Class KuldesTeszt
         Dim f = Indit(SajatFtp, "i8anna", "i8bela")
         f.FtpHost = "localhost:1"
         Dim szovegek = KuldesInditasa({"i8bela"}, "", {Fajl("k/i8a.txt", "alma")})
-        Dim hiba As Form = Nothing
-        Assert.True(WaitFor(Function()
-                                hiba = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) MessageText(x) IsNot Nothing)
-                                Return hiba IsNot Nothing
-                            End Function), Nyitott())
+        Dim hiba = MessageBoxOf("")
+        Assert.True(hiba IsNot Nothing, Nyitott())
         Run(Sub() f.STARTING.RunWorkerAsync())
         ' The start's end gives Timer2 back.
         Assert.True(WaitFor(Function() Not f.STARTING.IsBusy And f.Timer2.Enabled))
@@ -185,6 +182,41 @@ Public Class KuldesTeszt
         Assert.False(IO.File.Exists(Gyoker & "/le/i8a.txt.zip"))
         Assert.Null(Szerveren(Kozpont, "i8bela.kapott.skr"))
         Assert.False(Keres())
+        Assert.Empty(Errors)
+    End Sub
+
+    ''' <summary>
+    ''' Two of four incoming files chosen (ctrl-click) and downloaded at once: both are unpacked and
+    ''' exactly the other two stay. After the notice the login dialog opens usable.
+    ''' </summary>
+    <Fact>
+    Public Sub TobbKijeloltFajlLetoltese()
+        Dim f = Indit(Kozpont, "i8anna", "i8bela")
+        Kuld({"i8bela"}, "", Fajl("k/i8a.txt", "alma"), Fajl("k/i8b.txt", "banan"), Fajl("k/i8c.txt", "cekla"), Fajl("k/i8d.txt", "dio"))
+        Belep(Kozpont, "i8bela")
+        Assert.True(Keres(), Nyitott())
+        Dim k = Run(Function() Forms().kapfile)
+        Run(Sub()
+                k.ListBox1.ClearSelected()
+                k.ListBox1.SetSelected(0, True)
+                k.ListBox1.SetSelected(2, True)
+                k.Label6.Text = "Letöltés helye: " & Gyoker & "/le"
+                k.Button2.PerformClick()
+            End Sub)
+        Assert.True(WaitFor(Function() k.Button2.Enabled And Not k.Panel1.Visible), Nyitott())
+        Assert.Equal({"alma", "cekla"}, {"a", "c"}.Select(Function(n) IO.File.ReadAllText(Gyoker & "/le/i8" & n & ".txt")))
+        Assert.Empty(IO.Directory.GetFiles(Gyoker & "/le", "*.zip"))
+        Assert.Equal({"i8b.txt", "i8d.txt"}, Run(Function() k.ListBox1.Items.Cast(Of String).ToArray()))
+        Assert.Equal({"i8b.txt", "i8d.txt"}, Run(Function() k.filek1.Cast(Of String).ToArray()))
+        Run(Sub()
+                k.Close()
+                Forms().lf.Hide()
+            End Sub)
+        Later(Sub() f.BejelentkezésToolStripMenuItem.PerformClick())
+        Assert.True(WaitFor(Function() Forms().bejelentkez.Visible))
+        Assert.True(Run(Function() Forms().bejelentkez.Enabled And Forms().bejelentkez.Button2.CanSelect))
+        Run(Sub() Forms().bejelentkez.Close())
+        Assert.True(WaitFor(Function() Not Forms().bejelentkez.Visible And f.Enabled))
         Assert.Empty(Errors)
     End Sub
 
