@@ -101,12 +101,12 @@ hibakezelo:
     End Sub
 
     Private Sub ListBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListBox1.KeyDown
-        ' KeyValue 16 is the Shift key; lenyom records whether it is held.
-        If e.KeyValue = 16 Then lenyom = True
+        ' lenyom records whether the Shift key is held.
+        If e.KeyCode = Keys.ShiftKey Then lenyom = True
     End Sub
 
     Private Sub ListBox1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListBox1.KeyUp
-        If e.KeyValue = 16 Then lenyom = False
+        If e.KeyCode = Keys.ShiftKey Then lenyom = False
     End Sub
 
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
@@ -160,11 +160,11 @@ hibakezelo:
 
     End Sub
     Private Sub ListBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListBox2.KeyDown
-        If e.KeyValue = 16 Then lenyom = True
+        If e.KeyCode = Keys.ShiftKey Then lenyom = True
     End Sub
 
     Private Sub ListBox2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListBox2.KeyUp
-        If e.KeyValue = 16 Then lenyom = False
+        If e.KeyCode = Keys.ShiftKey Then lenyom = False
     End Sub
 
     Private Sub ListBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox2.SelectedIndexChanged
@@ -301,7 +301,7 @@ hibakezelo:
     End Sub
 
     Private Sub Form9_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        If e.KeyValue = 16 Then lenyom = True
+        If e.KeyCode = Keys.ShiftKey Then lenyom = True
     End Sub
 
     Private Sub B1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BSlot1.Click

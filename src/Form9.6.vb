@@ -200,39 +200,39 @@ Partial Public Class Form9
     ''' button sets the flag on KeyDown and clears it on KeyUp.
     ''' </summary>
     Private Sub Button1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Button1.KeyDown
-        If e.KeyValue = Keys.ShiftKey Then lenyom = True
+        If e.KeyCode = Keys.ShiftKey Then lenyom = True
     End Sub
     Private Sub Button1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Button1.KeyUp
-        If e.KeyValue = Keys.ShiftKey Then lenyom = False
+        If e.KeyCode = Keys.ShiftKey Then lenyom = False
     End Sub
     Private Sub Button5_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Button5.KeyDown
-        If e.KeyValue = Keys.ShiftKey Then lenyom = True
+        If e.KeyCode = Keys.ShiftKey Then lenyom = True
     End Sub
     Private Sub Button2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Button2.KeyDown
-        If e.KeyValue = Keys.ShiftKey Then lenyom = True
+        If e.KeyCode = Keys.ShiftKey Then lenyom = True
     End Sub
     Private Sub Button6_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Button6.KeyDown
-        If e.KeyValue = Keys.ShiftKey Then lenyom = True
+        If e.KeyCode = Keys.ShiftKey Then lenyom = True
     End Sub
     Private Sub Button3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Button3.KeyDown
-        If e.KeyValue = Keys.ShiftKey Then lenyom = True
+        If e.KeyCode = Keys.ShiftKey Then lenyom = True
     End Sub
     Private Sub Button5_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Button5.KeyUp
-        If e.KeyValue = Keys.ShiftKey Then lenyom = False
+        If e.KeyCode = Keys.ShiftKey Then lenyom = False
     End Sub
     Private Sub Button2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Button2.KeyUp
-        If e.KeyValue = Keys.ShiftKey Then lenyom = False
+        If e.KeyCode = Keys.ShiftKey Then lenyom = False
     End Sub
     Private Sub Button6_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Button6.KeyUp
-        If e.KeyValue = Keys.ShiftKey Then lenyom = False
+        If e.KeyCode = Keys.ShiftKey Then lenyom = False
     End Sub
     Private Sub Button3_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Button3.KeyUp
-        If e.KeyValue = Keys.ShiftKey Then lenyom = False
+        If e.KeyCode = Keys.ShiftKey Then lenyom = False
     End Sub
     ''' <summary>
     ''' Clears the flag when the form itself receives the Shift KeyUp.
     ''' </summary>
     Private Sub Form9_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
-        If e.KeyValue = Keys.ShiftKey Then lenyom = False
+        If e.KeyCode = Keys.ShiftKey Then lenyom = False
     End Sub
 End Class

@@ -18,12 +18,19 @@ Partial Public Class Form9
         Loop
         a = 1
         Do Until a > 100000
+            If _selectedLeft(a) Then
+                My.Computer.FileSystem.DeleteFile(ListBox2.SelectedItem & "\" & ListEntries(3, a))
+            End If
+            a = a + 1
+        Loop
+        a = 1
+        Do Until a > 100000
             If _selectedRight(a) Then
                 b = 1
                 c = 1
-                ' Rows already removed from FileTable in this pass (torolt) shift later rows up,
-                ' so the target's visible position is a - torolt. This loop walks past the visible
-                ' rows before it, counting only kinds whose filter box is pressed (Fixed3D).
+                ' Rows already removed from FileTable (torolt, on either side) shift later rows
+                ' up, so the target's visible position is a - torolt. This loop walks past the
+                ' visible rows before it, counting only kinds whose filter box is pressed (Fixed3D).
                 Do Until b > a - torolt - 1
                     Select Case FileTable(2, c)
                         Case "J"
@@ -52,25 +59,15 @@ Partial Public Class Form9
                         FileTable(3, e) = FileTable(3, e + 1)
                         e = e + 1
                     Loop
+                    torolt = torolt + 1
                 Else
+                    ' The file of column 1 is gone, so the only direction that still has a source
+                    ' is B, which uses column 3.
                     FileTable(1, c) = ""
+                    FileTable(2, c) = "B"
                 End If
-                torolt = torolt + 1
             End If
-            a = a + 1
-        Loop
-        ' The left pass counts its own removals, so the right pass's count must not carry over.
-        torolt = 0
-        '########################################################################fájlban törlés vége
-        a = 1
-        Do Until a > 100000
-            If _selectedLeft(a) Then
-                My.Computer.FileSystem.DeleteFile(ListBox2.SelectedItem & "\" & ListEntries(3, a))
-            End If
-            a = a + 1
-        Loop
-        a = 1
-        Do Until a > 100000
+            '########################################################################fájlban törlés vége
             If _selectedLeft(a) Then
                 b = 1
                 c = 1
@@ -102,17 +99,17 @@ Partial Public Class Form9
                     ' Clears the table from the stop point of the shift to the last index.
                     Do Until e = 100000
                         FileTable(1, e) = ""
-                        FileTable(2, e) = "S"
+                        FileTable(2, e) = ""
                         FileTable(3, e) = ""
                         e = e + 1
                     Loop
+                    torolt = torolt + 1
                 Else
                     ' The left file is gone, so the only direction that still has a source is J,
                     ' which uses column 1.
                     FileTable(3, c) = ""
                     FileTable(2, c) = "J"
                 End If
-                torolt = torolt + 1
             End If
             a = a + 1
         Loop

@@ -329,6 +329,41 @@ Public Class OsszehasonlitasTeszt
         Assert.Empty(Errors)
     End Sub
 
+    ''' <summary>
+    ''' Several files deleted at once, three chosen with a Shift-click: the row of a file on one side
+    ''' only goes, a pair whose left file goes turns to ←, and the board holds just the rows the
+    ''' remaining files give, which sync copies back.
+    ''' </summary>
+    <Fact>
+    Public Sub TobbKijeloltFajlTorlese_ShiftKattintassal()
+        Dim root = Mappak("tobbtorles")
+        Dim bal = Path.Combine(root, "bal"), jobb = Path.Combine(root, "jobb")
+        Dim t = DateTime.Now.AddHours(-1)
+        For Each n In {"a", "b", "c"}
+            Fajl(Path.Combine(bal, n & ".txt"), t.AddMinutes(1))
+        Next
+        For Each n In {"b", "c", "d"}
+            Fajl(Path.Combine(jobb, n & ".txt"), t)
+        Next
+        Dim f1 = Indit()
+        Dim f = Nyit(f1, bal, jobb)
+        Vegig(f, Sub() f.Button3.PerformClick())
+        Assert.Equal({"a.txt|J|", "b.txt|J|b.txt", "c.txt|J|c.txt", "|B|d.txt"}, Sorok(f))
+        Esemeny(f.BSlot1, "OnClick", EventArgs.Empty)
+        Esemeny(f, "OnKeyDown", New KeyEventArgs(Keys.ShiftKey Or Keys.Shift))
+        Esemeny(f.BSlot3, "OnClick", EventArgs.Empty)
+        Esemeny(f, "OnKeyUp", New KeyEventArgs(Keys.ShiftKey))
+        Esemeny(f.InfoLabel4, "OnClick", EventArgs.Empty)
+        Later(Sub() Esemeny(f.PictureBox4, "OnClick", EventArgs.Empty))
+        Assert.NotNull(Answer("Biztosan törölni", DialogResult.Yes))
+        Assert.True(WaitFor(Function() Not File.Exists(Path.Combine(jobb, "d.txt")) AndAlso Sorok(f).Length < 4))
+        Assert.Equal({"|B|b.txt", "|B|c.txt"}, Sorok(f))
+        Assert.Empty(Directory.GetFiles(bal))
+        Vegig(f, Sub() f.Button4.PerformClick())
+        Assert.Equal(Path.Combine(jobb, "c.txt"), File.ReadAllText(Path.Combine(bal, "c.txt")))
+        Assert.Empty(Errors)
+    End Sub
+
     <Fact>
     Public Sub GorgetesRamutatasEsDatumMegjelenites()
         Dim root = Mappak("gorget")
