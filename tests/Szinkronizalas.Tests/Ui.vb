@@ -99,6 +99,15 @@ Public Module Ui
                         mezo.SetValue(forms, Nothing)
                     End If
                 Next
+                ' A window event still queued for a disposed form (its activation) puts it back
+                ' among the open forms under Mono, ahead of the new Form1: such forms go again.
+                For i = 1 To 5
+                    Application.DoEvents()
+                    Thread.Sleep(20)
+                Next
+                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.IsDisposed).ToList()
+                    f.Dispose()
+                Next
             End Sub)
         For i As Integer = 0 To files.Length - 2 Step 2
             Dim path = IO.Path.Combine(Folder, files(i))
