@@ -50,7 +50,7 @@ Public Class FelhasznaloTeszt
     ''' <summary>Closes the dialog and waits until its ShowDialog has ended, so that it can be opened again.</summary>
     Private Sub Becsuk(ByVal d As Form)
         Run(Sub() d.Close())
-        Assert.True(WaitFor(Function() Not d.Visible And Not d.Modal))
+        Assert.True(WaitFor(Function() Not d.Visible And NoDialog()))
     End Sub
 
     <Fact>
@@ -89,7 +89,7 @@ Public Class FelhasznaloTeszt
                 Assert.NotNull(Answer("Ez a felhasználónév már foglalt!", DialogResult.OK))
                 Becsuk(Run(Function() CType(Ablak.ujfelhasznalo, Form)))
             Else
-                Assert.True(WaitFor(Function() f.Text = Be & "i4sftpuj" And Not Ablak.ujfelhasznalo.Modal), f.Text)
+                Assert.True(WaitFor(Function() f.Text = Be & "i4sftpuj" And NoDialog()), f.Text)
                 Assert.Equal("s1", IO.File.ReadAllLines(Sftp & "i4sftpuj.skr")(0))
                 Assert.Equal("i4sftpuj<>s1" & SftpSor, SajatSkr())
             End If

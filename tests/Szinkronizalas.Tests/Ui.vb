@@ -81,11 +81,10 @@ Public Module Ui
         ' Open dialogs end first: a form disposed under one stays among the open forms for good
         ' under Mono, where the program's Form5 and MsgBox would find it first.
         Dim zarva = WaitFor(Function()
-                                Dim dialogok = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList()
-                                For Each f In dialogok
+                                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
                                     f.DialogResult = DialogResult.Cancel
                                 Next
-                                Return dialogok.Count = 0
+                                Return NoDialog()
                             End Function)
         If Not zarva Then Throw New TimeoutException("A dialog stays open.")
         ' A new process has none of the old one's windows: every default form instance goes.
@@ -116,6 +115,19 @@ Public Module Ui
         Errors.Clear()
         Later(Sub() Global.Szinkronizalas.My.MyProject.Forms.Form1.Show())
     End Sub
+
+    ''' <summary>
+    ''' True, on the UI thread, when no dialog is open and every ShowDialog has ended: Mono's modal
+    ''' loop makes its dialog the thread's main form and puts the old one back only at its very end,
+    ''' after hiding the dialog. A dialog disposed before that was seen to stay the main form for
+    ''' good: timers stopped and every menu opened after it failed.
+    ''' </summary>
+    Public Function NoDialog() As Boolean
+        Dim szal = GetType(Application).GetNestedType("MWFThread", BindingFlags.NonPublic)
+        Dim most = szal.GetProperty("Current", BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(Nothing)
+        Dim kornyezet = CType(szal.GetProperty("Context", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(most), ApplicationContext)
+        Return Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.Modal) AndAlso (kornyezet Is Nothing OrElse kornyezet.MainForm Is Nothing)
+    End Function
 
     ''' <summary>The text of an open message box, or Nothing.</summary>
     Public Function MessageText(ByVal f As Form) As String
