@@ -200,8 +200,7 @@ Partial Public Class Form1
             ' below 3.
             If KeepFlagsTwo <> "" And jelez < 3 Then
                 ' ablakmeretx = 0 means the maximized size of bejelentkez has not been measured
-                ' yet. The form is maximized invisibly at opacity 0 to read that size once, then
-                ' put back to 290 x 398.
+                ' yet. The form is maximized invisibly at opacity 0 to read that size once.
                 If ablakmeretx = 0 Then
                     bejelentkez.Opacity = 0
                     bejelentkez.Visible = True
@@ -210,13 +209,8 @@ Partial Public Class Form1
                     ablakmeretx = bejelentkez.Size.Width
                     ablakmerety = bejelentkez.Size.Height
                     bejelentkez.Visible = False
-                    bejelentkez.WindowState = FormWindowState.Normal
-                    bejelentkez.Width = 290
-                    bejelentkez.Height = 398
-                    bejelentkez.MaximizeBox = False
-                    bejelentkez.Opacity = 1
                     ' Under Mono a form once shown modelessly stays disabled in a later ShowDialog,
-                    ' so the login dialog is made anew.
+                    ' so the measured form goes and the login dialog is made anew.
                     bejelentkez.Dispose()
                 End If
                 merre = 1

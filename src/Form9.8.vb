@@ -14,10 +14,6 @@ Partial Public Class Form9
             If _selectedRight(a) Then
                 My.Computer.FileSystem.DeleteFile(ListBox1.SelectedItem & "\" & ListEntries(1, a))
             End If
-            a = a + 1
-        Loop
-        a = 1
-        Do Until a > 100000
             If _selectedLeft(a) Then
                 My.Computer.FileSystem.DeleteFile(ListBox2.SelectedItem & "\" & ListEntries(3, a))
             End If

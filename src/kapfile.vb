@@ -289,13 +289,8 @@ hiba:
                     Form1.ablakmeretx = bejelentkez.Size.Width
                     Form1.ablakmerety = bejelentkez.Size.Height
                     bejelentkez.Visible = False
-                    bejelentkez.WindowState = FormWindowState.Normal
-                    bejelentkez.Width = 290
-                    bejelentkez.Height = 398
-                    bejelentkez.MaximizeBox = False
-                    bejelentkez.Opacity = 1
                     ' Under Mono a form once shown modelessly stays disabled in a later ShowDialog,
-                    ' so the login dialog is made anew.
+                    ' so the measured form goes and the login dialog is made anew.
                     bejelentkez.Dispose()
                 End If
                 Form1.merre = 1
