@@ -24,10 +24,11 @@ Partial Public Class Form9
             If _selectedRight(a) Then
                 b = 1
                 c = 1
-                ' Rows already removed from FileTable (torolt, on either side) shift later rows
-                ' up, so the target's visible position is a - torolt. This loop walks past the
-                ' visible rows before it, counting only kinds whose filter box is pressed (Fixed3D).
-                Do Until b > a - torolt - 1
+                ' Rows already removed from FileTable, or turned to a kind whose filter box is not
+                ' pressed (torolt, on either side), shift later shown rows up, so the target's
+                ' visible position is a - torolt. This loop counts the rows whose kind's filter box
+                ' is pressed (Fixed3D) and ends on the one at that place.
+                Do
                     Select Case FileTable(2, c)
                         Case "J"
                             If PictureBox1.BorderStyle = BorderStyle.Fixed3D Then
@@ -43,11 +44,12 @@ Partial Public Class Form9
                             End If
                     End Select
                     c = c + 1
-                Loop
+                Loop Until b > a - torolt
+                c = c - 1
                 ' A row stays while either side still has a file. If the other side's name is
-                ' empty, the row is removed by shifting every later row up by one until the empty
-                ' end marker. Otherwise only the deleted side's name is cleared.
-                If FileTable(3, c) = "" Then
+                ' empty or its file goes too, the row is removed by shifting every later row up by
+                ' one until the empty end marker. Otherwise only the deleted side's name is cleared.
+                If FileTable(3, c) = "" Or _selectedLeft(a) Then
                     e = c
                     Do Until FileTable(2, e) = ""
                         FileTable(1, e) = FileTable(1, e + 1)
@@ -61,13 +63,14 @@ Partial Public Class Form9
                     ' is B, which uses column 3.
                     FileTable(1, c) = ""
                     FileTable(2, c) = "B"
+                    If PictureBox2.BorderStyle <> BorderStyle.Fixed3D Then torolt = torolt + 1
                 End If
             End If
             '########################################################################fájlban törlés vége
-            If _selectedLeft(a) Then
+            If _selectedLeft(a) And Not _selectedRight(a) Then
                 b = 1
                 c = 1
-                Do Until b > a - torolt - 1
+                Do
                     Select Case FileTable(2, c)
                         Case "J"
                             If PictureBox1.BorderStyle = BorderStyle.Fixed3D Then
@@ -83,7 +86,8 @@ Partial Public Class Form9
                             End If
                     End Select
                     c = c + 1
-                Loop
+                Loop Until b > a - torolt
+                c = c - 1
                 If FileTable(1, c) = "" Then
                     e = c
                     Do Until FileTable(2, e) = ""
@@ -105,6 +109,7 @@ Partial Public Class Form9
                     ' which uses column 1.
                     FileTable(3, c) = ""
                     FileTable(2, c) = "J"
+                    If PictureBox1.BorderStyle <> BorderStyle.Fixed3D Then torolt = torolt + 1
                 End If
             End If
             a = a + 1

@@ -326,6 +326,28 @@ Public Class OsszehasonlitasTeszt
         Assert.True(WaitFor(Function() Sorok(f)(0) = "b.txt|J|"))
         Assert.False(File.Exists(Path.Combine(jobb, "b.txt")))
         Assert.True(File.Exists(Path.Combine(bal, "b.txt")))
+        ' With a filter box hiding rows before the chosen one, on either side exactly that row goes.
+        Fajl(Path.Combine(jobb, "c.txt"), t)
+        Fajl(Path.Combine(bal, "x.txt"), t)
+        Fajl(Path.Combine(jobb, "y.txt"), t)
+        Vegig(f, Sub() f.Button3.PerformClick())
+        Esemeny(f.PictureBox1, "OnClick", EventArgs.Empty)
+        Assert.Equal({"|B|c.txt", "|B|y.txt"}, Sorok(f))
+        Esemeny(f.InfoLabel2, "OnClick", EventArgs.Empty)
+        Later(Sub() Esemeny(f.PictureBox4, "OnClick", EventArgs.Empty))
+        Answer("Biztosan törölni", DialogResult.Yes)
+        Assert.True(WaitFor(Function() Not File.Exists(Path.Combine(jobb, "y.txt"))))
+        Assert.Equal({"|B|c.txt"}, Sorok(f))
+        Esemeny(f.PictureBox1, "OnClick", EventArgs.Empty)
+        Esemeny(f.PictureBox2, "OnClick", EventArgs.Empty)
+        Assert.Equal({"b.txt|J|", "x.txt|J|"}, Sorok(f))
+        Esemeny(f.BSlot2, "OnClick", EventArgs.Empty)
+        Later(Sub() Esemeny(f.PictureBox4, "OnClick", EventArgs.Empty))
+        Answer("Biztosan törölni", DialogResult.Yes)
+        Assert.True(WaitFor(Function() Not File.Exists(Path.Combine(bal, "x.txt"))))
+        Assert.Equal({"b.txt|J|"}, Sorok(f))
+        Esemeny(f.PictureBox2, "OnClick", EventArgs.Empty)
+        Assert.Equal({"b.txt|J|", "|B|c.txt"}, Sorok(f))
         Assert.Empty(Errors)
     End Sub
 
@@ -361,6 +383,27 @@ Public Class OsszehasonlitasTeszt
         Assert.Empty(Directory.GetFiles(bal))
         Vegig(f, Sub() f.Button4.PerformClick())
         Assert.Equal(Path.Combine(jobb, "c.txt"), File.ReadAllText(Path.Combine(bal, "c.txt")))
+        ' With ← hidden, rows whose arrow turns to ← leave the board and later rows keep their files;
+        ' a row whose two files both go is removed.
+        For Each n In {"m", "n"}
+            Fajl(Path.Combine(bal, n & ".txt"), t.AddMinutes(1))
+            Fajl(Path.Combine(jobb, n & ".txt"), t)
+        Next
+        Fajl(Path.Combine(bal, "z.txt"), t)
+        Vegig(f, Sub() f.Button3.PerformClick())
+        Esemeny(f.PictureBox2, "OnClick", EventArgs.Empty)
+        Assert.Equal({"m.txt|J|m.txt", "n.txt|J|n.txt", "z.txt|J|"}, Sorok(f))
+        Esemeny(f.BSlot1, "OnClick", EventArgs.Empty)
+        Esemeny(f, "OnKeyDown", New KeyEventArgs(Keys.ShiftKey Or Keys.Shift))
+        Esemeny(f.BSlot2, "OnClick", EventArgs.Empty)
+        Esemeny(f, "OnKeyUp", New KeyEventArgs(Keys.ShiftKey))
+        Esemeny(f.InfoLabel2, "OnClick", EventArgs.Empty)
+        Later(Sub() Esemeny(f.PictureBox4, "OnClick", EventArgs.Empty))
+        Answer("Biztosan törölni", DialogResult.Yes)
+        Assert.True(WaitFor(Function() Not File.Exists(Path.Combine(jobb, "n.txt"))))
+        Assert.Equal({"z.txt|J|"}, Sorok(f))
+        Esemeny(f.PictureBox2, "OnClick", EventArgs.Empty)
+        Assert.Equal({"|B|m.txt", "z.txt|J|"}, Sorok(f))
         Assert.Empty(Errors)
     End Sub
 
