@@ -80,6 +80,20 @@ Public Class OsszehasonlitasTeszt
         Run(Sub() GetType(Control).GetMethod(nev, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e}))
     End Sub
 
+    ''' <summary>Clicks c with Shift held, Shift sent as Mono does (KeyValue 65552).</summary>
+    Private Sub ShiftKattintas(ByVal f As Global.Szinkronizalas.Form9, ByVal c As Control)
+        Esemeny(f, "OnKeyDown", New KeyEventArgs(Keys.ShiftKey Or Keys.Shift))
+        Esemeny(c, "OnClick", EventArgs.Empty)
+        Esemeny(f, "OnKeyUp", New KeyEventArgs(Keys.ShiftKey))
+    End Sub
+
+    ''' <summary>Deletes the selected files with the bin box and Igen, and waits until fajl is gone.</summary>
+    Private Sub Torles(ByVal f As Global.Szinkronizalas.Form9, ByVal fajl As String)
+        Later(Sub() Esemeny(f.PictureBox4, "OnClick", EventArgs.Empty))
+        Assert.NotNull(Answer("Biztosan törölni", DialogResult.Yes))
+        Assert.True(WaitFor(Function() Not File.Exists(fajl)))
+    End Sub
+
     ''' <summary>
     ''' Chooses mappa in the folder dialog dlg that katt opens and presses OK, as the user does.
     ''' </summary>
@@ -334,17 +348,13 @@ Public Class OsszehasonlitasTeszt
         Esemeny(f.PictureBox1, "OnClick", EventArgs.Empty)
         Assert.Equal({"|B|c.txt", "|B|y.txt"}, Sorok(f))
         Esemeny(f.InfoLabel2, "OnClick", EventArgs.Empty)
-        Later(Sub() Esemeny(f.PictureBox4, "OnClick", EventArgs.Empty))
-        Answer("Biztosan törölni", DialogResult.Yes)
-        Assert.True(WaitFor(Function() Not File.Exists(Path.Combine(jobb, "y.txt"))))
+        Torles(f, Path.Combine(jobb, "y.txt"))
         Assert.Equal({"|B|c.txt"}, Sorok(f))
         Esemeny(f.PictureBox1, "OnClick", EventArgs.Empty)
         Esemeny(f.PictureBox2, "OnClick", EventArgs.Empty)
         Assert.Equal({"b.txt|J|", "x.txt|J|"}, Sorok(f))
         Esemeny(f.BSlot2, "OnClick", EventArgs.Empty)
-        Later(Sub() Esemeny(f.PictureBox4, "OnClick", EventArgs.Empty))
-        Answer("Biztosan törölni", DialogResult.Yes)
-        Assert.True(WaitFor(Function() Not File.Exists(Path.Combine(bal, "x.txt"))))
+        Torles(f, Path.Combine(bal, "x.txt"))
         Assert.Equal({"b.txt|J|"}, Sorok(f))
         Esemeny(f.PictureBox2, "OnClick", EventArgs.Empty)
         Assert.Equal({"b.txt|J|", "|B|c.txt"}, Sorok(f))
@@ -372,13 +382,9 @@ Public Class OsszehasonlitasTeszt
         Vegig(f, Sub() f.Button3.PerformClick())
         Assert.Equal({"a.txt|J|", "b.txt|J|b.txt", "c.txt|J|c.txt", "|B|d.txt"}, Sorok(f))
         Esemeny(f.BSlot1, "OnClick", EventArgs.Empty)
-        Esemeny(f, "OnKeyDown", New KeyEventArgs(Keys.ShiftKey Or Keys.Shift))
-        Esemeny(f.BSlot3, "OnClick", EventArgs.Empty)
-        Esemeny(f, "OnKeyUp", New KeyEventArgs(Keys.ShiftKey))
+        ShiftKattintas(f, f.BSlot3)
         Esemeny(f.InfoLabel4, "OnClick", EventArgs.Empty)
-        Later(Sub() Esemeny(f.PictureBox4, "OnClick", EventArgs.Empty))
-        Assert.NotNull(Answer("Biztosan törölni", DialogResult.Yes))
-        Assert.True(WaitFor(Function() Not File.Exists(Path.Combine(jobb, "d.txt")) AndAlso Sorok(f).Length < 4))
+        Torles(f, Path.Combine(jobb, "d.txt"))
         Assert.Equal({"|B|b.txt", "|B|c.txt"}, Sorok(f))
         Assert.Empty(Directory.GetFiles(bal))
         Vegig(f, Sub() f.Button4.PerformClick())
@@ -394,13 +400,9 @@ Public Class OsszehasonlitasTeszt
         Esemeny(f.PictureBox2, "OnClick", EventArgs.Empty)
         Assert.Equal({"m.txt|J|m.txt", "n.txt|J|n.txt", "z.txt|J|"}, Sorok(f))
         Esemeny(f.BSlot1, "OnClick", EventArgs.Empty)
-        Esemeny(f, "OnKeyDown", New KeyEventArgs(Keys.ShiftKey Or Keys.Shift))
-        Esemeny(f.BSlot2, "OnClick", EventArgs.Empty)
-        Esemeny(f, "OnKeyUp", New KeyEventArgs(Keys.ShiftKey))
+        ShiftKattintas(f, f.BSlot2)
         Esemeny(f.InfoLabel2, "OnClick", EventArgs.Empty)
-        Later(Sub() Esemeny(f.PictureBox4, "OnClick", EventArgs.Empty))
-        Answer("Biztosan törölni", DialogResult.Yes)
-        Assert.True(WaitFor(Function() Not File.Exists(Path.Combine(jobb, "n.txt"))))
+        Torles(f, Path.Combine(jobb, "n.txt"))
         Assert.Equal({"z.txt|J|"}, Sorok(f))
         Esemeny(f.PictureBox2, "OnClick", EventArgs.Empty)
         Assert.Equal({"|B|m.txt", "z.txt|J|"}, Sorok(f))
