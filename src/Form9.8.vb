@@ -181,7 +181,7 @@ hiba:
     Private Sub MoveEntriesToType(ByVal a)
         Dim i As Integer
         Dim bby As Boolean = False
-        Dim c, d As Double
+        Dim c, d, rejtett As Double
         i = 1
         Do Until i > 100000
             If _selectedRight(i) Or _selectedLeft(i) Then
@@ -191,7 +191,8 @@ hiba:
 
 ' Maps visible row i to its FileTable index. c counts only rows whose kind is shown, and d ends
 ' one past the row that made c exceed i. Example: codes J,S,B with S hidden and i = 2 stops at d =
-' 4, so row 3 is used.
+' 4, so row 3 is used. Selected rows already turned to a hidden kind (rejtett) shift later shown
+' rows up.
 SK2:
                 Select Case FileTable(2, d)
                     Case "J"
@@ -208,7 +209,7 @@ SK2:
                         End If
                 End Select
                 d = d + 1
-                If c <= i Then GoTo SK2
+                If c <= i - rejtett Then GoTo SK2
                 d = d - 1
                 If a = "S" Then
                     Select Case ListEntries(2, i)
@@ -244,6 +245,7 @@ SK2:
                         End Select
                     End If
                 End If
+                If Not Latszik(FileTable(2, d)) Then rejtett = rejtett + 1
             End If
             i = i + 1
         Loop
@@ -265,13 +267,24 @@ SK2:
             VScrollBar2.Maximum = 0
         End If
     End Sub
+    ''' <summary>Whether rows of direction code kod are shown: its filter box is pressed (Fixed3D).</summary>
+    Private Function Latszik(ByVal kod) As Boolean
+        Select Case kod
+            Case "J"
+                Return PictureBox1.BorderStyle = BorderStyle.Fixed3D
+            Case "B"
+                Return PictureBox2.BorderStyle = BorderStyle.Fixed3D
+            Case Else
+                Return PictureBox3.BorderStyle = BorderStyle.Fixed3D
+        End Select
+    End Function
     ''' <summary>
     ''' Flips selected rows between J and B. A side with no file turns the row into S, and rows
     ''' already S are left as they are.
     ''' </summary>
     Private Sub RebalanceEntries()
         Dim i As Integer
-        Dim c, d As Double
+        Dim c, d, rejtett As Double
         Dim bby As Boolean = False
         i = 1
         Do Until i > 100000
@@ -296,7 +309,7 @@ SK2:
                         End If
                 End Select
                 d = d + 1
-                If c <= i Then GoTo SK2
+                If c <= i - rejtett Then GoTo SK2
                 d = d - 1
                 Select Case ListEntries(2, i)
                     Case "J"
@@ -304,6 +317,7 @@ SK2:
                     Case "B"
                         If Not (FileTable(1, d) = "") Then FileTable(2, d) = "J" Else FileTable(2, d) = "S"
                 End Select
+                If Not Latszik(FileTable(2, d)) Then rejtett = rejtett + 1
             End If
             i = i + 1
         Loop
@@ -333,7 +347,7 @@ SK2:
     ''' </summary>
     Private Sub SelectPageEntries(ByVal a)
         Dim i As Integer
-        Dim c, e As Double
+        Dim c, e, rejtett As Double
         Dim f As Boolean = False
         ' A click on an empty slot past the end of the list does nothing, even if rows are
         ' selected.
@@ -360,7 +374,7 @@ SK5:
                         End If
                 End Select
                 e = e + 1
-                If c <= i Then GoTo SK5
+                If c <= i - rejtett Then GoTo SK5
                 e = e - 1
                 Select Case ListEntries(2, i)
                     Case "J"
@@ -378,6 +392,7 @@ SK5:
                             FileTable(2, e) = "S"
                         End If
                 End Select
+                If Not Latszik(FileTable(2, e)) Then rejtett = rejtett + 1
             End If
             i = i + 1
         Loop

@@ -273,6 +273,21 @@ Public Class OsszehasonlitasTeszt
         Assert.Equal("c.txt", Run(Function() f.InfoLabel1.Text))
         Run(Sub() f.JobbNyílToolStripMenuItem.PerformClick())
         Assert.Equal(4, Sorok(f).Length)
+        ' With the none box released, a selected row turned to none leaves the board, and the next
+        ' selected row is still the one chosen: Megfordít, Üres, then an arrow box.
+        For Each valaszt As Action In {Sub() f.MegfordítToolStripMenuItem.PerformClick(), Sub() f.ÜresToolStripMenuItem.PerformClick(), Sub() Esemeny(f.FirstPreview, "OnClick", EventArgs.Empty)}
+            Esemeny(f.PictureBox3, "OnClick", EventArgs.Empty)
+            Esemeny(f.BSlot1, "OnClick", EventArgs.Empty)
+            Esemeny(f.BSlot2, "OnClick", EventArgs.Empty)
+            Run(valaszt)
+            Assert.Equal({"d.txt|J|d.txt"}, Sorok(f))
+            Esemeny(f.PictureBox3, "OnClick", EventArgs.Empty)
+            Esemeny(f.BSlot1, "OnClick", EventArgs.Empty)
+            Esemeny(f.BSlot2, "OnClick", EventArgs.Empty)
+            Run(Sub() f.JobbraToolStripMenuItem.PerformClick())
+            Esemeny(f, "OnClick", EventArgs.Empty)
+        Next
+        Assert.Equal({"a.txt|J|", "b.txt|J|", "|S|c.txt", "d.txt|J|d.txt"}, Sorok(f))
         Assert.Empty(Errors)
     End Sub
 
