@@ -63,7 +63,7 @@ Partial Public Class Form9
                     ' is B, which uses column 3.
                     FileTable(1, c) = ""
                     FileTable(2, c) = "B"
-                    If PictureBox2.BorderStyle <> BorderStyle.Fixed3D Then torolt = torolt + 1
+                    If Not Latszik(FileTable(2, c)) Then torolt = torolt + 1
                 End If
             End If
             '########################################################################fájlban törlés vége
@@ -109,7 +109,7 @@ Partial Public Class Form9
                     ' which uses column 1.
                     FileTable(3, c) = ""
                     FileTable(2, c) = "J"
-                    If PictureBox1.BorderStyle <> BorderStyle.Fixed3D Then torolt = torolt + 1
+                    If Not Latszik(FileTable(2, c)) Then torolt = torolt + 1
                 End If
             End If
             a = a + 1
