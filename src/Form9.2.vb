@@ -292,7 +292,7 @@ Partial Public Class Form9
             Do Until vege(j) = ""
                 ' A name is kept when its lowercased text, without its last two characters, ends
                 ' with any collected type, whatever its case.
-                If vege(j).ToLower = e.Substring(Len(e) - Len(vege(j))) Then
+                If e.EndsWith(vege(j).ToLower, StringComparison.Ordinal) Then
                     sta = True
                     Exit Do
                 End If
@@ -326,7 +326,7 @@ Partial Public Class Form9
             j = 0
             Dim sta As Boolean = False
             Do Until vege(j) = ""
-                If vege(j).ToLower = e.Substring(Len(e) - Len(vege(j))) Then
+                If e.EndsWith(vege(j).ToLower, StringComparison.Ordinal) Then
                     sta = True
                     Exit Do
                 End If

@@ -215,16 +215,20 @@ Public Class OsszehasonlitasTeszt
         Fajl(Path.Combine(jobb, "al", "jegyzet.txt"), t)
         Fajl(Path.Combine(jobb, "al", "adat.dat"), t)
         Fajl(Path.Combine(jobb, "level.txt.bak"), t)
+        ' A name shorter than another checked extension.
+        Fajl(Path.Combine(bal, "a.c"), t)
         Dim f1 = Indit()
-        ' The main window's filter on, with *.txt added to the checked extensions.
+        ' The main window's filter on, with *.txt and "*.html;*.c;" added to the checked extensions.
         Run(Sub()
                 f1.CheckBox2.Checked = True
                 f1.TextBox1.Text = "*.txt"
                 f1.Button5.PerformClick()
+                f1.TextBox1.Text = "*.html;*.c;"
+                f1.Button5.PerformClick()
             End Sub)
         Dim f = Nyit(f1, bal, jobb)
         Vegig(f, Sub() f.Button3.PerformClick())
-        Assert.Equal({"level.txt|J|", "|B|al\jegyzet.txt"}, Sorok(f))
+        Assert.Equal({"a.c|J|", "level.txt|J|", "|B|al\jegyzet.txt"}, Sorok(f))
         Assert.Empty(Errors)
     End Sub
 
