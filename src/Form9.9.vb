@@ -247,6 +247,9 @@ hiba:   MsgBox("Nem tudom betölteni a fájlt.", MsgBoxStyle.Critical)
     End Sub
 
     Private Sub BalNyílToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BalNyílToolStripMenuItem.Click
+        val = 0
+        VScrollBar1.Value = val
+        VScrollBar2.Value = val
         ApplyPlaceholderImages()
         If PictureBox2.BorderStyle = Windows.Forms.BorderStyle.Fixed3D Then
             PictureBox2.BorderStyle = Windows.Forms.BorderStyle.FixedSingle
@@ -279,6 +282,9 @@ hiba:   MsgBox("Nem tudom betölteni a fájlt.", MsgBoxStyle.Critical)
     End Sub
 
     Private Sub EgyenlőToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EgyenlőToolStripMenuItem.Click
+        val = 0
+        VScrollBar1.Value = val
+        VScrollBar2.Value = val
         ApplyPlaceholderImages()
         If PictureBox3.BorderStyle = Windows.Forms.BorderStyle.Fixed3D Then
             PictureBox3.BorderStyle = Windows.Forms.BorderStyle.FixedSingle
@@ -311,6 +317,9 @@ hiba:   MsgBox("Nem tudom betölteni a fájlt.", MsgBoxStyle.Critical)
     End Sub
 
     Private Sub JobbNyílToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles JobbNyílToolStripMenuItem.Click
+        val = 0
+        VScrollBar1.Value = val
+        VScrollBar2.Value = val
         ApplyPlaceholderImages()
         If PictureBox1.BorderStyle = Windows.Forms.BorderStyle.Fixed3D Then
             PictureBox1.BorderStyle = Windows.Forms.BorderStyle.FixedSingle

@@ -452,6 +452,10 @@ Public Class OsszehasonlitasTeszt
         Assert.Equal("zz.txt", Run(Function() f.ExtraLabel25.Text))
         ' The right name's tooltip tells its own date and size.
         Assert.StartsWith("zz.txt          Módosítva: ", Run(Function() f.ToolTip1.GetToolTip(f.ExtraLabel25)))
+        ' Műveletek › Jobb nyíl hides the → rows as their box does, and shows the rest from the top.
+        Run(Sub() f.JobbNyílToolStripMenuItem.PerformClick())
+        Assert.Equal("zz.txt", Run(Function() f.InfoLabel1.Text))
+        Run(Sub() f.JobbNyílToolStripMenuItem.PerformClick())
         For i = 1 To 5
             Esemeny(f.Panel2, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 5, 5, 120))
         Next
