@@ -90,6 +90,7 @@ Partial Public Class Form1
                     ' l2 now sits on the terminator slot, and it is set empty so the list still
                     ' ends there.
                     vege(l2) = ""
+                    l1 -= 1
                 End If
                 l1 += 1
             End While

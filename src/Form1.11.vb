@@ -119,6 +119,7 @@ Partial Public Class Form1
                         ' Clears the slot that held the old last entry so the list stays
                         ' terminated.
                         vege(bb) = ""
+                        aa = aa - 1
                     End If
                     aa = aa + 1
                 Loop
@@ -536,6 +537,7 @@ Partial Public Class Form1
                             bb = bb + 1
                         Loop
                         vege(bb) = ""
+                        aa = aa - 1
                     End If
                     aa = aa + 1
                 Loop
@@ -749,6 +751,7 @@ VEGE:
                             bb = bb + 1
                         Loop
                         vege(bb) = ""
+                        aa = aa - 1
                     End If
                     aa = aa + 1
                 Loop
@@ -1103,6 +1106,7 @@ VEGE:
                             bb = bb + 1
                         Loop
                         vege(bb) = ""
+                        aa = aa - 1
                     End If
                     aa = aa + 1
                 Loop

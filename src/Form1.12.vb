@@ -117,6 +117,7 @@ Partial Public Class Form1
                         ii += 1
                     Loop
                     vege(ii) = ""
+                    ee -= 1
                 End If
                 ee += 1
             Loop
@@ -300,6 +301,7 @@ Partial Public Class Form1
                     ii += 1
                 Loop
                 vege(ii) = ""
+                ee -= 1
             End If
             ee += 1
         Loop
@@ -512,6 +514,7 @@ Partial Public Class Form1
                     ii += 1
                 Loop
                 vege(ii) = ""
+                ee -= 1
             End If
             ee += 1
         Loop

@@ -245,6 +245,7 @@ Partial Public Class Form9
                     v = v + 1
                 Loop
                 vege(v) = ""
+                i = i - 1
             End If
             i = i + 1
         Loop

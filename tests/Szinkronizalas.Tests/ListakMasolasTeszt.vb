@@ -310,14 +310,18 @@ Public Class ListakMasolasTeszt
 
     <Fact>
     Public Sub Szuro_TobbKiterjesztesesBejegyzesEsKozvetlenFajlok()
-        Dim d = Mappa("szuro", "src/d/a.tex=a", "src/d/b.bib=b", "src/d/c.pdf=c", "src/d/e.txt=e", "src/d/al/f.tex=f", "src/d/al/g.pdf=g", "src/h.pdf=h", "src/i.txt=i", "src/j.latex=j", "cel/.keep=")
-        ' "Ha a célhelyen régebbi fájl van" alone: SyncLocalFolders with masolasq and mappamasolq.
-        ' A file goes by its extension: j.latex is not a .tex file.
-        Dim f = Indit(Beallitas({"*.tex;*.bib;|True", "*.pdf|False", "*.txt|True"}, True, {"i5 szuro|True|" & d & "/src/d|" & d & "/src/h.pdf|" & d & "/src/i.txt|" & d & "/src/j.latex"}, {}, {}, False, True))
+        Dim d = Mappa("szuro", "src/d/a.tex=a", "src/d/b.bib=b", "src/d/c.pdf=c", "src/d/e.txt=e", "src/d/al/f.tex=f", "src/d/al/g.pdf=g", "src/h.pdf=h", "src/i.txt=i", "src/j.latex=j", "cel/d/a.tex=cel")
+        IO.File.SetLastWriteTime(d & "/cel/d/a.tex", DateTime.Now.AddHours(1))
+        ' "Ha a célhelyen újabb fájl van" alone: SyncLocalFolders with masolas and mappamasol.
+        ' A file goes by its extension: j.latex is not a .tex file. Repeated extensions, even two
+        ' in a row, are read once: the newer a.tex is asked about once.
+        Dim f = Indit(Beallitas({"*.tex;*.bib;|True", "*.pdf|False", "*.bib|True", "*.tex|True", "*.txt|True"}, True, {"i5 szuro|True|" & d & "/src/d|" & d & "/src/h.pdf|" & d & "/src/i.txt|" & d & "/src/j.latex"}, {}, {}, True, False))
         Later(Sub() f.Button4.PerformClick())
         MappaValaszt(d & "/cel")
+        Kerdes(3)
         Vege(f)
-        Assert.Equal({".keep", "d/a.tex", "d/al/f.tex", "d/b.bib", "d/e.txt", "i.txt"}, Fajlok(d & "/cel"))
+        Assert.Equal({"d/a.tex", "d/al/f.tex", "d/b.bib", "d/e.txt", "i.txt"}, Fajlok(d & "/cel"))
+        Assert.Equal("cel", IO.File.ReadAllText(d & "/cel/d/a.tex"))
         Assert.Empty(Errors)
     End Sub
 
