@@ -249,6 +249,9 @@ SK2:
             End If
             i = i + 1
         Loop
+        ' A selected row that left the board hands its place, and its mark, to a row not chosen:
+        ' then nothing stays selected, as after a click beside the board.
+        If rejtett > 0 Then Form9_Click(Me, EventArgs.Empty)
         RefreshBoard()
         VScrollBar1.Enabled = True
         VScrollBar2.Enabled = True
@@ -321,6 +324,7 @@ SK2:
             End If
             i = i + 1
         Loop
+        If rejtett > 0 Then Form9_Click(Me, EventArgs.Empty)
         RefreshBoard()
         VScrollBar1.Enabled = True
         VScrollBar2.Enabled = True
@@ -396,6 +400,7 @@ SK5:
             End If
             i = i + 1
         Loop
+        If rejtett > 0 Then Form9_Click(Me, EventArgs.Empty)
         ' Only with nothing selected does the click act on the single clicked row.
         If Not f Then
             c = 1

@@ -285,6 +285,8 @@ Public Class OsszehasonlitasTeszt
             Esemeny(f.BSlot2, "OnClick", EventArgs.Empty)
             Run(valaszt)
             Assert.Equal({"d.txt|J|d.txt"}, Sorok(f))
+            ' The row that took a gone row's place is not left marked.
+            Assert.Equal(Color.White, Run(Function() f.BSlot1.BackColor))
             Esemeny(f.PictureBox3, "OnClick", EventArgs.Empty)
             Esemeny(f.BSlot1, "OnClick", EventArgs.Empty)
             Esemeny(f.BSlot2, "OnClick", EventArgs.Empty)
