@@ -258,7 +258,8 @@ Partial Public Class Form1
                 Case "Hétfőnként"
 
                     ' nab counts days back from today to the latest scheduled weekday. When today
-                    ' is that weekday it is 7, so last week's run is expected; for a Monday
+                    ' is that weekday it is 7, so last week's run is expected, until the scheduled
+                    ' time has passed (then 0, today's run, as for a daily schedule); for a Monday
                     ' schedule on a Wednesday it is 2.
                     Select Case DateTime.UtcNow.DayOfWeek
                         Case DayOfWeek.Monday
@@ -379,6 +380,7 @@ Partial Public Class Form1
                             nab = 7
                     End Select
             End Select
+            If nab = 7 And (DateTime.UtcNow.Hour > Hours(idi) Or (DateTime.UtcNow.Hour = Hours(idi) And DateTime.UtcNow.Minute >= perc(idi))) Then nab = 0
             '--------------------------------------------
             s = DateTime.UtcNow.AddDays(-nab)
             sbuf = ""

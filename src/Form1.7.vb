@@ -183,6 +183,8 @@ Partial Public Class Form1
 
         End If
 
+        ' On its own weekday, once its time has passed, a weekly schedule's latest run is today's.
+        If legrovidebbmultdatum = 7 And (Date.UtcNow.Hour > Hours(idi) Or (Date.UtcNow.Hour = Hours(idi) And Date.UtcNow.Minute >= perc(idi))) Then legrovidebbmultdatum = 0
         lastmentdate(idi) = Date.UtcNow.AddDays(-legrovidebbmultdatum)
         lastmentdate(idi) = lastmentdate(idi).Substring(0, Len(lastmentdate(idi)) - 3)
     End Sub
