@@ -144,6 +144,7 @@ Partial Public Class Form1
         If My.Computer.Network.IsAvailable Then
             If OtherText = "normal<>" Then
                 FtpHost = ""
+                Protocol = ""
                 LoginViaDefaultFtp()
             Else
                 Protocol = ReadFieldToken()

@@ -343,6 +343,11 @@ Public Class KuldesTeszt
         Assert.Null(Szerveren(Sftp, "i8a.txt.zip.skr"))
         Assert.Null(Szerveren(Sftp, "i8a.txt.zip"))
         Run(Sub() Forms().lf.Hide())
+        ' A central login after an SFTP one sends through the central server.
+        f.jelszofeltolt("i8cili", "jelszo", "", "", "", "", "")
+        Belep(Kozpont, "i8cili")
+        Kuld({"i8anna"}, "", Fajl("k/i8b.txt", "korte"))
+        Assert.Equal("1", Szerveren(Kozpont, "i8b.txt.zip.skr").Trim())
         Assert.Empty(Errors)
     End Sub
 
