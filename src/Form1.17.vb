@@ -28,6 +28,7 @@ Partial Public Class Form1
             If PathItems(3) = "Mozilla Firefox" Then szinkprogram(3) = "C:\Documents and Settings\" & michaju & "\Application Data\Mozilla¤"
             If PathItems(4) = "Internet Explorer" Then szinkprogram(4) = "C:\Documents and Settings\" & michaju & "\Favorites¤"
             SaveConfig(honnanindul & "\szinkronizal.skr")
+            ItemScrollBar.Value = 0
             irog2()
         End If
     End Sub
@@ -100,11 +101,13 @@ Partial Public Class Form1
             If PathItems(3) = "Mozilla Firefox" Then szinkprogram(3) = "C:\Documents and Settings\" & michaju & "\Application Data\Mozilla¤"
             If PathItems(4) = "Internet Explorer" Then szinkprogram(4) = "C:\Documents and Settings\" & michaju & "\Favorites¤"
             SaveConfig(honnanindul & "\szinkronizal.skr")
+            ItemScrollBar.Value = 0
             irog2()
         End If
     End Sub
 
     Private Sub BeállításokToolStripMenuItem1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles BeállításokToolStripMenuItem1.MouseMove
+        ToolStripMenuItem7.Checked = AutoLoginMenuItem.Checked
         ExtraToolStripMenuItem.Checked = EraseToolStripMenuItem.Checked
         IndexToolStripMenuItem.Checked = CheckBox1.Checked
         HistoryClearToolStripMenuItem.Checked = FullUpdateItem.Checked

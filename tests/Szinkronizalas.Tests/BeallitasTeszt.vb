@@ -197,6 +197,8 @@ Public Class BeallitasTeszt
         Assert.Equal("i3program", Run(Function() f.PathItems(1)))
 
         File.Delete(Beallitasok)
+        ' With the program list scrolled down, the defaults are shown from the first.
+        Run(Sub() f.ItemScrollBar.Value = 3)
         Later(Sub() f.ValidateToolStripMenuItem.PerformClick())
         Assert.NotNull(Answer("Biztos benne", DialogResult.Yes))
         Assert.True(WaitFor(Function() f.FirstCheckBox.Text = "Outlook Express"))

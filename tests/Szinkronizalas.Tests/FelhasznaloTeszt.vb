@@ -137,6 +137,9 @@ Public Class FelhasznaloTeszt
         Dim sor = Felhasznalo(Sajat, "i4auto", "a1") & SajatSor
         Dim f = Indit(sor, Be & "i4auto")
         Assert.True(Run(Function() f.AutoLoginMenuItem.Checked))
+        ' Opening the tray's Beállítások (on hover) shows the same tick.
+        Run(Sub() GetType(ToolStripItem).GetMethod("OnMouseMove", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.BeállításokToolStripMenuItem1, {New MouseEventArgs(MouseButtons.None, 0, 1, 1, 0)}))
+        Assert.True(Run(Function() f.ToolStripMenuItem7.Checked))
         Run(Sub() f.ToolStripMenuItem7.PerformClick())
         Assert.Equal("", SajatSkr())
         Run(Sub() f.BeállításokToolStripMenuItem1.PerformClick())
