@@ -241,20 +241,20 @@ hiba:
             If InStr(juh(holtart), ".") = 0 Then
                 If My.Computer.FileSystem.DirectoryExists(hova & "\" & juh(holtart)) = True Then
                     If MsgBox("Felül akarja írni a már meglévő mappát?", MsgBoxStyle.YesNo) = vbNo Then
-                        If holtart = hany Then aa = "VEG1" Else aa = ""
                         If My.Computer.FileSystem.FileExists(hova & "\" & li1selit(holtart) & ".zip") = True Then
                             My.Computer.FileSystem.DeleteFile(hova & "\" & li1selit(holtart) & ".zip")
                         End If
+                        If holtart = hany Then aa = "VEG1" Else aa = ""
                         Exit Sub
                     End If
                 End If
             Else
                 If My.Computer.FileSystem.FileExists(hova & "\" & juh(holtart)) = True Then
                     If MsgBox("Felül akarja írni a már meglévő fájlt?", MsgBoxStyle.YesNo) = vbNo Then
-                        If holtart = hany Then aa = "VEG1" Else aa = ""
                         If My.Computer.FileSystem.FileExists(hova & "\" & li1selit(holtart) & ".zip") = True Then
                             My.Computer.FileSystem.DeleteFile(hova & "\" & li1selit(holtart) & ".zip")
                         End If
+                        If holtart = hany Then aa = "VEG1" Else aa = ""
                         Exit Sub
                     End If
                 End If

@@ -193,6 +193,7 @@ Public Class KuldesTeszt
     Public Sub TobbKijeloltFajlLetoltese()
         Dim f = Indit(Kozpont, "i8anna", "i8bela")
         Kuld({"i8bela"}, "", Fajl("k/i8a.txt", "alma"), Fajl("k/i8b.txt", "banan"), Fajl("k/i8c.txt", "cekla"), Fajl("k/i8d.txt", "dio"))
+        Fajl("le/i8a.txt", "regi")
         Belep(Kozpont, "i8bela")
         Assert.True(Keres(), Nyitott())
         Dim k = Run(Function() Forms().kapfile)
@@ -203,8 +204,10 @@ Public Class KuldesTeszt
                 k.Label6.Text = "Letöltés helye: " & Gyoker & "/le"
                 k.Button2.PerformClick()
             End Sub)
+        ' Keeping the first file leaves the next one's download alone.
+        Assert.NotNull(Answer("Felül akarja írni a már meglévő fájlt?", DialogResult.No))
         Assert.True(WaitFor(Function() k.Button2.Enabled And Not k.Panel1.Visible), Nyitott())
-        Assert.Equal({"alma", "cekla"}, {"a", "c"}.Select(Function(n) IO.File.ReadAllText(Gyoker & "/le/i8" & n & ".txt")))
+        Assert.Equal({"regi", "cekla"}, {"a", "c"}.Select(Function(n) IO.File.ReadAllText(Gyoker & "/le/i8" & n & ".txt")))
         Assert.Empty(IO.Directory.GetFiles(Gyoker & "/le", "*.zip"))
         Assert.Equal({"i8b.txt", "i8d.txt"}, Run(Function() k.ListBox1.Items.Cast(Of String).ToArray()))
         Assert.Equal({"i8b.txt", "i8d.txt"}, Run(Function() k.filek1.Cast(Of String).ToArray()))
