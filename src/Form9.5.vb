@@ -273,6 +273,7 @@ hibakezelo:
         ' errors that are skipped.
         On Error Resume Next
         ListBox1.Items.RemoveAt(ListBox1.SelectedIndex)
+        Form1.balot(ListBox1.Items.Count + 1) = ""
         ' Here Button3 depends on equal list lengths, unlike the selection rule in the
         ' SelectedIndexChanged handlers.
         If ListBox1.Items.Count = ListBox2.Items.Count Then Button3.Enabled = True Else Button3.Enabled = False
@@ -282,6 +283,7 @@ hibakezelo:
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         On Error Resume Next
         ListBox2.Items.RemoveAt(ListBox2.SelectedIndex)
+        Form1.jobbot(ListBox2.Items.Count + 1) = ""
         If ListBox1.Items.Count = ListBox2.Items.Count Then Button3.Enabled = True Else Button3.Enabled = False
         ListBox2.SelectedIndex = 0
     End Sub

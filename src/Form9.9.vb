@@ -187,6 +187,7 @@ hiba:   MsgBox("Nem tudom betölteni a fájlt.", MsgBoxStyle.Critical)
         ' SelectedIndex to 0 also fails. Both errors are skipped.
         On Error Resume Next
         ListBox1.Items.RemoveAt(ListBox1.SelectedIndex)
+        Form1.balot(ListBox1.Items.Count + 1) = ""
         ' Only the counts are compared here, so two empty lists also enable Button3.
         If ListBox1.Items.Count = ListBox2.Items.Count Then
             Button3.Enabled = True
@@ -228,6 +229,7 @@ hiba:   MsgBox("Nem tudom betölteni a fájlt.", MsgBoxStyle.Critical)
     Private Sub TörlésToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TörlésToolStripMenuItem1.Click
         On Error Resume Next
         ListBox2.Items.RemoveAt(ListBox2.SelectedIndex)
+        Form1.jobbot(ListBox2.Items.Count + 1) = ""
         If ListBox1.Items.Count = ListBox2.Items.Count Then
             Button3.Enabled = True
         Else

@@ -143,6 +143,10 @@ Public Class OsszehasonlitasTeszt
         Run(Sub() f.ListBox1.SelectedIndex = 1)
         Assert.Equal({bal, uj}, Run(Function() f.ListBox1.Items.Cast(Of String).ToArray()))
         Assert.True(Run(Function() f.Button3.Enabled))
+        ' Removing every folder leaves none saved.
+        Run(Sub() f.Button5.PerformClick())
+        Run(Sub() f.Button5.PerformClick())
+        Assert.Equal({"", ""}, Run(Function() f1.balot.Skip(1).Take(2).ToArray()))
         Assert.Empty(Errors)
     End Sub
 
