@@ -106,7 +106,7 @@ Public Class FelhasznaloTeszt
                          ({f.BejelentkezésToolStripMenuItem, Felhasznalo(Sftp, "i4be", "t1") & SftpSor})}
             Run(Sub() f.Text = "")
             Belep(eset(0), eset(1))
-            Assert.True(WaitFor(Function() f.Text = Be & "i4be" And Not Ablak.bejelentkez.Visible And f.Enabled), eset(1))
+            Assert.True(WaitFor(Function() f.Text = Be & "i4be" And Not Ablak.bejelentkez.Visible And f.Enabled And NoDialog()), eset(1))
         Next
         For Each hely In {Kozponti, Sajat, Sftp}
             IO.File.Delete(hely & "i4be.skr")
@@ -176,7 +176,7 @@ Public Class FelhasznaloTeszt
         Dim f = Indit(Felhasznalo(Sajat, "i4adat", "s1") & SajatSor, Be & "i4adat")
         Dim sor = Felhasznalo(Kozponti, "i4adat", "k1") & "<>normal<>"
         Belep(f.BejelentkezésToolStripMenuItem, sor)
-        Assert.True(WaitFor(Function() Not Ablak.bejelentkez.Visible))
+        Assert.True(WaitFor(Function() Not Ablak.bejelentkez.Visible And NoDialog()))
         Run(Sub() f.BejelentkezésiAdatokMentéseToolStripMenuItem.PerformClick())
         Dim mentve = IO.Path.Combine(Folder, "sajatfelhasznalomentve.skr")
         Assert.Equal(sor, IO.File.ReadAllText(mentve).TrimEnd())
