@@ -215,6 +215,8 @@ hiba:
                 If miii = "FTP" Then
                     My.Computer.Network.DownloadFile("ftp://" & t6 & ":" & t5 & "@" & t4 & "/" & am & "/" & li1selit(j) & ".zip", hova & "\" & li1selit(j) & ".zip", "", "", False, 100000, True)
                 Else
+                    ' DownloadFile makes a missing target folder; here it is made first.
+                    My.Computer.FileSystem.CreateDirectory(hova)
                     f1.sleltolttorolis(t4, t6, t5, am & "/" & li1selit(j) & ".zip", hova & "\" & li1selit(j) & ".zip")
 
                 End If

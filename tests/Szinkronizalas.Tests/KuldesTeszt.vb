@@ -324,16 +324,17 @@ Public Class KuldesTeszt
         Kuld(Nothing, "", Fajl("k/i8a.txt", "alma"))
         Assert.Equal("2", Szerveren(Sftp, "i8a.txt.zip.skr").Trim())
 
+        ' Bela's machine has no such folder: the download to the source place makes it.
+        IO.Directory.Delete(Gyoker & "/k", True)
         Belep(Sftp, "i8bela")
-        IO.Directory.CreateDirectory(Gyoker & "/le")
         Assert.True(Keres(), Nyitott())
         Dim kf = Run(Function() Forms().kapfile)
         Run(Sub()
-                kf.Label6.Text = "Letöltés helye: " & Gyoker & "/le"
+                kf.CheckBox2.Checked = True
                 kf.Button2.PerformClick()
             End Sub)
         Assert.True(WaitFor(Function() Not kf.Visible And f.Enabled), Nyitott())
-        Assert.Equal("alma", IO.File.ReadAllText(Gyoker & "/le/i8a.txt"))
+        Assert.Equal("alma", IO.File.ReadAllText(Gyoker & "/k/i8a.txt"))
         Assert.Equal("1", Szerveren(Sftp, "i8a.txt.zip.skr").Trim())
 
         ' Cili's program has its own kapfile, which has downloaded nothing yet.
