@@ -146,8 +146,6 @@ hibakezelo:
                 For ii = 0 To ListBox1.Items.Count - 1
                     Form1.balot(ii + 1) = ListBox1.Items(ii)
                 Next
-                ' After a Törlés the list is one shorter, so its old last slot is emptied.
-                Form1.balot(ListBox1.Items.Count + 1) = ""
             End If
 
             valtszabad = True
@@ -198,8 +196,6 @@ hibakezelo:
                 For ii = 0 To ListBox2.Items.Count - 1
                     Form1.jobbot(ii + 1) = ListBox2.Items(ii)
                 Next
-                ' After a Törlés the list is one shorter, so its old last slot is emptied.
-                Form1.jobbot(ListBox2.Items.Count + 1) = ""
             End If
 
             valtszabad = True
