@@ -10,7 +10,7 @@ Public Class AutoDownloadListForm
         Dim i As Double
         If ListBox1.SelectedItem <> "" Then
             Button1.Enabled = True
-            Button3.Enabled = True
+            Button3.Enabled = Not CheckBox1.Checked
         Else
             Button1.Enabled = False
             Button3.Enabled = False
@@ -182,8 +182,8 @@ err:
     Private Function btt()
         Dim s As String
         s = ""
-        ' This keeps going until "<>" is reached, so a part with no ending "<>" is never
-        ' completed.
+        ' This keeps going until "<>" is reached. fajlkuldmentesit writes every part with its
+        ' ending "<>"; a part without one would make Substring throw.
         Do Until plk.Substring(0, 2) = "<>"
             s = s & plk.Substring(0, 1)
             plk = plk.Substring(1)
@@ -302,7 +302,7 @@ err:
         Dim i As Double
         If ListBox3.SelectedItem <> "" Then
             Button9.Enabled = True
-            Button10.Enabled = True
+            Button10.Enabled = Not CheckBox3.Checked
         Else
             Button9.Enabled = False
             Button10.Enabled = False
@@ -369,9 +369,13 @@ err:
         Do While Form1.minden(i) <> ""
             i = i + 1
         Loop
-        ' Only the name and the download location are set for the new source.
+        ' As a new entry above, a new source starts with the download location "C:", no senders
+        ' and the sender filter off.
         Form1.minden(i) = TextBox2.Text
+        Form1.mindenforras(i) = CheckBox3.Checked
         Form1.mindenhely(i) = "C:"
+        Form1.mindenfel(i) = ""
+        Form1.mindenfelc(i) = False
         TextBox2.Text = ""
         If ListBox3.SelectedIndex = -1 Then
             ListBox3.SelectedIndex = 0

@@ -16,6 +16,9 @@ Partial Public Class Form1
             Dim collszinkterm = New Collection
             Dim archive As String = ""
             Dim ujfile As String
+            ' The archives named in this run: a second folder or file of the same name gets "_"
+            ' before its extension, so it doesn't take the first one's archive.
+            Dim keszek As New Collection
             Dim l1 As Double
             Dim l2 As Double
             ' When CheckBox2 is unchecked, whole folders are archived. When it is checked, the
@@ -150,9 +153,11 @@ Partial Public Class Form1
                                 If Bzip2MenuItem.Checked = True Then FinishText = "bzip2"
                                 If TarMenuItem.Checked = True Then FinishText = "tar"
                                 ujfile = ujfile & "." & FinishText
-                                ' With becskerdes set, the user is asked once per folder. No skips
-                                ' the folder and leaves any existing archive in place.
-                                If becskerdes = True Then
+                                Do While keszek.Contains(ujfile) : ujfile = ujfile.Insert(InStrRev(ujfile, ".") - 1, "_") : Loop
+                                keszek.Add(ujfile, ujfile)
+                                ' With becskerdes set, the user is asked once per folder whose
+                                ' archive exists. No skips the folder and leaves that archive in place.
+                                If becskerdes = True And My.Computer.FileSystem.FileExists(ujfile) Then
                                     If MsgBox("A célhelyen már van ilyen fájl. Felülírjam?", MsgBoxStyle.YesNo) = vbYes Then
                                         ' The old archive is deleted first because 7za "a" adds
                                         ' into an existing archive instead of replacing it.
@@ -187,7 +192,9 @@ Partial Public Class Form1
                                 If Bzip2MenuItem.Checked = True Then FinishText = "bzip2"
                                 If TarMenuItem.Checked = True Then FinishText = "tar"
                                 ujfile = ujfile & "." & FinishText
-                                If becskerdes = True Then
+                                Do While keszek.Contains(ujfile) : ujfile = ujfile.Insert(InStrRev(ujfile, ".") - 1, "_") : Loop
+                                keszek.Add(ujfile, ujfile)
+                                If becskerdes = True And My.Computer.FileSystem.FileExists(ujfile) Then
                                     If MsgBox("A célhelyen már van ilyen fájl. Felülírjam?", MsgBoxStyle.YesNo) = vbYes Then
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                             My.Computer.FileSystem.DeleteFile(ujfile)
@@ -251,7 +258,9 @@ Partial Public Class Form1
                                 If Bzip2MenuItem.Checked = True Then FinishText = "bzip2"
                                 If TarMenuItem.Checked = True Then FinishText = "tar"
                                 ujfile = ujfile & "." & FinishText
-                                If becskerdes = True Then
+                                Do While keszek.Contains(ujfile) : ujfile = ujfile.Insert(InStrRev(ujfile, ".") - 1, "_") : Loop
+                                keszek.Add(ujfile, ujfile)
+                                If becskerdes = True And My.Computer.FileSystem.FileExists(ujfile) Then
                                     If MsgBox("A célhelyen már van ilyen fájl. Felülírjam?", MsgBoxStyle.YesNo) = vbYes Then
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                             My.Computer.FileSystem.DeleteFile(ujfile)
@@ -279,7 +288,9 @@ Partial Public Class Form1
                                 If Bzip2MenuItem.Checked = True Then FinishText = "bzip2"
                                 If TarMenuItem.Checked = True Then FinishText = "tar"
                                 ujfile = ujfile & "." & FinishText
-                                If becskerdes = True Then
+                                Do While keszek.Contains(ujfile) : ujfile = ujfile.Insert(InStrRev(ujfile, ".") - 1, "_") : Loop
+                                keszek.Add(ujfile, ujfile)
+                                If becskerdes = True And My.Computer.FileSystem.FileExists(ujfile) Then
                                     If MsgBox("A célhelyen már van ilyen fájl. Felülírjam?", MsgBoxStyle.YesNo) = vbYes Then
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                             My.Computer.FileSystem.DeleteFile(ujfile)
@@ -348,7 +359,9 @@ Partial Public Class Form1
                                 mostigennem = False
                                 szabademasolni(masol1)
                                 If mostigennem = True Then
-                                    If becskerdes = True Then
+                                    Do While keszek.Contains(ujfile) : ujfile = ujfile.Insert(InStrRev(ujfile, ".") - 1, "_") : Loop
+                                    keszek.Add(ujfile, ujfile)
+                                    If becskerdes = True And My.Computer.FileSystem.FileExists(ujfile) Then
                                         If MsgBox("A célhelyen már van ilyen fájl. Felülírjam?", MsgBoxStyle.YesNo) = vbYes Then
                                             If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                                 My.Computer.FileSystem.DeleteFile(ujfile)
@@ -377,9 +390,11 @@ Partial Public Class Form1
                                 If Bzip2MenuItem.Checked = True Then FinishText = "bzip2"
                                 If TarMenuItem.Checked = True Then FinishText = "tar"
                                 ujfile = ujfile & "." & FinishText
+                                Do While keszek.Contains(ujfile) : ujfile = ujfile.Insert(InStrRev(ujfile, ".") - 1, "_") : Loop
+                                keszek.Add(ujfile, ujfile)
                                 ' This branch is reached when the folder exists, and it packs only
                                 ' the chosen file types.
-                                If becskerdes = True Then
+                                If becskerdes = True And My.Computer.FileSystem.FileExists(ujfile) Then
                                     If MsgBox("A célhelyen már van ilyen fájl. Felülírjam?", MsgBoxStyle.YesNo) = vbYes Then
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                             My.Computer.FileSystem.DeleteFile(ujfile)
@@ -484,7 +499,9 @@ Partial Public Class Form1
                                 ' Same reset-and-check of mostigennem as for data folders.
                                 szabademasolni(masol1)
                                 If mostigennem = True Then
-                                    If becskerdes = True Then
+                                    Do While keszek.Contains(ujfile) : ujfile = ujfile.Insert(InStrRev(ujfile, ".") - 1, "_") : Loop
+                                    keszek.Add(ujfile, ujfile)
+                                    If becskerdes = True And My.Computer.FileSystem.FileExists(ujfile) Then
                                         If MsgBox("A célhelyen már van ilyen fájl. Felülírjam?", MsgBoxStyle.YesNo) = vbYes Then
                                             If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                                 My.Computer.FileSystem.DeleteFile(ujfile)
@@ -513,7 +530,9 @@ Partial Public Class Form1
                                 If Bzip2MenuItem.Checked = True Then FinishText = "bzip2"
                                 If TarMenuItem.Checked = True Then FinishText = "tar"
                                 ujfile = ujfile & "." & FinishText
-                                If becskerdes = True Then
+                                Do While keszek.Contains(ujfile) : ujfile = ujfile.Insert(InStrRev(ujfile, ".") - 1, "_") : Loop
+                                keszek.Add(ujfile, ujfile)
+                                If becskerdes = True And My.Computer.FileSystem.FileExists(ujfile) Then
                                     If MsgBox("A célhelyen már van ilyen fájl. Felülírjam?", MsgBoxStyle.YesNo) = vbYes Then
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                             My.Computer.FileSystem.DeleteFile(ujfile)

@@ -645,6 +645,7 @@ Partial Public Class Form1
         Exit Sub
 hibak:
         MsgBox(Err.Description, MsgBoxStyle.Critical)
+        If sftp IsNot Nothing Then sftp.Disconnect()
     End Sub
     ''' <summary>
     ''' Creates mit only when it is not already a directory; an existing one is left as it is.

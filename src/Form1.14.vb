@@ -478,6 +478,20 @@ Partial Public Class Form1
                 mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & rrr
             End If
 
+            ' A file of a subfolder needs its folders on the server: they are made one level at a
+            ' time first, and one that is there already is kept.
+            ttt = Replace(ttt, "\", "/")
+            Dim k As Integer = InStr(ttt, "/")
+            Do While k > 0
+                Try
+                    Dim keres As Net.FtpWebRequest = CType(Net.WebRequest.Create("ftp://" & tebo2teftp & almappa & "/" & ttt.Substring(0, k - 1)), Net.FtpWebRequest)
+                    keres.Method = Net.WebRequestMethods.Ftp.MakeDirectory
+                    keres.Credentials = New Net.NetworkCredential(tebo3teftp, tebo4teftp)
+                    keres.GetResponse().Close()
+                Catch
+                End Try
+                k = InStr(k + 1, ttt, "/")
+            Loop
             feltolt(rrr, "ftp://" & tebo3teftp & ":" & tebo4teftp & "@" & tebo2teftp & almappa & "/" & ttt)
             ' Appends "PVAL" while the bar is below its maximum and "PVA0" once the maximum is
             ' reached. mithajt(4) is appended to, so earlier entries are kept, while mithajt(6) is
@@ -502,6 +516,16 @@ Partial Public Class Form1
                 mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & rrr
             End If
 
+            ' As over FTP, the file's subfolders are made first, one level at a time.
+            ttt = Replace(ttt, "\", "/")
+            Dim k As Integer = InStr(ttt, "/")
+            Do While k > 0
+                Try
+                    sftp.MakeDir(almappa & "/" & juh & "/" & ttt.Substring(0, k - 1))
+                Catch
+                End Try
+                k = InStr(k + 1, ttt, "/")
+            Loop
             sftp.Upload(rrr, almappa & "/" & juh & "/" & ttt)
 
             If ProgressBar2.Value < ProgressBar2.Maximum Then

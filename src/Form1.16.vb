@@ -152,9 +152,8 @@ Tovabb:
             On Error GoTo Folytat
             Dim g1 As System.Collections.ObjectModel.ReadOnlyCollection(Of String)
             g1 = My.Computer.FileSystem.GetDirectories(directory, FileIO.SearchOption.SearchAllSubDirectories, Nothing)
-            ' Scans at most 1001 subdirectories. Reading past the end of g1 raises an error that
-            ' jumps to Folytat and ends the scan.
-            For g = 0 To 1000
+            ' Scans every subdirectory. An error jumps to Folytat and ends the scan.
+            For g = 0 To g1.Count - 1
                 If IsPaused = False Then
                     f = 0
                     Do Until f > ElapsedSeconds - 1
@@ -387,8 +386,11 @@ Hibakezelo:
         Dim sftp As New Jscape.Sftp.Sftp(parm)
         sftp.LicenseKey = jscape
         sftp.Connect()
-        sftp.Upload(honnan, hova)
-        sftp.Disconnect()
+        Try
+            sftp.Upload(honnan, hova)
+        Finally
+            sftp.Disconnect()
+        End Try
     End Sub
     Public Sub storol(ByVal kisz As String, ByVal fn As String, ByVal jelsz As String, ByVal mit As String)
         Dim parm As New Jscape.Ssh.SshParameters(kisz, fn, jelsz)
@@ -423,9 +425,12 @@ Hibakezelo:
         Dim sftp As New Jscape.Sftp.Sftp(parm)
         sftp.LicenseKey = jscape
         sftp.Connect()
-        sftp.Download(hova, honnan)
-        If toroljee(sftp, honnan & ".skr", hova & ".skr") Then sftp.DeleteFile(honnan)
-        sftp.Disconnect()
+        Try
+            sftp.Download(hova, honnan)
+            If toroljee(sftp, honnan & ".skr", hova & ".skr") Then sftp.DeleteFile(honnan)
+        Finally
+            sftp.Disconnect()
+        End Try
     End Sub
     ''' <summary>
     ''' Unlike sleltolttorolis, this only updates the counter and may delete the remote file;

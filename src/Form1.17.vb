@@ -280,10 +280,10 @@ hiba:
                         Milliseconds = 0
                         If MsgBox("A Szinkronizálás nevű programnak megjelent egy új verziója. Le kívánja tölteni?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                             Milliseconds = 1
-                            If My.Computer.FileSystem.FileExists(honnanindul & "\Szinkronizalas.lnk") Then letolt("http://updates.example/Szinkronizalas/Szinkronizalas.lnk", honnanindul & "\Szinkronizalas.lnk")
+                            If My.Computer.FileSystem.FileExists(honnanindul & "\Szinkronizalas.lnk") Then letolt("https://updates.example/Szinkronizalas/Szinkronizalas.lnk", honnanindul & "\Szinkronizalas.lnk")
                             SaveConfig(honnanindul & "\szinkronizal.skr")
                             letolt("http://updates.example/Szinkronizalas/version.txt", honnanindul & "\version.txt")
-                            letolt("http://updates.example/Szinkronizalas/Update.exe", honnanindul & "\Update.exe")
+                            letolt("https://updates.example/Szinkronizalas/Update.exe", honnanindul & "\Update.exe")
                             Shell(Convert.ToChar(34) & honnanindul & "\Update.exe" & Convert.ToChar(34), AppWinStyle.NormalFocus)
                             End
                         End If
@@ -294,10 +294,10 @@ hiba:
                     Milliseconds = 0
                     If MsgBox("A Szinkronizálás nevű programnak megjelent egy új verziója. Le kívánja tölteni?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                         Milliseconds = 1
-                        If My.Computer.FileSystem.FileExists(honnanindul & "\Szinkronizalas.lnk") Then letolt("http://updates.example/Szinkronizalas/Szinkronizalas.lnk", honnanindul & "\Szinkronizalas.lnk")
+                        If My.Computer.FileSystem.FileExists(honnanindul & "\Szinkronizalas.lnk") Then letolt("https://updates.example/Szinkronizalas/Szinkronizalas.lnk", honnanindul & "\Szinkronizalas.lnk")
                         SaveConfig(honnanindul & "\szinkronizal.skr")
                         letolt("http://updates.example/Szinkronizalas/version.txt", honnanindul & "\version.txt")
-                        letolt("http://updates.example/Szinkronizalas/Update.exe", honnanindul & "\Update.exe")
+                        letolt("https://updates.example/Szinkronizalas/Update.exe", honnanindul & "\Update.exe")
                         Shell(Convert.ToChar(34) & honnanindul & "\Update.exe" & Convert.ToChar(34), AppWinStyle.NormalFocus)
                         End
                     End If

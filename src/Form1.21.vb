@@ -81,7 +81,7 @@ Partial Public Class Form1
     Private Sub STARTING_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles STARTING.DoWork
         If My.Computer.FileSystem.FileExists(honnanindul & "\Jscape.Ssh.dll") = False Then
             If My.Computer.Network.IsAvailable Then
-                letolt("http://zenmevex.example/Szinkronizalas/Jscape.Ssh.dll", honnanindul & "\Jscape.Ssh.dll")
+                letolt("https://zenmevex.example/Szinkronizalas/Jscape.Ssh.dll", honnanindul & "\Jscape.Ssh.dll")
             End If
         End If
         If My.Computer.FileSystem.FileExists(honnanindul & "\sajatfelhasznalo.skr") Then 'Bejelentkezés automatikusan
@@ -106,7 +106,7 @@ Partial Public Class Form1
         End If
         If My.Computer.FileSystem.FileExists(honnanindul & "\7za.exe") = False Then
             If My.Computer.Network.IsAvailable Then
-                letolt("http://zenmevex.example/Szinkronizalas/7za.exe", honnanindul & "\7za.exe")
+                letolt("https://zenmevex.example/Szinkronizalas/7za.exe", honnanindul & "\7za.exe")
 
             End If
 
@@ -460,7 +460,7 @@ Partial Public Class Form1
                         becs = becs.Substring(1)
                     Loop
                     becs = becs.Substring(1)
-                    Shell("" & Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " x " & Convert.ToChar(34) & bee & Convert.ToChar(34) & " -o" & Convert.ToChar(34) & ExtractFolder & Convert.ToChar(34) & " -r -y", AppWinStyle.Hide)
+                    Shell("" & Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " x " & Convert.ToChar(34) & bee & Convert.ToChar(34) & " -o" & Convert.ToChar(34) & ExtractFolder & Convert.ToChar(34) & " -r -y", AppWinStyle.Hide, True)
                 Loop
 
             End If

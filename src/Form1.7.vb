@@ -269,8 +269,8 @@ ujraconnect:
 
             If My.Computer.Network.IsAvailable Then
                 letolt("http://updates.example/Szinkronizalas/version.txt", honnanindul & "\version.txt")
-                letolt("http://updates.example/Szinkronizalas/Update.exe", honnanindul & "\Update.exe")
-                letolt("http://updates.example/Szinkronizalas/Szinkronizalas.lnk", honnanindul & "\Szinkronizalas.lnk")
+                letolt("https://updates.example/Szinkronizalas/Update.exe", honnanindul & "\Update.exe")
+                letolt("https://updates.example/Szinkronizalas/Szinkronizalas.lnk", honnanindul & "\Szinkronizalas.lnk")
 
                 If My.Computer.FileSystem.FileExists(honnanindul + "\szinkronizal.skr") Then
                     My.Computer.FileSystem.DeleteFile(honnanindul + "\szinkronizal.skr")
@@ -357,8 +357,7 @@ hibas1:
 
 
             MsgBox("Hibás felhasználónév!", MsgBoxStyle.Critical)
-        End If
-        If Err.Description.StartsWith("A távoli név") Or Err.Description.StartsWith("The remote name") Then
+        ElseIf Err.Description.StartsWith("A távoli név") Or Err.Description.StartsWith("The remote name") Then
             star(1) = "kettes"
 
 
@@ -370,6 +369,8 @@ hibas1:
 
             MsgBox("Hibás FTP-adatok!", MsgBoxStyle.Critical)
 
+        Else
+            MsgBox(Err.Description, MsgBoxStyle.Critical)
         End If
     End Sub
 
@@ -495,6 +496,8 @@ hibas:
             PrintLine(FileNum2, "")
             FileClose(FileNum2)
 
+        Else
+            MsgBox(Err.Description, MsgBoxStyle.Critical)
         End If
 
 

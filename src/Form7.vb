@@ -250,10 +250,11 @@ Err:    MsgBox("A program nem tudja megjeleníteni a kívánt helyet.", MsgBoxSt
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        Dim el As Integer = 0
+        Dim el As Integer = ListBox2.SelectedIndex + 1
         Dim b As Boolean = False
         Do While b = False
-            ' The search starts at slot 0 and stops at the first id equal to the selected name.
+            ' The search starts at the selected task's slot and stops at the first id equal to the
+            ' selected name, which is that slot's.
             If Form1.Ids(el) = ListBox2.SelectedItem Then : b = True : Else : el = el + 1 : End If
         Loop
         Form1.Ids(el) = TextBox1.Text : TextBox1.Text = Form1.Ids(el)
@@ -290,6 +291,8 @@ Err:    MsgBox("A program nem tudja megjeleníteni a kívánt helyet.", MsgBoxSt
                 Form1.FrequencyCounts(i) = Form1.FrequencyCounts(i + 1)
                 Form1.FrequentActions(i) = Form1.FrequentActions(i + 1)
                 Form1.Filters(i) = Form1.Filters(i + 1)
+                Form1.feladat(i) = Form1.feladat(i + 1)
+                Form1.utora(i) = Form1.utora(i + 1)
             Next i
             Dim el As Integer = 1
             ListBox2.Items.Clear()
@@ -364,6 +367,7 @@ jön:
 
             Form1.idtart(ListBox2.SelectedIndex + 1) = Form1.idtart(ListBox2.SelectedIndex + 1) & ListBox1.Items(k) & "¤"
         Next k
+        Form1.feladat(ListBox2.SelectedIndex + 1) = Form1.idtart(ListBox2.SelectedIndex + 1) & ";"
 
 
         If ListBox2.SelectedItem <> "" Then

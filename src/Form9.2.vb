@@ -283,7 +283,7 @@ Partial Public Class Form9
             b = listbox5.Items(i).ToString.ToLower.Substring(0, Len(listbox5.Items(i)) - 2)
             e = b
             c = ""
-            Do Until b.Substring(Len(b) - 1) = "."
+            Do Until b = "" OrElse b.Substring(Len(b) - 1) = "."
                 c = b.Substring(Len(b) - 1) + c
                 b = b.Substring(0, Len(b) - 1)
             Loop
@@ -319,7 +319,7 @@ Partial Public Class Form9
             b = listbox3.Items(i).ToString.ToLower.Substring(0, Len(listbox3.Items(i)) - 2)
             e = b
             c = ""
-            Do Until b.Substring(Len(b) - 1) = "."
+            Do Until b = "" OrElse b.Substring(Len(b) - 1) = "."
                 c = b.Substring(Len(b) - 1) + c
                 b = b.Substring(0, Len(b) - 1)
             Loop

@@ -284,9 +284,10 @@ Partial Public Class Form9
             End If
         End If
 
-        ' One icon per slot, chosen from the direction code in column 2. An empty or unrecognised
-        ' code assigns nothing, so that box keeps whatever image it already had. The same holds
-        ' for the other 24 slots below.
+        ' One icon per slot, chosen from the direction code in column 2. Every box is first reset
+        ' to semmi, which an empty or unrecognised code leaves, so a slot past the last row shows
+        ' no arrow. The same holds for the other 24 slots below.
+        ApplyPlaceholderImages()
         Select Case ListEntries(2, val + 1)
             Case "J" : FirstPreview.Image = My.Resources.jobbra
             Case "B" : FirstPreview.Image = My.Resources.bal

@@ -41,7 +41,7 @@ Partial Public Class Form9
                 End If
                 FileCopy(li2selit & "\" & ListEntries(3, az), li1selit & "\" & ListEntries(3, az))
                 kiment = kiment & li1selit & "\" & ListEntries(3, az) & "|"
-                ProgressLines(2) = "FO|" & Math.Round(ProgressBar1.Value / ProgressBar1.Maximum * 100) & "%  Másolás: " & li2selit & "\" & ListEntries(3, az)
+                ProgressLines(2) = "FO|" & Math.Round(ProgressBar1.Value / ProgressBar1.Maximum * 100) & "%  Másolás: " & li1selit & "\" & ListEntries(3, az)
             End If
 
             ' This check comes after the copy branches, so an empty direction ends the run and is

@@ -133,6 +133,10 @@ hiba:
 
     End Sub
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        ' A rejection still running ends first: the worker and its file list are shared.
+        Do While LocalCopyWorker.IsBusy
+            Application.DoEvents()
+        Loop
         Dim n As Integer
         For n = 0 To (ListBox1.SelectedItems.Count - 1)
             If InStr(ListBox1.SelectedItems(n), ".") = 0 Then
@@ -233,7 +237,12 @@ hiba:
         Exit Sub
 hiba:
         MsgBox(Err.Description, MsgBoxStyle.Critical)
-        aa = "VEG"
+        ' The file that failed and those after it are not downloaded: once the one before is
+        ' unpacked, PollTimer ends the run for the files before it only.
+        While ArchiveExtractWorker.IsBusy = True Or aa <> ""
+        End While
+        holtart = j
+        aa = "HIBA"
     End Sub
 
     Private Sub PollTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PollTimer.Tick
@@ -267,6 +276,13 @@ hiba:
             End If
             ArchiveExtractWorker.RunWorkerAsync()
 
+        End If
+
+        If aa = "HIBA" Then
+            For n As Integer = hany To holtart Step -1
+                ListBox1.SetSelected(ListBox1.Items.IndexOf(juh(n)), False)
+            Next
+            If ListBox1.SelectedItems.Count > 0 Then aa = "VEG" Else aa = "VEG1"
         End If
 
         If aa = "VEG" Then
@@ -394,8 +410,10 @@ hiba:
         Else
             MsgBox("Csatlakozzon az internethez, hogy a program frissíthesse magát, mert hiányzik egy fájl!", MsgBoxStyle.Critical)
             If My.Computer.Network.IsAvailable Then
-                f1.letolt("http://downloads.example/Szinkronizalas/7za.exe", f1.honnanindul & "\7za.exe")
+                f1.letolt("https://downloads.example/Szinkronizalas/7za.exe", f1.honnanindul & "\7za.exe")
             End If
+            ' The zip stays as it came; the run still ends with the last file.
+            If holtart = hany Then aa = "VEG"
         End If
         ' Done with this file: the download worker may hand on the next.
         If aa = "KIBONT" Then aa = ""
@@ -427,6 +445,9 @@ hiba:
     ' Hide leaves the other windows disabled. Closing it then rejects nothing.
     Private Sub kapfile_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If ListBox1.Items.Count = 0 Then Exit Sub
+        Do While LocalCopyWorker.IsBusy
+            Application.DoEvents()
+        Loop
         Dim i As Integer
         With ListBox1
             ListBox1.SelectedItems.Clear()

@@ -182,6 +182,24 @@ Public Class KuldesTeszt
         Assert.False(IO.File.Exists(Gyoker & "/le/i8a.txt.zip"))
         Assert.Null(Szerveren(Kozpont, "i8bela.kapott.skr"))
         Assert.False(Keres())
+
+        ' Without 7za the file stays packed, and the download still ends.
+        Kuld({"i8bela"}, "", Fajl("k/i8e.txt", "eper"))
+        Assert.True(Keres(), Nyitott())
+        Dim hetza = IO.Path.Combine(Folder, "7za.exe")
+        IO.File.Move(hetza, hetza & ".nincs")
+        Try
+            Run(Sub()
+                    k.Label6.Text = "Letöltés helye: " & Gyoker & "/le"
+                    k.Button2.PerformClick()
+                End Sub)
+            Assert.NotNull(Answer("hiányzik egy fájl", DialogResult.OK))
+            Assert.True(WaitFor(Function() Not k.Visible And f.Enabled), Nyitott())
+        Finally
+            IO.File.Move(hetza & ".nincs", hetza)
+        End Try
+        Assert.True(IO.File.Exists(Gyoker & "/le/i8e.txt.zip"))
+        Run(Sub() Forms().lf.Hide())
         Assert.Empty(Errors)
     End Sub
 
@@ -211,6 +229,18 @@ Public Class KuldesTeszt
         Assert.Empty(IO.Directory.GetFiles(Gyoker & "/le", "*.zip"))
         Assert.Equal({"i8b.txt", "i8d.txt"}, Run(Function() k.ListBox1.Items.Cast(Of String).ToArray()))
         Assert.Equal({"i8b.txt", "i8d.txt"}, Run(Function() k.filek1.Cast(Of String).ToArray()))
+        ' A file gone from the server: the one before it is downloaded and leaves the list, it stays.
+        f.cseretorol("i8d.txt.zip", "", "", "", "", "")
+        Run(Sub()
+                k.ListBox1.SetSelected(0, True)
+                k.ListBox1.SetSelected(1, True)
+                k.Label6.Text = "Letöltés helye: " & Gyoker & "/le"
+                k.Button2.PerformClick()
+            End Sub)
+        Assert.NotNull(Answer("(550)", DialogResult.OK))
+        Assert.True(WaitFor(Function() k.Button2.Enabled And Not k.Panel1.Visible), Nyitott())
+        Assert.Equal("banan", IO.File.ReadAllText(Gyoker & "/le/i8b.txt"))
+        Assert.Equal({"i8d.txt"}, Run(Function() k.ListBox1.Items.Cast(Of String).ToArray()))
         Run(Sub()
                 k.Close()
                 Forms().lf.Hide()
@@ -337,15 +367,23 @@ Public Class KuldesTeszt
         Assert.Equal("alma", IO.File.ReadAllText(Gyoker & "/k/i8a.txt"))
         Assert.Equal("1", Szerveren(Sftp, "i8a.txt.zip.skr").Trim())
 
-        ' Cili's program has its own kapfile, which has downloaded nothing yet.
+        ' Cili's program has its own kapfile, which has downloaded nothing yet. She rejects the
+        ' file, then closes the window with Bela's other file in it while that rejection still runs.
+        Kuld({"i8cili"}, "", Fajl("k/i8e.txt", "eper"))
         Run(Sub() Forms().kapfile = Nothing)
         Belep(Sftp, "i8cili")
         Assert.True(Keres(), Nyitott())
         kf = Run(Function() Forms().kapfile)
-        Run(Sub() kf.Button3.PerformClick())
+        Run(Sub()
+                kf.ListBox1.ClearSelected()
+                kf.ListBox1.SelectedItem = "i8a.txt"
+                kf.Button3.PerformClick()
+                kf.Close()
+            End Sub)
         Assert.True(WaitFor(Function() Not kf.Visible And f.Enabled And Not kf.LocalCopyWorker.IsBusy), Nyitott())
         Assert.Null(Szerveren(Sftp, "i8a.txt.zip.skr"))
         Assert.Null(Szerveren(Sftp, "i8a.txt.zip"))
+        Assert.True(WaitFor(Function() Szerveren(Sftp, "i8e.txt.zip") Is Nothing))
         Run(Sub() Forms().lf.Hide())
         ' A central login after an SFTP one sends through the central server.
         f.jelszofeltolt("i8cili", "jelszo", "", "", "", "", "")

@@ -267,8 +267,8 @@ Public Class ListakMasolasTeszt
 
     <Fact>
     Public Sub Becsomagolas_MenubolUtankentEgyArchivum()
-        Dim d = Mappa("csomag", "src/docs/a.tex=a", "src/docs/sub/b.bib=b", "src/note.txt=n", "src/prog/p.ini=p", "cel/.keep=")
-        Dim f = Indit(Beallitas({}, False, {"i5 docs|True|" & d & "/src/docs|" & d & "/src/note.txt"}, {"i5 prog|True|" & d & "/src/prog"}, {}, False, False, "7z"))
+        Dim d = Mappa("csomag", "src/docs/a.tex=a", "src/docs/sub/b.bib=b", "src/note.txt=n", "src/prog/p.ini=p", "masik/docs/c.txt=c", "cel/.keep=")
+        Dim f = Indit(Beallitas({}, False, {"i5 docs|True|" & d & "/src/docs|" & d & "/src/note.txt"}, {"i5 prog|True|" & d & "/src/prog|" & d & "/masik/docs"}, {}, False, False, "7z"))
         Run(Sub() f.SzinkronizálásToolStripMenuItem.PerformClick())
         Later(Sub() f.BecsomagolásToolStripMenuItem1.PerformClick())
         MappaValaszt(d & "/cel")
@@ -276,6 +276,8 @@ Public Class ListakMasolasTeszt
         Archivum(d & "/cel/docs.7z", "docs", "docs/a.tex", "docs/sub", "docs/sub/b.bib")
         Archivum(d & "/cel/note.txt.7z", "note.txt")
         Archivum(d & "/cel/prog.7z", "prog", "prog/p.ini")
+        ' A second folder named docs gets its own archive.
+        Archivum(d & "/cel/docs_.7z", "docs", "docs/c.txt")
         Assert.Empty(Errors)
     End Sub
 
@@ -312,15 +314,21 @@ Public Class ListakMasolasTeszt
     Public Sub Szuro_TobbKiterjesztesesBejegyzesEsKozvetlenFajlok()
         Dim d = Mappa("szuro", "src/d/a.tex=a", "src/d/b.bib=b", "src/d/c.pdf=c", "src/d/e.txt=e", "src/d/al/f.tex=f", "src/d/al/g.pdf=g", "src/h.pdf=h", "src/i.txt=i", "src/j.latex=j", "cel/d/a.tex=cel")
         IO.File.SetLastWriteTime(d & "/cel/d/a.tex", DateTime.Now.AddHours(1))
+        ' A folder of many subfolders is read whole.
+        For i = 1 To 1002
+            IO.Directory.CreateDirectory(d & "/src/sok/" & i)
+            IO.File.WriteAllText(d & "/src/sok/" & i & "/s.txt", "s")
+        Next
         ' "Ha a célhelyen újabb fájl van" alone: SyncLocalFolders with masolas and mappamasol.
         ' A file goes by its extension: j.latex is not a .tex file. Repeated extensions, even two
         ' in a row, are read once: the newer a.tex is asked about once.
-        Dim f = Indit(Beallitas({"*.tex;*.bib;|True", "*.pdf|False", "*.bib|True", "*.tex|True", "*.txt|True"}, True, {"i5 szuro|True|" & d & "/src/d|" & d & "/src/h.pdf|" & d & "/src/i.txt|" & d & "/src/j.latex"}, {}, {}, True, False))
+        Dim f = Indit(Beallitas({"*.tex;*.bib;|True", "*.pdf|False", "*.bib|True", "*.tex|True", "*.txt|True"}, True, {"i5 szuro|True|" & d & "/src/d|" & d & "/src/h.pdf|" & d & "/src/i.txt|" & d & "/src/j.latex|" & d & "/src/sok"}, {}, {}, True, False))
         Later(Sub() f.Button4.PerformClick())
         MappaValaszt(d & "/cel")
         Kerdes(3)
         Vege(f)
-        Assert.Equal({"d/a.tex", "d/al/f.tex", "d/b.bib", "d/e.txt", "i.txt"}, Fajlok(d & "/cel"))
+        Assert.Equal({"d/a.tex", "d/al/f.tex", "d/b.bib", "d/e.txt", "i.txt"}, Fajlok(d & "/cel").Where(Function(p) Not p.StartsWith("sok/")))
+        Assert.Equal(1002, IO.Directory.GetFiles(d & "/cel/sok", "s.txt", IO.SearchOption.AllDirectories).Length)
         Assert.Equal("cel", IO.File.ReadAllText(d & "/cel/d/a.tex"))
         Assert.Empty(Errors)
     End Sub
@@ -410,16 +418,15 @@ Public Class ListakMasolasTeszt
             Dim f = Indit(Beallitas({"*.tex|True"}, True, {"i5 csomag|True|" & d & "/src/d|" & d & "/src/e.txt"}, {}, {}, True, False, "tar"))
             Later(Sub() f.Button3.PerformClick())
             MappaValaszt(d & "/cel")
-            Assert.NotNull(Answer("A célhelyen már van ilyen fájl. Felülírjam?", DialogResult.Yes))
             Vege(f)
             Archivum(d & "/cel/d.tar", "d/a.tex", "d/al/b.tex")
             Assert.False(IO.File.Exists(d & "/cel/e.txt.tar"))
-            ' Without the filter each path is asked about: No keeps the old archive.
+            ' Without the filter a path whose archive is there is asked about: No keeps the old
+            ' archive. One not there yet is made without a question.
             Run(Sub() f.CheckBox2.Checked = False)
             Later(Sub() f.Button3.PerformClick())
             MappaValaszt(d & "/cel")
             Assert.NotNull(Answer("A célhelyen már van ilyen fájl. Felülírjam?", DialogResult.No))
-            Assert.NotNull(Answer("A célhelyen már van ilyen fájl. Felülírjam?", DialogResult.Yes))
             Vege(f)
             Archivum(d & "/cel/e.txt.tar", "e.txt")
             Archivum(d & "/cel/d.tar", "d/a.tex", "d/al/b.tex")

@@ -219,15 +219,19 @@ Public Class OsszehasonlitasTeszt
         Fajl(Path.Combine(jobb, "al", "jegyzet.txt"), t)
         Fajl(Path.Combine(jobb, "al", "adat.dat"), t)
         Fajl(Path.Combine(jobb, "level.txt.bak"), t)
-        ' A name shorter than another checked extension.
+        ' A name shorter than another checked extension, and names with no dot, which "*.*" lists.
         Fajl(Path.Combine(bal, "a.c"), t)
+        Fajl(Path.Combine(bal, "OLVASS"), t)
+        Fajl(Path.Combine(jobb, "al", "OLVASS"), t)
         Dim f1 = Indit()
-        ' The main window's filter on, with *.txt and "*.html;*.c;" added to the checked extensions.
+        ' The main window's filter on, with *.txt, "*.html;*.c;" and *.* added to the checked extensions.
         Run(Sub()
                 f1.CheckBox2.Checked = True
                 f1.TextBox1.Text = "*.txt"
                 f1.Button5.PerformClick()
                 f1.TextBox1.Text = "*.html;*.c;"
+                f1.Button5.PerformClick()
+                f1.TextBox1.Text = "*.*"
                 f1.Button5.PerformClick()
             End Sub)
         Dim f = Nyit(f1, bal, jobb)
