@@ -4,6 +4,18 @@ Partial Public Class Form1
     Inherits Form
 
     ''' <summary>
+    ''' ujfile, or, when this run has named that archive already, ujfile with "_" before its
+    ''' extension as often as it takes; the name returned is kept in keszek.
+    ''' </summary>
+    Private Function egyedinev(ByVal ujfile As String, ByVal keszek As Collection) As String
+        Do While keszek.Contains(ujfile)
+            ujfile = ujfile.Insert(InStrRev(ujfile, ".") - 1, "_")
+        Loop
+        keszek.Add(ujfile, ujfile)
+        Return ujfile
+    End Function
+
+    ''' <summary>
     ''' Packs each selected folder into its own archive in the target folder, filename, by starting
     ''' 7za once per folder. Data folders come first, then program folders. Each 7za process is
     ''' started without waiting for it, so archives may still be being written when this method
@@ -153,8 +165,7 @@ Partial Public Class Form1
                                 If Bzip2MenuItem.Checked = True Then FinishText = "bzip2"
                                 If TarMenuItem.Checked = True Then FinishText = "tar"
                                 ujfile = ujfile & "." & FinishText
-                                Do While keszek.Contains(ujfile) : ujfile = ujfile.Insert(InStrRev(ujfile, ".") - 1, "_") : Loop
-                                keszek.Add(ujfile, ujfile)
+                                ujfile = egyedinev(ujfile, keszek)
                                 ' With becskerdes set, the user is asked once per folder whose
                                 ' archive exists. No skips the folder and leaves that archive in place.
                                 If becskerdes = True And My.Computer.FileSystem.FileExists(ujfile) Then
@@ -192,8 +203,7 @@ Partial Public Class Form1
                                 If Bzip2MenuItem.Checked = True Then FinishText = "bzip2"
                                 If TarMenuItem.Checked = True Then FinishText = "tar"
                                 ujfile = ujfile & "." & FinishText
-                                Do While keszek.Contains(ujfile) : ujfile = ujfile.Insert(InStrRev(ujfile, ".") - 1, "_") : Loop
-                                keszek.Add(ujfile, ujfile)
+                                ujfile = egyedinev(ujfile, keszek)
                                 If becskerdes = True And My.Computer.FileSystem.FileExists(ujfile) Then
                                     If MsgBox("A célhelyen már van ilyen fájl. Felülírjam?", MsgBoxStyle.YesNo) = vbYes Then
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
@@ -258,8 +268,7 @@ Partial Public Class Form1
                                 If Bzip2MenuItem.Checked = True Then FinishText = "bzip2"
                                 If TarMenuItem.Checked = True Then FinishText = "tar"
                                 ujfile = ujfile & "." & FinishText
-                                Do While keszek.Contains(ujfile) : ujfile = ujfile.Insert(InStrRev(ujfile, ".") - 1, "_") : Loop
-                                keszek.Add(ujfile, ujfile)
+                                ujfile = egyedinev(ujfile, keszek)
                                 If becskerdes = True And My.Computer.FileSystem.FileExists(ujfile) Then
                                     If MsgBox("A célhelyen már van ilyen fájl. Felülírjam?", MsgBoxStyle.YesNo) = vbYes Then
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
@@ -288,8 +297,7 @@ Partial Public Class Form1
                                 If Bzip2MenuItem.Checked = True Then FinishText = "bzip2"
                                 If TarMenuItem.Checked = True Then FinishText = "tar"
                                 ujfile = ujfile & "." & FinishText
-                                Do While keszek.Contains(ujfile) : ujfile = ujfile.Insert(InStrRev(ujfile, ".") - 1, "_") : Loop
-                                keszek.Add(ujfile, ujfile)
+                                ujfile = egyedinev(ujfile, keszek)
                                 If becskerdes = True And My.Computer.FileSystem.FileExists(ujfile) Then
                                     If MsgBox("A célhelyen már van ilyen fájl. Felülírjam?", MsgBoxStyle.YesNo) = vbYes Then
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
@@ -359,8 +367,7 @@ Partial Public Class Form1
                                 mostigennem = False
                                 szabademasolni(masol1)
                                 If mostigennem = True Then
-                                    Do While keszek.Contains(ujfile) : ujfile = ujfile.Insert(InStrRev(ujfile, ".") - 1, "_") : Loop
-                                    keszek.Add(ujfile, ujfile)
+                                    ujfile = egyedinev(ujfile, keszek)
                                     If becskerdes = True And My.Computer.FileSystem.FileExists(ujfile) Then
                                         If MsgBox("A célhelyen már van ilyen fájl. Felülírjam?", MsgBoxStyle.YesNo) = vbYes Then
                                             If My.Computer.FileSystem.FileExists(ujfile) = True Then
@@ -390,8 +397,7 @@ Partial Public Class Form1
                                 If Bzip2MenuItem.Checked = True Then FinishText = "bzip2"
                                 If TarMenuItem.Checked = True Then FinishText = "tar"
                                 ujfile = ujfile & "." & FinishText
-                                Do While keszek.Contains(ujfile) : ujfile = ujfile.Insert(InStrRev(ujfile, ".") - 1, "_") : Loop
-                                keszek.Add(ujfile, ujfile)
+                                ujfile = egyedinev(ujfile, keszek)
                                 ' This branch is reached when the folder exists, and it packs only
                                 ' the chosen file types.
                                 If becskerdes = True And My.Computer.FileSystem.FileExists(ujfile) Then
@@ -499,8 +505,7 @@ Partial Public Class Form1
                                 ' Same reset-and-check of mostigennem as for data folders.
                                 szabademasolni(masol1)
                                 If mostigennem = True Then
-                                    Do While keszek.Contains(ujfile) : ujfile = ujfile.Insert(InStrRev(ujfile, ".") - 1, "_") : Loop
-                                    keszek.Add(ujfile, ujfile)
+                                    ujfile = egyedinev(ujfile, keszek)
                                     If becskerdes = True And My.Computer.FileSystem.FileExists(ujfile) Then
                                         If MsgBox("A célhelyen már van ilyen fájl. Felülírjam?", MsgBoxStyle.YesNo) = vbYes Then
                                             If My.Computer.FileSystem.FileExists(ujfile) = True Then
@@ -530,8 +535,7 @@ Partial Public Class Form1
                                 If Bzip2MenuItem.Checked = True Then FinishText = "bzip2"
                                 If TarMenuItem.Checked = True Then FinishText = "tar"
                                 ujfile = ujfile & "." & FinishText
-                                Do While keszek.Contains(ujfile) : ujfile = ujfile.Insert(InStrRev(ujfile, ".") - 1, "_") : Loop
-                                keszek.Add(ujfile, ujfile)
+                                ujfile = egyedinev(ujfile, keszek)
                                 If becskerdes = True And My.Computer.FileSystem.FileExists(ujfile) Then
                                     If MsgBox("A célhelyen már van ilyen fájl. Felülírjam?", MsgBoxStyle.YesNo) = vbYes Then
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then

@@ -413,6 +413,12 @@ Partial Public Class Form1
         Next
     End Sub
 
+    ''' <summary>
+    ''' The subfolder (with its ending "/") of the file the FTP or SFTP backup uploaded last, whose
+    ''' folders on the server are made already; each backed-up folder starts it afresh.
+    ''' </summary>
+    Dim tavolimappa As String
+
     Private Sub mappamasolf(ByVal mit As String)
         mithajt(4) = mithajt(4) & "PVA0"
         FileList2.Clear()
@@ -427,6 +433,7 @@ Partial Public Class Form1
         End While
 
         Dim i As Integer
+        tavolimappa = ""
         For i = 1 To FileList2.Count
             _sourcePath = FileList2(i)
             ' The +1 drops the separator after mit, so "C:\src\docs\a\x.txt" becomes "a\x.txt".
@@ -458,6 +465,7 @@ Partial Public Class Form1
         Catch
         End Try
         Dim i As Integer
+        tavolimappa = ""
         For i = 1 To FileList2.Count
             _sourcePath = FileList2(i)
             _targetPath = FileList2(i).ToString.Substring(Len(mit) + 1)
@@ -478,10 +486,13 @@ Partial Public Class Form1
                 mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & rrr
             End If
 
-            ' A file of a subfolder needs its folders on the server: they are made one level at a
-            ' time first, and one that is there already is kept.
+            ' A file of a subfolder needs its folders on the server: unless the file before was in
+            ' the same one, they are made one level at a time first, and one that is there already
+            ' is kept.
             ttt = Replace(ttt, "\", "/")
             Dim k As Integer = InStr(ttt, "/")
+            If ttt.Substring(0, InStrRev(ttt, "/")) = tavolimappa Then k = 0
+            tavolimappa = ttt.Substring(0, InStrRev(ttt, "/"))
             Do While k > 0
                 Try
                     Dim keres As Net.FtpWebRequest = CType(Net.WebRequest.Create("ftp://" & tebo2teftp & almappa & "/" & ttt.Substring(0, k - 1)), Net.FtpWebRequest)
@@ -516,9 +527,12 @@ Partial Public Class Form1
                 mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & rrr
             End If
 
-            ' As over FTP, the file's subfolders are made first, one level at a time.
+            ' As over FTP, the file's subfolders are made first, one level at a time, unless the file
+            ' before was in the same one.
             ttt = Replace(ttt, "\", "/")
             Dim k As Integer = InStr(ttt, "/")
+            If ttt.Substring(0, InStrRev(ttt, "/")) = tavolimappa Then k = 0
+            tavolimappa = ttt.Substring(0, InStrRev(ttt, "/"))
             Do While k > 0
                 Try
                     sftp.MakeDir(almappa & "/" & juh & "/" & ttt.Substring(0, k - 1))

@@ -11,9 +11,9 @@ Public Class I6MentesTeszt
     Private ReadOnly egyedul As String = Path.Combine(Folder, "i6egyedul.doc")
 
     ''' <summary>
-    ''' Starts the program with one ticked task (the folder i6forras with egy.txt, ketto.pdf and
-    ''' al/mely/harom.txt, and the file i6egyedul.doc), the extension entries "*.txt;*.xls;" and
-    ''' "*.pdf" ticked, and the backup servers.
+    ''' Starts the program with one ticked task (the folder i6forras with egy.txt, ketto.pdf,
+    ''' al/mely/harom.txt and al/mely/negy.txt, and the file i6egyedul.doc), the extension entries
+    ''' "*.txt;*.xls;" and "*.pdf" ticked, and the backup servers.
     ''' </summary>
     Private Function Indit(ByVal ftpJelszo As String, ByVal sftpJelszo As String, ByVal szures As Boolean) As Global.Szinkronizalas.Form1
         Directory.CreateDirectory(forras)
@@ -21,6 +21,7 @@ Public Class I6MentesTeszt
         File.WriteAllText(Path.Combine(forras, "ketto.pdf"), "ketto")
         Directory.CreateDirectory(Path.Combine(forras, "al", "mely"))
         File.WriteAllText(Path.Combine(forras, "al", "mely", "harom.txt"), "harom")
+        File.WriteAllText(Path.Combine(forras, "al", "mely", "negy.txt"), "negy")
         File.WriteAllText(egyedul, "harom")
         If Directory.Exists(FtpCel) Then Directory.Delete(FtpCel, True)
         Directory.CreateDirectory(FtpCel)
@@ -66,7 +67,7 @@ Public Class I6MentesTeszt
         Run(Sub() f.Button7.PerformClick())
         Assert.True(Feloldva(f))
         Assert.Equal("egy.txt,i6egyedul.doc,ketto.pdf", Nevek(FtpCel))
-        Assert.Equal("harom.txt", Nevek(Path.Combine(FtpCel, "al", "mely")))
+        Assert.Equal("harom.txt,negy.txt", Nevek(Path.Combine(FtpCel, "al", "mely")))
         Assert.Empty(Errors)
     End Sub
 
@@ -77,7 +78,7 @@ Public Class I6MentesTeszt
         Assert.True(Feloldva(f))
         Assert.Equal("i6egyedul.doc", Nevek(SftpCel))
         Assert.Equal("egy.txt,ketto.pdf", Nevek(Path.Combine(SftpCel, "i6forras")))
-        Assert.Equal("harom.txt", Nevek(Path.Combine(SftpCel, "i6forras", "al", "mely")))
+        Assert.Equal("harom.txt,negy.txt", Nevek(Path.Combine(SftpCel, "i6forras", "al", "mely")))
         ' A second backup finds its folders on the server and writes the new content.
         File.WriteAllText(Path.Combine(forras, "egy.txt"), "egy2")
         Run(Sub() f.Button14.PerformClick())
