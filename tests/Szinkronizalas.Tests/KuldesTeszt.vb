@@ -91,17 +91,22 @@ Public Class KuldesTeszt
         Dim k = Run(Function() Forms().fajlkuld)
         Dim szovegek = KuldesInditasa(cimzettek, uzenet, utak)
         Assert.True(WaitFor(Function() szovegek.Contains("Készen van!")), Nyitott())
-        Assert.Equal({utak.Length + 1, utak.Length + 1}, Run(Function() {k.P.Maximum, k.P.Value}))
+        Assert.Contains((utak.Length + 1) & "/" & (utak.Length + 1), szovegek)
         Run(Sub() k.Hide())
     End Sub
 
     ''' <summary>Starts a send as Kuld does; returns the list that gathers the texts fajlkuld shows.</summary>
     Private Function KuldesInditasa(ByVal cimzettek() As String, ByVal uzenet As String, ByVal utak() As String) As List(Of String)
         Dim k = Run(Function() Forms().fajlkuld)
-        ' fajlkuld's Timer1 clears the text 3 s after the end, so every text it shows is kept.
+        ' fajlkuld's Timer1 clears the text and the bar 3 s after the end, which the records' upload
+        ' after it can outlast: every text it shows is kept, and with "Készen van!" the bar, as
+        ' "value/maximum".
         Dim szovegek As New List(Of String)
         Run(Sub()
-                AddHandler k.alulir.TextChanged, Sub() szovegek.Add(k.alulir.Text)
+                AddHandler k.alulir.TextChanged, Sub()
+                                                     szovegek.Add(k.alulir.Text)
+                                                     If k.alulir.Text = "Készen van!" Then szovegek.Add(k.P.Value & "/" & k.P.Maximum)
+                                                 End Sub
                 Main.Button6.PerformClick()
                 If cimzettek IsNot Nothing Then
                     k.ListBox1.Items.Clear()
