@@ -33,9 +33,11 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Takes the first extension of LastValue, the text before its first ";" without the leading
-    ''' "*.", and leaves the rest in LastValue. "*.tex;*.bib;" gives "tex", then "bib".
+    ''' "*.", and leaves the rest in LastValue. "*.tex;*.bib;" gives "tex", then "bib". A last
+    ''' extension typed without its ";" ("*.doc;*.xls") is read as if it had one.
     ''' </summary>
     Private Function bt1() As String
+        If InStr(LastValue, ";") = 0 Then LastValue = LastValue & ";"
         bt1 = LastValue.Substring(0, InStr(LastValue, ";") - 1).Substring(2)
         LastValue = LastValue.Substring(InStr(LastValue, ";"))
     End Function
@@ -574,6 +576,7 @@ Partial Public Class Form1
                         mithajt(6) = "UPD"
                     End If
                     If hiba = True Then
+                        sftp.Disconnect()
                         Exit Sub
                     End If
                 Loop
@@ -634,6 +637,7 @@ Partial Public Class Form1
                         mithajt(6) = "UPD"
                     End If
                     If hiba = True Then
+                        sftp.Disconnect()
                         Exit Sub
                     End If
                 Loop

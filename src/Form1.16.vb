@@ -120,7 +120,7 @@ Tovabb:
             FileList = Nothing
             ' When mindene is set, every file in every subdirectory is taken, whatever its
             ' extension. Mono joins the found paths with "/"; the callers split them on "\".
-            FileList = My.Computer.FileSystem.GetFiles(directory, FileIO.SearchOption.SearchAllSubDirectories, Nothing)
+            FileList = olvashato(directory, True)
             For f = 0 To FileList.Count - 1
                 FileList2.Add(FileList.Item(f).Replace("/", "\"))
             Next
@@ -151,8 +151,8 @@ Tovabb:
             End If
             On Error GoTo Folytat
             Dim g1 As System.Collections.ObjectModel.ReadOnlyCollection(Of String)
-            g1 = My.Computer.FileSystem.GetDirectories(directory, FileIO.SearchOption.SearchAllSubDirectories, Nothing)
-            ' Scans every subdirectory. An error jumps to Folytat and ends the scan.
+            g1 = olvashato(directory, False)
+            ' Scans every subdirectory that can be read. An error jumps to Folytat and ends the scan.
             For g = 0 To g1.Count - 1
                 If IsPaused = False Then
                     f = 0
@@ -177,6 +177,25 @@ Tovabb:
 Folytat:
         End If
     End Sub
+
+    ''' <summary>
+    ''' Every file (fajlok True) or subfolder (False) under mappa, at every depth, as GetFiles and
+    ''' GetDirectories with SearchAllSubDirectories give them, less a subfolder that can't be read
+    ''' and what is under it: those calls fail as a whole on one such folder.
+    ''' </summary>
+    Public Shared Function olvashato(ByVal mappa As String, ByVal fajlok As Boolean) As System.Collections.ObjectModel.ReadOnlyCollection(Of String)
+        Dim lista As New List(Of String)
+        If fajlok Then lista.AddRange(My.Computer.FileSystem.GetFiles(mappa))
+        For Each almappa As String In My.Computer.FileSystem.GetDirectories(mappa)
+            Try
+                Dim alatta = olvashato(almappa, fajlok)
+                If Not fajlok Then lista.Add(almappa)
+                lista.AddRange(alatta)
+            Catch ex As UnauthorizedAccessException
+            End Try
+        Next
+        Return lista.AsReadOnly()
+    End Function
     Public Sub betolt1()
         filename = ""
         On Error GoTo e4
@@ -397,16 +416,22 @@ Hibakezelo:
         Dim sftp As New Jscape.Sftp.Sftp(parm)
         sftp.LicenseKey = jscape
         sftp.Connect()
-        sftp.DeleteFile(mit)
-        sftp.Disconnect()
+        Try
+            sftp.DeleteFile(mit)
+        Finally
+            sftp.Disconnect()
+        End Try
     End Sub
     Public Sub mappanyit(ByVal kisz As String, ByVal fn As String, ByVal jelsz As String, ByVal mit As String)
         Dim parm As New Jscape.Ssh.SshParameters(kisz, fn, jelsz)
         Dim sftp As New Jscape.Sftp.Sftp(parm)
         sftp.LicenseKey = jscape
         sftp.Connect()
-        sftp.MakeDir(mit)
-        sftp.Disconnect()
+        Try
+            sftp.MakeDir(mit)
+        Finally
+            sftp.Disconnect()
+        End Try
     End Sub
     ''' <summary>
     ''' Each SFTP helper opens and closes its own connection. honnan is the remote path and hova the
@@ -417,8 +442,11 @@ Hibakezelo:
         Dim sftp As New Jscape.Sftp.Sftp(parm)
         sftp.LicenseKey = jscape
         sftp.Connect()
-        sftp.Download(hova, honnan)
-        sftp.Disconnect()
+        Try
+            sftp.Download(hova, honnan)
+        Finally
+            sftp.Disconnect()
+        End Try
     End Sub
     Public Sub sleltolttorolis(ByVal kisz As String, ByVal fn As String, ByVal jelsz As String, ByVal honnan As String, ByVal hova As String)
         Dim parm As New Jscape.Ssh.SshParameters(kisz, fn, jelsz)
@@ -441,8 +469,11 @@ Hibakezelo:
         Dim sftp As New Jscape.Sftp.Sftp(parm)
         sftp.LicenseKey = jscape
         sftp.Connect()
-        If toroljee(sftp, honnan & ".skr", hova & ".skr") Then sftp.DeleteFile(honnan)
-        sftp.Disconnect()
+        Try
+            If toroljee(sftp, honnan & ".skr", hova & ".skr") Then sftp.DeleteFile(honnan)
+        Finally
+            sftp.Disconnect()
+        End Try
     End Sub
     ''' <summary>
     ''' Keeps a per-file download counter in "&lt;path&gt;.skr", whose first line is a number. At 1
@@ -475,9 +506,10 @@ Hibakezelo:
             If My.Computer.FileSystem.FileExists(hova) Then My.Computer.FileSystem.DeleteFile(hova)
             Return False
         End If
-' Any failure, such as a missing or non-numeric counter file, keeps the remote file and removes
-' the local copy.
+' Any failure, such as a missing, empty or non-numeric counter file, keeps the remote file and
+' removes the local copy, closed first if it was opened.
 Upload:
+        If filename = hova Then FileClose(filenum)
         If My.Computer.FileSystem.FileExists(hova) Then My.Computer.FileSystem.DeleteFile(hova)
         Return False
     End Function
@@ -637,7 +669,9 @@ Upload:
                 vege(k) = bt1()
                 k = k + 1
             Loop
-            vege(k) = ""
+            ' The rest is emptied too: the list ends at its first empty entry, and an older, longer
+            ' list's entries after it would come back into the next copy's list.
+            Array.Clear(vege, k, vege.Length - k)
             ElapsedSeconds = k
         End If
         mithajt(1) = "L2|Feladat: " & Ids(idi)

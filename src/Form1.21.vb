@@ -126,8 +126,10 @@ Partial Public Class Form1
             End If
             i = i + 1
         Loop
-        star(0) = "VEGE"
+        ' START is still on here; it is set before VEGE is told, since the tick that takes VEGE
+        ' turns it off on the window's thread and a timer turned on from this thread never ticks.
         START.Enabled = True
+        star(0) = "VEGE"
 
     End Sub
 

@@ -407,7 +407,7 @@ Partial Public Class Form1
             ExpiryDay = sbuf
             '-------------------------------
             If (ExpiryYear <> Year) Or (ExpiryMonth <> Month) Or (ExpiryDay <> Day) Then
-                megjelenit.Enabled = False
+                BeginInvoke(New MethodInvoker(Sub() megjelenit.Enabled = False))
                 ' Runs before the prompt, so it happens whether or not the user accepts the
                 ' catch-up backup.
                 UpdateLastRun(idi)
@@ -418,7 +418,7 @@ Partial Public Class Form1
         Else
             ' An empty last-run date counts as missed, so a task that has never run is offered at
             ' startup.
-            megjelenit.Enabled = False
+            BeginInvoke(New MethodInvoker(Sub() megjelenit.Enabled = False))
             UpdateLastRun(idi)
             If MsgBox("A program elmulasztotta a beállított időpontot, amikor automatikusan kellett volna szinkronizálnia, mert nem volt beindítva. Elvégezze a program most ezt a mentést?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 RunSyncWorker(idi, True)

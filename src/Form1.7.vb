@@ -276,7 +276,7 @@ ujraconnect:
                     My.Computer.FileSystem.DeleteFile(honnanindul + "\szinkronizal.skr")
                 End If
 
-                Shell(honnanindul & "\Update.exe")
+                Shell(Convert.ToChar(34) & honnanindul & "\Update.exe" & Convert.ToChar(34))
 
                 End
             End If
@@ -346,6 +346,8 @@ ujraindul:
 
         Exit Sub
 hibas1:
+        ' A file that was opened (an empty one can't be read) is closed here too.
+        If FileNum <> "" Then FileClose(FileNum)
         If InStr(Err.Description, "(550)") > 0 Then
             star(1) = "kettes"
 
@@ -421,7 +423,8 @@ hibas1:
 
         Exit Sub
 hiba:
-        If Err.Description.Substring(0, 17) = "File or directory" Then
+        If FileNum <> "" Then FileClose(FileNum)
+        If Err.Description.StartsWith("File or directory") Then
             star(1) = "kettes"
             filename2 = honnanindul & "\sajatfelhasznalo.skr"
             FileNum2 = FreeFile()
@@ -487,6 +490,7 @@ hiba:
 
         Exit Sub
 hibas:
+        If FileNum <> "" Then FileClose(FileNum)
         If InStr(Err.Description, "(550)") > 0 Then
             star(1) = "kettes"
             MsgBox("Hibás felhasználónév!", MsgBoxStyle.Critical)

@@ -278,8 +278,7 @@ Partial Public Class Form9
         If mindene = True Then
             osszes = True
             ReadOnlyEntries = Nothing
-            ReadOnlyEntries = My.Computer.FileSystem.GetFiles( _
-            directory, Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories)
+            ReadOnlyEntries = Form1.olvashato(directory, True)
             Dim szöamol As Double
             For szöamol = 0 To ReadOnlyEntries.Count - 1
                 ' Len(directory) + 1 also drops the separator after the folder name, so directory
@@ -326,7 +325,7 @@ Partial Public Class Form9
             On Error GoTo jajj
             Dim almappak As System.Collections.ObjectModel.ReadOnlyCollection(Of String)
 
-            almappak = My.Computer.FileSystem.GetDirectories(directory, Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories)
+            almappak = Form1.olvashato(directory, False)
 
             szamol1 = 0
             Do
@@ -376,8 +375,7 @@ jajj:
         If mindene = True Then
             osszes = True
             ReadOnlyEntries = Nothing
-            ReadOnlyEntries = My.Computer.FileSystem.GetFiles( _
-            directory, Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories)
+            ReadOnlyEntries = Form1.olvashato(directory, True)
             Dim szöamol As Double
             For szöamol = 0 To ReadOnlyEntries.Count - 1
                 If InStr(Replace(ReadOnlyEntries(szöamol), "/", "\").Substring(Len(directory) + 1), "\") > 0 Then
@@ -418,7 +416,7 @@ jajj:
             On Error GoTo jajj
             Dim almappak As System.Collections.ObjectModel.ReadOnlyCollection(Of String)
 
-            almappak = My.Computer.FileSystem.GetDirectories(directory, Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories)
+            almappak = Form1.olvashato(directory, False)
 
             szamol1 = 0
             Do
@@ -461,9 +459,10 @@ jajj:
     ''' <summary>
     ''' Takes the text before the first ';' in _currentValue, drops its first two characters and
     ''' returns the rest. _currentValue keeps what follows the ';'. Example: "abcde;fg" returns
-    ''' "cde" and leaves "fg". Throws if no ';' remains.
+    ''' "cde" and leaves "fg". A last part without its ';' ("*.doc;*.xls") is read as if it had one.
     ''' </summary>
     Private Function ReadUntilSemicolon()
+        If InStr(_currentValue, ";") = 0 Then _currentValue = _currentValue & ";"
         _queuePath = ""
         Do While _currentValue.Substring(0, 1) <> ";"
             _queuePath = _queuePath & _currentValue.Substring(0, 1)

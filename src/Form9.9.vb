@@ -3,6 +3,8 @@ Partial Public Class Form9
 
     Private Sub masolas()
         Dim ide As Double = 0, r As String
+        ' A file that can't be copied (one gone since the comparison) is told, and the run ends.
+        On Error GoTo hiba
 
         For az = 1 To 100000
             ' "J" copies the column-1 path from the left root (li1selit) to the right root
@@ -83,7 +85,11 @@ Partial Public Class Form9
             Loop
             ide = ide + 1
         Next [get]
-        ' "VEG" in slot 1 is set only after both loops finish.
+        ' "VEG" in slot 1 is set after both loops finish, or after an error is told.
+        ProgressLines(1) = "VEG"
+        Exit Sub
+hiba:
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
         ProgressLines(1) = "VEG"
     End Sub
     ''' <summary>

@@ -227,7 +227,7 @@ hiba:
             End If
             ' The previous file is handed on only after PollTimer has taken it and it is unpacked
             ' (or declined): aa is "" again.
-            While ArchiveExtractWorker.IsBusy = True Or aa <> ""
+            While aa <> "" Or ArchiveExtractWorker.IsBusy = True
             End While
             holtart = j
             aa = "LETOLTOTT"
@@ -239,7 +239,7 @@ hiba:
         MsgBox(Err.Description, MsgBoxStyle.Critical)
         ' The file that failed and those after it are not downloaded: once the one before is
         ' unpacked, PollTimer ends the run for the files before it only.
-        While ArchiveExtractWorker.IsBusy = True Or aa <> ""
+        While aa <> "" Or ArchiveExtractWorker.IsBusy = True
         End While
         holtart = j
         aa = "HIBA"
@@ -445,6 +445,8 @@ hiba:
     ' Hide leaves the other windows disabled. Closing it then rejects nothing.
     Private Sub kapfile_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If ListBox1.Items.Count = 0 Then Exit Sub
+        ' While a download runs (Panel1 shows) its files and lists are in use: the window stays.
+        If Panel1.Visible Then e.Cancel = True : Exit Sub
         Do While LocalCopyWorker.IsBusy
             Application.DoEvents()
         Loop

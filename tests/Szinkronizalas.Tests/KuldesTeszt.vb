@@ -364,9 +364,11 @@ Public Class KuldesTeszt
         Belep(Sftp, "i8bela")
         Assert.True(Keres(), Nyitott())
         Dim kf = Run(Function() Forms().kapfile)
+        ' Closing the window while the download runs leaves the download as it is.
         Run(Sub()
                 kf.CheckBox2.Checked = True
                 kf.Button2.PerformClick()
+                kf.Close()
             End Sub)
         Assert.True(WaitFor(Function() Not kf.Visible And f.Enabled), Nyitott())
         Assert.Equal("alma", IO.File.ReadAllText(Gyoker & "/k/i8a.txt"))

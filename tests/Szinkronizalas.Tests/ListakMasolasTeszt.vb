@@ -321,8 +321,9 @@ Public Class ListakMasolasTeszt
         Next
         ' "Ha a célhelyen újabb fájl van" alone: SyncLocalFolders with masolas and mappamasol.
         ' A file goes by its extension: j.latex is not a .tex file. Repeated extensions, even two
-        ' in a row, are read once: the newer a.tex is asked about once.
-        Dim f = Indit(Beallitas({"*.tex;*.bib;|True", "*.pdf|False", "*.bib|True", "*.tex|True", "*.txt|True"}, True, {"i5 szuro|True|" & d & "/src/d|" & d & "/src/h.pdf|" & d & "/src/i.txt|" & d & "/src/j.latex|" & d & "/src/sok"}, {}, {}, True, False))
+        ' in a row, are read once: the newer a.tex is asked about once. An entry typed without its
+        ' closing ";" is read whole.
+        Dim f = Indit(Beallitas({"*.tex;*.bib|True", "*.pdf|False", "*.bib|True", "*.tex|True", "*.txt|True"}, True, {"i5 szuro|True|" & d & "/src/d|" & d & "/src/h.pdf|" & d & "/src/i.txt|" & d & "/src/j.latex|" & d & "/src/sok"}, {}, {}, True, False))
         Later(Sub() f.Button4.PerformClick())
         MappaValaszt(d & "/cel")
         Kerdes(3)
@@ -330,6 +331,20 @@ Public Class ListakMasolasTeszt
         Assert.Equal({"d/a.tex", "d/al/f.tex", "d/b.bib", "d/e.txt", "i.txt"}, Fajlok(d & "/cel").Where(Function(p) Not p.StartsWith("sok/")))
         Assert.Equal(1002, IO.Directory.GetFiles(d & "/cel/sok", "s.txt", IO.SearchOption.AllDirectories).Length)
         Assert.Equal("cel", IO.File.ReadAllText(d & "/cel/d/a.tex"))
+        Assert.Empty(Errors)
+    End Sub
+
+    <Fact>
+    Public Sub Szuro_HianyzoCelfajlEgyszerAKivalasztottRegebbiMellett()
+        ' "Ha a célhelyen régebbi fájl van" alone (SyncLocalFolders with masolasq): a file missing
+        ' from the target is copied once, and only through the filter.
+        Dim d = Mappa("hianyzo", "src/a.txt=a", "src/b.doc=b", "cel/.keep=")
+        Dim f = Indit(Beallitas({"*.txt|True"}, True, {"i5 hianyzo|True|" & d & "/src/a.txt|" & d & "/src/b.doc"}, {}, {}, False, True))
+        Later(Sub() f.Button4.PerformClick())
+        MappaValaszt(d & "/cel")
+        Vege(f)
+        Assert.Equal({".keep", "a.txt"}, Fajlok(d & "/cel"))
+        Assert.Equal(d.Replace("/", "\") & "\cel\a.txt|", IO.File.ReadAllText(IO.Path.Combine(Folder, "files.txt")).Trim())
         Assert.Empty(Errors)
     End Sub
 

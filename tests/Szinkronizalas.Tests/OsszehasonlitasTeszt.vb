@@ -224,12 +224,13 @@ Public Class OsszehasonlitasTeszt
         Fajl(Path.Combine(bal, "OLVASS"), t)
         Fajl(Path.Combine(jobb, "al", "OLVASS"), t)
         Dim f1 = Indit()
-        ' The main window's filter on, with *.txt, "*.html;*.c;" and *.* added to the checked extensions.
+        ' The main window's filter on, with *.txt, "*.html;*.c" (typed without its closing ";") and
+        ' *.* added to the checked extensions.
         Run(Sub()
                 f1.CheckBox2.Checked = True
                 f1.TextBox1.Text = "*.txt"
                 f1.Button5.PerformClick()
-                f1.TextBox1.Text = "*.html;*.c;"
+                f1.TextBox1.Text = "*.html;*.c"
                 f1.Button5.PerformClick()
                 f1.TextBox1.Text = "*.*"
                 f1.Button5.PerformClick()
@@ -338,6 +339,11 @@ Public Class OsszehasonlitasTeszt
         ' The copies keep their dates, so a new comparison finds only the row left out.
         Vegig(f, Sub() f.Button3.PerformClick())
         Assert.Equal({"marad.txt|J|"}, Sorok(f))
+        ' A file gone since the comparison is told, and the window is unlocked.
+        File.Delete(Path.Combine(bal, "marad.txt"))
+        Run(Sub() f.SzinkronizálásToolStripMenuItem1.PerformClick())
+        Assert.NotNull(Answer("marad.txt", DialogResult.OK))
+        Assert.True(WaitFor(Function() Not f.ProgressTimer.Enabled AndAlso f.Button3.Enabled))
         Assert.Empty(Errors)
     End Sub
 
