@@ -64,7 +64,9 @@ Public Class FelhasznaloTeszt
             End Sub)
         Later(Sub() Ablak.ujfelhasznalo.Button2.PerformClick())
         Dim f = Main
-        Assert.True(WaitFor(Function() f.Text = Be & "i4uj" And f.Enabled), f.Text)
+        ' The start logs in with the saved line after the dialog: it ends (START off) before the
+        ' user's file goes, or its failing login would show its message over the next test.
+        Assert.True(WaitFor(Function() f.Text = Be & "i4uj" And f.Enabled And Not f.START.Enabled), f.Text)
         Assert.Equal("uj1", IO.File.ReadAllLines(Kozponti & "i4uj.skr")(0))
         Assert.Equal("i4uj<>uj1<>normal<>", SajatSkr())
         IO.File.Delete(Kozponti & "i4uj.skr")
