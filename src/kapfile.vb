@@ -226,7 +226,8 @@ hiba:
                 End If
             End If
             ' The previous file is handed on only after PollTimer has taken it and it is unpacked
-            ' (or declined): aa is "" again.
+            ' (or declined): aa is "" again. aa is read first: an unpacking that ends between the
+            ' two reads still counts as busy until its end is handled.
             While aa <> "" Or ArchiveExtractWorker.IsBusy = True
             End While
             holtart = j
