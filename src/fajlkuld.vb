@@ -1,8 +1,8 @@
 ''' <summary>
 ''' Sending files: recipients (ListBox1, kept with the settings), what to send (the ticked tasks,
 ''' and the files and folders of ListBox2), a message. Form1.kuldes packs and uploads them.
-''' aaa, bbb and ccc list the users of the central server, of an own FTP and of an SFTP server
-''' for the address book (felhasznalok).
+''' kozpontilista, sajatftplista and sftplista list the users of the central server, of an own
+''' FTP and of an SFTP server for the address book (felhasznalok).
 ''' </summary>
 Public Class fajlkuld
 
@@ -82,15 +82,15 @@ Public Class fajlkuld
         Next
     End Sub
 
-    Public Sub aaa()
+    Public Sub kozpontilista()
         ftplista("ftp://ftp.uw.hu/Szinkronizalas/", "FTP_USER", "FTP_PASSWORD")
     End Sub
 
-    Public Sub bbb()
+    Public Sub sajatftplista()
         ftplista("ftp://" & Form1.FtpHost & Form1.alma & "/", Form1.FtpUser, Form1.FtpPassword)
     End Sub
 
-    Public Sub ccc()
+    Public Sub sftplista()
         Try
             Dim sftp As New Jscape.Sftp.Sftp(New Jscape.Ssh.SshParameters(Form1.FtpHost, Form1.FtpUser, Form1.FtpPassword))
             sftp.LicenseKey = Form1.jscape

@@ -59,11 +59,11 @@ hiba1:
             ' Cleared only when online, so without a connection the current list stays.
             ListBox1.Items.Clear()
             If Form1.FtpHost = "" Then 'ha a mézes változó üres..
-                fajlkuld.aaa()
+                fajlkuld.kozpontilista()
             ElseIf Form1.Protocol = "FTP" Then
-                fajlkuld.bbb()
+                fajlkuld.sajatftplista()
             Else
-                fajlkuld.ccc()
+                fajlkuld.sftplista()
             End If
         Else 'ha nincs net
             MsgBox("Csatlakozzon az internethez!", MsgBoxStyle.Critical)
