@@ -2,7 +2,9 @@ Public Class felhasznalok
 
     Dim i As Double
     ''' <summary>
-    ''' 1 file sending, 2 car insurance, 3 tax return; other values make Button1 do nothing.
+    ''' Where the chosen names go: 1 the recipients of a sending (fajlkuld), 2 the senders of an
+    ''' automatically downloaded file, 3 the senders of a place whose files are all received
+    ''' (AutoDownloadListForm); other values make Button1 do nothing.
     ''' </summary>
     Public hova As Integer
 
@@ -39,14 +41,14 @@ hiba1:
             Close()
         End If
 
-        If hova = 2 Then 'autóbiztosítás
+        If hova = 2 Then 'automatikusan letöltött fájl feladói
             For i = 0 To ListBox1.SelectedItems.Count - 1
                 AutoDownloadListForm.ListBox2.Items.Add(ListBox1.SelectedItems(i))
             Next
             Close()
         End If
 
-        If hova = 3 Then 'adóbevallás
+        If hova = 3 Then 'a helyek feladói
             For i = 0 To ListBox1.SelectedItems.Count - 1
                 AutoDownloadListForm.ListBox4.Items.Add(ListBox1.SelectedItems(i))
             Next
@@ -58,7 +60,7 @@ hiba1:
         If My.Computer.Network.IsAvailable = True Then 'ha van net
             ' Cleared only when online, so without a connection the current list stays.
             ListBox1.Items.Clear()
-            If Form1.FtpHost = "" Then 'ha a mézes változó üres..
+            If Form1.FtpHost = "" Then 'ha nincs saját kiszolgáló
                 fajlkuld.kozpontilista()
             ElseIf Form1.Protocol = "FTP" Then
                 fajlkuld.sajatftplista()
