@@ -151,14 +151,14 @@ err:
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         felhasznalok.hova = 2
         ' The stored text is read as a count followed by that many names. Each part ends with
-        ' "<>", and each call to btt reads the next part.
+        ' "<>", and each call to kovetkezoresz reads the next part.
         felhasznalok.ListBox1.Items.Clear()
         plk = Form1.fajlkuldment
         Dim b As Double
         Dim c As Integer
-        ' The first btt call gives the count, and each call in the loop gives one name.
-        For b = 0 To CDbl(btt()) - 1
-            felhasznalok.ListBox1.Items.Add(btt())
+        ' The first kovetkezoresz call gives the count, and each call in the loop gives one name.
+        For b = 0 To CDbl(kovetkezoresz()) - 1
+            felhasznalok.ListBox1.Items.Add(kovetkezoresz())
         Next
         felhasznalok.ShowDialog()
         Dim i As Double
@@ -179,7 +179,7 @@ err:
     ''' "&lt;&gt;" from plk. For example, "2&lt;&gt;anna&lt;&gt;" gives "2" and leaves
     ''' "anna&lt;&gt;".
     ''' </summary>
-    Private Function btt()
+    Private Function kovetkezoresz()
         Dim s As String
         s = ""
         ' This keeps going until "<>" is reached. fajlkuldmentesit writes every part with its
@@ -339,8 +339,8 @@ err:
         plk = Form1.fajlkuldment
         Dim b As Double
         Dim c As Integer
-        For b = 0 To CDbl(btt()) - 1
-            felhasznalok.ListBox1.Items.Add(btt())
+        For b = 0 To CDbl(kovetkezoresz()) - 1
+            felhasznalok.ListBox1.Items.Add(kovetkezoresz())
         Next
         felhasznalok.ShowDialog()
         Dim i As Double
