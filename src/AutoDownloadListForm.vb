@@ -5,7 +5,7 @@
 ''' </summary>
 Public Class AutoDownloadListForm
     Dim filename As String
-    Dim plk As String
+    Dim maradek As String
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
         Dim i As Double
         If ListBox1.SelectedItem <> "" Then
@@ -26,12 +26,12 @@ Public Class AutoDownloadListForm
         ListBox2.Items.Clear()
         ' The sender list is stored with a separator after every name. For example, "anna|bela|"
         ' shows as "anna" and "bela". An empty string means no names.
-        plk = Form1.autlefelh(i)
-        Do Until plk = ""
+        maradek = Form1.autlefelh(i)
+        Do Until maradek = ""
             ' InStr counts from 1, so subtracting 1 gives the length of the name before the
             ' separator.
-            ListBox2.Items.Add(plk.Substring(0, InStr(plk, "|") - 1))
-            plk = plk.Substring(InStr(plk, "|"))
+            ListBox2.Items.Add(maradek.Substring(0, InStr(maradek, "|") - 1))
+            maradek = maradek.Substring(InStr(maradek, "|"))
         Loop
     End Sub
 
@@ -153,7 +153,7 @@ err:
         ' The stored text is read as a count followed by that many names. Each part ends with
         ' "<>", and each call to kovetkezoresz reads the next part.
         felhasznalok.ListBox1.Items.Clear()
-        plk = Form1.fajlkuldment
+        maradek = Form1.fajlkuldment
         Dim b As Double
         Dim c As Integer
         ' The first kovetkezoresz call gives the count, and each call in the loop gives one name.
@@ -175,8 +175,8 @@ err:
     End Sub
 
     ''' <summary>
-    ''' This returns the text of plk up to the next "&lt;&gt;" and removes both that text and the
-    ''' "&lt;&gt;" from plk. For example, "2&lt;&gt;anna&lt;&gt;" gives "2" and leaves
+    ''' This returns the text of maradek up to the next "&lt;&gt;" and removes both that text and the
+    ''' "&lt;&gt;" from maradek. For example, "2&lt;&gt;anna&lt;&gt;" gives "2" and leaves
     ''' "anna&lt;&gt;".
     ''' </summary>
     Private Function kovetkezoresz()
@@ -184,11 +184,11 @@ err:
         s = ""
         ' This keeps going until "<>" is reached. fajlkuldmentesit writes every part with its
         ' ending "<>"; a part without one would make Substring throw.
-        Do Until plk.Substring(0, 2) = "<>"
-            s = s & plk.Substring(0, 1)
-            plk = plk.Substring(1)
+        Do Until maradek.Substring(0, 2) = "<>"
+            s = s & maradek.Substring(0, 1)
+            maradek = maradek.Substring(1)
         Loop
-        plk = plk.Substring(2)
+        maradek = maradek.Substring(2)
         Return s
     End Function
 
@@ -314,11 +314,11 @@ err:
         CheckBox4.Checked = Form1.mindenfelc(i)
         CheckBox3.Checked = Form1.mindenforras(i)
         ListBox4.Items.Clear()
-        plk = Form1.mindenfel(i)
+        maradek = Form1.mindenfel(i)
         ' This reads the list in the same format as in ListBox1_SelectedIndexChanged.
-        Do Until plk = ""
-            ListBox4.Items.Add(plk.Substring(0, InStr(plk, "|") - 1))
-            plk = plk.Substring(InStr(plk, "|"))
+        Do Until maradek = ""
+            ListBox4.Items.Add(maradek.Substring(0, InStr(maradek, "|") - 1))
+            maradek = maradek.Substring(InStr(maradek, "|"))
         Loop
         Label2.Text = "Letöltés helye: " + Form1.mindenhely(i)
     End Sub
@@ -336,7 +336,7 @@ err:
         ' selected source.
         felhasznalok.hova = 3
         felhasznalok.ListBox1.Items.Clear()
-        plk = Form1.fajlkuldment
+        maradek = Form1.fajlkuldment
         Dim b As Double
         Dim c As Integer
         For b = 0 To CDbl(kovetkezoresz()) - 1
