@@ -67,12 +67,10 @@ Public Class AutoDownloadListForm
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim i As Double
-        Dim az As Double
         i = 1
         Do Until Form1.autle(i) = "" OrElse ListBox1.SelectedItem = Form1.autle(i)
             i = i + 1
         Loop
-        az = i
 
         ' Each later entry moves down one slot until the empty slot that ended the list has been
         ' copied in. This keeps the list ending at an empty name.
@@ -234,12 +232,10 @@ err:
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         Dim i As Double
-        Dim az As Double
         i = 1
         Do Until Form1.minden(i) = "" OrElse ListBox3.SelectedItem = Form1.minden(i)
             i = i + 1
         Loop
-        az = i
 
         ' This shifts the entries the same way as Button1_Click does, but across all five arrays
         ' for the sources.

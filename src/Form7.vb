@@ -214,7 +214,6 @@ Err:
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         Dim sz As String = Form1.idtart(ListBox2.SelectedIndex + 1)
         Dim sz2 As String
-        Dim i As Integer = 0
 
         sz2 = ""
         ' Copies the entries before the selected one into sz2, then drops the selected entry and
@@ -223,7 +222,6 @@ Err:
             While sz.Substring(0, 1) <> "¤" : sz2 = sz2 & sz.Substring(0, 1) : sz = sz.Substring(1) : End While
             sz2 = sz2 & "¤"
             sz = sz.Substring(1)
-            i = i + 1
         End While
 
         While sz.Substring(0, 1) <> "¤" : sz = sz.Substring(1) : End While
