@@ -8,15 +8,15 @@ Public Class kapfile
     Dim filename As String
     Dim fhely As String
     Dim aa As String
-    Dim t5 As String
-    Dim t4 As String
-    Dim t6 As String
+    Dim ftpjelszo As String
+    Dim ftpkiszolgalo As String
+    Dim ftpfelhasznalo As String
     Dim juh(1000) As String
     Dim hova As String
     Dim li1selit(1000) As String
     Dim milegyen As String
-    Dim miii As String
-    Dim am As String
+    Dim protokoll As String
+    Dim ftpmappa As String
     Dim hany As Integer
     Dim holtart As Integer
     Dim j As Integer
@@ -54,11 +54,11 @@ Public Class kapfile
         Next
         hany = ListBox1.SelectedItems.Count - 1
         PollTimer.Enabled = True
-        t6 = Form1.FtpUser
-        t5 = Form1.FtpPassword
-        t4 = Form1.FtpHost
-        miii = Form1.Protocol
-        am = Form1.alma
+        ftpfelhasznalo = Form1.FtpUser
+        ftpjelszo = Form1.FtpPassword
+        ftpkiszolgalo = Form1.FtpHost
+        protokoll = Form1.Protocol
+        ftpmappa = Form1.alma
         f1 = Form1
         FtpDownloadWorker.RunWorkerAsync()
 
@@ -148,11 +148,11 @@ hiba:
         Next
         hany = ListBox1.SelectedItems.Count - 1
         PollTimer.Enabled = True
-        t6 = Form1.FtpUser
-        t5 = Form1.FtpPassword
-        t4 = Form1.FtpHost
-        miii = Form1.Protocol
-        am = Form1.alma
+        ftpfelhasznalo = Form1.FtpUser
+        ftpjelszo = Form1.FtpPassword
+        ftpkiszolgalo = Form1.FtpHost
+        protokoll = Form1.Protocol
+        ftpmappa = Form1.alma
         f1 = Form1
         LocalCopyWorker.RunWorkerAsync()
 
@@ -213,15 +213,15 @@ hiba:
         On Error GoTo hiba
         For j = 0 To hany
             ellenoriz(li1selit(j))
-            If t4 = "" Then
+            If ftpkiszolgalo = "" Then
                 My.Computer.Network.DownloadFile("ftp://" & "ftpuser:<password>" & "@ftp.uw.hu" & "/Szinkronizalas/" & li1selit(j) & ".zip", hova & "\" & li1selit(j) & ".zip", "", "", False, 100000, True)
             Else
-                If miii = "FTP" Then
-                    My.Computer.Network.DownloadFile("ftp://" & t6 & ":" & t5 & "@" & t4 & "/" & am & "/" & li1selit(j) & ".zip", hova & "\" & li1selit(j) & ".zip", "", "", False, 100000, True)
+                If protokoll = "FTP" Then
+                    My.Computer.Network.DownloadFile("ftp://" & ftpfelhasznalo & ":" & ftpjelszo & "@" & ftpkiszolgalo & "/" & ftpmappa & "/" & li1selit(j) & ".zip", hova & "\" & li1selit(j) & ".zip", "", "", False, 100000, True)
                 Else
                     ' DownloadFile makes a missing target folder; here it is made first.
                     My.Computer.FileSystem.CreateDirectory(hova)
-                    f1.sleltolttorolis(t4, t6, t5, am & "/" & li1selit(j) & ".zip", hova & "\" & li1selit(j) & ".zip")
+                    f1.sleltolttorolis(ftpkiszolgalo, ftpfelhasznalo, ftpjelszo, ftpmappa & "/" & li1selit(j) & ".zip", hova & "\" & li1selit(j) & ".zip")
 
                 End If
             End If
@@ -426,13 +426,13 @@ hiba:
         hova = f1.honnanindul
         For j = 0 To hany
             ellenoriz(li1selit(j))
-            If t4 = "" Then
+            If ftpkiszolgalo = "" Then
 
             Else
-                If miii = "FTP" Then
+                If protokoll = "FTP" Then
 
                 Else
-                    f1.sleltolttorolis1(t4, t6, t5, am & "/" & li1selit(j) & ".zip", hova & "\" & li1selit(j) & ".zip")
+                    f1.sleltolttorolis1(ftpkiszolgalo, ftpfelhasznalo, ftpjelszo, ftpmappa & "/" & li1selit(j) & ".zip", hova & "\" & li1selit(j) & ".zip")
 
                 End If
             End If
@@ -469,11 +469,11 @@ hiba:
         Next
         hany = ListBox1.SelectedItems.Count - 1
         PollTimer.Enabled = True
-        t6 = Form1.FtpUser
-        t5 = Form1.FtpPassword
-        t4 = Form1.FtpHost
-        miii = Form1.Protocol
-        am = Form1.alma
+        ftpfelhasznalo = Form1.FtpUser
+        ftpjelszo = Form1.FtpPassword
+        ftpkiszolgalo = Form1.FtpHost
+        protokoll = Form1.Protocol
+        ftpmappa = Form1.alma
         f1 = Form1
         LocalCopyWorker.RunWorkerAsync()
 
