@@ -7,7 +7,7 @@ Public Class kapfile
     Public filek5 As New Collection
     Dim filename As String
     Dim fhely As String
-    Dim aa As String
+    Dim allapot As String
     Dim ftpjelszo As String
     Dim ftpkiszolgalo As String
     Dim ftpfelhasznalo As String
@@ -226,12 +226,12 @@ hiba:
                 End If
             End If
             ' The previous file is handed on only after PollTimer has taken it and it is unpacked
-            ' (or declined): aa is "" again. aa is read first: an unpacking that ends between the
-            ' two reads still counts as busy until its end is handled.
-            While aa <> "" Or ArchiveExtractWorker.IsBusy = True
+            ' (or declined): allapot is "" again. allapot is read first: an unpacking that ends
+            ' between the two reads still counts as busy until its end is handled.
+            While allapot <> "" Or ArchiveExtractWorker.IsBusy = True
             End While
             holtart = j
-            aa = "LETOLTOTT"
+            allapot = "LETOLTOTT"
 
 
         Next
@@ -240,15 +240,15 @@ hiba:
         MsgBox(Err.Description, MsgBoxStyle.Critical)
         ' The file that failed and those after it are not downloaded: once the one before is
         ' unpacked, PollTimer ends the run for the files before it only.
-        While aa <> "" Or ArchiveExtractWorker.IsBusy = True
+        While allapot <> "" Or ArchiveExtractWorker.IsBusy = True
         End While
         holtart = j
-        aa = "HIBA"
+        allapot = "HIBA"
     End Sub
 
     Private Sub PollTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PollTimer.Tick
-        If aa = "LETOLTOTT" Then
-            aa = "KIBONT"
+        If allapot = "LETOLTOTT" Then
+            allapot = "KIBONT"
 
             If InStr(juh(holtart), ".") = 0 Then
                 If My.Computer.FileSystem.DirectoryExists(hova & "\" & juh(holtart)) = True Then
@@ -256,7 +256,7 @@ hiba:
                         If My.Computer.FileSystem.FileExists(hova & "\" & li1selit(holtart) & ".zip") = True Then
                             My.Computer.FileSystem.DeleteFile(hova & "\" & li1selit(holtart) & ".zip")
                         End If
-                        If holtart = hany Then aa = "VEG1" Else aa = ""
+                        If holtart = hany Then allapot = "VEG1" Else allapot = ""
                         Exit Sub
                     End If
                 End If
@@ -266,7 +266,7 @@ hiba:
                         If My.Computer.FileSystem.FileExists(hova & "\" & li1selit(holtart) & ".zip") = True Then
                             My.Computer.FileSystem.DeleteFile(hova & "\" & li1selit(holtart) & ".zip")
                         End If
-                        If holtart = hany Then aa = "VEG1" Else aa = ""
+                        If holtart = hany Then allapot = "VEG1" Else allapot = ""
                         Exit Sub
                     End If
                 End If
@@ -279,14 +279,14 @@ hiba:
 
         End If
 
-        If aa = "HIBA" Then
+        If allapot = "HIBA" Then
             For n As Integer = hany To holtart Step -1
                 ListBox1.SetSelected(ListBox1.Items.IndexOf(juh(n)), False)
             Next
-            If ListBox1.SelectedItems.Count > 0 Then aa = "VEG" Else aa = "VEG1"
+            If ListBox1.SelectedItems.Count > 0 Then allapot = "VEG" Else allapot = "VEG1"
         End If
 
-        If aa = "VEG" Then
+        If allapot = "VEG" Then
             Button1.Enabled = True
             Button2.Enabled = True
             Button3.Enabled = True
@@ -295,7 +295,7 @@ hiba:
             CheckBox2.Enabled = True
             Panel1.Visible = False
             Me.Update()
-            aa = ""
+            allapot = ""
             PollTimer.Enabled = False
 
 
@@ -361,7 +361,7 @@ hiba:
             End If
         End If
 
-        If aa = "VEG1" Then
+        If allapot = "VEG1" Then
             Button1.Enabled = True
             Button2.Enabled = True
             Button3.Enabled = True
@@ -370,7 +370,7 @@ hiba:
             CheckBox2.Enabled = True
             Panel1.Visible = False
             Me.Update()
-            aa = ""
+            allapot = ""
             PollTimer.Enabled = False
             If CheckBox1.Checked = True Then
                 Dim dk As Integer
@@ -407,17 +407,17 @@ hiba:
             If My.Computer.FileSystem.FileExists(hova & "\" & li1selit(holtart) & ".zip") = True Then
                 My.Computer.FileSystem.DeleteFile(hova & "\" & li1selit(holtart) & ".zip")
             End If
-            If holtart = hany Then aa = "VEG"
+            If holtart = hany Then allapot = "VEG"
         Else
             MsgBox("Csatlakozzon az internethez, hogy a program frissíthesse magát, mert hiányzik egy fájl!", MsgBoxStyle.Critical)
             If My.Computer.Network.IsAvailable Then
                 f1.letolt("https://downloads.example/Szinkronizalas/7za.exe", f1.honnanindul & "\7za.exe")
             End If
             ' The zip stays as it came; the run still ends with the last file.
-            If holtart = hany Then aa = "VEG"
+            If holtart = hany Then allapot = "VEG"
         End If
         ' Done with this file: the download worker may hand on the next.
-        If aa = "KIBONT" Then aa = ""
+        If allapot = "KIBONT" Then allapot = ""
     End Sub
 
     Private Sub LocalCopyWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles LocalCopyWorker.DoWork
