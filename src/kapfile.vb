@@ -11,7 +11,7 @@ Public Class kapfile
     Dim ftpjelszo As String
     Dim ftpkiszolgalo As String
     Dim ftpfelhasznalo As String
-    Dim juh(1000) As String
+    Dim kijeloltek(1000) As String
     Dim hova As String
     Dim li1selit(1000) As String
     Dim milegyen As String
@@ -50,7 +50,7 @@ Public Class kapfile
             Else
                 li1selit(n) = ListBox1.SelectedItems(n)
             End If
-            juh(n) = ListBox1.SelectedItems(n)
+            kijeloltek(n) = ListBox1.SelectedItems(n)
         Next
         hany = ListBox1.SelectedItems.Count - 1
         PollTimer.Enabled = True
@@ -144,7 +144,7 @@ hiba:
             Else
                 li1selit(n) = ListBox1.SelectedItems(n)
             End If
-            juh(n) = ListBox1.SelectedItems(n)
+            kijeloltek(n) = ListBox1.SelectedItems(n)
         Next
         hany = ListBox1.SelectedItems.Count - 1
         PollTimer.Enabled = True
@@ -250,8 +250,8 @@ hiba:
         If allapot = "LETOLTOTT" Then
             allapot = "KIBONT"
 
-            If InStr(juh(holtart), ".") = 0 Then
-                If My.Computer.FileSystem.DirectoryExists(hova & "\" & juh(holtart)) = True Then
+            If InStr(kijeloltek(holtart), ".") = 0 Then
+                If My.Computer.FileSystem.DirectoryExists(hova & "\" & kijeloltek(holtart)) = True Then
                     If MsgBox("Felül akarja írni a már meglévő mappát?", MsgBoxStyle.YesNo) = vbNo Then
                         If My.Computer.FileSystem.FileExists(hova & "\" & li1selit(holtart) & ".zip") = True Then
                             My.Computer.FileSystem.DeleteFile(hova & "\" & li1selit(holtart) & ".zip")
@@ -261,7 +261,7 @@ hiba:
                     End If
                 End If
             Else
-                If My.Computer.FileSystem.FileExists(hova & "\" & juh(holtart)) = True Then
+                If My.Computer.FileSystem.FileExists(hova & "\" & kijeloltek(holtart)) = True Then
                     If MsgBox("Felül akarja írni a már meglévő fájlt?", MsgBoxStyle.YesNo) = vbNo Then
                         If My.Computer.FileSystem.FileExists(hova & "\" & li1selit(holtart) & ".zip") = True Then
                             My.Computer.FileSystem.DeleteFile(hova & "\" & li1selit(holtart) & ".zip")
@@ -281,7 +281,7 @@ hiba:
 
         If allapot = "HIBA" Then
             For n As Integer = hany To holtart Step -1
-                ListBox1.SetSelected(ListBox1.Items.IndexOf(juh(n)), False)
+                ListBox1.SetSelected(ListBox1.Items.IndexOf(kijeloltek(n)), False)
             Next
             If ListBox1.SelectedItems.Count > 0 Then allapot = "VEG" Else allapot = "VEG1"
         End If
@@ -465,7 +465,7 @@ hiba:
             Else
                 li1selit(n) = ListBox1.SelectedItems(n)
             End If
-            juh(n) = ListBox1.SelectedItems(n)
+            kijeloltek(n) = ListBox1.SelectedItems(n)
         Next
         hany = ListBox1.SelectedItems.Count - 1
         PollTimer.Enabled = True
