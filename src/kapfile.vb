@@ -403,7 +403,7 @@ hiba:
 
         If My.Computer.FileSystem.FileExists(f1.honnanindul & "\7za.exe") = True Then
 
-            Shell(Chr(34) & f1.honnanindul & "\7za" & Chr(34) & " x " & Chr(34) & hova & "\" & li1selit(holtart) & ".zip" & Chr(34) & " -o" & Chr(34) & milegyen & Chr(34) & " -r -y", AppWinStyle.Hide, True)
+            Shell(ControlChars.Quote & f1.honnanindul & "\7za" & ControlChars.Quote & " x " & ControlChars.Quote & hova & "\" & li1selit(holtart) & ".zip" & ControlChars.Quote & " -o" & ControlChars.Quote & milegyen & ControlChars.Quote & " -r -y", AppWinStyle.Hide, True)
             If My.Computer.FileSystem.FileExists(hova & "\" & li1selit(holtart) & ".zip") = True Then
                 My.Computer.FileSystem.DeleteFile(hova & "\" & li1selit(holtart) & ".zip")
             End If
