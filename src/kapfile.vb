@@ -502,6 +502,6 @@ hiba:
     End Sub
 
     Private Sub kapfile_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Form1.honnanindul = Application.StartupPath.ToString
+        Form1.honnanindul = Application.StartupPath
     End Sub
 End Class
