@@ -340,17 +340,17 @@ Err:    MsgBox("A program nem tudja megjeleníteni a kívánt helyet.", MsgBoxSt
         Else : TextBox1.Text = "" : GroupBox4.Enabled = False : ListBox1.Items.Clear() : Button10.Enabled = False : End If
 
         Dim k As Integer
-        Dim igaz As Integer = 0
+        Dim toroltek As Integer = 0
         On Error GoTo jön
-        ' ListBox1 is sorted, so duplicates sit next to each other. igaz counts removals and
-        ' shifts the index back. For example, with A, A, B: at k=0 the first A is removed and igaz
+        ' ListBox1 is sorted, so duplicates sit next to each other. toroltek counts removals and
+        ' shifts the index back. For example, with A, A, B: at k=0 the first A is removed and toroltek
         ' becomes 1, so k=1 compares items 0 and 1 (A and B). The bound comes from the starting
         ' count. Any error, including an index past the shrunken list, jumps to jön.
         For k = 0 To ListBox1.Items.Count - 2
 
-            If ListBox1.Items(k - igaz) = ListBox1.Items(k + 1 - igaz) Then
-                ListBox1.Items.Remove(ListBox1.Items(k - igaz))
-                igaz = igaz + 1
+            If ListBox1.Items(k - toroltek) = ListBox1.Items(k + 1 - toroltek) Then
+                ListBox1.Items.Remove(ListBox1.Items(k - toroltek))
+                toroltek = toroltek + 1
             End If
 
         Next k
