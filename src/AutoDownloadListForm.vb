@@ -83,7 +83,7 @@ Public Class AutoDownloadListForm
             i = i + 1
         Loop
         If ListBox1.Items.Count > 1 Then
-            ' The selection moves to the item before before the removal, so another item stays
+            ' Before the removal the selection moves to the item before it, so another item stays
             ' selected and its settings get loaded.
             If ListBox1.SelectedIndex > 0 Then
                 ListBox1.SelectedIndex = ListBox1.SelectedIndex - 1

@@ -304,7 +304,8 @@ Err:    MsgBox("A program nem tudja megjeleníteni a kívánt helyet.", MsgBoxSt
         While Form1.FileNames(f) <> ""
             If Form1.fich(f) = True Then
                 ' szink and szinkprogram are appended as they are, so they must already be
-                ' "¤"-terminated. fi and pi are read from slot 1 up to the first empty entry.
+                ' "¤"-terminated. FileNames and PathItems are read from slot 1 up to the first
+                ' empty entry.
                 Form1.idtart(ListBox2.SelectedIndex + 1) = Form1.idtart(ListBox2.SelectedIndex + 1) & Form1.szink(f)
             End If
             f += 1
