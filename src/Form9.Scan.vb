@@ -293,7 +293,7 @@ Partial Public Class Form9
             osszes = False
             If osszes = False Then
                 szamol2 = 0
-                Do While szamol2 <= _sourcePath - 1
+                Do While szamol2 <= _extensionCount - 1
                     ' Dir keeps a single enumeration state and each Dir(pattern) call restarts it.
                     ' The inner Dir() loop must finish before the next pattern is started.
                     dd = Dir(directory & "\*." & vege(szamol2), vbNormal)
@@ -331,7 +331,7 @@ Partial Public Class Form9
             Do
                 If osszes = False Then
                     szamol2 = 0
-                    Do While szamol2 <= _sourcePath - 1
+                    Do While szamol2 <= _extensionCount - 1
                         almap = Replace(almappak(szamol1), "/", "\")
                         dd = Dir(almap & "\*." & vege(szamol2), vbNormal)
                         Do While dd <> ""
@@ -388,7 +388,7 @@ jajj:
             osszes = False
             If osszes = False Then
                 szamol2 = 0
-                Do While szamol2 <= _sourcePath - 1
+                Do While szamol2 <= _extensionCount - 1
                     dd = Dir(directory & "\*." & vege(szamol2), vbNormal)
                     Do While dd <> ""
                         If InStr(dd, "\") > 0 Then
@@ -422,7 +422,7 @@ jajj:
             Do
                 If osszes = False Then
                     szamol2 = 0
-                    Do While szamol2 <= _sourcePath - 1
+                    Do While szamol2 <= _extensionCount - 1
                         almap = Replace(almappak(szamol1), "/", "\")
                         dd = Dir(almap & "\*." & vege(szamol2), vbNormal)
                         Do While dd <> ""
@@ -463,13 +463,13 @@ jajj:
     ''' </summary>
     Private Function ReadUntilSemicolon()
         If InStr(_currentValue, ";") = 0 Then _currentValue = _currentValue & ";"
-        _queuePath = ""
+        _nextExtension = ""
         Do While _currentValue.Substring(0, 1) <> ";"
-            _queuePath = _queuePath & _currentValue.Substring(0, 1)
+            _nextExtension = _nextExtension & _currentValue.Substring(0, 1)
             _currentValue = _currentValue.Substring(1)
         Loop
         _currentValue = _currentValue.Substring(1)
-        _queuePath = _queuePath.Substring(2)
-        Return (_queuePath)
+        _nextExtension = _nextExtension.Substring(2)
+        Return (_nextExtension)
     End Function
 End Class

@@ -121,9 +121,9 @@ Partial Public Class Form9
             _extraChecked(hhh) = Form1.elemekch(hhh)
             hhh += 1
         Loop
-        _sizeIndex = Form1.sza
+        _extensionEntryEnd = Form1.sza
 
-        _isCopying = Form1.CheckBox2.Checked
+        _extensionFilterOn = Form1.CheckBox2.Checked
         CopyWorker.RunWorkerAsync()
     End Sub
 
@@ -184,19 +184,19 @@ Partial Public Class Form9
             i = i + 1
         Loop
 
-        If _isCopying = False Then
+        If _extensionFilterOn = False Then
             mindene = True
         Else
             mindene = False
-            _lengthSum = 1
+            _extensionEntryIndex = 1
             _numericValue = 0
             Dim f As Double = 0
-            ' Entries from 1 up to _sizeIndex - 1 are read. The entry at _sizeIndex itself is
-            ' never read.
-            Do Until _lengthSum = _sizeIndex
-                If _extraChecked(_lengthSum) = True Then
-                    If InStr(_extraNames(_lengthSum), ";") <> 0 Then
-                        _currentValue = _extraNames(_lengthSum)
+            ' Entries from 1 up to _extensionEntryEnd - 1 are read. The entry at _extensionEntryEnd
+            ' itself is never read.
+            Do Until _extensionEntryIndex = _extensionEntryEnd
+                If _extraChecked(_extensionEntryIndex) = True Then
+                    If InStr(_extraNames(_extensionEntryIndex), ";") <> 0 Then
+                        _currentValue = _extraNames(_extensionEntryIndex)
                         Do Until _currentValue = ""
                             ' Each part of a ";"-separated entry takes the next slot at f +
                             ' _numericValue. For example, "a;b;c" read with f = 0 and
@@ -210,15 +210,15 @@ Partial Public Class Form9
                         f = f + 1
                     Else
                         ' A single-type entry loses its first two characters before it is stored.
-                        vege(f + _numericValue) = _extraNames(_lengthSum).Substring(2)
+                        vege(f + _numericValue) = _extraNames(_extensionEntryIndex).Substring(2)
                         f = f + 1
                     End If
                 End If
-                _lengthSum = _lengthSum + 1
+                _extensionEntryIndex = _extensionEntryIndex + 1
             Loop
             ' The number of collected types is kept here as text. The repeat removal below lowers
             ' it by one for each repeat it drops.
-            _sourcePath = CStr(f + _numericValue)
+            _extensionCount = CStr(f + _numericValue)
         End If
 
         'összes elem 1 tömbben vege().
@@ -238,7 +238,7 @@ Partial Public Class Form9
             ' A repeat is removed by shifting every later item one slot left, so vege stays a
             ' gap-free list that ends at the first empty string.
             If m = True Then
-                _sourcePath = CStr(CDbl(_sourcePath) - 1)
+                _extensionCount = CStr(CDbl(_extensionCount) - 1)
                 v = i
                 Do Until vege(v) = ""
                     vege(v) = vege(v + 1)

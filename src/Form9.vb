@@ -99,10 +99,10 @@ Partial Public Class Form9
     Friend WithEvents ScanWorker As System.ComponentModel.BackgroundWorker
 
     ''' <summary>
-    ''' Dim at class level declares Private fields. Being a Double, whole-number sums stay exact
+    ''' Dim at class level declares Private fields. Being a Double, whole-number counts stay exact
     ''' only up to 2^53, about 9.0e15.
     ''' </summary>
-    Dim _lengthSum As Double
+    Dim _extensionEntryIndex As Double
     Dim _currentValue As String
     Dim _numericValue As Double
     ''' <summary>
@@ -113,7 +113,7 @@ Partial Public Class Form9
     ''' <summary>
     ''' One As clause covers all three names, so each is a String that starts as Nothing.
     ''' </summary>
-    Dim kiment, _sourcePath, _queuePath As String
+    Dim kiment, _extensionCount, _nextExtension As String
 
     ''' <summary>
     ''' VB array bounds are upper indexes, not lengths, so this is 4 by 100002 slots: indexes 0 to 3
@@ -161,8 +161,8 @@ Partial Public Class Form9
     Dim ProgressLines(10) As String
 
     Dim li2selit, li1selit As String
-    Dim _isCopying As Boolean
-    Dim _sizeIndex As Int32
+    Dim _extensionFilterOn As Boolean
+    Dim _extensionEntryEnd As Int32
 
     ''' <summary>
     ''' Both names share the As String, giving two arrays of 1001 entries each, indexes 0 to 1000.
