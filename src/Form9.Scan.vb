@@ -62,7 +62,7 @@ Partial Public Class Form9
             ' in the list, and it ignores case.
             If szar = szov Then
                 ure = True
-                ' datum leaves its verdict in _itemHint, which the Else branch below reads.
+                ' datum leaves its verdict in _dateVerdict, which the Else branch below reads.
                 datum(listbox3.Items(sz).ToString.Substring(0, Len(listbox3.Items(sz)) - 2), listbox3.Items(sz + 1).ToString.Substring(0, Len(listbox3.Items(sz + 1)) - 2))
             End If
             If ure = False Then
@@ -80,9 +80,9 @@ Partial Public Class Form9
                     szamol = szamol + 1
                 End If
             Else
-                ' A hint of "E" (times within 20 seconds) matches no Case, so no row is written
+                ' A verdict of "E" (times within 20 seconds) matches no Case, so no row is written
                 ' and szamol stays unchanged. Both entries are still skipped.
-                Select Case (_itemHint)
+                Select Case (_dateVerdict)
                     Case "B"
                         FileTable(1, szamol) = listbox3.Items(sz + 1).ToString.Substring(0, Len(listbox3.Items(sz + 1)) - 2)
                         FileTable(2, szamol) = "J"
@@ -125,7 +125,7 @@ Partial Public Class Form9
                     szamol = szamol + 1
                 End If
             Else
-                Select Case (_itemHint)
+                Select Case (_dateVerdict)
                     Case "B"
                         FileTable(1, szamol) = listbox5.Items(sz + 1).ToString.Substring(0, Len(listbox5.Items(sz + 1)) - 2)
                         FileTable(2, szamol) = "J"
@@ -143,8 +143,8 @@ Partial Public Class Form9
         Loop
     End Sub
     ''' <summary>
-    ''' Sets _itemHint from the modification times of aaa and bbb: "B" if the first is later, "J" if
-    ''' the second is later, "E" if they are nearly equal.
+    ''' Sets _dateVerdict from the modification times of aaa and bbb: "B" if the first is later, "J"
+    ''' if the second is later, "E" if they are nearly equal.
     ''' </summary>
     Private Sub datum(aaa, bbb)
         ' aaa is resolved against the folder selected in ListBox1 and bbb against ListBox2. The
@@ -181,9 +181,9 @@ Partial Public Class Form9
             Loop
             _statusText1 = _statusText1.Substring(1)
             If _selectedName1 > _selectedName2 Then
-                _itemHint = "B" : Exit Sub
+                _dateVerdict = "B" : Exit Sub
             ElseIf _selectedName1 < _selectedName2 Then
-                _itemHint = "J" : Exit Sub
+                _dateVerdict = "J" : Exit Sub
             End If
             If _selectedName1 > _selectedName2 Then
                 Do While _statusText.Substring(0, 1) <> "."
@@ -197,9 +197,9 @@ Partial Public Class Form9
                 Loop
                 _statusText1 = _statusText1.Substring(1)
                 If _selectedName1 > _selectedName2 Then
-                    _itemHint = "B" : Exit Sub
+                    _dateVerdict = "B" : Exit Sub
                 ElseIf _selectedName1 < _selectedName2 Then
-                    _itemHint = "J" : Exit Sub
+                    _dateVerdict = "J" : Exit Sub
                 End If
                 If _selectedName1 > _selectedName2 Then
                     Do While _statusText.Substring(0, 1) <> "."
@@ -213,9 +213,9 @@ Partial Public Class Form9
                     Loop
                     _statusText1 = _statusText1.Substring(1)
                     If _selectedName1 > _selectedName2 Then
-                        _itemHint = "B" : Exit Sub
+                        _dateVerdict = "B" : Exit Sub
                     ElseIf _selectedName1 < _selectedName2 Then
-                        _itemHint = "J"
+                        _dateVerdict = "J"
                     Else
                     End If
                 Else
@@ -239,8 +239,8 @@ Partial Public Class Form9
             _statusText1 = _statusText1.Substring(1)
             ' Relies on implicit string-to-number conversion, so a non-numeric hour raises an
             ' InvalidCastException.
-            _mousePos1 = _selectedName1 * 3600
-            _mousePos2 = _selectedName2 * 3600
+            _secondsOfDay1 = _selectedName1 * 3600
+            _secondsOfDay2 = _selectedName2 * 3600
             _selectedName1 = ""
             Do While _statusText.Substring(0, 1) <> ":"
                 _selectedName1 = _selectedName1 & _statusText.Substring(0, 1)
@@ -255,16 +255,16 @@ Partial Public Class Form9
             _statusText1 = _statusText1.Substring(1)
             ' The text left after the second ':' must hold only the seconds number for this
             ' addition to convert.
-            _mousePos1 = _mousePos1 + _selectedName1 * 60 + _statusText
-            _mousePos2 = _mousePos2 + _selectedName2 * 60 + _statusText1
+            _secondsOfDay1 = _secondsOfDay1 + _selectedName1 * 60 + _statusText
+            _secondsOfDay2 = _secondsOfDay2 + _selectedName2 * 60 + _statusText1
             ' Differences under 20 seconds count as equal ("E"). Example: 36005 and 36020 differ
             ' by 15, giving "E". 36005 and 36030 differ by 25, so the larger one decides.
-            If _mousePos2 - _mousePos1 < 20 And _mousePos2 - _mousePos1 > -20 Then
-                _itemHint = "E" : Exit Sub
-            ElseIf _mousePos1 > _mousePos2 Then
-                _itemHint = "B" : Exit Sub
-            ElseIf _mousePos2 > _mousePos1 Then
-                _itemHint = "J" : Exit Sub
+            If _secondsOfDay2 - _secondsOfDay1 < 20 And _secondsOfDay2 - _secondsOfDay1 > -20 Then
+                _dateVerdict = "E" : Exit Sub
+            ElseIf _secondsOfDay1 > _secondsOfDay2 Then
+                _dateVerdict = "B" : Exit Sub
+            ElseIf _secondsOfDay2 > _secondsOfDay1 Then
+                _dateVerdict = "J" : Exit Sub
             End If
         End If
     End Sub

@@ -137,9 +137,9 @@ Partial Public Class Form9
     ''' </summary>
     Dim segit As New Collection
     Dim _statusText1, _statusText, _selectedName1, _selectedName2 As String
-    Dim _mousePos1, _mousePos2 As Double
+    Dim _secondsOfDay1, _secondsOfDay2 As Double
 
-    Dim _itemHint As String
+    Dim _dateVerdict As String
     Dim val As Double
 
     Dim hollenyom, holfelenged As Double
