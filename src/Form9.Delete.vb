@@ -11,17 +11,17 @@ Partial Public Class Form9
         ' jumps to hiba with the table unchanged, and the folders are rescanned rather than
         ' patched.
         Do Until a > 100000
-            If _selectedRight(a) Then
+            If _selectedLeft(a) Then
                 My.Computer.FileSystem.DeleteFile(ListBox1.SelectedItem & "\" & ListEntries(1, a))
             End If
-            If _selectedLeft(a) Then
+            If _selectedRight(a) Then
                 My.Computer.FileSystem.DeleteFile(ListBox2.SelectedItem & "\" & ListEntries(3, a))
             End If
             a = a + 1
         Loop
         a = 1
         Do Until a > 100000
-            If _selectedRight(a) Then
+            If _selectedLeft(a) Then
                 b = 1
                 c = 1
                 ' Rows already removed from FileTable, or turned to a kind whose filter box is not
@@ -49,7 +49,7 @@ Partial Public Class Form9
                 ' A row stays while either side still has a file. If the other side's name is
                 ' empty or its file goes too, the row is removed by shifting every later row up by
                 ' one until the empty end marker. Otherwise only the deleted side's name is cleared.
-                If FileTable(3, c) = "" Or _selectedLeft(a) Then
+                If FileTable(3, c) = "" Or _selectedRight(a) Then
                     e = c
                     Do Until FileTable(2, e) = ""
                         FileTable(1, e) = FileTable(1, e + 1)
@@ -67,7 +67,7 @@ Partial Public Class Form9
                 End If
             End If
             '########################################################################fájlban törlés vége
-            If _selectedLeft(a) And Not _selectedRight(a) Then
+            If _selectedRight(a) And Not _selectedLeft(a) Then
                 b = 1
                 c = 1
                 Do
@@ -105,7 +105,7 @@ Partial Public Class Form9
                     Loop
                     torolt = torolt + 1
                 Else
-                    ' The left file is gone, so the only direction that still has a source is J,
+                    ' The right file is gone, so the only direction that still has a source is J,
                     ' which uses column 1.
                     FileTable(3, c) = ""
                     FileTable(2, c) = "J"
@@ -117,8 +117,8 @@ Partial Public Class Form9
         '------------törlés
         a = 1
         Do Until a > 100000
-            _selectedLeft(a) = False
             _selectedRight(a) = False
+            _selectedLeft(a) = False
             a = a + 1
         Loop
         hollenyom = 0
@@ -184,7 +184,7 @@ hiba:
         Dim c, d, rejtett As Double
         i = 1
         Do Until i > 100000
-            If _selectedRight(i) Or _selectedLeft(i) Then
+            If _selectedLeft(i) Or _selectedRight(i) Then
                 bby = True
                 c = 1
                 d = 1
@@ -291,7 +291,7 @@ SK2:
         Dim bby As Boolean = False
         i = 1
         Do Until i > 100000
-            If _selectedRight(i) Or _selectedLeft(i) Then
+            If _selectedLeft(i) Or _selectedRight(i) Then
                 bby = True
                 c = 1
                 d = 1
@@ -358,7 +358,7 @@ SK2:
         If ListEntries(2, val + a) = "" Then Exit Sub
         i = 1
         Do Until i > 100000
-            If _selectedRight(i) Or _selectedLeft(i) Then
+            If _selectedLeft(i) Or _selectedRight(i) Then
                 f = True
                 c = 1
                 e = 1

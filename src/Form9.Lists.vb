@@ -83,8 +83,8 @@ hibakezelo:
         VScrollBar1.Value = 0
         VScrollBar2.Value = 0
         For i = 1 To 100000
-            _selectedLeft(i) = False
             _selectedRight(i) = False
+            _selectedLeft(i) = False
         Next
         hollenyom = 0
         ApplyPlaceholderImages()
@@ -227,8 +227,8 @@ hibakezelo:
         If PictureBox1.BorderStyle = BorderStyle.Fixed3D Then PictureBox1.BorderStyle = BorderStyle.FixedSingle Else PictureBox1.BorderStyle = BorderStyle.Fixed3D
         ' Both selection arrays must reach index 100000.
         For i = 1 To 100000
-            _selectedLeft(i) = False
             _selectedRight(i) = False
+            _selectedLeft(i) = False
         Next
         hollenyom = 0
 
@@ -290,8 +290,8 @@ hibakezelo:
     Private Sub Form9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Click
         Dim i As Integer
         For i = 1 To 100000
-            _selectedLeft(i) = False
             _selectedRight(i) = False
+            _selectedLeft(i) = False
         Next
         hollenyom = 0
         RefreshBoard()

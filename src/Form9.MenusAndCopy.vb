@@ -107,8 +107,8 @@ hiba:
             PictureBox3.BorderStyle = Windows.Forms.BorderStyle.Fixed3D
         End If
         For i = 1 To 100000
-            _selectedLeft(i) = False
             _selectedRight(i) = False
+            _selectedLeft(i) = False
         Next i
         hollenyom = 0
         befekete()
@@ -265,8 +265,8 @@ hiba:   MsgBox("Nem tudom betölteni a fájlt.", MsgBoxStyle.Critical)
             PictureBox2.BorderStyle = Windows.Forms.BorderStyle.Fixed3D
         End If
         For i = 1 To 100000
-            _selectedLeft(i) = False
             _selectedRight(i) = False
+            _selectedLeft(i) = False
         Next i
         hollenyom = 0
         befekete()
@@ -300,8 +300,8 @@ hiba:   MsgBox("Nem tudom betölteni a fájlt.", MsgBoxStyle.Critical)
             PictureBox3.BorderStyle = Windows.Forms.BorderStyle.Fixed3D
         End If
         For i = 1 To 100000
-            _selectedLeft(i) = False
             _selectedRight(i) = False
+            _selectedLeft(i) = False
         Next i
         hollenyom = 0
         befekete()
@@ -335,8 +335,8 @@ hiba:   MsgBox("Nem tudom betölteni a fájlt.", MsgBoxStyle.Critical)
             PictureBox1.BorderStyle = Windows.Forms.BorderStyle.Fixed3D
         End If
         For i = 1 To 100000
-            _selectedLeft(i) = False
             _selectedRight(i) = False
+            _selectedLeft(i) = False
         Next i
         hollenyom = 0
         befekete()

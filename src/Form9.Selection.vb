@@ -3,8 +3,8 @@ Partial Public Class Form9
 
     ''' <summary>
     ''' Handles a click on cell slot (1 to 25) of list side. Side "b" reads the BSlot labels and
-    ''' updates _selectedRight; side "j" reads the InfoLabel/ExtraLabel cells and updates
-    ''' _selectedLeft. Any other side value changes nothing.
+    ''' updates _selectedLeft; side "j" reads the InfoLabel/ExtraLabel cells and updates
+    ''' _selectedRight. Any other side value changes nothing.
     ''' </summary>
     Private Sub ToggleCellSelection(ByVal slot, ByVal side)
         ' A cell with empty text is ignored entirely: no selection change, no anchor move and no
@@ -136,7 +136,7 @@ Partial Public Class Form9
                     If lenyom = False Then
                         ' A plain click flips the entry based on the label text alone, without
                         ' consulting ListEntries.
-                        If _selectedRight(val + slot) Then _selectedRight(val + slot) = False Else _selectedRight(val + slot) = True
+                        If _selectedLeft(val + slot) Then _selectedLeft(val + slot) = False Else _selectedLeft(val + slot) = True
                     Else
                         ' With no anchor yet (0), a Shift-click selects nothing and only sets the
                         ' anchor below.
@@ -151,7 +151,7 @@ Partial Public Class Form9
                                     ' Each entry in the range is flipped, but an entry whose
                                     ' ListEntries text is empty is never turned on. One that is
                                     ' already selected is still turned off.
-                                    If _selectedRight(j) Then _selectedRight(j) = False Else If ListEntries(1, j) <> "" Then _selectedRight(j) = True
+                                    If _selectedLeft(j) Then _selectedLeft(j) = False Else If ListEntries(1, j) <> "" Then _selectedLeft(j) = True
 
                                 Next
                             Else
@@ -159,7 +159,7 @@ Partial Public Class Form9
                                 ' click up to the entry before the anchor. Shift-clicking the
                                 ' anchor itself gives an empty loop and changes nothing.
                                 For j As Integer = holfelenged To hollenyom - 1
-                                    If _selectedRight(j) Then _selectedRight(j) = False Else If ListEntries(1, j) <> "" Then _selectedRight(j) = True
+                                    If _selectedLeft(j) Then _selectedLeft(j) = False Else If ListEntries(1, j) <> "" Then _selectedLeft(j) = True
                                 Next
                             End If
                         End If
@@ -172,19 +172,19 @@ Partial Public Class Form9
 
                 Case "j"
                     If lenyom = False Then
-                        If _selectedLeft(val + slot) Then _selectedLeft(val + slot) = False Else _selectedLeft(val + slot) = True
+                        If _selectedRight(val + slot) Then _selectedRight(val + slot) = False Else _selectedRight(val + slot) = True
                     Else
                         If hollenyom > 0 Then
                             holfelenged = val + slot
                             If hollenyom < holfelenged Then
                                 For j As Integer = hollenyom + 1 To holfelenged
 
-                                    If _selectedLeft(j) Then _selectedLeft(j) = False Else If ListEntries(3, j) <> "" Then _selectedLeft(j) = True
+                                    If _selectedRight(j) Then _selectedRight(j) = False Else If ListEntries(3, j) <> "" Then _selectedRight(j) = True
 
                                 Next
                             Else
                                 For j As Integer = holfelenged To hollenyom - 1
-                                    If _selectedLeft(j) Then _selectedLeft(j) = False Else If ListEntries(3, j) <> "" Then _selectedLeft(j) = True
+                                    If _selectedRight(j) Then _selectedRight(j) = False Else If ListEntries(3, j) <> "" Then _selectedRight(j) = True
                                 Next
                             End If
                         End If

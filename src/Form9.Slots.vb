@@ -7,14 +7,14 @@ Partial Public Class Form9
     ''' state for the current page. Selected rows get a single border and a light blue background,
     ''' and unselected rows get no border and white. Every slot is set explicitly in both states, so
     ''' running this after any change to val or to either array clears any stale highlight. The
-    ''' right column (BSlot) is read from _selectedRight and the left column from _selectedLeft.
+    ''' left column (BSlot) is read from _selectedLeft and the right column from _selectedRight.
     ''' </summary>
     Private Sub befekete()
         Dim i As Boolean
-        ' Slot 1 of the right column. With val = 50 this reads _selectedRight(51). An index past
+        ' Slot 1 of the left column. With val = 50 this reads _selectedLeft(51). An index past
         ' the array's upper bound throws IndexOutOfRangeException, and the slots after the failing
         ' one are left unpainted.
-        i = _selectedRight(CInt(val + 1))
+        i = _selectedLeft(CInt(val + 1))
         If i = True Then
             BSlot1.BorderStyle = BorderStyle.FixedSingle
             BSlot1.BackColor = Color.LightBlue
@@ -22,7 +22,7 @@ Partial Public Class Form9
             BSlot1.BorderStyle = BorderStyle.None
             BSlot1.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 2))
+        i = _selectedLeft(CInt(val + 2))
         If i = True Then
             BSlot2.BorderStyle = BorderStyle.FixedSingle
             BSlot2.BackColor = Color.LightBlue
@@ -30,7 +30,7 @@ Partial Public Class Form9
             BSlot2.BorderStyle = BorderStyle.None
             BSlot2.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 3))
+        i = _selectedLeft(CInt(val + 3))
         If i = True Then
             BSlot3.BorderStyle = BorderStyle.FixedSingle
             BSlot3.BackColor = Color.LightBlue
@@ -38,7 +38,7 @@ Partial Public Class Form9
             BSlot3.BorderStyle = BorderStyle.None
             BSlot3.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 4))
+        i = _selectedLeft(CInt(val + 4))
         If i = True Then
             BSlot4.BorderStyle = BorderStyle.FixedSingle
             BSlot4.BackColor = Color.LightBlue
@@ -46,7 +46,7 @@ Partial Public Class Form9
             BSlot4.BorderStyle = BorderStyle.None
             BSlot4.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 5))
+        i = _selectedLeft(CInt(val + 5))
         If i = True Then
             BSlot5.BorderStyle = BorderStyle.FixedSingle
             BSlot5.BackColor = Color.LightBlue
@@ -54,7 +54,7 @@ Partial Public Class Form9
             BSlot5.BorderStyle = BorderStyle.None
             BSlot5.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 6))
+        i = _selectedLeft(CInt(val + 6))
         If i = True Then
             BSlot6.BorderStyle = BorderStyle.FixedSingle
             BSlot6.BackColor = Color.LightBlue
@@ -62,7 +62,7 @@ Partial Public Class Form9
             BSlot6.BorderStyle = BorderStyle.None
             BSlot6.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 7))
+        i = _selectedLeft(CInt(val + 7))
         If i = True Then
             BSlot7.BorderStyle = BorderStyle.FixedSingle
             BSlot7.BackColor = Color.LightBlue
@@ -70,7 +70,7 @@ Partial Public Class Form9
             BSlot7.BorderStyle = BorderStyle.None
             BSlot7.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 8))
+        i = _selectedLeft(CInt(val + 8))
         If i = True Then
             BSlot8.BorderStyle = BorderStyle.FixedSingle
             BSlot8.BackColor = Color.LightBlue
@@ -78,7 +78,7 @@ Partial Public Class Form9
             BSlot8.BorderStyle = BorderStyle.None
             BSlot8.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 9))
+        i = _selectedLeft(CInt(val + 9))
         If i = True Then
             BSlot9.BorderStyle = BorderStyle.FixedSingle
             BSlot9.BackColor = Color.LightBlue
@@ -86,7 +86,7 @@ Partial Public Class Form9
             BSlot9.BorderStyle = BorderStyle.None
             BSlot9.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 10))
+        i = _selectedLeft(CInt(val + 10))
         If i = True Then
             BSlot10.BorderStyle = BorderStyle.FixedSingle
             BSlot10.BackColor = Color.LightBlue
@@ -94,7 +94,7 @@ Partial Public Class Form9
             BSlot10.BorderStyle = BorderStyle.None
             BSlot10.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 11))
+        i = _selectedLeft(CInt(val + 11))
         If i = True Then
             BSlot11.BorderStyle = BorderStyle.FixedSingle
             BSlot11.BackColor = Color.LightBlue
@@ -102,7 +102,7 @@ Partial Public Class Form9
             BSlot11.BorderStyle = BorderStyle.None
             BSlot11.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 12))
+        i = _selectedLeft(CInt(val + 12))
         If i = True Then
             BSlot12.BorderStyle = BorderStyle.FixedSingle
             BSlot12.BackColor = Color.LightBlue
@@ -110,7 +110,7 @@ Partial Public Class Form9
             BSlot12.BorderStyle = BorderStyle.None
             BSlot12.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 13))
+        i = _selectedLeft(CInt(val + 13))
         If i = True Then
             BSlot13.BorderStyle = BorderStyle.FixedSingle
             BSlot13.BackColor = Color.LightBlue
@@ -118,7 +118,7 @@ Partial Public Class Form9
             BSlot13.BorderStyle = BorderStyle.None
             BSlot13.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 14))
+        i = _selectedLeft(CInt(val + 14))
         If i = True Then
             BSlot14.BorderStyle = BorderStyle.FixedSingle
             BSlot14.BackColor = Color.LightBlue
@@ -126,7 +126,7 @@ Partial Public Class Form9
             BSlot14.BorderStyle = BorderStyle.None
             BSlot14.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 15))
+        i = _selectedLeft(CInt(val + 15))
         If i = True Then
             BSlot15.BorderStyle = BorderStyle.FixedSingle
             BSlot15.BackColor = Color.LightBlue
@@ -134,7 +134,7 @@ Partial Public Class Form9
             BSlot15.BorderStyle = BorderStyle.None
             BSlot15.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 16))
+        i = _selectedLeft(CInt(val + 16))
         If i = True Then
             BSlot16.BorderStyle = BorderStyle.FixedSingle
             BSlot16.BackColor = Color.LightBlue
@@ -142,7 +142,7 @@ Partial Public Class Form9
             BSlot16.BorderStyle = BorderStyle.None
             BSlot16.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 17))
+        i = _selectedLeft(CInt(val + 17))
         If i = True Then
             BSlot17.BorderStyle = BorderStyle.FixedSingle
             BSlot17.BackColor = Color.LightBlue
@@ -150,7 +150,7 @@ Partial Public Class Form9
             BSlot17.BorderStyle = BorderStyle.None
             BSlot17.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 18))
+        i = _selectedLeft(CInt(val + 18))
         If i = True Then
             BSlot18.BorderStyle = BorderStyle.FixedSingle
             BSlot18.BackColor = Color.LightBlue
@@ -158,7 +158,7 @@ Partial Public Class Form9
             BSlot18.BorderStyle = BorderStyle.None
             BSlot18.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 19))
+        i = _selectedLeft(CInt(val + 19))
         If i = True Then
             BSlot19.BorderStyle = BorderStyle.FixedSingle
             BSlot19.BackColor = Color.LightBlue
@@ -166,7 +166,7 @@ Partial Public Class Form9
             BSlot19.BorderStyle = BorderStyle.None
             BSlot19.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 20))
+        i = _selectedLeft(CInt(val + 20))
         If i = True Then
             BSlot20.BorderStyle = BorderStyle.FixedSingle
             BSlot20.BackColor = Color.LightBlue
@@ -174,7 +174,7 @@ Partial Public Class Form9
             BSlot20.BorderStyle = BorderStyle.None
             BSlot20.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 21))
+        i = _selectedLeft(CInt(val + 21))
         If i = True Then
             BSlot21.BorderStyle = BorderStyle.FixedSingle
             BSlot21.BackColor = Color.LightBlue
@@ -182,7 +182,7 @@ Partial Public Class Form9
             BSlot21.BorderStyle = BorderStyle.None
             BSlot21.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 22))
+        i = _selectedLeft(CInt(val + 22))
         If i = True Then
             BSlot22.BorderStyle = BorderStyle.FixedSingle
             BSlot22.BackColor = Color.LightBlue
@@ -190,7 +190,7 @@ Partial Public Class Form9
             BSlot22.BorderStyle = BorderStyle.None
             BSlot22.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 23))
+        i = _selectedLeft(CInt(val + 23))
         If i = True Then
             BSlot23.BorderStyle = BorderStyle.FixedSingle
             BSlot23.BackColor = Color.LightBlue
@@ -198,7 +198,7 @@ Partial Public Class Form9
             BSlot23.BorderStyle = BorderStyle.None
             BSlot23.BackColor = Color.White
         End If
-        i = _selectedRight(CInt(val + 24))
+        i = _selectedLeft(CInt(val + 24))
         If i = True Then
             BSlot24.BorderStyle = BorderStyle.FixedSingle
             BSlot24.BackColor = Color.LightBlue
@@ -206,9 +206,9 @@ Partial Public Class Form9
             BSlot24.BorderStyle = BorderStyle.None
             BSlot24.BackColor = Color.White
         End If
-        ' The last right slot reads the highest index, val + 25. This is the one that sets the
+        ' The last left slot reads the highest index, val + 25. This is the one that sets the
         ' minimum array length.
-        i = _selectedRight(CInt(val + 25))
+        i = _selectedLeft(CInt(val + 25))
         If i = True Then
             BSlot25.BorderStyle = BorderStyle.FixedSingle
             BSlot25.BackColor = Color.LightBlue
@@ -216,9 +216,9 @@ Partial Public Class Form9
             BSlot25.BorderStyle = BorderStyle.None
             BSlot25.BackColor = Color.White
         End If
-        ' The left column uses the same val + k offsets as the right one. Slot k on both sides
+        ' The right column uses the same val + k offsets as the left one. Slot k on both sides
         ' therefore always refers to the same entry number, just in different arrays.
-        i = _selectedLeft(CInt(val + 1))
+        i = _selectedRight(CInt(val + 1))
         If i = True Then
             InfoLabel1.BorderStyle = BorderStyle.FixedSingle
             InfoLabel1.BackColor = Color.LightBlue
@@ -226,7 +226,7 @@ Partial Public Class Form9
             InfoLabel1.BorderStyle = BorderStyle.None
             InfoLabel1.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 2))
+        i = _selectedRight(CInt(val + 2))
         If i = True Then
             InfoLabel2.BorderStyle = BorderStyle.FixedSingle
             InfoLabel2.BackColor = Color.LightBlue
@@ -234,7 +234,7 @@ Partial Public Class Form9
             InfoLabel2.BorderStyle = BorderStyle.None
             InfoLabel2.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 3))
+        i = _selectedRight(CInt(val + 3))
         If i = True Then
             InfoLabel3.BorderStyle = BorderStyle.FixedSingle
             InfoLabel3.BackColor = Color.LightBlue
@@ -242,7 +242,7 @@ Partial Public Class Form9
             InfoLabel3.BorderStyle = BorderStyle.None
             InfoLabel3.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 4))
+        i = _selectedRight(CInt(val + 4))
         If i = True Then
             InfoLabel4.BorderStyle = BorderStyle.FixedSingle
             InfoLabel4.BackColor = Color.LightBlue
@@ -250,7 +250,7 @@ Partial Public Class Form9
             InfoLabel4.BorderStyle = BorderStyle.None
             InfoLabel4.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 5))
+        i = _selectedRight(CInt(val + 5))
         If i = True Then
             InfoLabel5.BorderStyle = BorderStyle.FixedSingle
             InfoLabel5.BackColor = Color.LightBlue
@@ -258,7 +258,7 @@ Partial Public Class Form9
             InfoLabel5.BorderStyle = BorderStyle.None
             InfoLabel5.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 6))
+        i = _selectedRight(CInt(val + 6))
         If i = True Then
             InfoLabel6.BorderStyle = BorderStyle.FixedSingle
             InfoLabel6.BackColor = Color.LightBlue
@@ -266,7 +266,7 @@ Partial Public Class Form9
             InfoLabel6.BorderStyle = BorderStyle.None
             InfoLabel6.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 7))
+        i = _selectedRight(CInt(val + 7))
         If i = True Then
             InfoLabel7.BorderStyle = BorderStyle.FixedSingle
             InfoLabel7.BackColor = Color.LightBlue
@@ -274,7 +274,7 @@ Partial Public Class Form9
             InfoLabel7.BorderStyle = BorderStyle.None
             InfoLabel7.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 8))
+        i = _selectedRight(CInt(val + 8))
         If i = True Then
             InfoLabel8.BorderStyle = BorderStyle.FixedSingle
             InfoLabel8.BackColor = Color.LightBlue
@@ -282,7 +282,7 @@ Partial Public Class Form9
             InfoLabel8.BorderStyle = BorderStyle.None
             InfoLabel8.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 9))
+        i = _selectedRight(CInt(val + 9))
         If i = True Then
             InfoLabel9.BorderStyle = BorderStyle.FixedSingle
             InfoLabel9.BackColor = Color.LightBlue
@@ -290,7 +290,7 @@ Partial Public Class Form9
             InfoLabel9.BorderStyle = BorderStyle.None
             InfoLabel9.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 10))
+        i = _selectedRight(CInt(val + 10))
         If i = True Then
             InfoLabel10.BorderStyle = BorderStyle.FixedSingle
             InfoLabel10.BackColor = Color.LightBlue
@@ -298,7 +298,7 @@ Partial Public Class Form9
             InfoLabel10.BorderStyle = BorderStyle.None
             InfoLabel10.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 11))
+        i = _selectedRight(CInt(val + 11))
         If i = True Then
             InfoLabel11.BorderStyle = BorderStyle.FixedSingle
             InfoLabel11.BackColor = Color.LightBlue
@@ -306,7 +306,7 @@ Partial Public Class Form9
             InfoLabel11.BorderStyle = BorderStyle.None
             InfoLabel11.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 12))
+        i = _selectedRight(CInt(val + 12))
         If i = True Then
             InfoLabel12.BorderStyle = BorderStyle.FixedSingle
             InfoLabel12.BackColor = Color.LightBlue
@@ -314,7 +314,7 @@ Partial Public Class Form9
             InfoLabel12.BorderStyle = BorderStyle.None
             InfoLabel12.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 13))
+        i = _selectedRight(CInt(val + 13))
         If i = True Then
             InfoLabel13.BorderStyle = BorderStyle.FixedSingle
             InfoLabel13.BackColor = Color.LightBlue
@@ -322,7 +322,7 @@ Partial Public Class Form9
             InfoLabel13.BorderStyle = BorderStyle.None
             InfoLabel13.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 14))
+        i = _selectedRight(CInt(val + 14))
         If i = True Then
             InfoLabel14.BorderStyle = BorderStyle.FixedSingle
             InfoLabel14.BackColor = Color.LightBlue
@@ -330,7 +330,7 @@ Partial Public Class Form9
             InfoLabel14.BorderStyle = BorderStyle.None
             InfoLabel14.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 15))
+        i = _selectedRight(CInt(val + 15))
         If i = True Then
             InfoLabel15.BorderStyle = BorderStyle.FixedSingle
             InfoLabel15.BackColor = Color.LightBlue
@@ -338,7 +338,7 @@ Partial Public Class Form9
             InfoLabel15.BorderStyle = BorderStyle.None
             InfoLabel15.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 16))
+        i = _selectedRight(CInt(val + 16))
         If i = True Then
             InfoLabel16.BorderStyle = BorderStyle.FixedSingle
             InfoLabel16.BackColor = Color.LightBlue
@@ -346,7 +346,7 @@ Partial Public Class Form9
             InfoLabel16.BorderStyle = BorderStyle.None
             InfoLabel16.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 17))
+        i = _selectedRight(CInt(val + 17))
         If i = True Then
             InfoLabel17.BorderStyle = BorderStyle.FixedSingle
             InfoLabel17.BackColor = Color.LightBlue
@@ -354,7 +354,7 @@ Partial Public Class Form9
             InfoLabel17.BorderStyle = BorderStyle.None
             InfoLabel17.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 18))
+        i = _selectedRight(CInt(val + 18))
         If i = True Then
             InfoLabel18.BorderStyle = BorderStyle.FixedSingle
             InfoLabel18.BackColor = Color.LightBlue
@@ -362,7 +362,7 @@ Partial Public Class Form9
             InfoLabel18.BorderStyle = BorderStyle.None
             InfoLabel18.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 19))
+        i = _selectedRight(CInt(val + 19))
         If i = True Then
             InfoLabel19.BorderStyle = BorderStyle.FixedSingle
             InfoLabel19.BackColor = Color.LightBlue
@@ -370,9 +370,9 @@ Partial Public Class Form9
             InfoLabel19.BorderStyle = BorderStyle.None
             InfoLabel19.BackColor = Color.White
         End If
-        ' Slot 20 on the left is ExtraLabel20, not an InfoLabel. It still reads val + 20, so it
+        ' Slot 20 on the right is ExtraLabel20, not an InfoLabel. It still reads val + 20, so it
         ' continues straight on from InfoLabel19 at val + 19.
-        i = _selectedLeft(CInt(val + 20))
+        i = _selectedRight(CInt(val + 20))
         If i = True Then
             ExtraLabel20.BorderStyle = BorderStyle.FixedSingle
             ExtraLabel20.BackColor = Color.LightBlue
@@ -380,7 +380,7 @@ Partial Public Class Form9
             ExtraLabel20.BorderStyle = BorderStyle.None
             ExtraLabel20.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 21))
+        i = _selectedRight(CInt(val + 21))
         If i = True Then
             ExtraLabel21.BorderStyle = BorderStyle.FixedSingle
             ExtraLabel21.BackColor = Color.LightBlue
@@ -388,7 +388,7 @@ Partial Public Class Form9
             ExtraLabel21.BorderStyle = BorderStyle.None
             ExtraLabel21.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 22))
+        i = _selectedRight(CInt(val + 22))
         If i = True Then
             ExtraLabel22.BorderStyle = BorderStyle.FixedSingle
             ExtraLabel22.BackColor = Color.LightBlue
@@ -396,7 +396,7 @@ Partial Public Class Form9
             ExtraLabel22.BorderStyle = BorderStyle.None
             ExtraLabel22.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 23))
+        i = _selectedRight(CInt(val + 23))
         If i = True Then
             ExtraLabel23.BorderStyle = BorderStyle.FixedSingle
             ExtraLabel23.BackColor = Color.LightBlue
@@ -404,7 +404,7 @@ Partial Public Class Form9
             ExtraLabel23.BorderStyle = BorderStyle.None
             ExtraLabel23.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 24))
+        i = _selectedRight(CInt(val + 24))
         If i = True Then
             ExtraLabel24.BorderStyle = BorderStyle.FixedSingle
             ExtraLabel24.BackColor = Color.LightBlue
@@ -412,7 +412,7 @@ Partial Public Class Form9
             ExtraLabel24.BorderStyle = BorderStyle.None
             ExtraLabel24.BackColor = Color.White
         End If
-        i = _selectedLeft(CInt(val + 25))
+        i = _selectedRight(CInt(val + 25))
         If i = True Then
             ExtraLabel25.BorderStyle = BorderStyle.FixedSingle
             ExtraLabel25.BackColor = Color.LightBlue
@@ -422,9 +422,9 @@ Partial Public Class Form9
         End If
     End Sub
     ''' <summary>
-    ''' Each right-column label passes its fixed on-screen position (1–25) together with "b" to
+    ''' Each left-column label passes its fixed on-screen position (1–25) together with "b" to
     ''' ToggleCellSelection. That position does not change with val. The "b" code goes with the
-    ''' BSlot labels, which befekete paints from _selectedRight, so the code and the array have to
+    ''' BSlot labels, which befekete paints from _selectedLeft, so the code and the array have to
     ''' stay paired the same way in ToggleCellSelection.
     ''' </summary>
     Private Sub B2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BSlot2.Click
@@ -500,9 +500,9 @@ Partial Public Class Form9
         ToggleCellSelection(25, "b")
     End Sub
     ''' <summary>
-    ''' Each left-column label passes its on-screen position together with "j". The number follows
+    ''' Each right-column label passes its on-screen position together with "j". The number follows
     ''' the slot, not the label's name prefix: InfoLabel1–19 pass 1–19 and ExtraLabel20–25 pass
-    ''' 20–25. The "j" code goes with the labels befekete paints from _selectedLeft.
+    ''' 20–25. The "j" code goes with the labels befekete paints from _selectedRight.
     ''' </summary>
     Private Sub J1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InfoLabel1.Click
         ToggleCellSelection(1, "j")
@@ -562,7 +562,7 @@ Partial Public Class Form9
         ToggleCellSelection(19, "j")
     End Sub
     ''' <summary>
-    ''' The first ExtraLabel handler. It passes 20 so the left column continues without a gap after
+    ''' The first ExtraLabel handler. It passes 20 so the right column continues without a gap after
     ''' InfoLabel19.
     ''' </summary>
     Private Sub J20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtraLabel20.Click

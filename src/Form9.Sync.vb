@@ -24,8 +24,8 @@ Partial Public Class Form9
             PictureBox2.BorderStyle = BorderStyle.Fixed3D
         End If
         For i = 1 To 100000
-            _selectedLeft(i) = False
             _selectedRight(i) = False
+            _selectedLeft(i) = False
         Next
         hollenyom = 0
         befekete()
@@ -71,8 +71,8 @@ Partial Public Class Form9
     Private Sub StartSync()
         ' The selection arrays must hold at least 100001 items, because index 100000 is written.
         For i = 1 To 100000
-            _selectedRight(i) = False
             _selectedLeft(i) = False
+            _selectedRight(i) = False
         Next
         hollenyom = 0
         befekete()

@@ -146,7 +146,7 @@ Partial Public Class Form9
     ''' <summary>
     ''' Both names take the As Boolean, so each is an array of 100001 flags, indexes 0 to 100000.
     ''' </summary>
-    Dim _selectedLeft(100000), _selectedRight(100000) As Boolean
+    Dim _selectedRight(100000), _selectedLeft(100000) As Boolean
 
     Dim lenyom As Boolean
     ''' <summary>
