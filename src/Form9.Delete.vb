@@ -156,7 +156,7 @@ hiba:
         PictureBox2.BorderStyle = BorderStyle.Fixed3D
         PictureBox3.BorderStyle = BorderStyle.Fixed3D
         PictureBox1.BorderStyle = BorderStyle.Fixed3D
-        StartSync()
+        StartComparison()
         ' Button4 stays enabled only while one of the two labels has text.
         If Not BSlot1.Text = "" Or Not InfoLabel1.Text = "" Then
             Button4.Enabled = True
@@ -178,7 +178,7 @@ hiba:
     ''' B only if it has one in column 3, and S always. The inner Select only lets rows whose
     ''' current code is J, S or B be changed.
     ''' </summary>
-    Private Sub MoveEntriesToType(ByVal a)
+    Private Sub SetEntriesDirection(ByVal a)
         Dim i As Integer
         Dim bby As Boolean = False
         Dim c, d, rejtett As Double
@@ -285,7 +285,7 @@ SK2:
     ''' Flips selected rows between J and B. A side with no file turns the row into S, and rows
     ''' already S are left as they are.
     ''' </summary>
-    Private Sub RebalanceEntries()
+    Private Sub ReverseEntries()
         Dim i As Integer
         Dim c, d, rejtett As Double
         Dim bby As Boolean = False
@@ -349,7 +349,7 @@ SK2:
     ''' is ignored. The cycle goes J to S, then S to B (or to J if column 3 is empty, or unchanged
     ''' if both are empty), then B to J (or to S if column 1 is empty).
     ''' </summary>
-    Private Sub SelectPageEntries(ByVal a)
+    Private Sub CycleEntryDirection(ByVal a)
         Dim i As Integer
         Dim c, e, rejtett As Double
         Dim f As Boolean = False
@@ -459,79 +459,79 @@ Luk:
         End If
     End Sub
     Private Sub P1_Click() Handles FirstPreview.Click
-        SelectPageEntries(1)
+        CycleEntryDirection(1)
     End Sub
     Private Sub P2_Click() Handles SecondPreview.Click
-        SelectPageEntries(2)
+        CycleEntryDirection(2)
     End Sub
     Private Sub P3_Click() Handles PhotoBox3.Click
-        SelectPageEntries(3)
+        CycleEntryDirection(3)
     End Sub
     Private Sub P4_Click() Handles PhotoBox4.Click
-        SelectPageEntries(4)
+        CycleEntryDirection(4)
     End Sub
     Private Sub P5_Click() Handles PhotoBox5.Click
-        SelectPageEntries(5)
+        CycleEntryDirection(5)
     End Sub
     Private Sub P6_Click() Handles PhotoBox6.Click
-        SelectPageEntries(6)
+        CycleEntryDirection(6)
     End Sub
     Private Sub P7_Click() Handles PhotoBox7.Click
-        SelectPageEntries(7)
+        CycleEntryDirection(7)
     End Sub
     Private Sub P8_Click() Handles PhotoBox8.Click
-        SelectPageEntries(8)
+        CycleEntryDirection(8)
     End Sub
     Private Sub P9_Click() Handles PhotoBox9.Click
-        SelectPageEntries(9)
+        CycleEntryDirection(9)
     End Sub
     Private Sub P10_Click() Handles PhotoBox10.Click
-        SelectPageEntries(10)
+        CycleEntryDirection(10)
     End Sub
     Private Sub P11_Click() Handles PhotoBox11.Click
-        SelectPageEntries(11)
+        CycleEntryDirection(11)
     End Sub
     Private Sub P12_Click() Handles PhotoBox12.Click
-        SelectPageEntries(12)
+        CycleEntryDirection(12)
     End Sub
     Private Sub P13_Click() Handles PhotoBox13.Click
-        SelectPageEntries(13)
+        CycleEntryDirection(13)
     End Sub
     Private Sub P14_Click() Handles PhotoBox14.Click
-        SelectPageEntries(14)
+        CycleEntryDirection(14)
     End Sub
     Private Sub P15_Click() Handles PhotoBox15.Click
-        SelectPageEntries(15)
+        CycleEntryDirection(15)
     End Sub
     Private Sub P16_Click() Handles PhotoBox16.Click
-        SelectPageEntries(16)
+        CycleEntryDirection(16)
     End Sub
     Private Sub P17_Click() Handles PhotoBox17.Click
-        SelectPageEntries(17)
+        CycleEntryDirection(17)
     End Sub
     Private Sub P18_Click() Handles PhotoBox18.Click
-        SelectPageEntries(18)
+        CycleEntryDirection(18)
     End Sub
     Private Sub P19_Click() Handles PhotoBox19.Click
-        SelectPageEntries(19)
+        CycleEntryDirection(19)
     End Sub
     Private Sub P20_Click() Handles PhotoBox20.Click
-        SelectPageEntries(20)
+        CycleEntryDirection(20)
     End Sub
     Private Sub P21_Click() Handles PhotoBox21.Click
-        SelectPageEntries(21)
+        CycleEntryDirection(21)
     End Sub
     Private Sub P22_Click() Handles PhotoBox22.Click
-        SelectPageEntries(22)
+        CycleEntryDirection(22)
     End Sub
     Private Sub P23_Click() Handles PhotoBox23.Click
-        SelectPageEntries(23)
+        CycleEntryDirection(23)
     End Sub
     Private Sub P24_Click() Handles PhotoBox24.Click
-        SelectPageEntries(24)
+        CycleEntryDirection(24)
     End Sub
     Private Sub P25_Click() Handles PhotoBox25.Click
-        SelectPageEntries(25)
+        CycleEntryDirection(25)
     End Sub
     ''' <summary>
     ''' OpenMode.Output truncates any existing file, so each export replaces the previous list.

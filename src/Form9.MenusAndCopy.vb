@@ -365,19 +365,19 @@ hiba:   MsgBox("Nem tudom betölteni a fájlt.", MsgBoxStyle.Critical)
     End Sub
 
     Private Sub JobbraToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles JobbraToolStripMenuItem.Click
-        MoveEntriesToType("J")
+        SetEntriesDirection("J")
     End Sub
 
     Private Sub ÜresToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ÜresToolStripMenuItem.Click
-        MoveEntriesToType("S")
+        SetEntriesDirection("S")
     End Sub
 
     Private Sub BalraToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BalraToolStripMenuItem.Click
-        MoveEntriesToType("B")
+        SetEntriesDirection("B")
     End Sub
 
     Private Sub MegfordítToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MegfordítToolStripMenuItem.Click
-        RebalanceEntries()
+        ReverseEntries()
     End Sub
 
     Private Sub mj_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ModeJMenuItem.Click

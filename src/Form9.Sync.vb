@@ -65,10 +65,10 @@ Partial Public Class Form9
         PictureBox2.BorderStyle = BorderStyle.Fixed3D
         PictureBox3.BorderStyle = BorderStyle.Fixed3D
         PictureBox1.BorderStyle = BorderStyle.Fixed3D
-        StartSync()
+        StartComparison()
     End Sub
 
-    Private Sub StartSync()
+    Private Sub StartComparison()
         ' The selection arrays must hold at least 100001 items, because index 100000 is written.
         For i = 1 To 100000
             _selectedLeft(i) = False
@@ -354,7 +354,7 @@ Partial Public Class Form9
     Private Sub kitorol()
         Dim i As Integer
         ' This only finds repeats that sit next to each other. It depends on listbox5 being
-        ' sorted, which StartSync turns on. The comparison ignores case.
+        ' sorted, which StartComparison turns on. The comparison ignores case.
         For i = 1 To listbox5.Items.Count - 1
             If listbox5.Items(i).ToString.ToLower = listbox5.Items(i - 1).ToString.ToLower Then
                 listbox5.Items.RemoveAt(i)
