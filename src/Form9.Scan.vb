@@ -150,71 +150,71 @@ Partial Public Class Form9
         ' aaa is resolved against the folder selected in ListBox1 and bbb against ListBox2. The
         ' text form follows the current culture. The parsing below needs a space between date and
         ' time, and ':' between hour, minute and second.
-        _statusText = FileDateTime(ListBox1.SelectedItem & "\" & aaa).ToString
-        _statusText1 = FileDateTime(ListBox2.SelectedItem & "\" & bbb).ToString
-        _selectedName1 = ""
-        _selectedName2 = ""
-        ' Splits off the date text up to the first space. _statusText keeps the time part.
-        Do While _statusText.Substring(0, 1) <> " "
-            _selectedName1 = _selectedName1 & _statusText.Substring(0, 1)
-            _statusText = _statusText.Substring(1)
+        _fileTimeText1 = FileDateTime(ListBox1.SelectedItem & "\" & aaa).ToString
+        _fileTimeText2 = FileDateTime(ListBox2.SelectedItem & "\" & bbb).ToString
+        _timePart1 = ""
+        _timePart2 = ""
+        ' Splits off the date text up to the first space. _fileTimeText1 keeps the time part.
+        Do While _fileTimeText1.Substring(0, 1) <> " "
+            _timePart1 = _timePart1 & _fileTimeText1.Substring(0, 1)
+            _fileTimeText1 = _fileTimeText1.Substring(1)
         Loop
-        _statusText = _statusText.Substring(1)
-        Do While _statusText1.Substring(0, 1) <> " "
-            _selectedName2 = _selectedName2 & _statusText1.Substring(0, 1)
-            _statusText1 = _statusText1.Substring(1)
+        _fileTimeText1 = _fileTimeText1.Substring(1)
+        Do While _fileTimeText2.Substring(0, 1) <> " "
+            _timePart2 = _timePart2 & _fileTimeText2.Substring(0, 1)
+            _fileTimeText2 = _fileTimeText2.Substring(1)
         Loop
-        _statusText1 = _statusText1.Substring(1)
+        _fileTimeText2 = _fileTimeText2.Substring(1)
         ' When the date text differs, the order is decided from '.'-separated fields compared as
         ' strings. "B" means the first file compares greater and "J" the second. Every scan throws
         ' if no further '.' is found.
-        If _selectedName1 <> _selectedName2 Then
-            _statusText = _selectedName1 : _statusText1 = _selectedName2
-            Do While _statusText.Substring(0, 1) <> "."
-                _selectedName1 = _selectedName1 & _statusText.Substring(0, 1)
-                _statusText = _statusText.Substring(1)
+        If _timePart1 <> _timePart2 Then
+            _fileTimeText1 = _timePart1 : _fileTimeText2 = _timePart2
+            Do While _fileTimeText1.Substring(0, 1) <> "."
+                _timePart1 = _timePart1 & _fileTimeText1.Substring(0, 1)
+                _fileTimeText1 = _fileTimeText1.Substring(1)
             Loop
-            _statusText = _statusText.Substring(1)
-            Do While _statusText1.Substring(0, 1) <> "."
-                _selectedName2 = _selectedName2 & _statusText1.Substring(0, 1)
-                _statusText1 = _statusText1.Substring(1)
+            _fileTimeText1 = _fileTimeText1.Substring(1)
+            Do While _fileTimeText2.Substring(0, 1) <> "."
+                _timePart2 = _timePart2 & _fileTimeText2.Substring(0, 1)
+                _fileTimeText2 = _fileTimeText2.Substring(1)
             Loop
-            _statusText1 = _statusText1.Substring(1)
-            If _selectedName1 > _selectedName2 Then
+            _fileTimeText2 = _fileTimeText2.Substring(1)
+            If _timePart1 > _timePart2 Then
                 _dateVerdict = "B" : Exit Sub
-            ElseIf _selectedName1 < _selectedName2 Then
+            ElseIf _timePart1 < _timePart2 Then
                 _dateVerdict = "J" : Exit Sub
             End If
-            If _selectedName1 > _selectedName2 Then
-                Do While _statusText.Substring(0, 1) <> "."
-                    _selectedName1 = _selectedName1 & _statusText.Substring(0, 1)
-                    _statusText = _statusText.Substring(1)
+            If _timePart1 > _timePart2 Then
+                Do While _fileTimeText1.Substring(0, 1) <> "."
+                    _timePart1 = _timePart1 & _fileTimeText1.Substring(0, 1)
+                    _fileTimeText1 = _fileTimeText1.Substring(1)
                 Loop
-                _statusText = _statusText.Substring(1)
-                Do While _statusText1.Substring(0, 1) <> "."
-                    _selectedName2 = _selectedName2 & _statusText1.Substring(0, 1)
-                    _statusText1 = _statusText1.Substring(1)
+                _fileTimeText1 = _fileTimeText1.Substring(1)
+                Do While _fileTimeText2.Substring(0, 1) <> "."
+                    _timePart2 = _timePart2 & _fileTimeText2.Substring(0, 1)
+                    _fileTimeText2 = _fileTimeText2.Substring(1)
                 Loop
-                _statusText1 = _statusText1.Substring(1)
-                If _selectedName1 > _selectedName2 Then
+                _fileTimeText2 = _fileTimeText2.Substring(1)
+                If _timePart1 > _timePart2 Then
                     _dateVerdict = "B" : Exit Sub
-                ElseIf _selectedName1 < _selectedName2 Then
+                ElseIf _timePart1 < _timePart2 Then
                     _dateVerdict = "J" : Exit Sub
                 End If
-                If _selectedName1 > _selectedName2 Then
-                    Do While _statusText.Substring(0, 1) <> "."
-                        _selectedName1 = _selectedName1 & _statusText.Substring(0, 1)
-                        _statusText = _statusText.Substring(1)
+                If _timePart1 > _timePart2 Then
+                    Do While _fileTimeText1.Substring(0, 1) <> "."
+                        _timePart1 = _timePart1 & _fileTimeText1.Substring(0, 1)
+                        _fileTimeText1 = _fileTimeText1.Substring(1)
                     Loop
-                    _statusText = _statusText.Substring(1)
-                    Do While _statusText1.Substring(0, 1) <> "."
-                        _selectedName2 = _selectedName2 & _statusText1.Substring(0, 1)
-                        _statusText1 = _statusText1.Substring(1)
+                    _fileTimeText1 = _fileTimeText1.Substring(1)
+                    Do While _fileTimeText2.Substring(0, 1) <> "."
+                        _timePart2 = _timePart2 & _fileTimeText2.Substring(0, 1)
+                        _fileTimeText2 = _fileTimeText2.Substring(1)
                     Loop
-                    _statusText1 = _statusText1.Substring(1)
-                    If _selectedName1 > _selectedName2 Then
+                    _fileTimeText2 = _fileTimeText2.Substring(1)
+                    If _timePart1 > _timePart2 Then
                         _dateVerdict = "B" : Exit Sub
-                    ElseIf _selectedName1 < _selectedName2 Then
+                    ElseIf _timePart1 < _timePart2 Then
                         _dateVerdict = "J"
                     Else
                     End If
@@ -225,38 +225,38 @@ Partial Public Class Form9
         Else
             ' When the date text is the same, the time is turned into seconds since midnight.
             ' Example: 14:05:30 gives 14*3600 + 5*60 + 30 = 50730.
-            _selectedName1 = ""
-            Do While _statusText.Substring(0, 1) <> ":"
-                _selectedName1 = _selectedName1 & _statusText.Substring(0, 1)
-                _statusText = _statusText.Substring(1)
+            _timePart1 = ""
+            Do While _fileTimeText1.Substring(0, 1) <> ":"
+                _timePart1 = _timePart1 & _fileTimeText1.Substring(0, 1)
+                _fileTimeText1 = _fileTimeText1.Substring(1)
             Loop
-            _statusText = _statusText.Substring(1)
-            _selectedName2 = ""
-            Do While _statusText1.Substring(0, 1) <> ":"
-                _selectedName2 = _selectedName2 & _statusText1.Substring(0, 1)
-                _statusText1 = _statusText1.Substring(1)
+            _fileTimeText1 = _fileTimeText1.Substring(1)
+            _timePart2 = ""
+            Do While _fileTimeText2.Substring(0, 1) <> ":"
+                _timePart2 = _timePart2 & _fileTimeText2.Substring(0, 1)
+                _fileTimeText2 = _fileTimeText2.Substring(1)
             Loop
-            _statusText1 = _statusText1.Substring(1)
+            _fileTimeText2 = _fileTimeText2.Substring(1)
             ' Relies on implicit string-to-number conversion, so a non-numeric hour raises an
             ' InvalidCastException.
-            _secondsOfDay1 = _selectedName1 * 3600
-            _secondsOfDay2 = _selectedName2 * 3600
-            _selectedName1 = ""
-            Do While _statusText.Substring(0, 1) <> ":"
-                _selectedName1 = _selectedName1 & _statusText.Substring(0, 1)
-                _statusText = _statusText.Substring(1)
+            _secondsOfDay1 = _timePart1 * 3600
+            _secondsOfDay2 = _timePart2 * 3600
+            _timePart1 = ""
+            Do While _fileTimeText1.Substring(0, 1) <> ":"
+                _timePart1 = _timePart1 & _fileTimeText1.Substring(0, 1)
+                _fileTimeText1 = _fileTimeText1.Substring(1)
             Loop
-            _statusText = _statusText.Substring(1)
-            _selectedName2 = ""
-            Do While _statusText1.Substring(0, 1) <> ":"
-                _selectedName2 = _selectedName2 & _statusText1.Substring(0, 1)
-                _statusText1 = _statusText1.Substring(1)
+            _fileTimeText1 = _fileTimeText1.Substring(1)
+            _timePart2 = ""
+            Do While _fileTimeText2.Substring(0, 1) <> ":"
+                _timePart2 = _timePart2 & _fileTimeText2.Substring(0, 1)
+                _fileTimeText2 = _fileTimeText2.Substring(1)
             Loop
-            _statusText1 = _statusText1.Substring(1)
+            _fileTimeText2 = _fileTimeText2.Substring(1)
             ' The text left after the second ':' must hold only the seconds number for this
             ' addition to convert.
-            _secondsOfDay1 = _secondsOfDay1 + _selectedName1 * 60 + _statusText
-            _secondsOfDay2 = _secondsOfDay2 + _selectedName2 * 60 + _statusText1
+            _secondsOfDay1 = _secondsOfDay1 + _timePart1 * 60 + _fileTimeText1
+            _secondsOfDay2 = _secondsOfDay2 + _timePart2 * 60 + _fileTimeText2
             ' Differences under 20 seconds count as equal ("E"). Example: 36005 and 36020 differ
             ' by 15, giving "E". 36005 and 36030 differ by 25, so the larger one decides.
             If _secondsOfDay2 - _secondsOfDay1 < 20 And _secondsOfDay2 - _secondsOfDay1 > -20 Then

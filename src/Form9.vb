@@ -136,7 +136,7 @@ Partial Public Class Form9
     ''' ObjectModel one, so its indexes start at 1, not 0.
     ''' </summary>
     Dim segit As New Collection
-    Dim _statusText1, _statusText, _selectedName1, _selectedName2 As String
+    Dim _fileTimeText2, _fileTimeText1, _timePart1, _timePart2 As String
     Dim _secondsOfDay1, _secondsOfDay2 As Double
 
     Dim _dateVerdict As String
