@@ -189,7 +189,7 @@ Partial Public Class Form9
         Else
             mindene = False
             _extensionEntryIndex = 1
-            _numericValue = 0
+            _additionalExtensions = 0
             Dim f As Double = 0
             ' Entries from 1 up to _extensionEntryEnd - 1 are read. The entry at _extensionEntryEnd
             ' itself is never read.
@@ -199,18 +199,18 @@ Partial Public Class Form9
                         _currentValue = _extraNames(_extensionEntryIndex)
                         Do Until _currentValue = ""
                             ' Each part of a ";"-separated entry takes the next slot at f +
-                            ' _numericValue. For example, "a;b;c" read with f = 0 and
-                            ' _numericValue = 0 fills slots 0, 1 and 2.
-                            vege(f + _numericValue) = ReadUntilSemicolon()
-                            _numericValue = _numericValue + 1
+                            ' _additionalExtensions. For example, "a;b;c" read with f = 0 and
+                            ' _additionalExtensions = 0 fills slots 0, 1 and 2.
+                            vege(f + _additionalExtensions) = ReadUntilSemicolon()
+                            _additionalExtensions = _additionalExtensions + 1
                         Loop
                         ' f also grows by one below, so this step back keeps the next free slot at
-                        ' f + _numericValue. In the "a;b;c" example that is 1 + 2 = 3.
-                        _numericValue = _numericValue - 1
+                        ' f + _additionalExtensions. In the "a;b;c" example that is 1 + 2 = 3.
+                        _additionalExtensions = _additionalExtensions - 1
                         f = f + 1
                     Else
                         ' A single-type entry loses its first two characters before it is stored.
-                        vege(f + _numericValue) = _extraNames(_extensionEntryIndex).Substring(2)
+                        vege(f + _additionalExtensions) = _extraNames(_extensionEntryIndex).Substring(2)
                         f = f + 1
                     End If
                 End If
@@ -218,7 +218,7 @@ Partial Public Class Form9
             Loop
             ' The number of collected types is kept here as text. The repeat removal below lowers
             ' it by one for each repeat it drops.
-            _extensionCount = CStr(f + _numericValue)
+            _extensionCount = CStr(f + _additionalExtensions)
         End If
 
         'összes elem 1 tömbben vege().

@@ -104,7 +104,7 @@ Partial Public Class Form9
     ''' </summary>
     Dim _extensionEntryIndex As Double
     Dim _currentValue As String
-    Dim _numericValue As Double
+    Dim _additionalExtensions As Double
     ''' <summary>
     ''' Holds 10001 entries, indexes 0 to 10000.
     ''' </summary>
