@@ -457,18 +457,18 @@ jajj:
 
     End Sub
     ''' <summary>
-    ''' Takes the text before the first ';' in _currentValue, drops its first two characters and
-    ''' returns the rest. _currentValue keeps what follows the ';'. Example: "abcde;fg" returns
+    ''' Takes the text before the first ';' in _extensionList, drops its first two characters and
+    ''' returns the rest. _extensionList keeps what follows the ';'. Example: "abcde;fg" returns
     ''' "cde" and leaves "fg". A last part without its ';' ("*.doc;*.xls") is read as if it had one.
     ''' </summary>
     Private Function ReadUntilSemicolon()
-        If InStr(_currentValue, ";") = 0 Then _currentValue = _currentValue & ";"
+        If InStr(_extensionList, ";") = 0 Then _extensionList = _extensionList & ";"
         _nextExtension = ""
-        Do While _currentValue.Substring(0, 1) <> ";"
-            _nextExtension = _nextExtension & _currentValue.Substring(0, 1)
-            _currentValue = _currentValue.Substring(1)
+        Do While _extensionList.Substring(0, 1) <> ";"
+            _nextExtension = _nextExtension & _extensionList.Substring(0, 1)
+            _extensionList = _extensionList.Substring(1)
         Loop
-        _currentValue = _currentValue.Substring(1)
+        _extensionList = _extensionList.Substring(1)
         _nextExtension = _nextExtension.Substring(2)
         Return (_nextExtension)
     End Function

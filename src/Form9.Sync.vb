@@ -196,8 +196,8 @@ Partial Public Class Form9
             Do Until _extensionEntryIndex = _extensionEntryEnd
                 If _extraChecked(_extensionEntryIndex) = True Then
                     If InStr(_extraNames(_extensionEntryIndex), ";") <> 0 Then
-                        _currentValue = _extraNames(_extensionEntryIndex)
-                        Do Until _currentValue = ""
+                        _extensionList = _extraNames(_extensionEntryIndex)
+                        Do Until _extensionList = ""
                             ' Each part of a ";"-separated entry takes the next slot at f +
                             ' _additionalExtensions. For example, "a;b;c" read with f = 0 and
                             ' _additionalExtensions = 0 fills slots 0, 1 and 2.

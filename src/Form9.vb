@@ -103,7 +103,7 @@ Partial Public Class Form9
     ''' only up to 2^53, about 9.0e15.
     ''' </summary>
     Dim _extensionEntryIndex As Double
-    Dim _currentValue As String
+    Dim _extensionList As String
     Dim _additionalExtensions As Double
     ''' <summary>
     ''' Holds 10001 entries, indexes 0 to 10000.
