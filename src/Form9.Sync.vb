@@ -110,15 +110,15 @@ Partial Public Class Form9
         Dim hhh As Integer = 1
         ' Clearing stops at the first empty name, and so does the copy from Form1. Form1's list
         ' must therefore be filled without gaps, starting at 1.
-        Do Until _extraNames(hhh) = ""
-            _extraNames(hhh) = ""
-            _extraChecked(hhh) = ""
+        Do Until _extensionEntries(hhh) = ""
+            _extensionEntries(hhh) = ""
+            _extensionEntriesChecked(hhh) = ""
             hhh += 1
         Loop
         hhh = 1
         Do Until Form1.elemek(hhh) = ""
-            _extraNames(hhh) = Form1.elemek(hhh)
-            _extraChecked(hhh) = Form1.elemekch(hhh)
+            _extensionEntries(hhh) = Form1.elemek(hhh)
+            _extensionEntriesChecked(hhh) = Form1.elemekch(hhh)
             hhh += 1
         Loop
         _extensionEntryEnd = Form1.sza
@@ -194,9 +194,9 @@ Partial Public Class Form9
             ' Entries from 1 up to _extensionEntryEnd - 1 are read. The entry at _extensionEntryEnd
             ' itself is never read.
             Do Until _extensionEntryIndex = _extensionEntryEnd
-                If _extraChecked(_extensionEntryIndex) = True Then
-                    If InStr(_extraNames(_extensionEntryIndex), ";") <> 0 Then
-                        _extensionList = _extraNames(_extensionEntryIndex)
+                If _extensionEntriesChecked(_extensionEntryIndex) = True Then
+                    If InStr(_extensionEntries(_extensionEntryIndex), ";") <> 0 Then
+                        _extensionList = _extensionEntries(_extensionEntryIndex)
                         Do Until _extensionList = ""
                             ' Each part of a ";"-separated entry takes the next slot at f +
                             ' _additionalExtensions. For example, "a;b;c" read with f = 0 and
@@ -210,7 +210,7 @@ Partial Public Class Form9
                         f = f + 1
                     Else
                         ' A single-type entry loses its first two characters before it is stored.
-                        vege(f + _additionalExtensions) = _extraNames(_extensionEntryIndex).Substring(2)
+                        vege(f + _additionalExtensions) = _extensionEntries(_extensionEntryIndex).Substring(2)
                         f = f + 1
                     End If
                 End If

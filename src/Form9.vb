@@ -167,7 +167,7 @@ Partial Public Class Form9
     ''' <summary>
     ''' Both names share the As String, giving two arrays of 1001 entries each, indexes 0 to 1000.
     ''' </summary>
-    Dim _extraChecked(1000), _extraNames(1000) As String
+    Dim _extensionEntriesChecked(1000), _extensionEntries(1000) As String
 
     ''' <summary>
     ''' As New with several names creates a separate ListBox for each name. These live only in code
