@@ -107,8 +107,8 @@ hiba:
             PictureBox3.BorderStyle = Windows.Forms.BorderStyle.Fixed3D
         End If
         For i = 1 To 100000
-            _selectedLeft(i) = False
             _selectedRight(i) = False
+            _selectedLeft(i) = False
         Next i
         hollenyom = 0
         befekete()
@@ -265,8 +265,8 @@ hiba:   MsgBox("Nem tudom betölteni a fájlt.", MsgBoxStyle.Critical)
             PictureBox2.BorderStyle = Windows.Forms.BorderStyle.Fixed3D
         End If
         For i = 1 To 100000
-            _selectedLeft(i) = False
             _selectedRight(i) = False
+            _selectedLeft(i) = False
         Next i
         hollenyom = 0
         befekete()
@@ -300,8 +300,8 @@ hiba:   MsgBox("Nem tudom betölteni a fájlt.", MsgBoxStyle.Critical)
             PictureBox3.BorderStyle = Windows.Forms.BorderStyle.Fixed3D
         End If
         For i = 1 To 100000
-            _selectedLeft(i) = False
             _selectedRight(i) = False
+            _selectedLeft(i) = False
         Next i
         hollenyom = 0
         befekete()
@@ -335,8 +335,8 @@ hiba:   MsgBox("Nem tudom betölteni a fájlt.", MsgBoxStyle.Critical)
             PictureBox1.BorderStyle = Windows.Forms.BorderStyle.Fixed3D
         End If
         For i = 1 To 100000
-            _selectedLeft(i) = False
             _selectedRight(i) = False
+            _selectedLeft(i) = False
         Next i
         hollenyom = 0
         befekete()
@@ -365,19 +365,19 @@ hiba:   MsgBox("Nem tudom betölteni a fájlt.", MsgBoxStyle.Critical)
     End Sub
 
     Private Sub JobbraToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles JobbraToolStripMenuItem.Click
-        MoveEntriesToType("J")
+        SetEntriesDirection("J")
     End Sub
 
     Private Sub ÜresToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ÜresToolStripMenuItem.Click
-        MoveEntriesToType("S")
+        SetEntriesDirection("S")
     End Sub
 
     Private Sub BalraToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BalraToolStripMenuItem.Click
-        MoveEntriesToType("B")
+        SetEntriesDirection("B")
     End Sub
 
     Private Sub MegfordítToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MegfordítToolStripMenuItem.Click
-        RebalanceEntries()
+        ReverseEntries()
     End Sub
 
     Private Sub mj_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ModeJMenuItem.Click

@@ -62,7 +62,7 @@ Partial Public Class Form9
             ' in the list, and it ignores case.
             If szar = szov Then
                 ure = True
-                ' datum leaves its verdict in _itemHint, which the Else branch below reads.
+                ' datum leaves its verdict in _dateVerdict, which the Else branch below reads.
                 datum(listbox3.Items(sz).ToString.Substring(0, Len(listbox3.Items(sz)) - 2), listbox3.Items(sz + 1).ToString.Substring(0, Len(listbox3.Items(sz + 1)) - 2))
             End If
             If ure = False Then
@@ -80,9 +80,9 @@ Partial Public Class Form9
                     szamol = szamol + 1
                 End If
             Else
-                ' A hint of "E" (times within 20 seconds) matches no Case, so no row is written
+                ' A verdict of "E" (times within 20 seconds) matches no Case, so no row is written
                 ' and szamol stays unchanged. Both entries are still skipped.
-                Select Case (_itemHint)
+                Select Case (_dateVerdict)
                     Case "B"
                         FileTable(1, szamol) = listbox3.Items(sz + 1).ToString.Substring(0, Len(listbox3.Items(sz + 1)) - 2)
                         FileTable(2, szamol) = "J"
@@ -125,7 +125,7 @@ Partial Public Class Form9
                     szamol = szamol + 1
                 End If
             Else
-                Select Case (_itemHint)
+                Select Case (_dateVerdict)
                     Case "B"
                         FileTable(1, szamol) = listbox5.Items(sz + 1).ToString.Substring(0, Len(listbox5.Items(sz + 1)) - 2)
                         FileTable(2, szamol) = "J"
@@ -143,79 +143,79 @@ Partial Public Class Form9
         Loop
     End Sub
     ''' <summary>
-    ''' Sets _itemHint from the modification times of aaa and bbb: "B" if the first is later, "J" if
-    ''' the second is later, "E" if they are nearly equal.
+    ''' Sets _dateVerdict from the modification times of aaa and bbb: "B" if the first is later, "J"
+    ''' if the second is later, "E" if they are nearly equal.
     ''' </summary>
     Private Sub datum(aaa, bbb)
         ' aaa is resolved against the folder selected in ListBox1 and bbb against ListBox2. The
         ' text form follows the current culture. The parsing below needs a space between date and
         ' time, and ':' between hour, minute and second.
-        _statusText = FileDateTime(ListBox1.SelectedItem & "\" & aaa).ToString
-        _statusText1 = FileDateTime(ListBox2.SelectedItem & "\" & bbb).ToString
-        _selectedName1 = ""
-        _selectedName2 = ""
-        ' Splits off the date text up to the first space. _statusText keeps the time part.
-        Do While _statusText.Substring(0, 1) <> " "
-            _selectedName1 = _selectedName1 & _statusText.Substring(0, 1)
-            _statusText = _statusText.Substring(1)
+        _fileTimeText1 = FileDateTime(ListBox1.SelectedItem & "\" & aaa).ToString
+        _fileTimeText2 = FileDateTime(ListBox2.SelectedItem & "\" & bbb).ToString
+        _timePart1 = ""
+        _timePart2 = ""
+        ' Splits off the date text up to the first space. _fileTimeText1 keeps the time part.
+        Do While _fileTimeText1.Substring(0, 1) <> " "
+            _timePart1 = _timePart1 & _fileTimeText1.Substring(0, 1)
+            _fileTimeText1 = _fileTimeText1.Substring(1)
         Loop
-        _statusText = _statusText.Substring(1)
-        Do While _statusText1.Substring(0, 1) <> " "
-            _selectedName2 = _selectedName2 & _statusText1.Substring(0, 1)
-            _statusText1 = _statusText1.Substring(1)
+        _fileTimeText1 = _fileTimeText1.Substring(1)
+        Do While _fileTimeText2.Substring(0, 1) <> " "
+            _timePart2 = _timePart2 & _fileTimeText2.Substring(0, 1)
+            _fileTimeText2 = _fileTimeText2.Substring(1)
         Loop
-        _statusText1 = _statusText1.Substring(1)
+        _fileTimeText2 = _fileTimeText2.Substring(1)
         ' When the date text differs, the order is decided from '.'-separated fields compared as
         ' strings. "B" means the first file compares greater and "J" the second. Every scan throws
         ' if no further '.' is found.
-        If _selectedName1 <> _selectedName2 Then
-            _statusText = _selectedName1 : _statusText1 = _selectedName2
-            Do While _statusText.Substring(0, 1) <> "."
-                _selectedName1 = _selectedName1 & _statusText.Substring(0, 1)
-                _statusText = _statusText.Substring(1)
+        If _timePart1 <> _timePart2 Then
+            _fileTimeText1 = _timePart1 : _fileTimeText2 = _timePart2
+            Do While _fileTimeText1.Substring(0, 1) <> "."
+                _timePart1 = _timePart1 & _fileTimeText1.Substring(0, 1)
+                _fileTimeText1 = _fileTimeText1.Substring(1)
             Loop
-            _statusText = _statusText.Substring(1)
-            Do While _statusText1.Substring(0, 1) <> "."
-                _selectedName2 = _selectedName2 & _statusText1.Substring(0, 1)
-                _statusText1 = _statusText1.Substring(1)
+            _fileTimeText1 = _fileTimeText1.Substring(1)
+            Do While _fileTimeText2.Substring(0, 1) <> "."
+                _timePart2 = _timePart2 & _fileTimeText2.Substring(0, 1)
+                _fileTimeText2 = _fileTimeText2.Substring(1)
             Loop
-            _statusText1 = _statusText1.Substring(1)
-            If _selectedName1 > _selectedName2 Then
-                _itemHint = "B" : Exit Sub
-            ElseIf _selectedName1 < _selectedName2 Then
-                _itemHint = "J" : Exit Sub
+            _fileTimeText2 = _fileTimeText2.Substring(1)
+            If _timePart1 > _timePart2 Then
+                _dateVerdict = "B" : Exit Sub
+            ElseIf _timePart1 < _timePart2 Then
+                _dateVerdict = "J" : Exit Sub
             End If
-            If _selectedName1 > _selectedName2 Then
-                Do While _statusText.Substring(0, 1) <> "."
-                    _selectedName1 = _selectedName1 & _statusText.Substring(0, 1)
-                    _statusText = _statusText.Substring(1)
+            If _timePart1 > _timePart2 Then
+                Do While _fileTimeText1.Substring(0, 1) <> "."
+                    _timePart1 = _timePart1 & _fileTimeText1.Substring(0, 1)
+                    _fileTimeText1 = _fileTimeText1.Substring(1)
                 Loop
-                _statusText = _statusText.Substring(1)
-                Do While _statusText1.Substring(0, 1) <> "."
-                    _selectedName2 = _selectedName2 & _statusText1.Substring(0, 1)
-                    _statusText1 = _statusText1.Substring(1)
+                _fileTimeText1 = _fileTimeText1.Substring(1)
+                Do While _fileTimeText2.Substring(0, 1) <> "."
+                    _timePart2 = _timePart2 & _fileTimeText2.Substring(0, 1)
+                    _fileTimeText2 = _fileTimeText2.Substring(1)
                 Loop
-                _statusText1 = _statusText1.Substring(1)
-                If _selectedName1 > _selectedName2 Then
-                    _itemHint = "B" : Exit Sub
-                ElseIf _selectedName1 < _selectedName2 Then
-                    _itemHint = "J" : Exit Sub
+                _fileTimeText2 = _fileTimeText2.Substring(1)
+                If _timePart1 > _timePart2 Then
+                    _dateVerdict = "B" : Exit Sub
+                ElseIf _timePart1 < _timePart2 Then
+                    _dateVerdict = "J" : Exit Sub
                 End If
-                If _selectedName1 > _selectedName2 Then
-                    Do While _statusText.Substring(0, 1) <> "."
-                        _selectedName1 = _selectedName1 & _statusText.Substring(0, 1)
-                        _statusText = _statusText.Substring(1)
+                If _timePart1 > _timePart2 Then
+                    Do While _fileTimeText1.Substring(0, 1) <> "."
+                        _timePart1 = _timePart1 & _fileTimeText1.Substring(0, 1)
+                        _fileTimeText1 = _fileTimeText1.Substring(1)
                     Loop
-                    _statusText = _statusText.Substring(1)
-                    Do While _statusText1.Substring(0, 1) <> "."
-                        _selectedName2 = _selectedName2 & _statusText1.Substring(0, 1)
-                        _statusText1 = _statusText1.Substring(1)
+                    _fileTimeText1 = _fileTimeText1.Substring(1)
+                    Do While _fileTimeText2.Substring(0, 1) <> "."
+                        _timePart2 = _timePart2 & _fileTimeText2.Substring(0, 1)
+                        _fileTimeText2 = _fileTimeText2.Substring(1)
                     Loop
-                    _statusText1 = _statusText1.Substring(1)
-                    If _selectedName1 > _selectedName2 Then
-                        _itemHint = "B" : Exit Sub
-                    ElseIf _selectedName1 < _selectedName2 Then
-                        _itemHint = "J"
+                    _fileTimeText2 = _fileTimeText2.Substring(1)
+                    If _timePart1 > _timePart2 Then
+                        _dateVerdict = "B" : Exit Sub
+                    ElseIf _timePart1 < _timePart2 Then
+                        _dateVerdict = "J"
                     Else
                     End If
                 Else
@@ -225,46 +225,46 @@ Partial Public Class Form9
         Else
             ' When the date text is the same, the time is turned into seconds since midnight.
             ' Example: 14:05:30 gives 14*3600 + 5*60 + 30 = 50730.
-            _selectedName1 = ""
-            Do While _statusText.Substring(0, 1) <> ":"
-                _selectedName1 = _selectedName1 & _statusText.Substring(0, 1)
-                _statusText = _statusText.Substring(1)
+            _timePart1 = ""
+            Do While _fileTimeText1.Substring(0, 1) <> ":"
+                _timePart1 = _timePart1 & _fileTimeText1.Substring(0, 1)
+                _fileTimeText1 = _fileTimeText1.Substring(1)
             Loop
-            _statusText = _statusText.Substring(1)
-            _selectedName2 = ""
-            Do While _statusText1.Substring(0, 1) <> ":"
-                _selectedName2 = _selectedName2 & _statusText1.Substring(0, 1)
-                _statusText1 = _statusText1.Substring(1)
+            _fileTimeText1 = _fileTimeText1.Substring(1)
+            _timePart2 = ""
+            Do While _fileTimeText2.Substring(0, 1) <> ":"
+                _timePart2 = _timePart2 & _fileTimeText2.Substring(0, 1)
+                _fileTimeText2 = _fileTimeText2.Substring(1)
             Loop
-            _statusText1 = _statusText1.Substring(1)
+            _fileTimeText2 = _fileTimeText2.Substring(1)
             ' Relies on implicit string-to-number conversion, so a non-numeric hour raises an
             ' InvalidCastException.
-            _mousePos1 = _selectedName1 * 3600
-            _mousePos2 = _selectedName2 * 3600
-            _selectedName1 = ""
-            Do While _statusText.Substring(0, 1) <> ":"
-                _selectedName1 = _selectedName1 & _statusText.Substring(0, 1)
-                _statusText = _statusText.Substring(1)
+            _secondsOfDay1 = _timePart1 * 3600
+            _secondsOfDay2 = _timePart2 * 3600
+            _timePart1 = ""
+            Do While _fileTimeText1.Substring(0, 1) <> ":"
+                _timePart1 = _timePart1 & _fileTimeText1.Substring(0, 1)
+                _fileTimeText1 = _fileTimeText1.Substring(1)
             Loop
-            _statusText = _statusText.Substring(1)
-            _selectedName2 = ""
-            Do While _statusText1.Substring(0, 1) <> ":"
-                _selectedName2 = _selectedName2 & _statusText1.Substring(0, 1)
-                _statusText1 = _statusText1.Substring(1)
+            _fileTimeText1 = _fileTimeText1.Substring(1)
+            _timePart2 = ""
+            Do While _fileTimeText2.Substring(0, 1) <> ":"
+                _timePart2 = _timePart2 & _fileTimeText2.Substring(0, 1)
+                _fileTimeText2 = _fileTimeText2.Substring(1)
             Loop
-            _statusText1 = _statusText1.Substring(1)
+            _fileTimeText2 = _fileTimeText2.Substring(1)
             ' The text left after the second ':' must hold only the seconds number for this
             ' addition to convert.
-            _mousePos1 = _mousePos1 + _selectedName1 * 60 + _statusText
-            _mousePos2 = _mousePos2 + _selectedName2 * 60 + _statusText1
+            _secondsOfDay1 = _secondsOfDay1 + _timePart1 * 60 + _fileTimeText1
+            _secondsOfDay2 = _secondsOfDay2 + _timePart2 * 60 + _fileTimeText2
             ' Differences under 20 seconds count as equal ("E"). Example: 36005 and 36020 differ
             ' by 15, giving "E". 36005 and 36030 differ by 25, so the larger one decides.
-            If _mousePos2 - _mousePos1 < 20 And _mousePos2 - _mousePos1 > -20 Then
-                _itemHint = "E" : Exit Sub
-            ElseIf _mousePos1 > _mousePos2 Then
-                _itemHint = "B" : Exit Sub
-            ElseIf _mousePos2 > _mousePos1 Then
-                _itemHint = "J" : Exit Sub
+            If _secondsOfDay2 - _secondsOfDay1 < 20 And _secondsOfDay2 - _secondsOfDay1 > -20 Then
+                _dateVerdict = "E" : Exit Sub
+            ElseIf _secondsOfDay1 > _secondsOfDay2 Then
+                _dateVerdict = "B" : Exit Sub
+            ElseIf _secondsOfDay2 > _secondsOfDay1 Then
+                _dateVerdict = "J" : Exit Sub
             End If
         End If
     End Sub
@@ -293,7 +293,7 @@ Partial Public Class Form9
             osszes = False
             If osszes = False Then
                 szamol2 = 0
-                Do While szamol2 <= _sourcePath - 1
+                Do While szamol2 <= _extensionCount - 1
                     ' Dir keeps a single enumeration state and each Dir(pattern) call restarts it.
                     ' The inner Dir() loop must finish before the next pattern is started.
                     dd = Dir(directory & "\*." & vege(szamol2), vbNormal)
@@ -331,7 +331,7 @@ Partial Public Class Form9
             Do
                 If osszes = False Then
                     szamol2 = 0
-                    Do While szamol2 <= _sourcePath - 1
+                    Do While szamol2 <= _extensionCount - 1
                         almap = Replace(almappak(szamol1), "/", "\")
                         dd = Dir(almap & "\*." & vege(szamol2), vbNormal)
                         Do While dd <> ""
@@ -388,7 +388,7 @@ jajj:
             osszes = False
             If osszes = False Then
                 szamol2 = 0
-                Do While szamol2 <= _sourcePath - 1
+                Do While szamol2 <= _extensionCount - 1
                     dd = Dir(directory & "\*." & vege(szamol2), vbNormal)
                     Do While dd <> ""
                         If InStr(dd, "\") > 0 Then
@@ -422,7 +422,7 @@ jajj:
             Do
                 If osszes = False Then
                     szamol2 = 0
-                    Do While szamol2 <= _sourcePath - 1
+                    Do While szamol2 <= _extensionCount - 1
                         almap = Replace(almappak(szamol1), "/", "\")
                         dd = Dir(almap & "\*." & vege(szamol2), vbNormal)
                         Do While dd <> ""
@@ -457,19 +457,19 @@ jajj:
 
     End Sub
     ''' <summary>
-    ''' Takes the text before the first ';' in _currentValue, drops its first two characters and
-    ''' returns the rest. _currentValue keeps what follows the ';'. Example: "abcde;fg" returns
+    ''' Takes the text before the first ';' in _extensionList, drops its first two characters and
+    ''' returns the rest. _extensionList keeps what follows the ';'. Example: "abcde;fg" returns
     ''' "cde" and leaves "fg". A last part without its ';' ("*.doc;*.xls") is read as if it had one.
     ''' </summary>
     Private Function ReadUntilSemicolon()
-        If InStr(_currentValue, ";") = 0 Then _currentValue = _currentValue & ";"
-        _queuePath = ""
-        Do While _currentValue.Substring(0, 1) <> ";"
-            _queuePath = _queuePath & _currentValue.Substring(0, 1)
-            _currentValue = _currentValue.Substring(1)
+        If InStr(_extensionList, ";") = 0 Then _extensionList = _extensionList & ";"
+        _nextExtension = ""
+        Do While _extensionList.Substring(0, 1) <> ";"
+            _nextExtension = _nextExtension & _extensionList.Substring(0, 1)
+            _extensionList = _extensionList.Substring(1)
         Loop
-        _currentValue = _currentValue.Substring(1)
-        _queuePath = _queuePath.Substring(2)
-        Return (_queuePath)
+        _extensionList = _extensionList.Substring(1)
+        _nextExtension = _nextExtension.Substring(2)
+        Return (_nextExtension)
     End Function
 End Class

@@ -24,8 +24,8 @@ Partial Public Class Form9
             PictureBox2.BorderStyle = BorderStyle.Fixed3D
         End If
         For i = 1 To 100000
-            _selectedLeft(i) = False
             _selectedRight(i) = False
+            _selectedLeft(i) = False
         Next
         hollenyom = 0
         befekete()
@@ -65,14 +65,14 @@ Partial Public Class Form9
         PictureBox2.BorderStyle = BorderStyle.Fixed3D
         PictureBox3.BorderStyle = BorderStyle.Fixed3D
         PictureBox1.BorderStyle = BorderStyle.Fixed3D
-        StartSync()
+        StartComparison()
     End Sub
 
-    Private Sub StartSync()
+    Private Sub StartComparison()
         ' The selection arrays must hold at least 100001 items, because index 100000 is written.
         For i = 1 To 100000
-            _selectedRight(i) = False
             _selectedLeft(i) = False
+            _selectedRight(i) = False
         Next
         hollenyom = 0
         befekete()
@@ -110,20 +110,20 @@ Partial Public Class Form9
         Dim hhh As Integer = 1
         ' Clearing stops at the first empty name, and so does the copy from Form1. Form1's list
         ' must therefore be filled without gaps, starting at 1.
-        Do Until _extraNames(hhh) = ""
-            _extraNames(hhh) = ""
-            _extraChecked(hhh) = ""
+        Do Until _extensionEntries(hhh) = ""
+            _extensionEntries(hhh) = ""
+            _extensionEntriesChecked(hhh) = ""
             hhh += 1
         Loop
         hhh = 1
         Do Until Form1.elemek(hhh) = ""
-            _extraNames(hhh) = Form1.elemek(hhh)
-            _extraChecked(hhh) = Form1.elemekch(hhh)
+            _extensionEntries(hhh) = Form1.elemek(hhh)
+            _extensionEntriesChecked(hhh) = Form1.elemekch(hhh)
             hhh += 1
         Loop
-        _sizeIndex = Form1.sza
+        _extensionEntryEnd = Form1.sza
 
-        _isCopying = Form1.CheckBox2.Checked
+        _extensionFilterOn = Form1.CheckBox2.Checked
         CopyWorker.RunWorkerAsync()
     End Sub
 
@@ -184,41 +184,41 @@ Partial Public Class Form9
             i = i + 1
         Loop
 
-        If _isCopying = False Then
+        If _extensionFilterOn = False Then
             mindene = True
         Else
             mindene = False
-            _lengthSum = 1
-            _numericValue = 0
+            _extensionEntryIndex = 1
+            _additionalExtensions = 0
             Dim f As Double = 0
-            ' Entries from 1 up to _sizeIndex - 1 are read. The entry at _sizeIndex itself is
-            ' never read.
-            Do Until _lengthSum = _sizeIndex
-                If _extraChecked(_lengthSum) = True Then
-                    If InStr(_extraNames(_lengthSum), ";") <> 0 Then
-                        _currentValue = _extraNames(_lengthSum)
-                        Do Until _currentValue = ""
+            ' Entries from 1 up to _extensionEntryEnd - 1 are read. The entry at _extensionEntryEnd
+            ' itself is never read.
+            Do Until _extensionEntryIndex = _extensionEntryEnd
+                If _extensionEntriesChecked(_extensionEntryIndex) = True Then
+                    If InStr(_extensionEntries(_extensionEntryIndex), ";") <> 0 Then
+                        _extensionList = _extensionEntries(_extensionEntryIndex)
+                        Do Until _extensionList = ""
                             ' Each part of a ";"-separated entry takes the next slot at f +
-                            ' _numericValue. For example, "a;b;c" read with f = 0 and
-                            ' _numericValue = 0 fills slots 0, 1 and 2.
-                            vege(f + _numericValue) = ReadUntilSemicolon()
-                            _numericValue = _numericValue + 1
+                            ' _additionalExtensions. For example, "a;b;c" read with f = 0 and
+                            ' _additionalExtensions = 0 fills slots 0, 1 and 2.
+                            vege(f + _additionalExtensions) = ReadUntilSemicolon()
+                            _additionalExtensions = _additionalExtensions + 1
                         Loop
                         ' f also grows by one below, so this step back keeps the next free slot at
-                        ' f + _numericValue. In the "a;b;c" example that is 1 + 2 = 3.
-                        _numericValue = _numericValue - 1
+                        ' f + _additionalExtensions. In the "a;b;c" example that is 1 + 2 = 3.
+                        _additionalExtensions = _additionalExtensions - 1
                         f = f + 1
                     Else
                         ' A single-type entry loses its first two characters before it is stored.
-                        vege(f + _numericValue) = _extraNames(_lengthSum).Substring(2)
+                        vege(f + _additionalExtensions) = _extensionEntries(_extensionEntryIndex).Substring(2)
                         f = f + 1
                     End If
                 End If
-                _lengthSum = _lengthSum + 1
+                _extensionEntryIndex = _extensionEntryIndex + 1
             Loop
             ' The number of collected types is kept here as text. The repeat removal below lowers
             ' it by one for each repeat it drops.
-            _sourcePath = CStr(f + _numericValue)
+            _extensionCount = CStr(f + _additionalExtensions)
         End If
 
         'összes elem 1 tömbben vege().
@@ -238,7 +238,7 @@ Partial Public Class Form9
             ' A repeat is removed by shifting every later item one slot left, so vege stays a
             ' gap-free list that ends at the first empty string.
             If m = True Then
-                _sourcePath = CStr(CDbl(_sourcePath) - 1)
+                _extensionCount = CStr(CDbl(_extensionCount) - 1)
                 v = i
                 Do Until vege(v) = ""
                     vege(v) = vege(v + 1)
@@ -354,7 +354,7 @@ Partial Public Class Form9
     Private Sub kitorol()
         Dim i As Integer
         ' This only finds repeats that sit next to each other. It depends on listbox5 being
-        ' sorted, which StartSync turns on. The comparison ignores case.
+        ' sorted, which StartComparison turns on. The comparison ignores case.
         For i = 1 To listbox5.Items.Count - 1
             If listbox5.Items(i).ToString.ToLower = listbox5.Items(i - 1).ToString.ToLower Then
                 listbox5.Items.RemoveAt(i)

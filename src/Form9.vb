@@ -99,12 +99,12 @@ Partial Public Class Form9
     Friend WithEvents ScanWorker As System.ComponentModel.BackgroundWorker
 
     ''' <summary>
-    ''' Dim at class level declares Private fields. Being a Double, whole-number sums stay exact
+    ''' Dim at class level declares Private fields. Being a Double, whole-number counts stay exact
     ''' only up to 2^53, about 9.0e15.
     ''' </summary>
-    Dim _lengthSum As Double
-    Dim _currentValue As String
-    Dim _numericValue As Double
+    Dim _extensionEntryIndex As Double
+    Dim _extensionList As String
+    Dim _additionalExtensions As Double
     ''' <summary>
     ''' Holds 10001 entries, indexes 0 to 10000.
     ''' </summary>
@@ -113,7 +113,7 @@ Partial Public Class Form9
     ''' <summary>
     ''' One As clause covers all three names, so each is a String that starts as Nothing.
     ''' </summary>
-    Dim kiment, _sourcePath, _queuePath As String
+    Dim kiment, _extensionCount, _nextExtension As String
 
     ''' <summary>
     ''' VB array bounds are upper indexes, not lengths, so this is 4 by 100002 slots: indexes 0 to 3
@@ -136,17 +136,17 @@ Partial Public Class Form9
     ''' ObjectModel one, so its indexes start at 1, not 0.
     ''' </summary>
     Dim segit As New Collection
-    Dim _statusText1, _statusText, _selectedName1, _selectedName2 As String
-    Dim _mousePos1, _mousePos2 As Double
+    Dim _fileTimeText2, _fileTimeText1, _timePart1, _timePart2 As String
+    Dim _secondsOfDay1, _secondsOfDay2 As Double
 
-    Dim _itemHint As String
+    Dim _dateVerdict As String
     Dim val As Double
 
     Dim hollenyom, holfelenged As Double
     ''' <summary>
     ''' Both names take the As Boolean, so each is an array of 100001 flags, indexes 0 to 100000.
     ''' </summary>
-    Dim _selectedLeft(100000), _selectedRight(100000) As Boolean
+    Dim _selectedRight(100000), _selectedLeft(100000) As Boolean
 
     Dim lenyom As Boolean
     ''' <summary>
@@ -161,13 +161,13 @@ Partial Public Class Form9
     Dim ProgressLines(10) As String
 
     Dim li2selit, li1selit As String
-    Dim _isCopying As Boolean
-    Dim _sizeIndex As Int32
+    Dim _extensionFilterOn As Boolean
+    Dim _extensionEntryEnd As Int32
 
     ''' <summary>
     ''' Both names share the As String, giving two arrays of 1001 entries each, indexes 0 to 1000.
     ''' </summary>
-    Dim _extraChecked(1000), _extraNames(1000) As String
+    Dim _extensionEntriesChecked(1000), _extensionEntries(1000) As String
 
     ''' <summary>
     ''' As New with several names creates a separate ListBox for each name. These live only in code
