@@ -469,7 +469,7 @@ Partial Public Class Form1
         For i = 1 To FileList2.Count
             _sourcePath = FileList2(i)
             _targetPath = FileList2(i).ToString.Substring(Len(mit) + 1)
-            sqwef(_targetPath, _sourcePath, bmit, sftp)
+            UploadItemToSftp(_targetPath, _sourcePath, bmit, sftp)
 
             If hiba = True Then
                 Exit Sub
@@ -519,7 +519,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub sqwef(ByVal ttt As String, ByVal rrr As String, ByVal juh As String, ByRef sftp As Sftp)
+    Private Sub UploadItemToSftp(ByVal ttt As String, ByVal rrr As String, ByVal juh As String, ByRef sftp As Sftp)
         If My.Computer.FileSystem.FileExists(rrr) Then
             If Len(rrr) > 90 Then
                 mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & rrr.ToString.Substring(Len(rrr) - 90)
