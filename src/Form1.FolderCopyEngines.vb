@@ -309,7 +309,7 @@ Partial Public Class Form1
         Next
     End Sub
 
-    Private Sub mappamasoluuu(ByVal mit As String, ByVal hova As String)
+    Private Sub mappamasolkerdesnelkul(ByVal mit As String, ByVal hova As String)
         mithajt(4) = mithajt(4) & "PVA0"
         FileList2.Clear()
 
