@@ -654,7 +654,7 @@ hibak:
     ''' <summary>
     ''' Creates mit only when it is not already a directory; an existing one is left as it is.
     ''' </summary>
-    Private Sub torol(ByVal mit)
+    Private Sub mappaletrehoz(ByVal mit)
         If My.Computer.FileSystem.DirectoryExists(mit) = False Then
             MkDir(mit)
         End If
