@@ -176,7 +176,7 @@ Partial Public Class Form1
             fajlkuld.GroupBox3.Enabled = fajlkuld.CheckBox2.Checked
             fajlkuld.GroupBox4.Enabled = True
             fajlkuld.Button1.Enabled = True
-            SynchronizeFiles()
+            kuldesrogzit()
             Timer2.Enabled = True
         End If
         If mithajt(21) = "FP" Then

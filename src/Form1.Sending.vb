@@ -4,7 +4,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Sends what fajlkuld holds: the ticked tasks (feladatok) and the files and folders of its list
     ''' (fajlok, through the extension filter when szures is on) are packed and uploaded by
-    ''' becsomagol1 on SyncWorker7; the progress pump finishes with SynchronizeFiles.
+    ''' becsomagol1 on SyncWorker7; the progress pump finishes with kuldesrogzit.
     ''' </summary>
     Public Sub kuldes(ByVal feladatok As Boolean, ByVal fajlok As Boolean, ByVal szures As Boolean)
         LogLines.Clear()
@@ -72,7 +72,7 @@ Partial Public Class Form1
     ''' item: "name&lt;&gt;sender&lt;&gt;date&lt;&gt;source path&lt;&gt;message&lt;&gt;", and "&lt;name&gt;.zip.skr" holds how many
     ''' recipients have yet to download the item.
     ''' </summary>
-    Private Sub SynchronizeFiles()
+    Private Sub kuldesrogzit()
         On Error GoTo hiba
         Dim cimzett, ut, nev, sorok, helyi As String
         Dim fnum As Integer
