@@ -217,7 +217,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub UnpackUpdate()
+    Private Sub kicsomagol()
         If My.Computer.FileSystem.FileExists(honnanindul & "\7za.exe") Then
             FolderBrowserDialog1.Description = "Válassza ki a célmappát, ahova a program a kicsomagolást végezze!"
 
@@ -256,7 +256,7 @@ Partial Public Class Form1
 
 
     Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
-        UnpackUpdate()
+        kicsomagol()
     End Sub
 
 
@@ -473,7 +473,7 @@ Partial Public Class Form1
 
 
     Private Sub KicsomagolásToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KicsomagolásToolStripMenuItem1.Click, KicsomagolásToolStripMenuItem.Click
-        UnpackUpdate()
+        kicsomagol()
     End Sub
 
     Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
