@@ -472,12 +472,12 @@ Partial Public Class Form1
     End Sub
     ''' <summary>
     ''' Records a tick in becslistch. Only Button15 depends on this list, and it is on exactly when
-    ''' HasAnyEstimateChanged is true.
+    ''' HasAnyArchiveChanged is true.
     ''' </summary>
     Private Sub chcang3(ByVal offset, ByVal isChecked)
         If csekolhate = True Then
             becslistch(PanelVerticalScrollBar.Value + offset) = isChecked
-            Button15.Enabled = HasAnyEstimateChanged()
+            Button15.Enabled = HasAnyArchiveChanged()
 
         End If
     End Sub

@@ -322,7 +322,7 @@ e4:
     ''' settings. Called wherever the window sets Button4 after a change.
     ''' </summary>
     Private Sub UpdateUnpackAndBackupButtons()
-        Button15.Enabled = HasAnyEstimateChanged()
+        Button15.Enabled = HasAnyArchiveChanged()
         ' Must come after Button4 is set. FTP needs Button4 plus all three FTP fields non-empty;
         ' the SFTP check below is the same.
         If Button4.Enabled = True And tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then
@@ -535,12 +535,12 @@ Upload:
             f += 1
         Loop
     End Function
-    Public Overloads Function HasAnyEstimateChanged() As Object
-        HasAnyEstimateChanged = False
+    Public Overloads Function HasAnyArchiveChanged() As Object
+        HasAnyArchiveChanged = False
         Dim f As Double
         f = 1
         Do Until becslist(f) = ""
-            If becslistch(f) = True Then HasAnyEstimateChanged = True
+            If becslistch(f) = True Then HasAnyArchiveChanged = True
             f += 1
         Loop
     End Function

@@ -201,7 +201,7 @@ Partial Public Class Form1
         If Button4.Enabled = True And tebo2tesftp <> "" And tebo3tesftp <> "" And tebo4tesftp <> "" Then SFTPMentésToolStripMenuItem.Enabled = True Else SFTPMentésToolStripMenuItem.Enabled = False
         IdőzítésToolStripMenuItem.Enabled = Button12.Enabled
         BecsomagolásToolStripMenuItem1.Enabled = Button3.Enabled
-        KicsomagolásToolStripMenuItem1.Enabled = HasAnyEstimateChanged()
+        KicsomagolásToolStripMenuItem1.Enabled = HasAnyArchiveChanged()
     End Sub
 
     Private Sub SzinkronizálásToolStripMenuItem_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SzinkronizálásToolStripMenuItem.MouseMove
@@ -211,7 +211,7 @@ Partial Public Class Form1
         If Button4.Enabled = True And tebo2tesftp <> "" And tebo3tesftp <> "" And tebo4tesftp <> "" Then SFTPMentésToolStripMenuItem.Enabled = True Else SFTPMentésToolStripMenuItem.Enabled = False
         IdőzítésToolStripMenuItem.Enabled = Button12.Enabled
         BecsomagolásToolStripMenuItem1.Enabled = Button3.Enabled
-        KicsomagolásToolStripMenuItem1.Enabled = HasAnyEstimateChanged()
+        KicsomagolásToolStripMenuItem1.Enabled = HasAnyArchiveChanged()
     End Sub
 
     Private Sub BiztonságiMásolóIndításaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

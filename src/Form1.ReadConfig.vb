@@ -435,7 +435,7 @@ Partial Public Class Form1
         End If
 
     End Sub
-    Private Sub DeleteEstimateEntry(ByVal index)
+    Private Sub DeleteArchiveEntry(ByVal index)
 
 
         If MsgBox("Biztos benne, törli ezt az elemet?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then

@@ -425,19 +425,19 @@ Partial Public Class Form1
     End Sub
 
     Private Sub BTO1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ActionLinkLabel1.LinkClicked
-        DeleteEstimateEntry(1 + PanelVerticalScrollBar.Value)
+        DeleteArchiveEntry(1 + PanelVerticalScrollBar.Value)
     End Sub
 
     Private Sub BTO2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ActionLinkLabel2.LinkClicked
-        DeleteEstimateEntry(2 + PanelVerticalScrollBar.Value)
+        DeleteArchiveEntry(2 + PanelVerticalScrollBar.Value)
     End Sub
 
     Private Sub BTO3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ActionLinkLabel3.LinkClicked
-        DeleteEstimateEntry(3 + PanelVerticalScrollBar.Value)
+        DeleteArchiveEntry(3 + PanelVerticalScrollBar.Value)
     End Sub
 
     Private Sub BTO4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ActionLinkLabel4.LinkClicked
-        DeleteEstimateEntry(4 + PanelVerticalScrollBar.Value)
+        DeleteArchiveEntry(4 + PanelVerticalScrollBar.Value)
     End Sub
 
     Private Sub Panel7_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel7.MouseEnter
