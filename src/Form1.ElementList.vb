@@ -317,16 +317,16 @@ Partial Public Class Form1
         ' Redraws from the shifted arrays. This also sets csekolhate back to True and calls
         ' szamolgat.
         RefreshElementOptions()
-        ' Button13 is on when HasAnyItemChanged is true or CheckBox2 is unticked.
-        If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+        ' Button13 is on when HasAnyItemChecked is true or CheckBox2 is unticked.
+        If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
             Button13.Enabled = True
         Else
             Button13.Enabled = False
         End If
-        ' Buttons 4, 3 and 12 need both a file or path change and the Button13 condition. Without
-        ' a file or path change they stay off whatever the item state.
-        If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
-            If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+        ' Buttons 4, 3 and 12 need both a ticked file or path and the Button13 condition. Without
+        ' a ticked file or path they stay off whatever the item state.
+        If HasAnyFileChecked() = True Or HasAnyPathChecked() = True Then
+            If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
 
                 Button4.Enabled = True
                 Button3.Enabled = True
@@ -414,15 +414,15 @@ Partial Public Class Form1
             elemekch(SyncScrollBar1.Value + offset) = isChecked
             ' Same button rules as DeleteElement. Button13 depends only on the item state and
             ' CheckBox2.
-            If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+            If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
                 Button13.Enabled = True
             Else
                 Button13.Enabled = False
             End If
-            If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
+            If HasAnyFileChecked() = True Or HasAnyPathChecked() = True Then
                 ' Buttons 4, 3 and 12 are on only when the outer file or path condition also
                 ' holds.
-                If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+                If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
 
                     Button4.Enabled = True
                     Button3.Enabled = True
@@ -446,13 +446,13 @@ Partial Public Class Form1
     Private Sub chcang1(ByVal offset, ByVal isChecked)
         If csekolhate = True Then
             fich(VerticalScrollBar2.Value + offset) = isChecked
-            If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+            If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
                 Button13.Enabled = True
             Else
                 Button13.Enabled = False
             End If
-            If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
-                If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+            If HasAnyFileChecked() = True Or HasAnyPathChecked() = True Then
+                If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
 
                     Button4.Enabled = True
                     Button3.Enabled = True
@@ -472,12 +472,12 @@ Partial Public Class Form1
     End Sub
     ''' <summary>
     ''' Records a tick in becslistch. Only Button15 depends on this list, and it is on exactly when
-    ''' HasAnyArchiveChanged is true.
+    ''' HasAnyArchiveChecked is true.
     ''' </summary>
     Private Sub chcang3(ByVal offset, ByVal isChecked)
         If csekolhate = True Then
             becslistch(PanelVerticalScrollBar.Value + offset) = isChecked
-            Button15.Enabled = HasAnyArchiveChanged()
+            Button15.Enabled = HasAnyArchiveChecked()
 
         End If
     End Sub
@@ -488,13 +488,13 @@ Partial Public Class Form1
     Private Sub chcang2(ByVal offset, ByVal isChecked)
         If csekolhate = True Then
             pich(ItemScrollBar.Value + offset) = isChecked
-            If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+            If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
                 Button13.Enabled = True
             Else
                 Button13.Enabled = False
             End If
-            If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
-                If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+            If HasAnyFileChecked() = True Or HasAnyPathChecked() = True Then
+                If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
 
                     Button4.Enabled = True
                     Button3.Enabled = True

@@ -225,13 +225,13 @@ e4:
                     elemekch(f) = True
                     TextBox1.Text = ""
                     RefreshElementOptions()
-                    If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+                    If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
                         Button13.Enabled = True
                     Else
                         Button13.Enabled = False
                     End If
-                    If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
-                        If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+                    If HasAnyFileChecked() = True Or HasAnyPathChecked() = True Then
+                        If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
                             Button4.Enabled = True
                             Button3.Enabled = True
                             Button12.Enabled = True
@@ -266,13 +266,13 @@ e4:
         elemekch(f) = True
         TextBox1.Text = ""
         RefreshElementOptions()
-        If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+        If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
             Button13.Enabled = True
         Else
             Button13.Enabled = False
         End If
-        If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
-            If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+        If HasAnyFileChecked() = True Or HasAnyPathChecked() = True Then
+            If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
                 Button4.Enabled = True
                 Button3.Enabled = True
                 Button12.Enabled = True
@@ -290,17 +290,17 @@ e4:
     End Sub
     ''' <summary>
     ''' Same enabling rules as TextBox1_KeyUp and Button5_Click; keep all three in step. Button13
-    ''' needs a changed item or CheckBox2 unchecked. Buttons 4, 3 and 12 also need a changed file or
+    ''' needs a ticked item or CheckBox2 unchecked. Buttons 4, 3 and 12 also need a ticked file or
     ''' path.
     ''' </summary>
     Public Sub UpdateButtonStates()
-        If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+        If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
             Button13.Enabled = True
         Else
             Button13.Enabled = False
         End If
-        If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
-            If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+        If HasAnyFileChecked() = True Or HasAnyPathChecked() = True Then
+            If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
                 Button4.Enabled = True
                 Button3.Enabled = True
                 Button12.Enabled = True
@@ -322,7 +322,7 @@ e4:
     ''' settings. Called wherever the window sets Button4 after a change.
     ''' </summary>
     Private Sub UpdateUnpackAndBackupButtons()
-        Button15.Enabled = HasAnyArchiveChanged()
+        Button15.Enabled = HasAnyArchiveChecked()
         ' Must come after Button4 is set. FTP needs Button4 plus all three FTP fields non-empty;
         ' the SFTP check below is the same.
         If Button4.Enabled = True And tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then
@@ -517,39 +517,39 @@ Upload:
     ''' These scans stop at the first empty entry from index 1, so entries after a gap are never
     ''' checked.
     ''' </summary>
-    Public Overloads Function HasAnyItemChanged() As Object
-        HasAnyItemChanged = False
+    Public Overloads Function HasAnyItemChecked() As Object
+        HasAnyItemChecked = False
         Dim f As Double
         f = 1
         Do Until elemek(f) = ""
-            If elemekch(f) = True Then HasAnyItemChanged = True
+            If elemekch(f) = True Then HasAnyItemChecked = True
             f += 1
         Loop
     End Function
-    Public Overloads Function HasAnyFileChanged() As Object
-        HasAnyFileChanged = False
+    Public Overloads Function HasAnyFileChecked() As Object
+        HasAnyFileChecked = False
         Dim f As Double
         f = 1
         Do Until FileNames(f) = ""
-            If fich(f) = True Then HasAnyFileChanged = True
+            If fich(f) = True Then HasAnyFileChecked = True
             f += 1
         Loop
     End Function
-    Public Overloads Function HasAnyArchiveChanged() As Object
-        HasAnyArchiveChanged = False
+    Public Overloads Function HasAnyArchiveChecked() As Object
+        HasAnyArchiveChecked = False
         Dim f As Double
         f = 1
         Do Until becslist(f) = ""
-            If becslistch(f) = True Then HasAnyArchiveChanged = True
+            If becslistch(f) = True Then HasAnyArchiveChecked = True
             f += 1
         Loop
     End Function
-    Public Overloads Function HasAnyPathChanged() As Object
-        HasAnyPathChanged = False
+    Public Overloads Function HasAnyPathChecked() As Object
+        HasAnyPathChecked = False
         Dim f As Double
         f = 1
         Do Until PathItems(f) = ""
-            If pich(f) = True Then HasAnyPathChanged = True
+            If pich(f) = True Then HasAnyPathChecked = True
             f += 1
         Loop
     End Function

@@ -201,7 +201,7 @@ Partial Public Class Form1
         If Button4.Enabled = True And tebo2tesftp <> "" And tebo3tesftp <> "" And tebo4tesftp <> "" Then SFTPMentésToolStripMenuItem.Enabled = True Else SFTPMentésToolStripMenuItem.Enabled = False
         IdőzítésToolStripMenuItem.Enabled = Button12.Enabled
         BecsomagolásToolStripMenuItem1.Enabled = Button3.Enabled
-        KicsomagolásToolStripMenuItem1.Enabled = HasAnyArchiveChanged()
+        KicsomagolásToolStripMenuItem1.Enabled = HasAnyArchiveChecked()
     End Sub
 
     Private Sub SzinkronizálásToolStripMenuItem_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SzinkronizálásToolStripMenuItem.MouseMove
@@ -211,7 +211,7 @@ Partial Public Class Form1
         If Button4.Enabled = True And tebo2tesftp <> "" And tebo3tesftp <> "" And tebo4tesftp <> "" Then SFTPMentésToolStripMenuItem.Enabled = True Else SFTPMentésToolStripMenuItem.Enabled = False
         IdőzítésToolStripMenuItem.Enabled = Button12.Enabled
         BecsomagolásToolStripMenuItem1.Enabled = Button3.Enabled
-        KicsomagolásToolStripMenuItem1.Enabled = HasAnyArchiveChanged()
+        KicsomagolásToolStripMenuItem1.Enabled = HasAnyArchiveChecked()
     End Sub
 
     Private Sub BiztonságiMásolóIndításaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -314,9 +314,9 @@ hiba:
 
     Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
         If CheckBox2.Checked = True Then Panel1.Enabled = True Else Panel1.Enabled = False
-        If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then Button13.Enabled = True Else Button13.Enabled = False
-        If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
-            If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+        If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then Button13.Enabled = True Else Button13.Enabled = False
+        If HasAnyFileChecked() = True Or HasAnyPathChecked() = True Then
+            If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
                 Button4.Enabled = True
                 Button3.Enabled = True
                 Button12.Enabled = True

@@ -112,9 +112,9 @@ Partial Public Class Form1
             ' Whole-folder mode. Every selected folder is archived in full, whatever its file
             ' types.
             If mindene = True Then
-                ' Data folders are gathered only when HasAnyFileChanged() reports a change.
+                ' Data folders are gathered only when HasAnyFileChecked() reports a ticked task.
                 ' FileNames is 1-based and ends at its first empty entry.
-                If HasAnyFileChanged() = True Then
+                If HasAnyFileChecked() = True Then
                     l1 = 1
                     While FileNames(l1) <> ""
                         If fich(l1) = True Then
@@ -224,9 +224,9 @@ Partial Public Class Form1
                     Next l1
                 End If
                 ' Program folders follow the same rules as data folders, taken from PathItems,
-                ' pich and szinkprogram when HasAnyPathChanged() is True.
+                ' pich and szinkprogram when HasAnyPathChecked() is True.
                 Dim collprogis As New Collection
-                If HasAnyPathChanged() = True Then
+                If HasAnyPathChecked() = True Then
                     l1 = 1
                     While PathItems(l1) <> ""
                         If pich(l1) = True Then
@@ -320,7 +320,7 @@ Partial Public Class Form1
             Else
                 ' Filtered mode. Folders that exist are packed with only the vege extensions. For
                 ' the others, the whole folder is packed, and only if szabademasolni allows it.
-                If HasAnyFileChanged() = True Then
+                If HasAnyFileChecked() = True Then
                     l1 = 1
                     While FileNames(l1) <> ""
                         If fich(l1) = True Then
@@ -460,7 +460,7 @@ Partial Public Class Form1
                     Next l1
                 End If
                 Dim collprogis As New Collection
-                If HasAnyPathChanged() = True Then
+                If HasAnyPathChecked() = True Then
                     l1 = 1
                     ' Program folders in filtered mode follow the same rules as data folders
                     ' above.

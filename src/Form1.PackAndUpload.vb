@@ -9,7 +9,7 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Builds a zip archive of each selected source with the bundled 7za and uploads each archive
-    ''' right after it is built. aaaa enables the pass over the changed file and path lists, and
+    ''' right after it is built. aaaa enables the pass over the ticked file and path lists, and
     ''' bbbb enables the pass over LogLines. cccc turns on the extension filter for the LogLines
     ''' pass only; the first pass takes its filter from CheckBox2. The parameters are untyped, so
     ''' the If tests on them convert the passed value to Boolean at run time.
@@ -127,7 +127,7 @@ Partial Public Class Form1
                 If mindene Then
                     ' Only entries flagged in fich are collected. FileNames is read from index 1
                     ' and ends at its first empty name.
-                    If HasAnyFileChanged() = True Then
+                    If HasAnyFileChecked() = True Then
                         aa = 1
                         Do While FileNames(aa) <> ""
                             If fich(aa) = True Then
@@ -223,7 +223,7 @@ Partial Public Class Form1
                     Dim ff5 As New Collection
                     ' Second pass, over PathItems flagged in pich. The values come from
                     ' szinkprogram in the same "¤"-terminated format as the first pass.
-                    If HasAnyPathChanged() = True Then
+                    If HasAnyPathChecked() = True Then
                         aa = 1
                         Do While PathItems(aa) <> ""
                             If pich(aa) = True Then
@@ -288,7 +288,7 @@ Partial Public Class Form1
 
                     ' Filtered mode. A file entry is archived only if szabademasolni sets
                     ' mostigennem, and a folder is archived with only the extensions in vege.
-                    If HasAnyFileChanged() = True Then
+                    If HasAnyFileChecked() = True Then
                         aa = 1
                         Do While FileNames(aa) <> ""
                             If fich(aa) = True Then
@@ -390,7 +390,7 @@ Partial Public Class Form1
                     End If
                     'masodik
                     Dim ff5 As New Collection
-                    If HasAnyPathChanged() = True Then
+                    If HasAnyPathChecked() = True Then
                         aa = 1
                         Do While PathItems(aa) <> ""
                             If pich(aa) = True Then
@@ -757,7 +757,7 @@ VEGE:
                 Loop
 
                 If mindene Then
-                    If HasAnyFileChanged() = True Then
+                    If HasAnyFileChecked() = True Then
                         aa = 1
                         Do While FileNames(aa) <> ""
                             If fich(aa) = True Then
@@ -821,7 +821,7 @@ VEGE:
                     End If
                     'masodik
                     Dim ff5 As New Collection
-                    If HasAnyPathChanged() = True Then
+                    If HasAnyPathChecked() = True Then
                         aa = 1
                         Do While PathItems(aa) <> ""
                             If pich(aa) = True Then
@@ -879,7 +879,7 @@ VEGE:
                         Next
                     End If
                 Else
-                    If HasAnyFileChanged() = True Then
+                    If HasAnyFileChecked() = True Then
                         aa = 1
                         Do While FileNames(aa) <> ""
                             If fich(aa) = True Then
@@ -967,7 +967,7 @@ VEGE:
                     End If
                     'masodik
                     Dim ff5 As New Collection
-                    If HasAnyPathChanged() = True Then
+                    If HasAnyPathChecked() = True Then
                         aa = 1
                         Do While PathItems(aa) <> ""
                             If pich(aa) = True Then

@@ -201,16 +201,16 @@ Partial Public Class Form1
         TextBox1.Text = ""
         Call RefreshElementOptions()
 
-        ' Button13 is enabled when any item has changed or CheckBox2 is unchecked.
-        If HasAnyItemChanged() = True Or Me.CheckBox2.Checked = False Then
+        ' Button13 is enabled when any item is ticked or CheckBox2 is unchecked.
+        If HasAnyItemChecked() = True Or Me.CheckBox2.Checked = False Then
             Me.Button13.Enabled = True
         Else
             Me.Button13.Enabled = False
         End If
-        ' Buttons 4, 3 and 12 need both conditions: a file or path change, and an item change or
+        ' Buttons 4, 3 and 12 need both conditions: a ticked file or path, and a ticked item or
         ' CheckBox2 unchecked.
-        If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
-            If HasAnyItemChanged() = True Or Me.CheckBox2.Checked = False Then
+        If HasAnyFileChecked() = True Or HasAnyPathChecked() = True Then
+            If HasAnyItemChecked() = True Or Me.CheckBox2.Checked = False Then
                 Me.Button4.Enabled = True
                 Me.Button3.Enabled = True
                 Me.Button12.Enabled = True

@@ -221,15 +221,15 @@ Partial Public Class Form1
         irog3()
 
 
-        ' Button13 follows the item state alone. Buttons 4, 3 and 12 also need a file or path
-        ' change.
-        If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+        ' Button13 follows the item state alone. Buttons 4, 3 and 12 also need a ticked file or
+        ' path.
+        If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
             Button13.Enabled = True
         Else
             Button13.Enabled = False
         End If
-        If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
-            If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+        If HasAnyFileChecked() = True Or HasAnyPathChecked() = True Then
+            If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
                 Button4.Enabled = True
                 Button3.Enabled = True
                 Button12.Enabled = True
@@ -410,13 +410,13 @@ Partial Public Class Form1
             End If
             irog1()
             ' The same button rules as at load, reapplied because the file list changed.
-            If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+            If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
                 Button13.Enabled = True
             Else
                 Button13.Enabled = False
             End If
-            If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
-                If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+            If HasAnyFileChecked() = True Or HasAnyPathChecked() = True Then
+                If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
                     Button4.Enabled = True
                     Button3.Enabled = True
                     Button12.Enabled = True
@@ -476,13 +476,13 @@ Partial Public Class Form1
 
             End If
             irog2()
-            If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+            If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
                 Button13.Enabled = True
             Else
                 Button13.Enabled = False
             End If
-            If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
-                If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+            If HasAnyFileChecked() = True Or HasAnyPathChecked() = True Then
+                If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
                     Button4.Enabled = True
                     Button3.Enabled = True
                     Button12.Enabled = True

@@ -125,9 +125,9 @@ Partial Public Class Form1
             Loop
             Dim ff As New Microsoft.VisualBasic.Collection
             Dim gg As New Microsoft.VisualBasic.Collection
-            ' The file jobs run only when HasAnyFileChanged() reports a change. FileNames, fich
+            ' The file jobs run only when HasAnyFileChecked() reports a ticked task. FileNames, fich
             ' and szink are parallel arrays that end at the first empty name.
-            If HasAnyFileChanged() = True Then
+            If HasAnyFileChecked() = True Then
                 ee = 1
                 Do Until FileNames(ee) = ""
                     If fich(ee) = True Then
@@ -194,7 +194,7 @@ Partial Public Class Form1
             ' This second phase runs the program-path jobs, with PathItems, pich and szinkprogram
             ' as the parallel arrays. It runs after the file jobs regardless of whether any were
             ' copied.
-            If HasAnyPathChanged() = True Then
+            If HasAnyPathChecked() = True Then
                 ee = 1
                 Do Until PathItems(ee) = ""
                     If pich(ee) = True Then
@@ -311,7 +311,7 @@ Partial Public Class Form1
         Dim ff As New Microsoft.VisualBasic.Collection
         Dim gg As New Microsoft.VisualBasic.Collection
         mithajt(6) = "UPD"
-        If HasAnyFileChanged() = True Then
+        If HasAnyFileChecked() = True Then
             ee = 1
             Do Until FileNames(ee) = ""
                 If fich(ee) = True Then
@@ -373,7 +373,7 @@ Partial Public Class Form1
         mithajt(6) = "UPD"
         Dim aa As New Microsoft.VisualBasic.Collection
         Dim bb As New Microsoft.VisualBasic.Collection
-        If HasAnyPathChanged() = True Then
+        If HasAnyPathChecked() = True Then
             ee = 1
             Do Until PathItems(ee) = ""
                 If pich(ee) = True Then
@@ -524,7 +524,7 @@ Partial Public Class Form1
         Dim ff As New Microsoft.VisualBasic.Collection
         Dim gg As New Microsoft.VisualBasic.Collection
         mithajt(6) = "UPD"
-        If HasAnyFileChanged() = True Then
+        If HasAnyFileChecked() = True Then
             ee = 1
             Do Until FileNames(ee) = ""
                 If fich(ee) = True Then
@@ -586,7 +586,7 @@ Partial Public Class Form1
 
         Dim aa As New Microsoft.VisualBasic.Collection
         Dim bb As New Microsoft.VisualBasic.Collection
-        If HasAnyPathChanged() = True Then
+        If HasAnyPathChecked() = True Then
             ee = 1
             Do Until PathItems(ee) = ""
                 If pich(ee) = True Then
