@@ -276,7 +276,7 @@ ujraconnect:
                     My.Computer.FileSystem.DeleteFile(honnanindul + "\szinkronizal.skr")
                 End If
 
-                Shell(Convert.ToChar(34) & honnanindul & "\Update.exe" & Convert.ToChar(34))
+                Shell(ControlChars.Quote & honnanindul & "\Update.exe" & ControlChars.Quote)
 
                 End
             End If

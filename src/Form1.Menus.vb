@@ -284,7 +284,7 @@ hiba:
                             SaveConfig(honnanindul & "\szinkronizal.skr")
                             letolt("http://updates.example/Szinkronizalas/version.txt", honnanindul & "\version.txt")
                             letolt("https://updates.example/Szinkronizalas/Update.exe", honnanindul & "\Update.exe")
-                            Shell(Convert.ToChar(34) & honnanindul & "\Update.exe" & Convert.ToChar(34), AppWinStyle.NormalFocus)
+                            Shell(ControlChars.Quote & honnanindul & "\Update.exe" & ControlChars.Quote, AppWinStyle.NormalFocus)
                             End
                         End If
                         Milliseconds = 1
@@ -298,7 +298,7 @@ hiba:
                         SaveConfig(honnanindul & "\szinkronizal.skr")
                         letolt("http://updates.example/Szinkronizalas/version.txt", honnanindul & "\version.txt")
                         letolt("https://updates.example/Szinkronizalas/Update.exe", honnanindul & "\Update.exe")
-                        Shell(Convert.ToChar(34) & honnanindul & "\Update.exe" & Convert.ToChar(34), AppWinStyle.NormalFocus)
+                        Shell(ControlChars.Quote & honnanindul & "\Update.exe" & ControlChars.Quote, AppWinStyle.NormalFocus)
                         End
                     End If
                     Milliseconds = 1

@@ -178,7 +178,7 @@ Partial Public Class Form1
                                         ' Builds for example "<honnanindul>\7za" a -ssw -tzip
                                         ' "D:\Backup\Docs.zip" "C:\Data\Docs". The -ssw switch
                                         ' lets 7za also pack files that are open for writing.
-                                        archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                         ' Wait is False, so folders are packed in parallel and
                                         ' nothing here sees the 7za exit code.
                                         Shell(archive, AppWinStyle.Hide, False)
@@ -187,7 +187,7 @@ Partial Public Class Form1
                                     If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                         My.Computer.FileSystem.DeleteFile(ujfile)
                                     End If
-                                    archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                     Shell(archive, AppWinStyle.Hide, False)
                                 End If
                             Else
@@ -209,14 +209,14 @@ Partial Public Class Form1
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                             My.Computer.FileSystem.DeleteFile(ujfile)
                                         End If
-                                        archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                         Shell(archive, AppWinStyle.Hide, False)
                                     End If
                                 Else
                                     If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                         My.Computer.FileSystem.DeleteFile(ujfile)
                                     End If
-                                    archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                     Shell(archive, AppWinStyle.Hide, False)
                                 End If
                             End If
@@ -274,14 +274,14 @@ Partial Public Class Form1
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                             My.Computer.FileSystem.DeleteFile(ujfile)
                                         End If
-                                        archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                         Shell(archive, AppWinStyle.Hide, False)
                                     End If
                                 Else
                                     If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                         My.Computer.FileSystem.DeleteFile(ujfile)
                                     End If
-                                    archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                     Shell(archive, AppWinStyle.Hide, False)
                                 End If
                             Else
@@ -303,14 +303,14 @@ Partial Public Class Form1
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                             My.Computer.FileSystem.DeleteFile(ujfile)
                                         End If
-                                        archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                         Shell(archive, AppWinStyle.Hide, False)
                                     End If
                                 Else
                                     If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                         My.Computer.FileSystem.DeleteFile(ujfile)
                                     End If
-                                    archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                     Shell(archive, AppWinStyle.Hide, False)
                                 End If
                             End If
@@ -373,14 +373,14 @@ Partial Public Class Form1
                                             If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                                 My.Computer.FileSystem.DeleteFile(ujfile)
                                             End If
-                                            archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                            archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                             Shell(archive, AppWinStyle.Hide, False)
                                         End If
                                     Else
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                             My.Computer.FileSystem.DeleteFile(ujfile)
                                         End If
-                                        archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                         Shell(archive, AppWinStyle.Hide, False)
                                     End If
                                 End If
@@ -420,7 +420,7 @@ Partial Public Class Form1
                                         While vege(l3) <> ""
                                             ' Adds one quoted pattern per extension, for example
                                             ' "Docs\*.txt" "Docs\*.doc".
-                                            patterns = patterns & Convert.ToChar(34) & folderName & "\*." & vege(l3) & Convert.ToChar(34) & " "
+                                            patterns = patterns & ControlChars.Quote & folderName & "\*." & vege(l3) & ControlChars.Quote & " "
                                             l3 += 1
                                         End While
                                         ' Drops the last space. vege must hold at least one
@@ -430,7 +430,7 @@ Partial Public Class Form1
                                         ' With -r, 7za applies the patterns in subfolders as well,
                                         ' so matching files at any depth under the folder are
                                         ' packed.
-                                        archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " -r " & patterns
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " -r " & patterns
                                         Shell(archive, AppWinStyle.Hide, False)
                                     End If
                                 Else
@@ -447,12 +447,12 @@ Partial Public Class Form1
                                     My.Computer.FileSystem.CurrentDirectory = masol1.Substring(0, Len(masol1) - Len(folderName))
                                     Dim patterns As String = ""
                                     While vege(l3) <> ""
-                                        patterns = patterns & Convert.ToChar(34) & folderName & "\*." & vege(l3) & Convert.ToChar(34) & " "
+                                        patterns = patterns & ControlChars.Quote & folderName & "\*." & vege(l3) & ControlChars.Quote & " "
                                         l3 += 1
                                     End While
                                     ' Same rule: vege must not be empty here.
                                     patterns = patterns.Substring(0, Len(patterns) - 1)
-                                    archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " -r " & patterns
+                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " -r " & patterns
                                     Shell(archive, AppWinStyle.Hide, False)
                                 End If
                             End If
@@ -511,14 +511,14 @@ Partial Public Class Form1
                                             If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                                 My.Computer.FileSystem.DeleteFile(ujfile)
                                             End If
-                                            archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                            archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                             Shell(archive, AppWinStyle.Hide, False)
                                         End If
                                     Else
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                             My.Computer.FileSystem.DeleteFile(ujfile)
                                         End If
-                                        archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                         Shell(archive, AppWinStyle.Hide, False)
                                     End If
                                 End If
@@ -551,11 +551,11 @@ Partial Public Class Form1
                                         My.Computer.FileSystem.CurrentDirectory = masol1.Substring(0, Len(masol1) - Len(folderName))
                                         Dim patterns As String = ""
                                         While vege(l3) <> ""
-                                            patterns = patterns & Convert.ToChar(34) & folderName & "\*." & vege(l3) & Convert.ToChar(34) & " "
+                                            patterns = patterns & ControlChars.Quote & folderName & "\*." & vege(l3) & ControlChars.Quote & " "
                                             l3 += 1
                                         End While
                                         patterns = patterns.Substring(0, Len(patterns) - 1)
-                                        archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " -r " & patterns
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " -r " & patterns
                                         Shell(archive, AppWinStyle.Hide, False)
                                     End If
                                 Else
@@ -572,11 +572,11 @@ Partial Public Class Form1
                                     My.Computer.FileSystem.CurrentDirectory = masol1.Substring(0, Len(masol1) - Len(folderName))
                                     Dim patterns As String = ""
                                     While vege(l3) <> ""
-                                        patterns = patterns & Convert.ToChar(34) & folderName & "\*." & vege(l3) & Convert.ToChar(34) & " "
+                                        patterns = patterns & ControlChars.Quote & folderName & "\*." & vege(l3) & ControlChars.Quote & " "
                                         l3 += 1
                                     End While
                                     patterns = patterns.Substring(0, Len(patterns) - 1)
-                                    archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " -r " & patterns
+                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " -r " & patterns
                                     Shell(archive, AppWinStyle.Hide, False)
                                 End If
                             End If

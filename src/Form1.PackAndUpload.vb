@@ -190,7 +190,7 @@ Partial Public Class Form1
                                     ' it. -ssw lets 7za read files that another program still has
                                     ' open for writing. The quotes built from character 34 keep
                                     ' paths with spaces as single arguments.
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
 
                                     ' Each archived source path is appended with a "|" separator,
                                     ' and this happens before the upload call.
@@ -210,7 +210,7 @@ Partial Public Class Form1
                                         My.Computer.FileSystem.DeleteFile(szinkstring)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
 
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfiles(szinkstring, sftp1)
@@ -259,7 +259,7 @@ Partial Public Class Form1
                                         My.Computer.FileSystem.DeleteFile(szinkstring)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
 
                                     feltoltfiles(szinkstring, sftp1)
@@ -275,7 +275,7 @@ Partial Public Class Form1
                                         My.Computer.FileSystem.DeleteFile(szinkstring)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
 
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfiles(szinkstring, sftp1)
@@ -335,7 +335,7 @@ Partial Public Class Form1
                                             My.Computer.FileSystem.DeleteFile(szinkstring)
                                         End If
                                         mithajt(21) = "FP"
-                                        Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                        Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                         mittoltfel = mittoltfel + masol1 + "|"
                                         feltoltfiles(szinkstring, sftp1)
                                     End If
@@ -370,7 +370,7 @@ Partial Public Class Form1
                                     ' current directory to "C:\Data\" and gives the patterns
                                     ' "Projects\*.docx" and "Projects\*.xlsx", each in quotes.
                                     Do While vege(dd) <> ""
-                                        lista22 = lista22 & Convert.ToChar(34) & zzz & "\*." & vege(dd) & Convert.ToChar(34) & " "
+                                        lista22 = lista22 & ControlChars.Quote & zzz & "\*." & vege(dd) & ControlChars.Quote & " "
                                         dd = dd + 1
                                     Loop
                                     ' Drops the trailing space. If vege is empty, the list is
@@ -379,7 +379,7 @@ Partial Public Class Form1
                                     lista22 = lista22.Substring(0, Len(lista22) - 1)
                                     ' -r makes 7za match the patterns in subfolders too, so files
                                     ' of these types at any depth under the folder are packed.
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " -r " & lista22, AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " -r " & lista22, AppWinStyle.Hide, True)
 
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfiles(szinkstring, sftp1)
@@ -430,7 +430,7 @@ Partial Public Class Form1
                                         If My.Computer.FileSystem.FileExists(szinkstring) = True Then
                                             My.Computer.FileSystem.DeleteFile(szinkstring)
                                         End If
-                                        Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                        Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                         mittoltfel = mittoltfel + masol1 + "|"
                                         feltoltfiles(szinkstring, sftp1)
                                     End If
@@ -455,11 +455,11 @@ Partial Public Class Form1
                                     My.Computer.FileSystem.CurrentDirectory = masol1.Substring(0, Len(masol1) - Len(zzz))
                                     lista22 = ""
                                     Do While vege(dd) <> ""
-                                        lista22 = lista22 & Convert.ToChar(34) & zzz & "\*." & vege(dd) & Convert.ToChar(34) & " "
+                                        lista22 = lista22 & ControlChars.Quote & zzz & "\*." & vege(dd) & ControlChars.Quote & " "
                                         dd = dd + 1
                                     Loop
                                     lista22 = lista22.Substring(0, Len(lista22) - 1)
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " -r " & lista22, AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " -r " & lista22, AppWinStyle.Hide, True)
 
 
                                     mittoltfel = mittoltfel + masol1 + "|"
@@ -576,7 +576,7 @@ Partial Public Class Form1
                                     My.Computer.FileSystem.DeleteFile(szinkstring)
                                 End If
                                 mithajt(21) = "FP"
-                                Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                 mittoltfel = mittoltfel + masol1 + "|"
                                 feltoltfiles(szinkstring, sftp1)
                             Else
@@ -591,7 +591,7 @@ Partial Public Class Form1
                                     My.Computer.FileSystem.DeleteFile(szinkstring)
                                 End If
                                 mithajt(21) = "FP"
-                                Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                 mittoltfel = mittoltfel + masol1 + "|"
                                 feltoltfiles(szinkstring, sftp1)
                             End If
@@ -637,7 +637,7 @@ Partial Public Class Form1
                                     If My.Computer.FileSystem.FileExists(szinkstring) = True Then
                                         My.Computer.FileSystem.DeleteFile(szinkstring)
                                     End If
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfiles(szinkstring, sftp1)
                                 End If
@@ -664,11 +664,11 @@ Partial Public Class Form1
                                 My.Computer.FileSystem.CurrentDirectory = masol1.Substring(0, Len(masol1) - Len(zzz))
                                 lista22 = ""
                                 Do While vege(ff) <> ""
-                                    lista22 = lista22 & Convert.ToChar(34) & zzz & "\*." & vege(ff) & Convert.ToChar(34) & " "
+                                    lista22 = lista22 & ControlChars.Quote & zzz & "\*." & vege(ff) & ControlChars.Quote & " "
                                     ff = ff + 1
                                 Loop
                                 lista22 = lista22.Substring(0, Len(lista22) - 1)
-                                Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " -r " & lista22, AppWinStyle.Hide, True)
+                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " -r " & lista22, AppWinStyle.Hide, True)
 
                                 mittoltfel = mittoltfel + masol1 + "|"
                                 feltoltfiles(szinkstring, sftp1)
@@ -795,7 +795,7 @@ VEGE:
                                         My.Computer.FileSystem.DeleteFile(zzz)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & zzz & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     ' Uploaded right after 7za returns and before the next path is
                                     ' archived.
@@ -812,7 +812,7 @@ VEGE:
                                         My.Computer.FileSystem.DeleteFile(zzz)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & zzz & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfile(zzz)
                                 End If
@@ -856,7 +856,7 @@ VEGE:
                                         My.Computer.FileSystem.DeleteFile(zzz)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & zzz & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfile(zzz)
                                 Else
@@ -871,7 +871,7 @@ VEGE:
                                         My.Computer.FileSystem.DeleteFile(zzz)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & zzz & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfile(zzz)
                                 End If
@@ -919,7 +919,7 @@ VEGE:
                                             My.Computer.FileSystem.DeleteFile(zzz)
                                         End If
                                         mithajt(21) = "FP"
-                                        Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & zzz & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                        Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                         mittoltfel = mittoltfel + masol1 + "|"
                                         feltoltfile(zzz)
                                     End If
@@ -951,13 +951,13 @@ VEGE:
                                     My.Computer.FileSystem.CurrentDirectory = masol1.Substring(0, Len(masol1) - Len(lista22))
                                     Dim lista223 As String = ""
                                     Do While vege(ff) <> ""
-                                        lista223 = lista223 & Convert.ToChar(34) & lista22 & "\*." & vege(ff) & Convert.ToChar(34) & " "
+                                        lista223 = lista223 & ControlChars.Quote & lista22 & "\*." & vege(ff) & ControlChars.Quote & " "
                                         ff = ff + 1
                                     Loop
                                     ' Trims the trailing space. An empty vege makes this fail and
                                     ' ends the run in the error handler.
                                     lista223 = lista223.Substring(0, Len(lista223) - 1)
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & zzz & Convert.ToChar(34) & " -r " & lista223, AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " -r " & lista223, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfile(zzz)
                                 End If
@@ -1005,7 +1005,7 @@ VEGE:
                                         If My.Computer.FileSystem.FileExists(zzz) = True Then
                                             My.Computer.FileSystem.DeleteFile(zzz)
                                         End If
-                                        Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & zzz & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                        Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                         mittoltfel = mittoltfel + masol1 + "|"
                                         feltoltfile(zzz)
                                     End If
@@ -1031,11 +1031,11 @@ VEGE:
                                     My.Computer.FileSystem.CurrentDirectory = masol1.Substring(0, Len(masol1) - Len(lista22))
                                     Dim lista223 As String = ""
                                     Do While vege(ff) <> ""
-                                        lista223 = lista223 & Convert.ToChar(34) & lista22 & "\*." & vege(ff) & Convert.ToChar(34) & " "
+                                        lista223 = lista223 & ControlChars.Quote & lista22 & "\*." & vege(ff) & ControlChars.Quote & " "
                                         ff = ff + 1
                                     Loop
                                     lista223 = lista223.Substring(0, Len(lista223) - 1)
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & zzz & Convert.ToChar(34) & " -r " & lista223, AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " -r " & lista223, AppWinStyle.Hide, True)
 
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfile(zzz)
@@ -1142,7 +1142,7 @@ VEGE:
                                     My.Computer.FileSystem.DeleteFile(szinkstring)
                                 End If
                                 mithajt(21) = "FP"
-                                Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                 mittoltfel = mittoltfel + masol1 + "|"
                                 feltoltfile(szinkstring)
                             Else
@@ -1157,7 +1157,7 @@ VEGE:
                                     My.Computer.FileSystem.DeleteFile(szinkstring)
                                 End If
                                 mithajt(21) = "FP"
-                                Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                 mittoltfel = mittoltfel + masol1 + "|"
                                 feltoltfile(szinkstring)
                             End If
@@ -1200,7 +1200,7 @@ VEGE:
                                     If My.Computer.FileSystem.FileExists(szinkstring) = True Then
                                         My.Computer.FileSystem.DeleteFile(szinkstring)
                                     End If
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfile(szinkstring)
                                 End If
@@ -1228,11 +1228,11 @@ VEGE:
                                 My.Computer.FileSystem.CurrentDirectory = masol1.Substring(0, Len(masol1) - Len(lista22))
                                 Dim lista223 As String = ""
                                 Do While vege(ff) <> ""
-                                    lista223 = lista223 & Convert.ToChar(34) & lista22 & "\*." & vege(ff) & Convert.ToChar(34) & " "
+                                    lista223 = lista223 & ControlChars.Quote & lista22 & "\*." & vege(ff) & ControlChars.Quote & " "
                                     ff = ff + 1
                                 Loop
                                 lista223 = lista223.Substring(0, Len(lista223) - 1)
-                                Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " -r " & lista223, AppWinStyle.Hide, True)
+                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " -r " & lista223, AppWinStyle.Hide, True)
 
                                 mittoltfel = mittoltfel + masol1 + "|"
                                 feltoltfile(szinkstring)

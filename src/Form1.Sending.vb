@@ -187,7 +187,7 @@ hiba:
                     Else
                         sleltolttorolis(FtpHost, FtpUser, FtpPassword, alma & "/" & bwaleli1(se) & ".zip", zip)
                     End If
-                    Shell(Chr(34) & honnanindul & "\7za" & Chr(34) & " x " & Chr(34) & zip & Chr(34) & " -o" & Chr(34) & hova & Chr(34) & " -r -y", AppWinStyle.Hide, True)
+                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " x " & ControlChars.Quote & zip & ControlChars.Quote & " -o" & ControlChars.Quote & hova & ControlChars.Quote & " -r -y", AppWinStyle.Hide, True)
                     My.Computer.FileSystem.DeleteFile(zip)
                     FileSelected(se) = True
                 Catch ex As Exception

@@ -462,7 +462,7 @@ Partial Public Class Form1
                         becs = becs.Substring(1)
                     Loop
                     becs = becs.Substring(1)
-                    Shell("" & Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " x " & Convert.ToChar(34) & bee & Convert.ToChar(34) & " -o" & Convert.ToChar(34) & ExtractFolder & Convert.ToChar(34) & " -r -y", AppWinStyle.Hide, True)
+                    Shell("" & ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " x " & ControlChars.Quote & bee & ControlChars.Quote & " -o" & ControlChars.Quote & ExtractFolder & ControlChars.Quote & " -r -y", AppWinStyle.Hide, True)
                 Loop
 
             End If
