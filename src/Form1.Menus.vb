@@ -262,7 +262,7 @@ hiba:
                 FileOpen(filenum, honnanindul & "\version1.txt", OpenMode.Input)
                 Do While Not EOF(filenum)
                     buffer1 = LineInput(filenum)
-                    buffer2 = buffer2 & buffer1 & Chr(13) & Chr(10)
+                    buffer2 = buffer2 & buffer1 & vbCrLf
                 Loop
                 FileClose(filenum)
                 Dim szam As Double = CDbl(buffer1)
@@ -272,7 +272,7 @@ hiba:
                     FileOpen(filenum, honnanindul & "\version.txt", OpenMode.Input)
                     Do While Not EOF(filenum)
                         buffer1 = LineInput(filenum)
-                        buffer2 = buffer2 & buffer1 & Chr(13) & Chr(10)
+                        buffer2 = buffer2 & buffer1 & vbCrLf
                     Loop
                     FileClose(filenum)
                     Dim szam2 As Double = CDbl(buffer1)
