@@ -1,17 +1,17 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub SyncFilePair(ByVal ttt, ByVal rrr)
-        If My.Computer.FileSystem.FileExists(rrr) Then
+    Private Sub SyncFilePair(ByVal targetPath, ByVal sourcePath)
+        If My.Computer.FileSystem.FileExists(sourcePath) Then
             ' Paths over 90 characters show only their last 90 so the status text stays readable.
-            If Len(rrr) > 90 Then
-                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & rrr.ToString.Substring(Len(rrr) - 90)
+            If Len(sourcePath) > 90 Then
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourcePath.ToString.Substring(Len(sourcePath) - 90)
             Else
-                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & rrr
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourcePath
             End If
-            If My.Computer.FileSystem.FileExists(ttt) Then
-                _sourceTime = FileDateTime(rrr).ToString
-                _targetTime = FileDateTime(ttt).ToString
+            If My.Computer.FileSystem.FileExists(targetPath) Then
+                _sourceTime = FileDateTime(sourcePath).ToString
+                _targetTime = FileDateTime(targetPath).ToString
                 _sourcePart = ""
                 _targetPart = ""
                 ' The timestamp text is split at its first space into a date part and a time part.
@@ -57,9 +57,9 @@ Partial Public Class Form1
                     ' of exactly 5 does not skip.
                     If _sourceSeconds - _targetSeconds < 5 And _sourceSeconds - _targetSeconds > -5 Then GoTo Tovabb
                 End If
-                If FileDateTime(rrr) > FileDateTime(ttt) Then
+                If FileDateTime(sourcePath) > FileDateTime(targetPath) Then
                     If mindigeeee1 = False Then
-                        Form5.Label2.Text = "(" & rrr & ")"
+                        Form5.Label2.Text = "(" & sourcePath & ")"
                         Form5.Label1.Text = "A célhelyen régebbi fájlt találtam, mint a forráshelyen. Mit tegyek?"
                         form5m = False
                         Form5.ShowDialog()
@@ -70,22 +70,22 @@ Partial Public Class Form1
                     ' copies nothing but still adds progress.
                     Select Case eredmeny1
                         Case 1
-                            FileCopy(rrr, ttt)
+                            FileCopy(sourcePath, targetPath)
                             ' kiment collects every overwritten path, each followed by "|".
-                            kiment &= ttt & "|"
+                            kiment &= targetPath & "|"
                         Case 2
-                            FileCopy(ttt, rrr)
-                            kiment &= rrr & "|"
+                            FileCopy(targetPath, sourcePath)
+                            kiment &= sourcePath & "|"
                         Case 3
                             Exit Sub
                     End Select
                 Else
-                    FileCopy(rrr, ttt)
-                    kiment &= ttt & "|"
+                    FileCopy(sourcePath, targetPath)
+                    kiment &= targetPath & "|"
                 End If
             Else
-                FileCopy(rrr, ttt)
-                kiment &= ttt & "|"
+                FileCopy(sourcePath, targetPath)
+                kiment &= targetPath & "|"
             End If
 Tovabb:
             If ProgressBar2.Value < ProgressBar2.Maximum Then

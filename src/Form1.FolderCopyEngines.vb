@@ -478,32 +478,32 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub UploadItemToFtp(ByVal ttt, ByVal rrr)
-        If My.Computer.FileSystem.FileExists(rrr) Then
-            If Len(rrr) > 90 Then
-                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & rrr.ToString.Substring(Len(rrr) - 90)
+    Private Sub UploadItemToFtp(ByVal targetPath, ByVal sourcePath)
+        If My.Computer.FileSystem.FileExists(sourcePath) Then
+            If Len(sourcePath) > 90 Then
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & sourcePath.ToString.Substring(Len(sourcePath) - 90)
             Else
-                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & rrr
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & sourcePath
             End If
 
             ' A file of a subfolder needs its folders on the server: unless the file before was in
             ' the same one, they are made one level at a time first, and one that is there already
             ' is kept.
-            ttt = Replace(ttt, "\", "/")
-            Dim k As Integer = InStr(ttt, "/")
-            If ttt.Substring(0, InStrRev(ttt, "/")) = tavolimappa Then k = 0
-            tavolimappa = ttt.Substring(0, InStrRev(ttt, "/"))
+            targetPath = Replace(targetPath, "\", "/")
+            Dim k As Integer = InStr(targetPath, "/")
+            If targetPath.Substring(0, InStrRev(targetPath, "/")) = tavolimappa Then k = 0
+            tavolimappa = targetPath.Substring(0, InStrRev(targetPath, "/"))
             Do While k > 0
                 Try
-                    Dim keres As Net.FtpWebRequest = CType(Net.WebRequest.Create("ftp://" & tebo2teftp & almappa & "/" & ttt.Substring(0, k - 1)), Net.FtpWebRequest)
+                    Dim keres As Net.FtpWebRequest = CType(Net.WebRequest.Create("ftp://" & tebo2teftp & almappa & "/" & targetPath.Substring(0, k - 1)), Net.FtpWebRequest)
                     keres.Method = Net.WebRequestMethods.Ftp.MakeDirectory
                     keres.Credentials = New Net.NetworkCredential(tebo3teftp, tebo4teftp)
                     keres.GetResponse().Close()
                 Catch
                 End Try
-                k = InStr(k + 1, ttt, "/")
+                k = InStr(k + 1, targetPath, "/")
             Loop
-            feltolt(rrr, "ftp://" & tebo3teftp & ":" & tebo4teftp & "@" & tebo2teftp & almappa & "/" & ttt)
+            feltolt(sourcePath, "ftp://" & tebo3teftp & ":" & tebo4teftp & "@" & tebo2teftp & almappa & "/" & targetPath)
             ' Appends "PVAL" while the bar is below its maximum and "PVA0" once the maximum is
             ' reached. mithajt(4) is appended to, so earlier entries are kept, while mithajt(6) is
             ' overwritten.
@@ -519,28 +519,28 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub UploadItemToSftp(ByVal ttt As String, ByVal rrr As String, ByVal juh As String, ByRef sftp As Sftp)
-        If My.Computer.FileSystem.FileExists(rrr) Then
-            If Len(rrr) > 90 Then
-                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & rrr.ToString.Substring(Len(rrr) - 90)
+    Private Sub UploadItemToSftp(ByVal targetPath As String, ByVal sourcePath As String, ByVal folderName As String, ByRef sftp As Sftp)
+        If My.Computer.FileSystem.FileExists(sourcePath) Then
+            If Len(sourcePath) > 90 Then
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & sourcePath.ToString.Substring(Len(sourcePath) - 90)
             Else
-                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & rrr
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & sourcePath
             End If
 
             ' As over FTP, the file's subfolders are made first, one level at a time, unless the file
             ' before was in the same one.
-            ttt = Replace(ttt, "\", "/")
-            Dim k As Integer = InStr(ttt, "/")
-            If ttt.Substring(0, InStrRev(ttt, "/")) = tavolimappa Then k = 0
-            tavolimappa = ttt.Substring(0, InStrRev(ttt, "/"))
+            targetPath = Replace(targetPath, "\", "/")
+            Dim k As Integer = InStr(targetPath, "/")
+            If targetPath.Substring(0, InStrRev(targetPath, "/")) = tavolimappa Then k = 0
+            tavolimappa = targetPath.Substring(0, InStrRev(targetPath, "/"))
             Do While k > 0
                 Try
-                    sftp.MakeDir(almappa & "/" & juh & "/" & ttt.Substring(0, k - 1))
+                    sftp.MakeDir(almappa & "/" & folderName & "/" & targetPath.Substring(0, k - 1))
                 Catch
                 End Try
-                k = InStr(k + 1, ttt, "/")
+                k = InStr(k + 1, targetPath, "/")
             Loop
-            sftp.Upload(rrr, almappa & "/" & juh & "/" & ttt)
+            sftp.Upload(sourcePath, almappa & "/" & folderName & "/" & targetPath)
 
             If ProgressBar2.Value < ProgressBar2.Maximum Then
                 mithajt(4) = mithajt(4) & "PVAL"
