@@ -96,11 +96,11 @@ Tovabb:
             End If
         End If
     End Sub
-    Private Sub mappa(ByVal wa)
+    Private Sub mappa(ByVal ut)
         On Error Resume Next
-        MarkerText = wa
+        MarkerText = ut
         ' Trims characters until a backslash ends the text, then drops that backslash to leave the
-        ' parent folder. Example: "C:\a\b\c.txt" gives "C:\a\b". wa must contain a backslash.
+        ' parent folder. Example: "C:\a\b\c.txt" gives "C:\a\b". ut must contain a backslash.
         Do Until MarkerText.Substring(Len(MarkerText) - 1) = "\"
             MarkerText = MarkerText.Substring(0, Len(MarkerText) - 1)
         Loop
@@ -337,12 +337,12 @@ e4:
 
         End If
     End Sub
-    Private Sub feltolt(ByVal cc As String, ByVal dd As String)
+    Private Sub feltolt(ByVal honnan As String, ByVal hova As String)
         On Error GoTo Hibakezelo
         hiba = False
         ' Sends empty credentials with no progress UI and a timeout of 1000000 ms, about 16.7
         ' minutes. Callers read hiba to learn of a failure.
-        My.Computer.Network.UploadFile(cc, dd, "", "", False, 1000000)
+        My.Computer.Network.UploadFile(honnan, hova, "", "", False, 1000000)
         Exit Sub
 Hibakezelo:
         hiba = True

@@ -507,9 +507,9 @@ hibas:
 
     End Sub
 
-    Public Sub letolt(ByVal aa As String, ByVal bb As String)
+    Public Sub letolt(ByVal honnan As String, ByVal hova As String)
         On Error Resume Next
-        My.Computer.Network.DownloadFile(aa, bb, "", "", False, 100000, True)
+        My.Computer.Network.DownloadFile(honnan, hova, "", "", False, 100000, True)
 
     End Sub
 
