@@ -9,12 +9,12 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Builds a zip archive of each selected source with the bundled 7za and uploads each archive
-    ''' right after it is built. aaaa enables the pass over the ticked file and path lists, and
-    ''' bbbb enables the pass over LogLines. cccc turns on the extension filter for the LogLines
+    ''' right after it is built. feladatok enables the pass over the ticked file and path lists, and
+    ''' fajlok enables the pass over LogLines. szures turns on the extension filter for the LogLines
     ''' pass only; the first pass takes its filter from CheckBox2. The parameters are untyped, so
     ''' the If tests on them convert the passed value to Boolean at run time.
     ''' </summary>
-    Sub becsomagol1(ByVal aaaa, ByVal bbbb, ByVal cccc)
+    Sub becsomagol1(ByVal feladatok, ByVal fajlok, ByVal szures)
         ' Any run-time error from here on jumps to VEGE, which reports it and stops the run.
         ' Entries after the failing one are not archived.
         On Error GoTo VEGE
@@ -37,7 +37,7 @@ Partial Public Class Form1
             ' array index converts exactly.
             Dim aa, bb, cc As Double
             Dim zzz, szinkstring As String
-            If aaaa Then
+            If feladatok Then
                 ' With CheckBox2 unchecked, whole files and folders are archived. With it checked,
                 ' folders are archived only for the extensions collected into vege below.
                 If CheckBox2.Checked = False Then
@@ -472,15 +472,15 @@ Partial Public Class Form1
 
                 End If
             End If
-            ' LogLines pass. Its filter depends only on cccc, not on CheckBox2.
-            If bbbb = True Then
+            ' LogLines pass. Its filter depends only on szures, not on CheckBox2.
+            If fajlok = True Then
                 Dim dd As New Collection
                 Dim ee As Double
                 lista22 = ""
                 zzz = ""
                 szinkstring = ""
 
-                If cccc = False Then
+                If szures = False Then
                     mindene = True
                 Else
                     mindene = False
@@ -697,7 +697,7 @@ VEGE:
             Dim ff1, ff2 As New Collection
             Dim lista22 As String = ""
             Dim aa, bb, cc As Double
-            If aaaa Then
+            If feladatok Then
                 If CheckBox2.Checked = False Then
                     mindene = True
                 Else
@@ -1046,14 +1046,14 @@ VEGE:
 
                 End If
             End If
-            ' LogLines pass for this branch. cccc decides whether the extension filter applies.
-            If bbbb = True Then
+            ' LogLines pass for this branch. szures decides whether the extension filter applies.
+            If fajlok = True Then
                 Dim dd As New Collection
                 lista22 = ""
                 Dim zzz, szinkstring As String
                 zzz = ""
                 szinkstring = ""
-                If cccc = False Then
+                If szures = False Then
                     mindene = True
                 Else
                     mindene = False
