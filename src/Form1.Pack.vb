@@ -83,17 +83,17 @@ Partial Public Class Form1
             ' Each entry is compared only with the entries before it.
             l1 = 0
             While vege(l1) <> ""
-                Dim staying As Boolean = False
+                Dim isDuplicate As Boolean = False
                 l2 = 0
                 Dim d As Double = l1 - 1
                 While l2 <= d
                     If vege(l1) = vege(l2) Then
-                        staying = True
+                        isDuplicate = True
                         Exit While
                     End If
                     l2 += 1
                 End While
-                If staying = True Then
+                If isDuplicate = True Then
                     ElapsedSeconds -= 1
                     l2 = l1
                     ' Shifts every later entry one slot left over the repeat, carrying the empty

@@ -102,16 +102,16 @@ Partial Public Class Form1
             ' bounds. When the entry at ee equals an earlier one, the rest of the list shifts left
             ' by one and the count drops by one.
             Do Until vege(ee) = ""
-                Dim l As Boolean = False
+                Dim isDuplicate As Boolean = False
                 Dim ii As Double = 0
                 Do While ii <= ee - 1
                     If vege(ee) = vege(ii) Then
-                        l = True
+                        isDuplicate = True
                         Exit Do
                     End If
                     ii += 1
                 Loop
-                If l = True Then
+                If isDuplicate = True Then
                     ElapsedSeconds -= 1
                     ii = ee
                     Do Until vege(ii) = ""
@@ -286,16 +286,16 @@ Partial Public Class Form1
 
         Dim ee As Double = 0
         Do Until vege(ee) = ""
-            Dim l As Boolean = False
+            Dim isDuplicate As Boolean = False
             Dim ii As Double = 0
             Do While ii <= ee - 1
                 If vege(ee) = vege(ii) Then
-                    l = True
+                    isDuplicate = True
                     Exit Do
                 End If
                 ii += 1
             Loop
-            If l = True Then
+            If isDuplicate = True Then
                 ElapsedSeconds -= 1
                 ii = ee
                 Do Until vege(ii) = ""
@@ -499,16 +499,16 @@ Partial Public Class Form1
 
         Dim ee As Double = 0
         Do Until vege(ee) = ""
-            Dim l As Boolean = False
+            Dim isDuplicate As Boolean = False
             Dim ii As Double = 0
             Do While ii <= ee - 1
                 If vege(ee) = vege(ii) Then
-                    l = True
+                    isDuplicate = True
                     Exit Do
                 End If
                 ii += 1
             Loop
-            If l = True Then
+            If isDuplicate = True Then
                 ElapsedSeconds -= 1
                 ii = ee
                 Do Until vege(ii) = ""
