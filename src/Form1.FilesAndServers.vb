@@ -481,7 +481,7 @@ Hibakezelo:
     ''' the count is lowered and uploaded back. Example: 3 becomes 2 and the file stays.
     ''' </summary>
     Private Function toroljee(ByRef sftp As Jscape.Sftp.Sftp, ByVal honnan As String, ByVal hova As String)
-        Dim kuku As String
+        Dim szamlalo As String
 
         On Error GoTo Upload
         sftp.Download(hova, honnan)
@@ -489,9 +489,9 @@ Hibakezelo:
         filename = hova
         filenum = FreeFile()
         FileOpen(filenum, filename, OpenMode.Input)
-        kuku = LineInput(filenum)
+        szamlalo = LineInput(filenum)
         FileClose(filenum)
-        If kuku = 1 Then
+        If szamlalo = 1 Then
             sftp.DeleteFile(honnan)
             If My.Computer.FileSystem.FileExists(hova) Then My.Computer.FileSystem.DeleteFile(hova)
             Return True
@@ -500,7 +500,7 @@ Hibakezelo:
             ' Open the file.  
             filenum = FreeFile()
             FileOpen(filenum, filename, OpenMode.Output)
-            PrintLine(filenum, kuku - 1)
+            PrintLine(filenum, szamlalo - 1)
             FileClose(filenum)
             sftp.Upload(hova, honnan)
             If My.Computer.FileSystem.FileExists(hova) Then My.Computer.FileSystem.DeleteFile(hova)

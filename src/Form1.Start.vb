@@ -86,12 +86,12 @@ Partial Public Class Form1
         End If
         If My.Computer.FileSystem.FileExists(honnanindul & "\sajatfelhasznalo.skr") Then 'Bejelentkezés automatikusan
             Dim filename1 As String
-            Dim ut1 As Double
+            Dim fnum As Double
             filename1 = honnanindul & "\sajatfelhasznalo.skr"
-            ut1 = FreeFile()
-            FileOpen(ut1, filename1, OpenMode.Input)
-            Dim miegy As String = LineInput(ut1)
-            FileClose(ut1)
+            fnum = FreeFile()
+            FileOpen(fnum, filename1, OpenMode.Input)
+            Dim miegy As String = LineInput(fnum)
+            FileClose(fnum)
             If miegy = "" Then
                 ' The login dialog is a form of the UI thread: START_Tick clears and shows it.
                 star(5) = "III"

@@ -57,10 +57,10 @@ Partial Public Class Form1
     ''' dialog at the start.
     ''' </summary>
     Public Sub sajatfelhasznaloir(ByVal sor As String)
-        Dim ut As Integer = FreeFile()
-        FileOpen(ut, honnanindul & "\sajatfelhasznalo.skr", OpenMode.Output)
-        PrintLine(ut, sor)
-        FileClose(ut)
+        Dim fnum As Integer = FreeFile()
+        FileOpen(fnum, honnanindul & "\sajatfelhasznalo.skr", OpenMode.Output)
+        PrintLine(fnum, sor)
+        FileClose(fnum)
     End Sub
 
     Private Sub ÚjFelhasználóToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ÚjFelhasználóToolStripMenuItem.Click, ToolStripMenuItem8.Click
