@@ -245,7 +245,7 @@ Errorfelirat:
         z = 0
         ' Any error in the duplicate pass jumps to the label. The label is also the normal
         ' fall-through path, so the window is set up and shown either way.
-        On Error GoTo Errorfelirewfat
+        On Error GoTo Folytat
         ' Removes adjacent duplicates only. z counts removals so the indices follow the shrinking
         ' list. The upper bound is fixed when the loop starts. Example: a, a, b. At v = 0 the
         ' items at 0 and 1 match, the first a is removed and z becomes 1. At v = 1 the pass
@@ -257,7 +257,7 @@ Errorfelirat:
             End If
         Next
         If fajlkuld.ListBox1.Items.Count > 0 Then fajlkuld.ListBox1.SelectedIndex = 0
-Errorfelirewfat:
+Folytat:
         fajlkuldmentesit()
         fajlkuld.Visible = True
         fajlkuld.Focus()

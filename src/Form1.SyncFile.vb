@@ -73,7 +73,7 @@ Partial Public Class Form1
                     ' GoTo skips every copy but still records the progress marker. Files on
                     ' different date parts never match here, even a few seconds apart across
                     ' midnight.
-                    If _targetSeconds - _sourceSeconds < 5 And _targetSeconds - _sourceSeconds > -5 Then GoTo ooo
+                    If _targetSeconds - _sourceSeconds < 5 And _targetSeconds - _sourceSeconds > -5 Then GoTo Tovabb
                 End If
                 ' Reaching this point means the date parts differ or the times are at least 5
                 ' seconds apart. The full timestamps then decide the direction.
@@ -98,7 +98,7 @@ Partial Public Class Form1
                             FileCopy(targetPath, sourcePath)
                             kiment = kiment & sourcePath & "|"
                         Case 3
-                            ' Exit Sub returns before the ooo block, so a file skipped this way
+                            ' Exit Sub returns before the Tovabb block, so a file skipped this way
                             ' adds no marker to mithajt(4). Any other eredmeny value outside 1 to
                             ' 3 copies nothing but still adds the marker.
                             Exit Sub
@@ -112,7 +112,7 @@ Partial Public Class Form1
                 kiment = kiment & targetPath & "|"
 
             End If
-ooo:
+Tovabb:
             ' The marker depends on whether the progress bar has reached its maximum. The bar
             ' itself is not advanced here.
             If ProgressBar2.Value < ProgressBar2.Maximum Then
@@ -181,7 +181,7 @@ ooo:
                     _targetTime = _targetTime.Substring(1)
                     _sourceSeconds = _sourceSeconds + (_sourcePart * 60) + _sourceTime
                     _targetSeconds = _targetSeconds + (_targetPart * 60) + _targetTime
-                    If _targetSeconds - _sourceSeconds < 5 And _targetSeconds - _sourceSeconds > -5 Then GoTo ooo
+                    If _targetSeconds - _sourceSeconds < 5 And _targetSeconds - _sourceSeconds > -5 Then GoTo Tovabb
                 End If
 
                 FileCopy(sourcePath, targetPath)
@@ -193,7 +193,7 @@ ooo:
                 kiment = kiment & targetPath & "|"
 
             End If
-ooo:
+Tovabb:
             If ProgressBar2.Value < ProgressBar2.Maximum Then
                 mithajt(4) = mithajt(4) & "PVAL"
             Else
@@ -256,7 +256,7 @@ ooo:
                     _targetTime = _targetTime.Substring(1)
                     _sourceSeconds = _sourceSeconds + (_sourcePart * 60) + _sourceTime
                     _targetSeconds = _targetSeconds + (_targetPart * 60) + _targetTime
-                    If _targetSeconds - _sourceSeconds < 5 And _targetSeconds - _sourceSeconds > -5 Then GoTo ooo
+                    If _targetSeconds - _sourceSeconds < 5 And _targetSeconds - _sourceSeconds > -5 Then GoTo Tovabb
                 End If
                 If FileDateTime(sourcePath) < FileDateTime(targetPath) Then
                     If mindigeeee = False Then
@@ -307,7 +307,7 @@ ooo:
                 FileCopy(sourcePath, targetPath)
                 kiment = kiment & targetPath & "|"
             End If
-ooo:
+Tovabb:
             If ProgressBar2.Value < ProgressBar2.Maximum Then
                 mithajt(4) = mithajt(4) & "PVAL"
                 mithajt(6) = "UPD"
