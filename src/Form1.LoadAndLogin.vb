@@ -191,7 +191,7 @@ Partial Public Class Form1
 
 
     Private Sub Form1_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
-        honnanindul = Application.StartupPath.ToString()
+        honnanindul = Application.StartupPath
 
 
         Dim FileNum As Double
