@@ -150,8 +150,7 @@ Partial Public Class Form1
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click, BecsomagolásToolStripMenuItem1.Click
         ' Packing depends on the bundled 7za.exe. When it is missing, the message asks the user to
         ' go online so the program can update itself.
-        Dim l As Boolean = My.Computer.FileSystem.FileExists(honnanindul & "\7za.exe")
-        If l = True Then
+        If My.Computer.FileSystem.FileExists(honnanindul & "\7za.exe") = True Then
             FolderBrowserDialog1.Description = "Válassza ki a célmappát, ahova a program a becsomagolást végezze!"
             Call betolt1()
             ' An empty filename after betolt1 means nothing was chosen, and nothing below runs.
