@@ -90,9 +90,9 @@ Partial Public Class Form1
             filename1 = honnanindul & "\sajatfelhasznalo.skr"
             fnum = FreeFile()
             FileOpen(fnum, filename1, OpenMode.Input)
-            Dim miegy As String = LineInput(fnum)
+            Dim sor As String = LineInput(fnum)
             FileClose(fnum)
-            If miegy = "" Then
+            If sor = "" Then
                 ' The login dialog is a form of the UI thread: START_Tick clears and shows it.
                 star(5) = "III"
                 felhasznalonev = ""
@@ -100,7 +100,7 @@ Partial Public Class Form1
                 star(3) = False
                 star(2) = "s"
             Else
-                bejelentkezes(miegy)
+                bejelentkezes(sor)
             End If
 
         End If
@@ -138,8 +138,8 @@ Partial Public Class Form1
     ''' or "user<>password<>FTP|SFTP<>host<>FTP password<>FTP user<>folder<>" for an own server.
     ''' On success felhasznalonev holds the user.
     ''' </summary>
-    Public Sub bejelentkezes(ByVal miegy As String)
-        ConfigLine = miegy
+    Public Sub bejelentkezes(ByVal sor As String)
+        ConfigLine = sor
         FileName = ReadFieldToken()
         Password = ReadFieldToken()
         OtherText = ConfigLine
