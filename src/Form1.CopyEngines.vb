@@ -19,7 +19,7 @@ Partial Public Class Form1
             ' Long paths are cut to their last 90 characters. The percent uses Math.Round, which
             ' rounds halves to even: Value 1 of Maximum 8 gives 12.5 and shows 12.
             If Len(honnan) > 90 Then
-                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.Substring(Len(honnan) - 90)
             Else
                 mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan
             End If
@@ -193,7 +193,7 @@ Partial Public Class Form1
         MessageText = hova & "\" & ff
         If My.Computer.FileSystem.FileExists(honnan) = True Then
             If Len(honnan) > 90 Then
-                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.Substring(Len(honnan) - 90)
             Else
                 mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan
             End If
@@ -293,7 +293,7 @@ Partial Public Class Form1
         MessageText = hova & "\" & ff
         If My.Computer.FileSystem.FileExists(honnan) = True Then
             If Len(honnan) > 90 Then
-                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.Substring(Len(honnan) - 90)
             Else
                 mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan
             End If

@@ -24,7 +24,7 @@ Partial Public Class Form1
 
             ' Longer paths show only their last 90 characters in the status label.
             If Len(honnan) > 90 Then
-                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & honnan.Substring(Len(honnan) - 90)
             Else
                 mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & honnan
             End If
@@ -206,7 +206,7 @@ Partial Public Class Form1
 
         If My.Computer.FileSystem.FileExists(honnan) Then
             If Len(honnan) > 90 Then
-                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & honnan.Substring(Len(honnan) - 90)
             Else
                 mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & honnan
             End If
@@ -241,7 +241,7 @@ Partial Public Class Form1
 
         If My.Computer.FileSystem.FileExists(honnan) Then
             If Len(honnan) > 90 Then
-                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & honnan.Substring(Len(honnan) - 90)
             Else
                 mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & honnan
             End If
@@ -522,7 +522,7 @@ Partial Public Class Form1
     Private Sub UploadItemToSftp(ByVal targetPath As String, ByVal sourcePath As String, ByVal folderName As String, ByRef sftp As Sftp)
         If My.Computer.FileSystem.FileExists(sourcePath) Then
             If Len(sourcePath) > 90 Then
-                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & sourcePath.ToString.Substring(Len(sourcePath) - 90)
+                mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & sourcePath.Substring(Len(sourcePath) - 90)
             Else
                 mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & sourcePath
             End If
