@@ -181,12 +181,12 @@ Partial Public Class Form1
     End Sub
 
     Private Sub SyncWorkerEight_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles SyncWorkerEight.DoWork
-        SyncLocalFoldersChecked()
+        UploadTasksToFtp()
         mithajt(0) = "VEG"
     End Sub
 
     Private Sub SyncWorkerNine_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles SyncWorkerNine.DoWork
-        SyncRemoteFolders()
+        UploadTasksToSftp()
         mithajt(0) = "VEG"
     End Sub
 

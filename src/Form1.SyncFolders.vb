@@ -253,7 +253,7 @@ Partial Public Class Form1
     ''' This has the same flow as SyncLocalFolders, but it uses masolasf and mappamasolf, has no
     ''' filename check, and stops as soon as hiba is set.
     ''' </summary>
-    Private Sub SyncLocalFoldersChecked()
+    Private Sub UploadTasksToFtp()
         mithajt(4) = mithajt(4) & "PVA0"
         mithajt(5) = mithajt(5) & "PVA0"
         mithajt(6) = "UPD"
@@ -452,9 +452,9 @@ Partial Public Class Form1
         Loop
     End Sub
     ''' <summary>
-    ''' Same flow as SyncLocalFoldersChecked, but each item is uploaded over SFTP.
+    ''' Same flow as UploadTasksToFtp, but each item is uploaded over SFTP.
     ''' </summary>
-    Private Sub SyncRemoteFolders()
+    Private Sub UploadTasksToSftp()
         ' Any error raised from here on, including connect and upload failures, jumps to hibak and
         ' is shown in a message box.
         On Error GoTo hibak
