@@ -376,7 +376,7 @@ hibas1:
         End If
     End Sub
 
-    Private Sub LoginViaShare()
+    Private Sub LoginViaSftp()
 
         FtpHost = ReadFieldToken()
         FtpPassword = ReadFieldToken()

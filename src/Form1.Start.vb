@@ -153,7 +153,7 @@ Partial Public Class Form1
                 If Protocol = "FTP" Then
                     LoginViaFtp()
                 Else
-                    LoginViaShare()
+                    LoginViaSftp()
                 End If
             End If
         Else
