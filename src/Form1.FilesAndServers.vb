@@ -1,17 +1,17 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub SyncFilePair(ByVal ttt, ByVal rrr)
-        If My.Computer.FileSystem.FileExists(rrr) Then
+    Private Sub SyncFilePair(ByVal targetPath, ByVal sourcePath)
+        If My.Computer.FileSystem.FileExists(sourcePath) Then
             ' Paths over 90 characters show only their last 90 so the status text stays readable.
-            If Len(rrr) > 90 Then
-                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & rrr.ToString.Substring(Len(rrr) - 90)
+            If Len(sourcePath) > 90 Then
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourcePath.ToString.Substring(Len(sourcePath) - 90)
             Else
-                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & rrr
+                mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   Másolás folyamatban: " & sourcePath
             End If
-            If My.Computer.FileSystem.FileExists(ttt) Then
-                _sourceTime = FileDateTime(rrr).ToString
-                _targetTime = FileDateTime(ttt).ToString
+            If My.Computer.FileSystem.FileExists(targetPath) Then
+                _sourceTime = FileDateTime(sourcePath).ToString
+                _targetTime = FileDateTime(targetPath).ToString
                 _sourcePart = ""
                 _targetPart = ""
                 ' The timestamp text is split at its first space into a date part and a time part.
@@ -57,9 +57,9 @@ Partial Public Class Form1
                     ' of exactly 5 does not skip.
                     If _sourceSeconds - _targetSeconds < 5 And _sourceSeconds - _targetSeconds > -5 Then GoTo Tovabb
                 End If
-                If FileDateTime(rrr) > FileDateTime(ttt) Then
+                If FileDateTime(sourcePath) > FileDateTime(targetPath) Then
                     If mindigeeee1 = False Then
-                        Form5.Label2.Text = "(" & rrr & ")"
+                        Form5.Label2.Text = "(" & sourcePath & ")"
                         Form5.Label1.Text = "A célhelyen régebbi fájlt találtam, mint a forráshelyen. Mit tegyek?"
                         form5m = False
                         Form5.ShowDialog()
@@ -70,22 +70,22 @@ Partial Public Class Form1
                     ' copies nothing but still adds progress.
                     Select Case eredmeny1
                         Case 1
-                            FileCopy(rrr, ttt)
+                            FileCopy(sourcePath, targetPath)
                             ' kiment collects every overwritten path, each followed by "|".
-                            kiment &= ttt & "|"
+                            kiment &= targetPath & "|"
                         Case 2
-                            FileCopy(ttt, rrr)
-                            kiment &= rrr & "|"
+                            FileCopy(targetPath, sourcePath)
+                            kiment &= sourcePath & "|"
                         Case 3
                             Exit Sub
                     End Select
                 Else
-                    FileCopy(rrr, ttt)
-                    kiment &= ttt & "|"
+                    FileCopy(sourcePath, targetPath)
+                    kiment &= targetPath & "|"
                 End If
             Else
-                FileCopy(rrr, ttt)
-                kiment &= ttt & "|"
+                FileCopy(sourcePath, targetPath)
+                kiment &= targetPath & "|"
             End If
 Tovabb:
             If ProgressBar2.Value < ProgressBar2.Maximum Then
@@ -96,11 +96,11 @@ Tovabb:
             End If
         End If
     End Sub
-    Private Sub mappa(ByVal wa)
+    Private Sub mappa(ByVal ut)
         On Error Resume Next
-        MarkerText = wa
+        MarkerText = ut
         ' Trims characters until a backslash ends the text, then drops that backslash to leave the
-        ' parent folder. Example: "C:\a\b\c.txt" gives "C:\a\b". wa must contain a backslash.
+        ' parent folder. Example: "C:\a\b\c.txt" gives "C:\a\b". ut must contain a backslash.
         Do Until MarkerText.Substring(Len(MarkerText) - 1) = "\"
             MarkerText = MarkerText.Substring(0, Len(MarkerText) - 1)
         Loop
@@ -225,13 +225,13 @@ e4:
                     elemekch(f) = True
                     TextBox1.Text = ""
                     RefreshElementOptions()
-                    If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+                    If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
                         Button13.Enabled = True
                     Else
                         Button13.Enabled = False
                     End If
-                    If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
-                        If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+                    If HasAnyFileChecked() = True Or HasAnyPathChecked() = True Then
+                        If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
                             Button4.Enabled = True
                             Button3.Enabled = True
                             Button12.Enabled = True
@@ -266,13 +266,13 @@ e4:
         elemekch(f) = True
         TextBox1.Text = ""
         RefreshElementOptions()
-        If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+        If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
             Button13.Enabled = True
         Else
             Button13.Enabled = False
         End If
-        If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
-            If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+        If HasAnyFileChecked() = True Or HasAnyPathChecked() = True Then
+            If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
                 Button4.Enabled = True
                 Button3.Enabled = True
                 Button12.Enabled = True
@@ -290,17 +290,17 @@ e4:
     End Sub
     ''' <summary>
     ''' Same enabling rules as TextBox1_KeyUp and Button5_Click; keep all three in step. Button13
-    ''' needs a changed item or CheckBox2 unchecked. Buttons 4, 3 and 12 also need a changed file or
+    ''' needs a ticked item or CheckBox2 unchecked. Buttons 4, 3 and 12 also need a ticked file or
     ''' path.
     ''' </summary>
     Public Sub UpdateButtonStates()
-        If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+        If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
             Button13.Enabled = True
         Else
             Button13.Enabled = False
         End If
-        If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
-            If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+        If HasAnyFileChecked() = True Or HasAnyPathChecked() = True Then
+            If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
                 Button4.Enabled = True
                 Button3.Enabled = True
                 Button12.Enabled = True
@@ -322,7 +322,7 @@ e4:
     ''' settings. Called wherever the window sets Button4 after a change.
     ''' </summary>
     Private Sub UpdateUnpackAndBackupButtons()
-        Button15.Enabled = HasAnyEstimateChanged()
+        Button15.Enabled = HasAnyArchiveChecked()
         ' Must come after Button4 is set. FTP needs Button4 plus all three FTP fields non-empty;
         ' the SFTP check below is the same.
         If Button4.Enabled = True And tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then
@@ -337,12 +337,12 @@ e4:
 
         End If
     End Sub
-    Private Sub feltolt(ByVal cc As String, ByVal dd As String)
+    Private Sub feltolt(ByVal honnan As String, ByVal hova As String)
         On Error GoTo Hibakezelo
         hiba = False
         ' Sends empty credentials with no progress UI and a timeout of 1000000 ms, about 16.7
         ' minutes. Callers read hiba to learn of a failure.
-        My.Computer.Network.UploadFile(cc, dd, "", "", False, 1000000)
+        My.Computer.Network.UploadFile(honnan, hova, "", "", False, 1000000)
         Exit Sub
 Hibakezelo:
         hiba = True
@@ -481,7 +481,7 @@ Hibakezelo:
     ''' the count is lowered and uploaded back. Example: 3 becomes 2 and the file stays.
     ''' </summary>
     Private Function toroljee(ByRef sftp As Jscape.Sftp.Sftp, ByVal honnan As String, ByVal hova As String)
-        Dim kuku As String
+        Dim szamlalo As String
 
         On Error GoTo Upload
         sftp.Download(hova, honnan)
@@ -489,9 +489,9 @@ Hibakezelo:
         filename = hova
         filenum = FreeFile()
         FileOpen(filenum, filename, OpenMode.Input)
-        kuku = LineInput(filenum)
+        szamlalo = LineInput(filenum)
         FileClose(filenum)
-        If kuku = 1 Then
+        If szamlalo = 1 Then
             sftp.DeleteFile(honnan)
             If My.Computer.FileSystem.FileExists(hova) Then My.Computer.FileSystem.DeleteFile(hova)
             Return True
@@ -500,7 +500,7 @@ Hibakezelo:
             ' Open the file.  
             filenum = FreeFile()
             FileOpen(filenum, filename, OpenMode.Output)
-            PrintLine(filenum, kuku - 1)
+            PrintLine(filenum, szamlalo - 1)
             FileClose(filenum)
             sftp.Upload(hova, honnan)
             If My.Computer.FileSystem.FileExists(hova) Then My.Computer.FileSystem.DeleteFile(hova)
@@ -517,39 +517,39 @@ Upload:
     ''' These scans stop at the first empty entry from index 1, so entries after a gap are never
     ''' checked.
     ''' </summary>
-    Public Overloads Function HasAnyItemChanged() As Object
-        HasAnyItemChanged = False
+    Public Overloads Function HasAnyItemChecked() As Object
+        HasAnyItemChecked = False
         Dim f As Double
         f = 1
         Do Until elemek(f) = ""
-            If elemekch(f) = True Then HasAnyItemChanged = True
+            If elemekch(f) = True Then HasAnyItemChecked = True
             f += 1
         Loop
     End Function
-    Public Overloads Function HasAnyFileChanged() As Object
-        HasAnyFileChanged = False
+    Public Overloads Function HasAnyFileChecked() As Object
+        HasAnyFileChecked = False
         Dim f As Double
         f = 1
         Do Until FileNames(f) = ""
-            If fich(f) = True Then HasAnyFileChanged = True
+            If fich(f) = True Then HasAnyFileChecked = True
             f += 1
         Loop
     End Function
-    Public Overloads Function HasAnyEstimateChanged() As Object
-        HasAnyEstimateChanged = False
+    Public Overloads Function HasAnyArchiveChecked() As Object
+        HasAnyArchiveChecked = False
         Dim f As Double
         f = 1
         Do Until becslist(f) = ""
-            If becslistch(f) = True Then HasAnyEstimateChanged = True
+            If becslistch(f) = True Then HasAnyArchiveChecked = True
             f += 1
         Loop
     End Function
-    Public Overloads Function HasAnyPathChanged() As Object
-        HasAnyPathChanged = False
+    Public Overloads Function HasAnyPathChecked() As Object
+        HasAnyPathChecked = False
         Dim f As Double
         f = 1
         Do Until PathItems(f) = ""
-            If pich(f) = True Then HasAnyPathChanged = True
+            If pich(f) = True Then HasAnyPathChecked = True
             f += 1
         Loop
     End Function

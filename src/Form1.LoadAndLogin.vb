@@ -191,7 +191,7 @@ Partial Public Class Form1
 
 
     Private Sub Form1_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
-        honnanindul = Application.StartupPath.ToString()
+        honnanindul = Application.StartupPath
 
 
         Dim FileNum As Double
@@ -276,7 +276,7 @@ ujraconnect:
                     My.Computer.FileSystem.DeleteFile(honnanindul + "\szinkronizal.skr")
                 End If
 
-                Shell(Convert.ToChar(34) & honnanindul & "\Update.exe" & Convert.ToChar(34))
+                Shell(ControlChars.Quote & honnanindul & "\Update.exe" & ControlChars.Quote)
 
                 End
             End If
@@ -376,7 +376,7 @@ hibas1:
         End If
     End Sub
 
-    Private Sub LoginViaShare()
+    Private Sub LoginViaSftp()
 
         FtpHost = ReadFieldToken()
         FtpPassword = ReadFieldToken()
@@ -507,9 +507,9 @@ hibas:
 
     End Sub
 
-    Public Sub letolt(ByVal aa As String, ByVal bb As String)
+    Public Sub letolt(ByVal honnan As String, ByVal hova As String)
         On Error Resume Next
-        My.Computer.Network.DownloadFile(aa, bb, "", "", False, 100000, True)
+        My.Computer.Network.DownloadFile(honnan, hova, "", "", False, 100000, True)
 
     End Sub
 

@@ -181,12 +181,12 @@ Partial Public Class Form1
     End Sub
 
     Private Sub SyncWorkerEight_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles SyncWorkerEight.DoWork
-        SyncLocalFoldersChecked()
+        UploadTasksToFtp()
         mithajt(0) = "VEG"
     End Sub
 
     Private Sub SyncWorkerNine_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles SyncWorkerNine.DoWork
-        SyncRemoteFolders()
+        UploadTasksToSftp()
         mithajt(0) = "VEG"
     End Sub
 
@@ -201,7 +201,7 @@ Partial Public Class Form1
         If Button4.Enabled = True And tebo2tesftp <> "" And tebo3tesftp <> "" And tebo4tesftp <> "" Then SFTPMentésToolStripMenuItem.Enabled = True Else SFTPMentésToolStripMenuItem.Enabled = False
         IdőzítésToolStripMenuItem.Enabled = Button12.Enabled
         BecsomagolásToolStripMenuItem1.Enabled = Button3.Enabled
-        KicsomagolásToolStripMenuItem1.Enabled = HasAnyEstimateChanged()
+        KicsomagolásToolStripMenuItem1.Enabled = HasAnyArchiveChecked()
     End Sub
 
     Private Sub SzinkronizálásToolStripMenuItem_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SzinkronizálásToolStripMenuItem.MouseMove
@@ -211,7 +211,7 @@ Partial Public Class Form1
         If Button4.Enabled = True And tebo2tesftp <> "" And tebo3tesftp <> "" And tebo4tesftp <> "" Then SFTPMentésToolStripMenuItem.Enabled = True Else SFTPMentésToolStripMenuItem.Enabled = False
         IdőzítésToolStripMenuItem.Enabled = Button12.Enabled
         BecsomagolásToolStripMenuItem1.Enabled = Button3.Enabled
-        KicsomagolásToolStripMenuItem1.Enabled = HasAnyEstimateChanged()
+        KicsomagolásToolStripMenuItem1.Enabled = HasAnyArchiveChecked()
     End Sub
 
     Private Sub BiztonságiMásolóIndításaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -262,7 +262,7 @@ hiba:
                 FileOpen(filenum, honnanindul & "\version1.txt", OpenMode.Input)
                 Do While Not EOF(filenum)
                     buffer1 = LineInput(filenum)
-                    buffer2 = buffer2 & buffer1 & Chr(13) & Chr(10)
+                    buffer2 = buffer2 & buffer1 & vbCrLf
                 Loop
                 FileClose(filenum)
                 Dim szam As Double = CDbl(buffer1)
@@ -272,7 +272,7 @@ hiba:
                     FileOpen(filenum, honnanindul & "\version.txt", OpenMode.Input)
                     Do While Not EOF(filenum)
                         buffer1 = LineInput(filenum)
-                        buffer2 = buffer2 & buffer1 & Chr(13) & Chr(10)
+                        buffer2 = buffer2 & buffer1 & vbCrLf
                     Loop
                     FileClose(filenum)
                     Dim szam2 As Double = CDbl(buffer1)
@@ -284,7 +284,7 @@ hiba:
                             SaveConfig(honnanindul & "\szinkronizal.skr")
                             letolt("http://updates.example/Szinkronizalas/version.txt", honnanindul & "\version.txt")
                             letolt("https://updates.example/Szinkronizalas/Update.exe", honnanindul & "\Update.exe")
-                            Shell(Convert.ToChar(34) & honnanindul & "\Update.exe" & Convert.ToChar(34), AppWinStyle.NormalFocus)
+                            Shell(ControlChars.Quote & honnanindul & "\Update.exe" & ControlChars.Quote, AppWinStyle.NormalFocus)
                             End
                         End If
                         Milliseconds = 1
@@ -298,7 +298,7 @@ hiba:
                         SaveConfig(honnanindul & "\szinkronizal.skr")
                         letolt("http://updates.example/Szinkronizalas/version.txt", honnanindul & "\version.txt")
                         letolt("https://updates.example/Szinkronizalas/Update.exe", honnanindul & "\Update.exe")
-                        Shell(Convert.ToChar(34) & honnanindul & "\Update.exe" & Convert.ToChar(34), AppWinStyle.NormalFocus)
+                        Shell(ControlChars.Quote & honnanindul & "\Update.exe" & ControlChars.Quote, AppWinStyle.NormalFocus)
                         End
                     End If
                     Milliseconds = 1
@@ -314,9 +314,9 @@ hiba:
 
     Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
         If CheckBox2.Checked = True Then Panel1.Enabled = True Else Panel1.Enabled = False
-        If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then Button13.Enabled = True Else Button13.Enabled = False
-        If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
-            If HasAnyItemChanged() = True Or CheckBox2.Checked = False Then
+        If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then Button13.Enabled = True Else Button13.Enabled = False
+        If HasAnyFileChecked() = True Or HasAnyPathChecked() = True Then
+            If HasAnyItemChecked() = True Or CheckBox2.Checked = False Then
                 Button4.Enabled = True
                 Button3.Enabled = True
                 Button12.Enabled = True

@@ -83,17 +83,17 @@ Partial Public Class Form1
             ' Each entry is compared only with the entries before it.
             l1 = 0
             While vege(l1) <> ""
-                Dim staying As Boolean = False
+                Dim isDuplicate As Boolean = False
                 l2 = 0
                 Dim d As Double = l1 - 1
                 While l2 <= d
                     If vege(l1) = vege(l2) Then
-                        staying = True
+                        isDuplicate = True
                         Exit While
                     End If
                     l2 += 1
                 End While
-                If staying = True Then
+                If isDuplicate = True Then
                     ElapsedSeconds -= 1
                     l2 = l1
                     ' Shifts every later entry one slot left over the repeat, carrying the empty
@@ -112,9 +112,9 @@ Partial Public Class Form1
             ' Whole-folder mode. Every selected folder is archived in full, whatever its file
             ' types.
             If mindene = True Then
-                ' Data folders are gathered only when HasAnyFileChanged() reports a change.
+                ' Data folders are gathered only when HasAnyFileChecked() reports a ticked task.
                 ' FileNames is 1-based and ends at its first empty entry.
-                If HasAnyFileChanged() = True Then
+                If HasAnyFileChecked() = True Then
                     l1 = 1
                     While FileNames(l1) <> ""
                         If fich(l1) = True Then
@@ -178,7 +178,7 @@ Partial Public Class Form1
                                         ' Builds for example "<honnanindul>\7za" a -ssw -tzip
                                         ' "D:\Backup\Docs.zip" "C:\Data\Docs". The -ssw switch
                                         ' lets 7za also pack files that are open for writing.
-                                        archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                         ' Wait is False, so folders are packed in parallel and
                                         ' nothing here sees the 7za exit code.
                                         Shell(archive, AppWinStyle.Hide, False)
@@ -187,7 +187,7 @@ Partial Public Class Form1
                                     If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                         My.Computer.FileSystem.DeleteFile(ujfile)
                                     End If
-                                    archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                     Shell(archive, AppWinStyle.Hide, False)
                                 End If
                             Else
@@ -209,14 +209,14 @@ Partial Public Class Form1
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                             My.Computer.FileSystem.DeleteFile(ujfile)
                                         End If
-                                        archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                         Shell(archive, AppWinStyle.Hide, False)
                                     End If
                                 Else
                                     If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                         My.Computer.FileSystem.DeleteFile(ujfile)
                                     End If
-                                    archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                     Shell(archive, AppWinStyle.Hide, False)
                                 End If
                             End If
@@ -224,9 +224,9 @@ Partial Public Class Form1
                     Next l1
                 End If
                 ' Program folders follow the same rules as data folders, taken from PathItems,
-                ' pich and szinkprogram when HasAnyPathChanged() is True.
+                ' pich and szinkprogram when HasAnyPathChecked() is True.
                 Dim collprogis As New Collection
-                If HasAnyPathChanged() = True Then
+                If HasAnyPathChecked() = True Then
                     l1 = 1
                     While PathItems(l1) <> ""
                         If pich(l1) = True Then
@@ -274,14 +274,14 @@ Partial Public Class Form1
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                             My.Computer.FileSystem.DeleteFile(ujfile)
                                         End If
-                                        archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                         Shell(archive, AppWinStyle.Hide, False)
                                     End If
                                 Else
                                     If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                         My.Computer.FileSystem.DeleteFile(ujfile)
                                     End If
-                                    archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                     Shell(archive, AppWinStyle.Hide, False)
                                 End If
                             Else
@@ -303,14 +303,14 @@ Partial Public Class Form1
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                             My.Computer.FileSystem.DeleteFile(ujfile)
                                         End If
-                                        archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                         Shell(archive, AppWinStyle.Hide, False)
                                     End If
                                 Else
                                     If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                         My.Computer.FileSystem.DeleteFile(ujfile)
                                     End If
-                                    archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                     Shell(archive, AppWinStyle.Hide, False)
                                 End If
                             End If
@@ -320,7 +320,7 @@ Partial Public Class Form1
             Else
                 ' Filtered mode. Folders that exist are packed with only the vege extensions. For
                 ' the others, the whole folder is packed, and only if szabademasolni allows it.
-                If HasAnyFileChanged() = True Then
+                If HasAnyFileChecked() = True Then
                     l1 = 1
                     While FileNames(l1) <> ""
                         If fich(l1) = True Then
@@ -373,14 +373,14 @@ Partial Public Class Form1
                                             If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                                 My.Computer.FileSystem.DeleteFile(ujfile)
                                             End If
-                                            archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                            archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                             Shell(archive, AppWinStyle.Hide, False)
                                         End If
                                     Else
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                             My.Computer.FileSystem.DeleteFile(ujfile)
                                         End If
-                                        archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                         Shell(archive, AppWinStyle.Hide, False)
                                     End If
                                 End If
@@ -420,7 +420,7 @@ Partial Public Class Form1
                                         While vege(l3) <> ""
                                             ' Adds one quoted pattern per extension, for example
                                             ' "Docs\*.txt" "Docs\*.doc".
-                                            patterns = patterns & Convert.ToChar(34) & folderName & "\*." & vege(l3) & Convert.ToChar(34) & " "
+                                            patterns = patterns & ControlChars.Quote & folderName & "\*." & vege(l3) & ControlChars.Quote & " "
                                             l3 += 1
                                         End While
                                         ' Drops the last space. vege must hold at least one
@@ -430,7 +430,7 @@ Partial Public Class Form1
                                         ' With -r, 7za applies the patterns in subfolders as well,
                                         ' so matching files at any depth under the folder are
                                         ' packed.
-                                        archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " -r " & patterns
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " -r " & patterns
                                         Shell(archive, AppWinStyle.Hide, False)
                                     End If
                                 Else
@@ -447,12 +447,12 @@ Partial Public Class Form1
                                     My.Computer.FileSystem.CurrentDirectory = masol1.Substring(0, Len(masol1) - Len(folderName))
                                     Dim patterns As String = ""
                                     While vege(l3) <> ""
-                                        patterns = patterns & Convert.ToChar(34) & folderName & "\*." & vege(l3) & Convert.ToChar(34) & " "
+                                        patterns = patterns & ControlChars.Quote & folderName & "\*." & vege(l3) & ControlChars.Quote & " "
                                         l3 += 1
                                     End While
                                     ' Same rule: vege must not be empty here.
                                     patterns = patterns.Substring(0, Len(patterns) - 1)
-                                    archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " -r " & patterns
+                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " -r " & patterns
                                     Shell(archive, AppWinStyle.Hide, False)
                                 End If
                             End If
@@ -460,7 +460,7 @@ Partial Public Class Form1
                     Next l1
                 End If
                 Dim collprogis As New Collection
-                If HasAnyPathChanged() = True Then
+                If HasAnyPathChecked() = True Then
                     l1 = 1
                     ' Program folders in filtered mode follow the same rules as data folders
                     ' above.
@@ -511,14 +511,14 @@ Partial Public Class Form1
                                             If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                                 My.Computer.FileSystem.DeleteFile(ujfile)
                                             End If
-                                            archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                            archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                             Shell(archive, AppWinStyle.Hide, False)
                                         End If
                                     Else
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                             My.Computer.FileSystem.DeleteFile(ujfile)
                                         End If
-                                        archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34)
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                         Shell(archive, AppWinStyle.Hide, False)
                                     End If
                                 End If
@@ -551,11 +551,11 @@ Partial Public Class Form1
                                         My.Computer.FileSystem.CurrentDirectory = masol1.Substring(0, Len(masol1) - Len(folderName))
                                         Dim patterns As String = ""
                                         While vege(l3) <> ""
-                                            patterns = patterns & Convert.ToChar(34) & folderName & "\*." & vege(l3) & Convert.ToChar(34) & " "
+                                            patterns = patterns & ControlChars.Quote & folderName & "\*." & vege(l3) & ControlChars.Quote & " "
                                             l3 += 1
                                         End While
                                         patterns = patterns.Substring(0, Len(patterns) - 1)
-                                        archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " -r " & patterns
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " -r " & patterns
                                         Shell(archive, AppWinStyle.Hide, False)
                                     End If
                                 Else
@@ -572,11 +572,11 @@ Partial Public Class Form1
                                     My.Computer.FileSystem.CurrentDirectory = masol1.Substring(0, Len(masol1) - Len(folderName))
                                     Dim patterns As String = ""
                                     While vege(l3) <> ""
-                                        patterns = patterns & Convert.ToChar(34) & folderName & "\*." & vege(l3) & Convert.ToChar(34) & " "
+                                        patterns = patterns & ControlChars.Quote & folderName & "\*." & vege(l3) & ControlChars.Quote & " "
                                         l3 += 1
                                     End While
                                     patterns = patterns.Substring(0, Len(patterns) - 1)
-                                    archive = Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & ujfile & Convert.ToChar(34) & " -r " & patterns
+                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " -r " & patterns
                                     Shell(archive, AppWinStyle.Hide, False)
                                 End If
                             End If

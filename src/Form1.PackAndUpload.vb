@@ -9,12 +9,12 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Builds a zip archive of each selected source with the bundled 7za and uploads each archive
-    ''' right after it is built. aaaa enables the pass over the changed file and path lists, and
-    ''' bbbb enables the pass over LogLines. cccc turns on the extension filter for the LogLines
+    ''' right after it is built. feladatok enables the pass over the ticked file and path lists, and
+    ''' fajlok enables the pass over LogLines. szures turns on the extension filter for the LogLines
     ''' pass only; the first pass takes its filter from CheckBox2. The parameters are untyped, so
     ''' the If tests on them convert the passed value to Boolean at run time.
     ''' </summary>
-    Sub becsomagol1(ByVal aaaa, ByVal bbbb, ByVal cccc)
+    Sub becsomagol1(ByVal feladatok, ByVal fajlok, ByVal szures)
         ' Any run-time error from here on jumps to VEGE, which reports it and stops the run.
         ' Entries after the failing one are not archived.
         On Error GoTo VEGE
@@ -37,7 +37,7 @@ Partial Public Class Form1
             ' array index converts exactly.
             Dim aa, bb, cc As Double
             Dim zzz, szinkstring As String
-            If aaaa Then
+            If feladatok Then
                 ' With CheckBox2 unchecked, whole files and folders are archived. With it checked,
                 ' folders are archived only for the extensions collected into vege below.
                 If CheckBox2.Checked = False Then
@@ -127,7 +127,7 @@ Partial Public Class Form1
                 If mindene Then
                     ' Only entries flagged in fich are collected. FileNames is read from index 1
                     ' and ends at its first empty name.
-                    If HasAnyFileChanged() = True Then
+                    If HasAnyFileChecked() = True Then
                         aa = 1
                         Do While FileNames(aa) <> ""
                             If fich(aa) = True Then
@@ -190,7 +190,7 @@ Partial Public Class Form1
                                     ' it. -ssw lets 7za read files that another program still has
                                     ' open for writing. The quotes built from character 34 keep
                                     ' paths with spaces as single arguments.
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
 
                                     ' Each archived source path is appended with a "|" separator,
                                     ' and this happens before the upload call.
@@ -210,7 +210,7 @@ Partial Public Class Form1
                                         My.Computer.FileSystem.DeleteFile(szinkstring)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
 
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfiles(szinkstring, sftp1)
@@ -223,7 +223,7 @@ Partial Public Class Form1
                     Dim ff5 As New Collection
                     ' Second pass, over PathItems flagged in pich. The values come from
                     ' szinkprogram in the same "¤"-terminated format as the first pass.
-                    If HasAnyPathChanged() = True Then
+                    If HasAnyPathChecked() = True Then
                         aa = 1
                         Do While PathItems(aa) <> ""
                             If pich(aa) = True Then
@@ -259,7 +259,7 @@ Partial Public Class Form1
                                         My.Computer.FileSystem.DeleteFile(szinkstring)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
 
                                     feltoltfiles(szinkstring, sftp1)
@@ -275,7 +275,7 @@ Partial Public Class Form1
                                         My.Computer.FileSystem.DeleteFile(szinkstring)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
 
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfiles(szinkstring, sftp1)
@@ -288,7 +288,7 @@ Partial Public Class Form1
 
                     ' Filtered mode. A file entry is archived only if szabademasolni sets
                     ' mostigennem, and a folder is archived with only the extensions in vege.
-                    If HasAnyFileChanged() = True Then
+                    If HasAnyFileChecked() = True Then
                         aa = 1
                         Do While FileNames(aa) <> ""
                             If fich(aa) = True Then
@@ -335,7 +335,7 @@ Partial Public Class Form1
                                             My.Computer.FileSystem.DeleteFile(szinkstring)
                                         End If
                                         mithajt(21) = "FP"
-                                        Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                        Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                         mittoltfel = mittoltfel + masol1 + "|"
                                         feltoltfiles(szinkstring, sftp1)
                                     End If
@@ -370,7 +370,7 @@ Partial Public Class Form1
                                     ' current directory to "C:\Data\" and gives the patterns
                                     ' "Projects\*.docx" and "Projects\*.xlsx", each in quotes.
                                     Do While vege(dd) <> ""
-                                        lista22 = lista22 & Convert.ToChar(34) & zzz & "\*." & vege(dd) & Convert.ToChar(34) & " "
+                                        lista22 = lista22 & ControlChars.Quote & zzz & "\*." & vege(dd) & ControlChars.Quote & " "
                                         dd = dd + 1
                                     Loop
                                     ' Drops the trailing space. If vege is empty, the list is
@@ -379,7 +379,7 @@ Partial Public Class Form1
                                     lista22 = lista22.Substring(0, Len(lista22) - 1)
                                     ' -r makes 7za match the patterns in subfolders too, so files
                                     ' of these types at any depth under the folder are packed.
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " -r " & lista22, AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " -r " & lista22, AppWinStyle.Hide, True)
 
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfiles(szinkstring, sftp1)
@@ -390,7 +390,7 @@ Partial Public Class Form1
                     End If
                     'masodik
                     Dim ff5 As New Collection
-                    If HasAnyPathChanged() = True Then
+                    If HasAnyPathChecked() = True Then
                         aa = 1
                         Do While PathItems(aa) <> ""
                             If pich(aa) = True Then
@@ -430,7 +430,7 @@ Partial Public Class Form1
                                         If My.Computer.FileSystem.FileExists(szinkstring) = True Then
                                             My.Computer.FileSystem.DeleteFile(szinkstring)
                                         End If
-                                        Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                        Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                         mittoltfel = mittoltfel + masol1 + "|"
                                         feltoltfiles(szinkstring, sftp1)
                                     End If
@@ -455,11 +455,11 @@ Partial Public Class Form1
                                     My.Computer.FileSystem.CurrentDirectory = masol1.Substring(0, Len(masol1) - Len(zzz))
                                     lista22 = ""
                                     Do While vege(dd) <> ""
-                                        lista22 = lista22 & Convert.ToChar(34) & zzz & "\*." & vege(dd) & Convert.ToChar(34) & " "
+                                        lista22 = lista22 & ControlChars.Quote & zzz & "\*." & vege(dd) & ControlChars.Quote & " "
                                         dd = dd + 1
                                     Loop
                                     lista22 = lista22.Substring(0, Len(lista22) - 1)
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " -r " & lista22, AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " -r " & lista22, AppWinStyle.Hide, True)
 
 
                                     mittoltfel = mittoltfel + masol1 + "|"
@@ -472,15 +472,15 @@ Partial Public Class Form1
 
                 End If
             End If
-            ' LogLines pass. Its filter depends only on cccc, not on CheckBox2.
-            If bbbb = True Then
+            ' LogLines pass. Its filter depends only on szures, not on CheckBox2.
+            If fajlok = True Then
                 Dim dd As New Collection
                 Dim ee As Double
                 lista22 = ""
                 zzz = ""
                 szinkstring = ""
 
-                If cccc = False Then
+                If szures = False Then
                     mindene = True
                 Else
                     mindene = False
@@ -576,7 +576,7 @@ Partial Public Class Form1
                                     My.Computer.FileSystem.DeleteFile(szinkstring)
                                 End If
                                 mithajt(21) = "FP"
-                                Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                 mittoltfel = mittoltfel + masol1 + "|"
                                 feltoltfiles(szinkstring, sftp1)
                             Else
@@ -591,7 +591,7 @@ Partial Public Class Form1
                                     My.Computer.FileSystem.DeleteFile(szinkstring)
                                 End If
                                 mithajt(21) = "FP"
-                                Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                 mittoltfel = mittoltfel + masol1 + "|"
                                 feltoltfiles(szinkstring, sftp1)
                             End If
@@ -637,7 +637,7 @@ Partial Public Class Form1
                                     If My.Computer.FileSystem.FileExists(szinkstring) = True Then
                                         My.Computer.FileSystem.DeleteFile(szinkstring)
                                     End If
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfiles(szinkstring, sftp1)
                                 End If
@@ -664,11 +664,11 @@ Partial Public Class Form1
                                 My.Computer.FileSystem.CurrentDirectory = masol1.Substring(0, Len(masol1) - Len(zzz))
                                 lista22 = ""
                                 Do While vege(ff) <> ""
-                                    lista22 = lista22 & Convert.ToChar(34) & zzz & "\*." & vege(ff) & Convert.ToChar(34) & " "
+                                    lista22 = lista22 & ControlChars.Quote & zzz & "\*." & vege(ff) & ControlChars.Quote & " "
                                     ff = ff + 1
                                 Loop
                                 lista22 = lista22.Substring(0, Len(lista22) - 1)
-                                Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " -r " & lista22, AppWinStyle.Hide, True)
+                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " -r " & lista22, AppWinStyle.Hide, True)
 
                                 mittoltfel = mittoltfel + masol1 + "|"
                                 feltoltfiles(szinkstring, sftp1)
@@ -697,7 +697,7 @@ VEGE:
             Dim ff1, ff2 As New Collection
             Dim lista22 As String = ""
             Dim aa, bb, cc As Double
-            If aaaa Then
+            If feladatok Then
                 If CheckBox2.Checked = False Then
                     mindene = True
                 Else
@@ -757,7 +757,7 @@ VEGE:
                 Loop
 
                 If mindene Then
-                    If HasAnyFileChanged() = True Then
+                    If HasAnyFileChecked() = True Then
                         aa = 1
                         Do While FileNames(aa) <> ""
                             If fich(aa) = True Then
@@ -795,7 +795,7 @@ VEGE:
                                         My.Computer.FileSystem.DeleteFile(zzz)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & zzz & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     ' Uploaded right after 7za returns and before the next path is
                                     ' archived.
@@ -812,7 +812,7 @@ VEGE:
                                         My.Computer.FileSystem.DeleteFile(zzz)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & zzz & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfile(zzz)
                                 End If
@@ -821,7 +821,7 @@ VEGE:
                     End If
                     'masodik
                     Dim ff5 As New Collection
-                    If HasAnyPathChanged() = True Then
+                    If HasAnyPathChecked() = True Then
                         aa = 1
                         Do While PathItems(aa) <> ""
                             If pich(aa) = True Then
@@ -856,7 +856,7 @@ VEGE:
                                         My.Computer.FileSystem.DeleteFile(zzz)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & zzz & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfile(zzz)
                                 Else
@@ -871,7 +871,7 @@ VEGE:
                                         My.Computer.FileSystem.DeleteFile(zzz)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & zzz & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfile(zzz)
                                 End If
@@ -879,7 +879,7 @@ VEGE:
                         Next
                     End If
                 Else
-                    If HasAnyFileChanged() = True Then
+                    If HasAnyFileChecked() = True Then
                         aa = 1
                         Do While FileNames(aa) <> ""
                             If fich(aa) = True Then
@@ -919,7 +919,7 @@ VEGE:
                                             My.Computer.FileSystem.DeleteFile(zzz)
                                         End If
                                         mithajt(21) = "FP"
-                                        Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & zzz & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                        Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                         mittoltfel = mittoltfel + masol1 + "|"
                                         feltoltfile(zzz)
                                     End If
@@ -951,13 +951,13 @@ VEGE:
                                     My.Computer.FileSystem.CurrentDirectory = masol1.Substring(0, Len(masol1) - Len(lista22))
                                     Dim lista223 As String = ""
                                     Do While vege(ff) <> ""
-                                        lista223 = lista223 & Convert.ToChar(34) & lista22 & "\*." & vege(ff) & Convert.ToChar(34) & " "
+                                        lista223 = lista223 & ControlChars.Quote & lista22 & "\*." & vege(ff) & ControlChars.Quote & " "
                                         ff = ff + 1
                                     Loop
                                     ' Trims the trailing space. An empty vege makes this fail and
                                     ' ends the run in the error handler.
                                     lista223 = lista223.Substring(0, Len(lista223) - 1)
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & zzz & Convert.ToChar(34) & " -r " & lista223, AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " -r " & lista223, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfile(zzz)
                                 End If
@@ -967,7 +967,7 @@ VEGE:
                     End If
                     'masodik
                     Dim ff5 As New Collection
-                    If HasAnyPathChanged() = True Then
+                    If HasAnyPathChecked() = True Then
                         aa = 1
                         Do While PathItems(aa) <> ""
                             If pich(aa) = True Then
@@ -1005,7 +1005,7 @@ VEGE:
                                         If My.Computer.FileSystem.FileExists(zzz) = True Then
                                             My.Computer.FileSystem.DeleteFile(zzz)
                                         End If
-                                        Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & zzz & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                        Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                         mittoltfel = mittoltfel + masol1 + "|"
                                         feltoltfile(zzz)
                                     End If
@@ -1031,11 +1031,11 @@ VEGE:
                                     My.Computer.FileSystem.CurrentDirectory = masol1.Substring(0, Len(masol1) - Len(lista22))
                                     Dim lista223 As String = ""
                                     Do While vege(ff) <> ""
-                                        lista223 = lista223 & Convert.ToChar(34) & lista22 & "\*." & vege(ff) & Convert.ToChar(34) & " "
+                                        lista223 = lista223 & ControlChars.Quote & lista22 & "\*." & vege(ff) & ControlChars.Quote & " "
                                         ff = ff + 1
                                     Loop
                                     lista223 = lista223.Substring(0, Len(lista223) - 1)
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & zzz & Convert.ToChar(34) & " -r " & lista223, AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " -r " & lista223, AppWinStyle.Hide, True)
 
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfile(zzz)
@@ -1046,14 +1046,14 @@ VEGE:
 
                 End If
             End If
-            ' LogLines pass for this branch. cccc decides whether the extension filter applies.
-            If bbbb = True Then
+            ' LogLines pass for this branch. szures decides whether the extension filter applies.
+            If fajlok = True Then
                 Dim dd As New Collection
                 lista22 = ""
                 Dim zzz, szinkstring As String
                 zzz = ""
                 szinkstring = ""
-                If cccc = False Then
+                If szures = False Then
                     mindene = True
                 Else
                     mindene = False
@@ -1142,7 +1142,7 @@ VEGE:
                                     My.Computer.FileSystem.DeleteFile(szinkstring)
                                 End If
                                 mithajt(21) = "FP"
-                                Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                 mittoltfel = mittoltfel + masol1 + "|"
                                 feltoltfile(szinkstring)
                             Else
@@ -1157,7 +1157,7 @@ VEGE:
                                     My.Computer.FileSystem.DeleteFile(szinkstring)
                                 End If
                                 mithajt(21) = "FP"
-                                Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                 mittoltfel = mittoltfel + masol1 + "|"
                                 feltoltfile(szinkstring)
                             End If
@@ -1200,7 +1200,7 @@ VEGE:
                                     If My.Computer.FileSystem.FileExists(szinkstring) = True Then
                                         My.Computer.FileSystem.DeleteFile(szinkstring)
                                     End If
-                                    Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " " & Convert.ToChar(34) & masol1 & Convert.ToChar(34), AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfile(szinkstring)
                                 End If
@@ -1228,11 +1228,11 @@ VEGE:
                                 My.Computer.FileSystem.CurrentDirectory = masol1.Substring(0, Len(masol1) - Len(lista22))
                                 Dim lista223 As String = ""
                                 Do While vege(ff) <> ""
-                                    lista223 = lista223 & Convert.ToChar(34) & lista22 & "\*." & vege(ff) & Convert.ToChar(34) & " "
+                                    lista223 = lista223 & ControlChars.Quote & lista22 & "\*." & vege(ff) & ControlChars.Quote & " "
                                     ff = ff + 1
                                 Loop
                                 lista223 = lista223.Substring(0, Len(lista223) - 1)
-                                Shell(Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " a -ssw -t" & FinishText & " " & Convert.ToChar(34) & szinkstring & Convert.ToChar(34) & " -r " & lista223, AppWinStyle.Hide, True)
+                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " -r " & lista223, AppWinStyle.Hide, True)
 
                                 mittoltfel = mittoltfel + masol1 + "|"
                                 feltoltfile(szinkstring)

@@ -150,8 +150,7 @@ Partial Public Class Form1
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click, BecsomagolásToolStripMenuItem1.Click
         ' Packing depends on the bundled 7za.exe. When it is missing, the message asks the user to
         ' go online so the program can update itself.
-        Dim l As Boolean = My.Computer.FileSystem.FileExists(honnanindul & "\7za.exe")
-        If l = True Then
+        If My.Computer.FileSystem.FileExists(honnanindul & "\7za.exe") = True Then
             FolderBrowserDialog1.Description = "Válassza ki a célmappát, ahova a program a becsomagolást végezze!"
             Call betolt1()
             ' An empty filename after betolt1 means nothing was chosen, and nothing below runs.
@@ -201,16 +200,16 @@ Partial Public Class Form1
         TextBox1.Text = ""
         Call RefreshElementOptions()
 
-        ' Button13 is enabled when any item has changed or CheckBox2 is unchecked.
-        If HasAnyItemChanged() = True Or Me.CheckBox2.Checked = False Then
+        ' Button13 is enabled when any item is ticked or CheckBox2 is unchecked.
+        If HasAnyItemChecked() = True Or Me.CheckBox2.Checked = False Then
             Me.Button13.Enabled = True
         Else
             Me.Button13.Enabled = False
         End If
-        ' Buttons 4, 3 and 12 need both conditions: a file or path change, and an item change or
+        ' Buttons 4, 3 and 12 need both conditions: a ticked file or path, and a ticked item or
         ' CheckBox2 unchecked.
-        If HasAnyFileChanged() = True Or HasAnyPathChanged() = True Then
-            If HasAnyItemChanged() = True Or Me.CheckBox2.Checked = False Then
+        If HasAnyFileChecked() = True Or HasAnyPathChecked() = True Then
+            If HasAnyItemChecked() = True Or Me.CheckBox2.Checked = False Then
                 Me.Button4.Enabled = True
                 Me.Button3.Enabled = True
                 Me.Button12.Enabled = True
@@ -245,7 +244,7 @@ Errorfelirat:
         z = 0
         ' Any error in the duplicate pass jumps to the label. The label is also the normal
         ' fall-through path, so the window is set up and shown either way.
-        On Error GoTo Errorfelirewfat
+        On Error GoTo Folytat
         ' Removes adjacent duplicates only. z counts removals so the indices follow the shrinking
         ' list. The upper bound is fixed when the loop starts. Example: a, a, b. At v = 0 the
         ' items at 0 and 1 match, the first a is removed and z becomes 1. At v = 1 the pass
@@ -257,7 +256,7 @@ Errorfelirat:
             End If
         Next
         If fajlkuld.ListBox1.Items.Count > 0 Then fajlkuld.ListBox1.SelectedIndex = 0
-Errorfelirewfat:
+Folytat:
         fajlkuldmentesit()
         fajlkuld.Visible = True
         fajlkuld.Focus()

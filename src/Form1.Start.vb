@@ -86,13 +86,13 @@ Partial Public Class Form1
         End If
         If My.Computer.FileSystem.FileExists(honnanindul & "\sajatfelhasznalo.skr") Then 'Bejelentkezés automatikusan
             Dim filename1 As String
-            Dim ut1 As Double
+            Dim fnum As Double
             filename1 = honnanindul & "\sajatfelhasznalo.skr"
-            ut1 = FreeFile()
-            FileOpen(ut1, filename1, OpenMode.Input)
-            Dim miegy As String = LineInput(ut1)
-            FileClose(ut1)
-            If miegy = "" Then
+            fnum = FreeFile()
+            FileOpen(fnum, filename1, OpenMode.Input)
+            Dim sor As String = LineInput(fnum)
+            FileClose(fnum)
+            If sor = "" Then
                 ' The login dialog is a form of the UI thread: START_Tick clears and shows it.
                 star(5) = "III"
                 felhasznalonev = ""
@@ -100,7 +100,7 @@ Partial Public Class Form1
                 star(3) = False
                 star(2) = "s"
             Else
-                bejelentkezes(miegy)
+                bejelentkezes(sor)
             End If
 
         End If
@@ -138,8 +138,8 @@ Partial Public Class Form1
     ''' or "user<>password<>FTP|SFTP<>host<>FTP password<>FTP user<>folder<>" for an own server.
     ''' On success felhasznalonev holds the user.
     ''' </summary>
-    Public Sub bejelentkezes(ByVal miegy As String)
-        ConfigLine = miegy
+    Public Sub bejelentkezes(ByVal sor As String)
+        ConfigLine = sor
         FileName = ReadFieldToken()
         Password = ReadFieldToken()
         OtherText = ConfigLine
@@ -153,7 +153,7 @@ Partial Public Class Form1
                 If Protocol = "FTP" Then
                     LoginViaFtp()
                 Else
-                    LoginViaShare()
+                    LoginViaSftp()
                 End If
             End If
         Else
@@ -217,7 +217,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub UnpackUpdate()
+    Private Sub kicsomagol()
         If My.Computer.FileSystem.FileExists(honnanindul & "\7za.exe") Then
             FolderBrowserDialog1.Description = "Válassza ki a célmappát, ahova a program a kicsomagolást végezze!"
 
@@ -256,7 +256,7 @@ Partial Public Class Form1
 
 
     Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
-        UnpackUpdate()
+        kicsomagol()
     End Sub
 
 
@@ -425,19 +425,19 @@ Partial Public Class Form1
     End Sub
 
     Private Sub BTO1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ActionLinkLabel1.LinkClicked
-        DeleteEstimateEntry(1 + PanelVerticalScrollBar.Value)
+        DeleteArchiveEntry(1 + PanelVerticalScrollBar.Value)
     End Sub
 
     Private Sub BTO2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ActionLinkLabel2.LinkClicked
-        DeleteEstimateEntry(2 + PanelVerticalScrollBar.Value)
+        DeleteArchiveEntry(2 + PanelVerticalScrollBar.Value)
     End Sub
 
     Private Sub BTO3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ActionLinkLabel3.LinkClicked
-        DeleteEstimateEntry(3 + PanelVerticalScrollBar.Value)
+        DeleteArchiveEntry(3 + PanelVerticalScrollBar.Value)
     End Sub
 
     Private Sub BTO4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ActionLinkLabel4.LinkClicked
-        DeleteEstimateEntry(4 + PanelVerticalScrollBar.Value)
+        DeleteArchiveEntry(4 + PanelVerticalScrollBar.Value)
     End Sub
 
     Private Sub Panel7_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel7.MouseEnter
@@ -462,7 +462,7 @@ Partial Public Class Form1
                         becs = becs.Substring(1)
                     Loop
                     becs = becs.Substring(1)
-                    Shell("" & Convert.ToChar(34) & honnanindul & "\7za" & Convert.ToChar(34) & " x " & Convert.ToChar(34) & bee & Convert.ToChar(34) & " -o" & Convert.ToChar(34) & ExtractFolder & Convert.ToChar(34) & " -r -y", AppWinStyle.Hide, True)
+                    Shell("" & ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " x " & ControlChars.Quote & bee & ControlChars.Quote & " -o" & ControlChars.Quote & ExtractFolder & ControlChars.Quote & " -r -y", AppWinStyle.Hide, True)
                 Loop
 
             End If
@@ -473,7 +473,7 @@ Partial Public Class Form1
 
 
     Private Sub KicsomagolásToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KicsomagolásToolStripMenuItem1.Click, KicsomagolásToolStripMenuItem.Click
-        UnpackUpdate()
+        kicsomagol()
     End Sub
 
     Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click

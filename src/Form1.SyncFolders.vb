@@ -102,16 +102,16 @@ Partial Public Class Form1
             ' bounds. When the entry at ee equals an earlier one, the rest of the list shifts left
             ' by one and the count drops by one.
             Do Until vege(ee) = ""
-                Dim l As Boolean = False
+                Dim isDuplicate As Boolean = False
                 Dim ii As Double = 0
                 Do While ii <= ee - 1
                     If vege(ee) = vege(ii) Then
-                        l = True
+                        isDuplicate = True
                         Exit Do
                     End If
                     ii += 1
                 Loop
-                If l = True Then
+                If isDuplicate = True Then
                     ElapsedSeconds -= 1
                     ii = ee
                     Do Until vege(ii) = ""
@@ -125,9 +125,9 @@ Partial Public Class Form1
             Loop
             Dim ff As New Microsoft.VisualBasic.Collection
             Dim gg As New Microsoft.VisualBasic.Collection
-            ' The file jobs run only when HasAnyFileChanged() reports a change. FileNames, fich
+            ' The file jobs run only when HasAnyFileChecked() reports a ticked task. FileNames, fich
             ' and szink are parallel arrays that end at the first empty name.
-            If HasAnyFileChanged() = True Then
+            If HasAnyFileChecked() = True Then
                 ee = 1
                 Do Until FileNames(ee) = ""
                     If fich(ee) = True Then
@@ -194,7 +194,7 @@ Partial Public Class Form1
             ' This second phase runs the program-path jobs, with PathItems, pich and szinkprogram
             ' as the parallel arrays. It runs after the file jobs regardless of whether any were
             ' copied.
-            If HasAnyPathChanged() = True Then
+            If HasAnyPathChecked() = True Then
                 ee = 1
                 Do Until PathItems(ee) = ""
                     If pich(ee) = True Then
@@ -253,7 +253,7 @@ Partial Public Class Form1
     ''' This has the same flow as SyncLocalFolders, but it uses masolasf and mappamasolf, has no
     ''' filename check, and stops as soon as hiba is set.
     ''' </summary>
-    Private Sub SyncLocalFoldersChecked()
+    Private Sub UploadTasksToFtp()
         mithajt(4) = mithajt(4) & "PVA0"
         mithajt(5) = mithajt(5) & "PVA0"
         mithajt(6) = "UPD"
@@ -286,16 +286,16 @@ Partial Public Class Form1
 
         Dim ee As Double = 0
         Do Until vege(ee) = ""
-            Dim l As Boolean = False
+            Dim isDuplicate As Boolean = False
             Dim ii As Double = 0
             Do While ii <= ee - 1
                 If vege(ee) = vege(ii) Then
-                    l = True
+                    isDuplicate = True
                     Exit Do
                 End If
                 ii += 1
             Loop
-            If l = True Then
+            If isDuplicate = True Then
                 ElapsedSeconds -= 1
                 ii = ee
                 Do Until vege(ii) = ""
@@ -311,7 +311,7 @@ Partial Public Class Form1
         Dim ff As New Microsoft.VisualBasic.Collection
         Dim gg As New Microsoft.VisualBasic.Collection
         mithajt(6) = "UPD"
-        If HasAnyFileChanged() = True Then
+        If HasAnyFileChecked() = True Then
             ee = 1
             Do Until FileNames(ee) = ""
                 If fich(ee) = True Then
@@ -373,7 +373,7 @@ Partial Public Class Form1
         mithajt(6) = "UPD"
         Dim aa As New Microsoft.VisualBasic.Collection
         Dim bb As New Microsoft.VisualBasic.Collection
-        If HasAnyPathChanged() = True Then
+        If HasAnyPathChecked() = True Then
             ee = 1
             Do Until PathItems(ee) = ""
                 If pich(ee) = True Then
@@ -452,9 +452,9 @@ Partial Public Class Form1
         Loop
     End Sub
     ''' <summary>
-    ''' Same flow as SyncLocalFoldersChecked, but each item is uploaded over SFTP.
+    ''' Same flow as UploadTasksToFtp, but each item is uploaded over SFTP.
     ''' </summary>
-    Private Sub SyncRemoteFolders()
+    Private Sub UploadTasksToSftp()
         ' Any error raised from here on, including connect and upload failures, jumps to hibak and
         ' is shown in a message box.
         On Error GoTo hibak
@@ -499,16 +499,16 @@ Partial Public Class Form1
 
         Dim ee As Double = 0
         Do Until vege(ee) = ""
-            Dim l As Boolean = False
+            Dim isDuplicate As Boolean = False
             Dim ii As Double = 0
             Do While ii <= ee - 1
                 If vege(ee) = vege(ii) Then
-                    l = True
+                    isDuplicate = True
                     Exit Do
                 End If
                 ii += 1
             Loop
-            If l = True Then
+            If isDuplicate = True Then
                 ElapsedSeconds -= 1
                 ii = ee
                 Do Until vege(ii) = ""
@@ -524,7 +524,7 @@ Partial Public Class Form1
         Dim ff As New Microsoft.VisualBasic.Collection
         Dim gg As New Microsoft.VisualBasic.Collection
         mithajt(6) = "UPD"
-        If HasAnyFileChanged() = True Then
+        If HasAnyFileChecked() = True Then
             ee = 1
             Do Until FileNames(ee) = ""
                 If fich(ee) = True Then
@@ -586,7 +586,7 @@ Partial Public Class Form1
 
         Dim aa As New Microsoft.VisualBasic.Collection
         Dim bb As New Microsoft.VisualBasic.Collection
-        If HasAnyPathChanged() = True Then
+        If HasAnyPathChecked() = True Then
             ee = 1
             Do Until PathItems(ee) = ""
                 If pich(ee) = True Then
@@ -654,7 +654,7 @@ hibak:
     ''' <summary>
     ''' Creates mit only when it is not already a directory; an existing one is left as it is.
     ''' </summary>
-    Private Sub torol(ByVal mit)
+    Private Sub mappaletrehoz(ByVal mit)
         If My.Computer.FileSystem.DirectoryExists(mit) = False Then
             MkDir(mit)
         End If
