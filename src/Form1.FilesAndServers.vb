@@ -113,10 +113,10 @@ Tovabb:
     End Sub
 
     Private Sub CollectFiles(ByVal directory As String)
-        IsPaused = False
+        AnyExtension = False
         If mindene Then
             Dim f As Double
-            IsPaused = True
+            AnyExtension = True
             FileList = Nothing
             ' When mindene is set, every file in every subdirectory is taken, whatever its
             ' extension. Mono joins the found paths with "/"; the callers split them on "\".
@@ -125,16 +125,16 @@ Tovabb:
                 FileList2.Add(FileList.Item(f).Replace("/", "\"))
             Next
         Else
-            IsPaused = False
+            AnyExtension = False
             Dim f, g As Double
             Dim kiv As String
             Dim s As String
-            ' IsPaused was set False just above, so this always takes the extension branch.
-            ' ElapsedSeconds serves as the number of entries of vege to use; at 0 nothing is
+            ' AnyExtension was set False just above, so this always takes the extension branch.
+            ' ExtensionCount is the number of entries of vege to use; at 0 nothing is
             ' added.
-            If IsPaused = False Then
+            If AnyExtension = False Then
                 g = 0
-                Do Until g > ElapsedSeconds - 1
+                Do Until g > ExtensionCount - 1
                     s = Dir(directory & "\*." & vege(g))
                     Do While s <> ""
                         FileList2.Add(directory & "\" & s)
@@ -154,9 +154,9 @@ Tovabb:
             g1 = olvashato(directory, False)
             ' Scans every subdirectory that can be read. An error jumps to Folytat and ends the scan.
             For g = 0 To g1.Count - 1
-                If IsPaused = False Then
+                If AnyExtension = False Then
                     f = 0
-                    Do Until f > ElapsedSeconds - 1
+                    Do Until f > ExtensionCount - 1
                         kiv = g1.Item(g)
                         s = Dir(kiv & "\*." & vege(f))
                         Do While s <> ""
@@ -591,16 +591,16 @@ Upload:
             Timer3Ticks = 5000
             CheckForUpdates()
         End If
-        ThresholdFour += 1
-        If ThresholdFour > 24000 Then
+        UpdateCheckTicks += 1
+        If UpdateCheckTicks > 24000 Then
             CheckForUpdates()
-            ThresholdFour = 0
+            UpdateCheckTicks = 0
         End If
-        WorkDuration += 1
-        If WorkDuration > 8000 Then
+        IconResetTicks += 1
+        If IconResetTicks > 8000 Then
             ' Subtracting keeps any overshoot instead of dropping it. The icon resets only if
             ' every worker is idle at that tick.
-            WorkDuration -= 8000
+            IconResetTicks -= 8000
             If SyncWorker1.IsBusy = False And SyncWorker2.IsBusy = False And SyncWorker3.IsBusy = False And SyncWorker4.IsBusy = False And SyncWorker5.IsBusy = False And PackWorker.IsBusy = False And SyncWorker7.IsBusy = False And SyncWorkerEight.IsBusy = False And SyncWorkerNine.IsBusy = False Then
                 If BWale.IsBusy = False And Form9.CopyWorker.IsBusy = False And Form9.ScanWorker.IsBusy = False And kapfile.FtpDownloadWorker.IsBusy = False And kapfile.ArchiveExtractWorker.IsBusy = False And Worker10.IsBusy = False And STARTING.IsBusy = False Then
                     Icon = My.Resources.PD50
@@ -672,7 +672,7 @@ Upload:
             ' The rest is emptied too: the list ends at its first empty entry, and an older, longer
             ' list's entries after it would come back into the next copy's list.
             Array.Clear(vege, k, vege.Length - k)
-            ElapsedSeconds = k
+            ExtensionCount = k
         End If
         mithajt(1) = "L2|Feladat: " & Ids(idi)
         masol = idtart(idi)

@@ -263,13 +263,13 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Sets mostigennem to True when the extension of a is any of the first ElapsedSeconds entries
-    ''' of vege. It never sets it back to False, so callers reset it first. With ElapsedSeconds at
+    ''' Sets mostigennem to True when the extension of a is any of the first ExtensionCount entries
+    ''' of vege. It never sets it back to False, so callers reset it first. With ExtensionCount at
     ''' zero no entry is tested.
     ''' </summary>
     Private Sub szabademasolni(ByVal a As String)
         BaseCount = 0
-        While BaseCount <> ElapsedSeconds
+        While BaseCount <> ExtensionCount
             If a.EndsWith("." & vege(BaseCount), StringComparison.Ordinal) Then
                 mostigennem = True
             End If

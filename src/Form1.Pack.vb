@@ -75,9 +75,9 @@ Partial Public Class Form1
                     End If
                     BaseCount += 1
                 End While
-                ' ElapsedSeconds holds how many extensions were written, and the duplicate pass
+                ' ExtensionCount holds how many extensions were written, and the duplicate pass
                 ' below keeps it in step.
-                ElapsedSeconds = l5 + NewValue
+                ExtensionCount = l5 + NewValue
             End If
             ' Removes a repeated extension so the same "*.ext" pattern isn't passed to 7za twice.
             ' Each entry is compared only with the entries before it.
@@ -94,7 +94,7 @@ Partial Public Class Form1
                     l2 += 1
                 End While
                 If staying = True Then
-                    ElapsedSeconds -= 1
+                    ExtensionCount -= 1
                     l2 = l1
                     ' Shifts every later entry one slot left over the repeat, carrying the empty
                     ' terminator along.

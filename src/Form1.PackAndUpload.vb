@@ -86,10 +86,10 @@ Partial Public Class Form1
                         End If
                         BaseCount = BaseCount + 1
                     Loop
-                    ' ElapsedSeconds ends up as the number of extensions written. In the example
+                    ' ExtensionCount ends up as the number of extensions written. In the example
                     ' above, one more single entry after the three-part one gives cc = 3 and
                     ' NewValue = 2, so the count is 5.
-                    ElapsedSeconds = cc + NewValue
+                    ExtensionCount = cc + NewValue
 
                 End If
 
@@ -109,8 +109,8 @@ Partial Public Class Form1
                         End If
                     Next
                     If is1 Then
-                        ' Keeps ElapsedSeconds equal to the number of distinct extensions.
-                        ElapsedSeconds = ElapsedSeconds - 1
+                        ' Keeps ExtensionCount equal to the number of distinct extensions.
+                        ExtensionCount = ExtensionCount - 1
                         bb = aa
                         Do While vege(bb) <> ""
                             vege(bb) = vege(bb + 1)
@@ -494,7 +494,7 @@ Partial Public Class Form1
                     BaseCount = 1
                     NewValue = 0
                     cc = 0
-                    ' Same extension collection as in the first pass. ElapsedSeconds is recomputed
+                    ' Same extension collection as in the first pass. ExtensionCount is recomputed
                     ' for this pass.
                     Do While BaseCount <> sza()
                         If elemekch(BaseCount) = True Then
@@ -513,7 +513,7 @@ Partial Public Class Form1
                         End If
                         BaseCount = BaseCount + 1
                     Loop
-                    ElapsedSeconds = cc + NewValue
+                    ExtensionCount = cc + NewValue
 
                 End If
 
@@ -530,7 +530,7 @@ Partial Public Class Form1
                         End If
                     Next
                     If is1d Then
-                        ElapsedSeconds = ElapsedSeconds - 1
+                        ExtensionCount = ExtensionCount - 1
                         bb = aa
                         Do While vege(bb) <> ""
                             vege(bb) = vege(bb + 1)
@@ -730,7 +730,7 @@ VEGE:
                         End If
                         BaseCount = BaseCount + 1
                     Loop
-                    ElapsedSeconds = cc + NewValue
+                    ExtensionCount = cc + NewValue
 
                 End If
                 ' Same removal of repeated extensions as in the SFTP branch.
@@ -744,7 +744,7 @@ VEGE:
                         End If
                     Next
                     If is1 Then
-                        ElapsedSeconds = ElapsedSeconds - 1
+                        ExtensionCount = ExtensionCount - 1
                         bb = aa
                         Do While vege(bb) <> ""
                             vege(bb) = vege(bb + 1)
@@ -1084,7 +1084,7 @@ VEGE:
                         End If
                         BaseCount = BaseCount + 1
                     Loop
-                    ElapsedSeconds = cc + NewValue
+                    ExtensionCount = cc + NewValue
 
                 End If
                 Dim is1d As Boolean = False
@@ -1099,7 +1099,7 @@ VEGE:
                         End If
                     Next
                     If is1d Then
-                        ElapsedSeconds = ElapsedSeconds - 1
+                        ExtensionCount = ExtensionCount - 1
                         bb = aa
                         Do While vege(bb) <> ""
                             vege(bb) = vege(bb + 1)

@@ -94,8 +94,8 @@ Partial Public Class Form1
                     End If
                     BaseCount += 1
                 Loop
-                ' ElapsedSeconds holds the number of entries written to vege, not a time.
-                ElapsedSeconds = jj + NewValue
+                ' ExtensionCount holds the number of entries written to vege.
+                ExtensionCount = jj + NewValue
             End If
             Dim ee As Double = 0
             ' vege ends at its first empty slot, so the array must always hold one within its
@@ -112,7 +112,7 @@ Partial Public Class Form1
                     ii += 1
                 Loop
                 If l = True Then
-                    ElapsedSeconds -= 1
+                    ExtensionCount -= 1
                     ii = ee
                     Do Until vege(ii) = ""
                         vege(ii) = vege(ii + 1)
@@ -281,7 +281,7 @@ Partial Public Class Form1
                 End If
                 BaseCount += 1
             Loop
-            ElapsedSeconds = jj + NewValue
+            ExtensionCount = jj + NewValue
         End If
 
         Dim ee As Double = 0
@@ -296,7 +296,7 @@ Partial Public Class Form1
                 ii += 1
             Loop
             If l = True Then
-                ElapsedSeconds -= 1
+                ExtensionCount -= 1
                 ii = ee
                 Do Until vege(ii) = ""
                     vege(ii) = vege(ii + 1)
@@ -494,7 +494,7 @@ Partial Public Class Form1
                 End If
                 BaseCount += 1
             Loop
-            ElapsedSeconds = jj + NewValue
+            ExtensionCount = jj + NewValue
         End If
 
         Dim ee As Double = 0
@@ -509,7 +509,7 @@ Partial Public Class Form1
                 ii += 1
             Loop
             If l = True Then
-                ElapsedSeconds -= 1
+                ExtensionCount -= 1
                 ii = ee
                 Do Until vege(ii) = ""
                     vege(ii) = vege(ii + 1)

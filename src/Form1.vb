@@ -149,7 +149,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' All three names are Double and start at 0.
     ''' </summary>
-    Private WorkDuration, ThresholdFour, ElapsedSeconds As Double
+    Private IconResetTicks, UpdateCheckTicks, ExtensionCount As Double
     Private t3szabad As Boolean
     Private startItems() As String
     Private star6 As Integer
@@ -170,7 +170,7 @@ Partial Public Class Form1
     ''' assigning a new collection to the field.
     ''' </summary>
     Private FileList As ReadOnlyCollection(Of String)
-    Private IsPaused As Boolean
+    Private AnyExtension As Boolean
     Private LastValue As String
     Private NewValue As Double
     ''' <summary>
