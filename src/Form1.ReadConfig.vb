@@ -313,18 +313,18 @@ Partial Public Class Form1
         Form2.melyik = "FELADAT"
 
         Form2.ListBox1.Items.Clear()
-        ConnectionCommand = szink(index)
-        Do Until Len(ConnectionCommand) = 0
+        RemainingPaths = szink(index)
+        Do Until Len(RemainingPaths) = 0
 
-            SecondCommand = ""
+            NextPath = ""
             ' Every entry, including the last, must end with "¤". Otherwise the scan runs off the
             ' end and Substring throws. An empty string yields an empty list.
-            Do Until ConnectionCommand.Substring(0, 1) = "¤"
-                SecondCommand = SecondCommand + ConnectionCommand.Substring(0, 1)
-                ConnectionCommand = ConnectionCommand.Substring(1)
+            Do Until RemainingPaths.Substring(0, 1) = "¤"
+                NextPath = NextPath + RemainingPaths.Substring(0, 1)
+                RemainingPaths = RemainingPaths.Substring(1)
             Loop
-            ConnectionCommand = ConnectionCommand.Substring(1)
-            Form2.ListBox1.Items.Add(SecondCommand)
+            RemainingPaths = RemainingPaths.Substring(1)
+            Form2.ListBox1.Items.Add(NextPath)
         Loop
         Form2.Text = "Szinkronizálás - " + FileNames(index)
         Form2.TextBox1.Text = FileNames(index)
@@ -343,16 +343,16 @@ Partial Public Class Form1
         Form2.melyik = "BECS"
 
         Form2.ListBox1.Items.Clear()
-        ConnectionCommand = becsmi(index)
-        Do Until Len(ConnectionCommand) = 0
+        RemainingPaths = becsmi(index)
+        Do Until Len(RemainingPaths) = 0
 
-            SecondCommand = ""
-            Do Until ConnectionCommand.Substring(0, 1) = "¤"
-                SecondCommand = SecondCommand + ConnectionCommand.Substring(0, 1)
-                ConnectionCommand = ConnectionCommand.Substring(1)
+            NextPath = ""
+            Do Until RemainingPaths.Substring(0, 1) = "¤"
+                NextPath = NextPath + RemainingPaths.Substring(0, 1)
+                RemainingPaths = RemainingPaths.Substring(1)
             Loop
-            ConnectionCommand = ConnectionCommand.Substring(1)
-            Form2.ListBox1.Items.Add(SecondCommand)
+            RemainingPaths = RemainingPaths.Substring(1)
+            Form2.ListBox1.Items.Add(NextPath)
         Loop
         Form2.Text = "Szinkronizálás - " + becslist(index)
         Form2.TextBox1.Text = becslist(index)
@@ -369,16 +369,16 @@ Partial Public Class Form1
         Form2.melyik = "PROGRAM"
 
         Form2.ListBox1.Items.Clear()
-        ConnectionCommand = szinkprogram(index)
-        Do Until Len(ConnectionCommand) = 0
+        RemainingPaths = szinkprogram(index)
+        Do Until Len(RemainingPaths) = 0
 
-            SecondCommand = ""
-            Do Until ConnectionCommand.Substring(0, 1) = "¤"
-                SecondCommand = SecondCommand + ConnectionCommand.Substring(0, 1)
-                ConnectionCommand = ConnectionCommand.Substring(1)
+            NextPath = ""
+            Do Until RemainingPaths.Substring(0, 1) = "¤"
+                NextPath = NextPath + RemainingPaths.Substring(0, 1)
+                RemainingPaths = RemainingPaths.Substring(1)
             Loop
-            ConnectionCommand = ConnectionCommand.Substring(1)
-            Form2.ListBox1.Items.Add(SecondCommand)
+            RemainingPaths = RemainingPaths.Substring(1)
+            Form2.ListBox1.Items.Add(NextPath)
         Loop
         Form2.Text = "Szinkronizálás - " + PathItems(index)
         Form2.TextBox1.Text = PathItems(index)
@@ -391,16 +391,16 @@ Partial Public Class Form1
 
         If MsgBox("Biztos benne, törli ezt az elemet?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
-            SecondsElapsed = index
+            ShiftIndex = index
             ' Deleting entry 3 copies 4 to 3, 5 to 4, up to 500 to 499. This closes the gap so the
             ' lists stay contiguous for the clearing loops. index must be at most 500, or the
             ' counter passes 500 and never stops.
-            Do Until SecondsElapsed = 500
+            Do Until ShiftIndex = 500
 
-                szink(SecondsElapsed) = szink(SecondsElapsed + 1)
-                FileNames(SecondsElapsed) = FileNames(SecondsElapsed + 1)
-                fich(SecondsElapsed) = fich(SecondsElapsed + 1)
-                SecondsElapsed = SecondsElapsed + 1
+                szink(ShiftIndex) = szink(ShiftIndex + 1)
+                FileNames(ShiftIndex) = FileNames(ShiftIndex + 1)
+                fich(ShiftIndex) = fich(ShiftIndex + 1)
+                ShiftIndex = ShiftIndex + 1
             Loop
             ' The list is one row shorter now, so the view moves up one row. The guard keeps the
             ' value from going below 0.
@@ -440,13 +440,13 @@ Partial Public Class Form1
 
         If MsgBox("Biztos benne, törli ezt az elemet?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
-            SecondsElapsed = index
+            ShiftIndex = index
             ' Keeps becsmi, becslist and becslistch aligned by shifting all three together.
-            Do Until SecondsElapsed = 500
-                becsmi(SecondsElapsed) = becsmi(SecondsElapsed + 1)
-                becslist(SecondsElapsed) = becslist(SecondsElapsed + 1)
-                becslistch(SecondsElapsed) = becslistch(SecondsElapsed + 1)
-                SecondsElapsed = SecondsElapsed + 1
+            Do Until ShiftIndex = 500
+                becsmi(ShiftIndex) = becsmi(ShiftIndex + 1)
+                becslist(ShiftIndex) = becslist(ShiftIndex + 1)
+                becslistch(ShiftIndex) = becslistch(ShiftIndex + 1)
+                ShiftIndex = ShiftIndex + 1
             Loop
             If PanelVerticalScrollBar.Value > 0 Then
                 PanelVerticalScrollBar.Value = PanelVerticalScrollBar.Value - 1
@@ -463,13 +463,13 @@ Partial Public Class Form1
 
         If MsgBox("Biztos benne, törli ezt az elemet?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
-            SecondsElapsed = index
+            ShiftIndex = index
             ' szinkprogram, PathItems and pich share an index, so all three must shift together.
-            Do Until SecondsElapsed = 500
-                szinkprogram(SecondsElapsed) = szinkprogram(SecondsElapsed + 1)
-                PathItems(SecondsElapsed) = PathItems(SecondsElapsed + 1)
-                pich(SecondsElapsed) = pich(SecondsElapsed + 1)
-                SecondsElapsed = SecondsElapsed + 1
+            Do Until ShiftIndex = 500
+                szinkprogram(ShiftIndex) = szinkprogram(ShiftIndex + 1)
+                PathItems(ShiftIndex) = PathItems(ShiftIndex + 1)
+                pich(ShiftIndex) = pich(ShiftIndex + 1)
+                ShiftIndex = ShiftIndex + 1
             Loop
             If ItemScrollBar.Value > 0 Then
                 ItemScrollBar.Value = ItemScrollBar.Value - 1

@@ -142,16 +142,12 @@ Partial Public Class Form1
     Friend WithEvents SegmentWorker As System.ComponentModel.BackgroundWorker
 
     Public FadeLevel As Double
-    ''' <summary>
-    ''' Both names are String.
-    ''' </summary>
-    Private currentFileName, ConnectionCommand As String
+    Private RemainingPaths As String
     ''' <summary>
     ''' All three names are Double and start at 0.
     ''' </summary>
     Private IconResetTicks, UpdateCheckTicks, ExtensionCount As Double
     Private t3szabad As Boolean
-    Private startItems() As String
     Private star6 As Integer
     ''' <summary>
     ''' All three are String and stay Nothing until assigned.
@@ -177,9 +173,9 @@ Partial Public Class Form1
     ''' Both are Boolean and start False.
     ''' </summary>
     Public mindigeeee, mindigeeee1 As Boolean
-    Private SecondCommand As String
+    Private NextPath As String
     Public mittoltfel As String
-    Private SecondsElapsed As Double
+    Private ShiftIndex As Double
     Private hiba As Boolean
     Private buffer As String
     Dim SubtotalOne As Double
