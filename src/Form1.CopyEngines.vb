@@ -13,7 +13,7 @@ Partial Public Class Form1
         While InStr(ff, "\") <> 0
             ff = ff.Substring(InStr(ff, "\"))
         End While
-        MessageText = hova & "\" & ff
+        TargetFile = hova & "\" & ff
         ' A missing source does nothing: no status text, no copy, nothing added to kiment.
         If My.Computer.FileSystem.FileExists(honnan) = True Then
             ' Long paths are cut to their last 90 characters. The percent uses Math.Round, which
@@ -23,12 +23,12 @@ Partial Public Class Form1
             Else
                 mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan
             End If
-            If My.Computer.FileSystem.FileExists(MessageText) = True Then
+            If My.Computer.FileSystem.FileExists(TargetFile) = True Then
                 ' The parsing below expects the culture string to be the date, one space, then
                 ' hours:minutes:seconds, and reads each field character by character up to its
                 ' separator.
                 _sourceTime = FileDateTime(honnan).ToString
-                _targetTime = FileDateTime(MessageText).ToString
+                _targetTime = FileDateTime(TargetFile).ToString
                 _sourcePart = ""
                 _targetPart = ""
                 'eltároltam két különbéző stringben két különbéző dátumot
@@ -87,7 +87,7 @@ Partial Public Class Form1
                 ' With mindene True no szabademasolni check is made. A newer target needs a
                 ' choice; otherwise the source overwrites the target.
                 If mindene = True Then
-                    If FileDateTime(honnan) < FileDateTime(MessageText) Then
+                    If FileDateTime(honnan) < FileDateTime(TargetFile) Then
                         ' When mindigeeee is True the dialog is not shown and whatever eredmeny
                         ' already holds is applied, so one answer covers all later files.
                         If mindigeeee = False Then
@@ -100,39 +100,39 @@ Partial Public Class Form1
                         End If
                         Select Case eredmeny
                             Case 1
-                                FileCopy(honnan, MessageText)
-                                kiment = kiment & MessageText & "|"
+                                FileCopy(honnan, TargetFile)
+                                kiment = kiment & TargetFile & "|"
                             Case 2
                                 ' Copying back overwrites the source, so the source path is the
                                 ' one recorded.
-                                FileCopy(MessageText, honnan)
+                                FileCopy(TargetFile, honnan)
                                 kiment = kiment & honnan & "|"
                             Case 3
                                 Exit Sub
                         End Select
                         Exit Sub
                     Else
-                        FileCopy(honnan, MessageText)
-                        kiment = kiment & MessageText & "|"
+                        FileCopy(honnan, TargetFile)
+                        kiment = kiment & TargetFile & "|"
                     End If
                 End If
             Else
                 If mindene = True Then
-                    FileCopy(honnan, MessageText)
-                    kiment = kiment & MessageText & "|"
+                    FileCopy(honnan, TargetFile)
+                    kiment = kiment & TargetFile & "|"
                 End If
             End If
             ' With mindene False every copy first clears mostigennem and calls
-            ' szabademasolni(MessageText); the copy goes ahead only if mostigennem is True
+            ' szabademasolni(TargetFile); the copy goes ahead only if mostigennem is True
             ' afterwards.
             If mindene = False Then
-                If My.Computer.FileSystem.FileExists(MessageText) = True Then
-                    If FileDateTime(honnan) < FileDateTime(MessageText) Then
+                If My.Computer.FileSystem.FileExists(TargetFile) = True Then
+                    If FileDateTime(honnan) < FileDateTime(TargetFile) Then
                         If mindigeeee = False Then
                             ' If szabademasolni leaves mostigennem False the file is skipped
                             ' before any prompt is shown.
                             mostigennem = False
-                            szabademasolni(MessageText)
+                            szabademasolni(TargetFile)
                             If mostigennem = True Then
                                 Form5.Label2.Text = "(" & honnan & ")"
                                 form5m = True
@@ -146,16 +146,16 @@ Partial Public Class Form1
                         Select Case eredmeny
                             Case 1
                                 mostigennem = False
-                                szabademasolni(MessageText)
+                                szabademasolni(TargetFile)
                                 If mostigennem = True Then
-                                    FileCopy(honnan, MessageText)
-                                    kiment = kiment & MessageText & "|"
+                                    FileCopy(honnan, TargetFile)
+                                    kiment = kiment & TargetFile & "|"
                                 End If
                             Case 2
                                 mostigennem = False
-                                szabademasolni(MessageText)
+                                szabademasolni(TargetFile)
                                 If mostigennem = True Then
-                                    FileCopy(MessageText, honnan)
+                                    FileCopy(TargetFile, honnan)
                                     kiment = kiment & honnan & "|"
                                 End If
                             Case 3
@@ -163,18 +163,18 @@ Partial Public Class Form1
                         End Select
                     Else
                         mostigennem = False
-                        szabademasolni(MessageText)
+                        szabademasolni(TargetFile)
                         If mostigennem = True Then
-                            FileCopy(honnan, MessageText)
-                            kiment = kiment & MessageText & "|"
+                            FileCopy(honnan, TargetFile)
+                            kiment = kiment & TargetFile & "|"
                         End If
                     End If
                 Else
                     mostigennem = False
-                    szabademasolni(MessageText)
+                    szabademasolni(TargetFile)
                     If mostigennem = True Then
-                        FileCopy(honnan, MessageText)
-                        kiment = kiment & MessageText & "|"
+                        FileCopy(honnan, TargetFile)
+                        kiment = kiment & TargetFile & "|"
                     End If
                 End If
             End If
@@ -190,16 +190,16 @@ Partial Public Class Form1
         While InStr(ff, "\") <> 0
             ff = ff.Substring(InStr(ff, "\"))
         End While
-        MessageText = hova & "\" & ff
+        TargetFile = hova & "\" & ff
         If My.Computer.FileSystem.FileExists(honnan) = True Then
             If Len(honnan) > 90 Then
                 mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
             Else
                 mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan
             End If
-            If My.Computer.FileSystem.FileExists(MessageText) = True Then
+            If My.Computer.FileSystem.FileExists(TargetFile) = True Then
                 _sourceTime = FileDateTime(honnan).ToString
-                _targetTime = FileDateTime(MessageText).ToString
+                _targetTime = FileDateTime(TargetFile).ToString
                 _sourcePart = ""
                 _targetPart = ""
                 'eltároltam két különbéző stringben két különbéző dátumot
@@ -251,29 +251,29 @@ Partial Public Class Form1
                 ' With mindene True the overwrite is direct; otherwise szabademasolni must set
                 ' mostigennem True first.
                 If mindene = True Then
-                    FileCopy(honnan, MessageText)
-                    kiment = kiment & MessageText & "|"
+                    FileCopy(honnan, TargetFile)
+                    kiment = kiment & TargetFile & "|"
                 Else
                     mostigennem = False
-                    szabademasolni(MessageText)
+                    szabademasolni(TargetFile)
                     If mostigennem = True Then
-                        FileCopy(honnan, MessageText)
-                        kiment = kiment & MessageText & "|"
+                        FileCopy(honnan, TargetFile)
+                        kiment = kiment & TargetFile & "|"
                     End If
                 End If
             Else
                 ' A missing target is created in either mode, gated by szabademasolni only when
                 ' mindene is False.
                 If mindene = True Then
-                    FileCopy(honnan, MessageText)
-                    kiment = kiment & MessageText & "|"
+                    FileCopy(honnan, TargetFile)
+                    kiment = kiment & TargetFile & "|"
                 End If
                 If mindene = False Then
                     mostigennem = False
-                    szabademasolni(MessageText)
+                    szabademasolni(TargetFile)
                     If mostigennem = True Then
-                        FileCopy(honnan, MessageText)
-                        kiment = kiment & MessageText & "|"
+                        FileCopy(honnan, TargetFile)
+                        kiment = kiment & TargetFile & "|"
                     End If
                 End If
             End If
@@ -290,16 +290,16 @@ Partial Public Class Form1
         While InStr(ff, "\") <> 0
             ff = ff.Substring(InStr(ff, "\"))
         End While
-        MessageText = hova & "\" & ff
+        TargetFile = hova & "\" & ff
         If My.Computer.FileSystem.FileExists(honnan) = True Then
             If Len(honnan) > 90 Then
                 mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan.ToString.Substring(Len(honnan) - 90)
             Else
                 mithajt(7) = "FO|" & Math.Round(ProgressBar2.Value / ProgressBar2.Maximum * 100) & "%   " & "Másolás folyamatban: " & honnan
             End If
-            If My.Computer.FileSystem.FileExists(MessageText) = True Then
+            If My.Computer.FileSystem.FileExists(TargetFile) = True Then
                 _sourceTime = FileDateTime(honnan).ToString
-                _targetTime = FileDateTime(MessageText).ToString
+                _targetTime = FileDateTime(TargetFile).ToString
                 _sourcePart = ""
                 _targetPart = ""
                 'eltároltam két különbéző stringben két különbéző dátumot
@@ -350,7 +350,7 @@ Partial Public Class Form1
 
 
                 If mindene = True Then
-                    If FileDateTime(honnan) < FileDateTime(MessageText) Then
+                    If FileDateTime(honnan) < FileDateTime(TargetFile) Then
                         If mindigeeee = False Then
                             Form5.Label2.Text = "(" & honnan & ")"
                             form5m = True
@@ -359,10 +359,10 @@ Partial Public Class Form1
                         End If
                         Select Case eredmeny
                             Case 1
-                                FileCopy(honnan, MessageText)
-                                kiment = kiment & MessageText & "|"
+                                FileCopy(honnan, TargetFile)
+                                kiment = kiment & TargetFile & "|"
                             Case 2
-                                FileCopy(MessageText, honnan)
+                                FileCopy(TargetFile, honnan)
                                 kiment = kiment & honnan & "|"
                             Case 3
                                 Exit Sub
@@ -371,7 +371,7 @@ Partial Public Class Form1
                     Else
                         ' Reached only after the five-second check, so "older" here means more
                         ' than five seconds older or on a different date text.
-                        If FileDateTime(honnan) > FileDateTime(MessageText) Then
+                        If FileDateTime(honnan) > FileDateTime(TargetFile) Then
                             If mindigeeee1 = False Then
                                 Form5.Label2.Text = "(" & honnan & ")"
                                 form5m = False
@@ -382,35 +382,35 @@ Partial Public Class Form1
                             ' decides an older-target file.
                             Select Case eredmeny1
                                 Case 1
-                                    FileCopy(honnan, MessageText)
-                                    kiment = kiment & MessageText & "|"
+                                    FileCopy(honnan, TargetFile)
+                                    kiment = kiment & TargetFile & "|"
                                 Case 2
-                                    FileCopy(MessageText, honnan)
+                                    FileCopy(TargetFile, honnan)
                                     kiment = kiment & honnan & "|"
                                 Case 3
                                     Exit Sub
                             End Select
                             Exit Sub
                         Else
-                            FileCopy(honnan, MessageText)
-                            kiment = kiment & MessageText & "|"
+                            FileCopy(honnan, TargetFile)
+                            kiment = kiment & TargetFile & "|"
                         End If
                     End If
                 End If
             Else
                 If mindene = True Then
-                    FileCopy(honnan, MessageText)
-                    kiment = kiment & MessageText & "|"
+                    FileCopy(honnan, TargetFile)
+                    kiment = kiment & TargetFile & "|"
                 End If
             End If
             ' Runs only when mindene is False; the mindene True branches above either copied
             ' already or exited.
             If mindene = False Then
-                If My.Computer.FileSystem.FileExists(MessageText) = True Then
-                    If FileDateTime(honnan) < FileDateTime(MessageText) Then
+                If My.Computer.FileSystem.FileExists(TargetFile) = True Then
+                    If FileDateTime(honnan) < FileDateTime(TargetFile) Then
                         If mindigeeee = False Then
                             mostigennem = False
-                            szabademasolni(MessageText)
+                            szabademasolni(TargetFile)
                             If mostigennem = True Then
                                 form5m = True
                                 Form5.Label2.Text = "(" & honnan & ")"
@@ -422,16 +422,16 @@ Partial Public Class Form1
                         Select Case eredmeny
                             Case 1
                                 mostigennem = False
-                                szabademasolni(MessageText)
+                                szabademasolni(TargetFile)
                                 If mostigennem = True Then
-                                    FileCopy(honnan, MessageText)
-                                    kiment = kiment & MessageText & "|"
+                                    FileCopy(honnan, TargetFile)
+                                    kiment = kiment & TargetFile & "|"
                                 End If
                             Case 2
                                 mostigennem = False
-                                szabademasolni(MessageText)
+                                szabademasolni(TargetFile)
                                 If mostigennem = True Then
-                                    FileCopy(MessageText, honnan)
+                                    FileCopy(TargetFile, honnan)
                                     kiment = kiment & honnan & "|"
                                 End If
                             Case 3
@@ -440,10 +440,10 @@ Partial Public Class Form1
                     Else
                         ' Same order as the newer case: szabademasolni gates the prompt, then
                         ' gates each chosen copy again.
-                        If FileDateTime(honnan) > FileDateTime(MessageText) Then
+                        If FileDateTime(honnan) > FileDateTime(TargetFile) Then
                             If mindigeeee1 = False Then
                                 mostigennem = False
-                                szabademasolni(MessageText)
+                                szabademasolni(TargetFile)
                                 If mostigennem = True Then
                                     Form5.Label2.Text = "(" & honnan & ")"
                                     form5m = False
@@ -455,16 +455,16 @@ Partial Public Class Form1
                             Select Case eredmeny1
                                 Case 1
                                     mostigennem = False
-                                    szabademasolni(MessageText)
+                                    szabademasolni(TargetFile)
                                     If mostigennem = True Then
-                                        FileCopy(honnan, MessageText)
-                                        kiment = kiment & MessageText & "|"
+                                        FileCopy(honnan, TargetFile)
+                                        kiment = kiment & TargetFile & "|"
                                     End If
                                 Case 2
                                     mostigennem = False
-                                    szabademasolni(MessageText)
+                                    szabademasolni(TargetFile)
                                     If mostigennem = True Then
-                                        FileCopy(MessageText, honnan)
+                                        FileCopy(TargetFile, honnan)
                                         kiment = kiment & honnan & "|"
                                     End If
                                 Case 3
@@ -472,19 +472,19 @@ Partial Public Class Form1
                             End Select
                         Else
                             mostigennem = False
-                            szabademasolni(MessageText)
+                            szabademasolni(TargetFile)
                             If mostigennem = True Then
-                                FileCopy(honnan, MessageText)
-                                kiment = kiment & MessageText & "|"
+                                FileCopy(honnan, TargetFile)
+                                kiment = kiment & TargetFile & "|"
                             End If
                         End If
                     End If
                 Else
                     mostigennem = False
-                    szabademasolni(MessageText)
+                    szabademasolni(TargetFile)
                     If mostigennem = True Then
-                        FileCopy(honnan, MessageText)
-                        kiment = kiment & MessageText & "|"
+                        FileCopy(honnan, TargetFile)
+                        kiment = kiment & TargetFile & "|"
                     End If
                 End If
             End If

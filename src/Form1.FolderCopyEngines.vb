@@ -17,8 +17,7 @@ Partial Public Class Form1
             bhonnan = bhonnan.Substring(InStr(bhonnan, "\"))
         End While
 
-        ' MessageText holds the target path here, not message text.
-        MessageText = hova & "\" & bhonnan
+        TargetFile = hova & "\" & bhonnan
 
         If My.Computer.FileSystem.FileExists(honnan) Then
 
@@ -29,9 +28,9 @@ Partial Public Class Form1
                 mithajt(7) = "FO|" & Math.Round((ProgressBar2.Value / ProgressBar2.Maximum) * 100) & "%   Másolás folyamatban: " & honnan
             End If
 
-            If My.Computer.FileSystem.FileExists(MessageText) Then
+            If My.Computer.FileSystem.FileExists(TargetFile) Then
                 _sourceTime = FileDateTime(honnan).ToString
-                _targetTime = FileDateTime(MessageText).ToString
+                _targetTime = FileDateTime(TargetFile).ToString
                 _sourcePart = ""
                 _targetPart = ""
 
@@ -88,7 +87,7 @@ Partial Public Class Form1
                 End If
 
                 If mindene Then
-                    If FileDateTime(honnan) > FileDateTime(MessageText) Then
+                    If FileDateTime(honnan) > FileDateTime(TargetFile) Then
                         ' When mindigeeee1 is True the dialog is skipped and the previous eredmeny1
                         ' answer is applied again.
                         If mindigeeee1 = False Then
@@ -102,12 +101,12 @@ Partial Public Class Form1
                         ' they are.
                         Select Case eredmeny1
                             Case 1
-                                FileCopy(honnan, MessageText)
+                                FileCopy(honnan, TargetFile)
                                 ' kiment collects every written path, each followed by "|".
-                                kiment = kiment & MessageText & "|"
+                                kiment = kiment & TargetFile & "|"
 
                             Case 2
-                                FileCopy(MessageText, honnan)
+                                FileCopy(TargetFile, honnan)
                                 kiment = kiment & honnan & "|"
 
                             Case 3
@@ -119,24 +118,24 @@ Partial Public Class Form1
                     Else
                         ' Here the target is not older than the source, yet it is overwritten
                         ' without asking.
-                        FileCopy(honnan, MessageText)
-                        kiment = kiment & MessageText & "|"
+                        FileCopy(honnan, TargetFile)
+                        kiment = kiment & TargetFile & "|"
                     End If
                 End If
             Else
                 If mindene Then
-                    FileCopy(honnan, MessageText)
-                    kiment = kiment & MessageText & "|"
+                    FileCopy(honnan, TargetFile)
+                    kiment = kiment & TargetFile & "|"
                 End If
             End If
 
             If mindene = False Then
-                If My.Computer.FileSystem.FileExists(MessageText) Then
-                    If FileDateTime(honnan) > FileDateTime(MessageText) Then
+                If My.Computer.FileSystem.FileExists(TargetFile) Then
+                    If FileDateTime(honnan) > FileDateTime(TargetFile) Then
                         If mindigeeee1 = False Then
                             mostigennem = False
                             ' The dialog is shown only for files that pass the vege check.
-                            szabademasolni(MessageText)
+                            szabademasolni(TargetFile)
                             If mostigennem Then
                                 Form5.Label2.Text = "(" & honnan & ")"
                                 form5m = False
@@ -151,17 +150,17 @@ Partial Public Class Form1
                         Select Case eredmeny1
                             Case 1
                                 mostigennem = False
-                                szabademasolni(MessageText)
+                                szabademasolni(TargetFile)
                                 If mostigennem Then
-                                    FileCopy(honnan, MessageText)
-                                    kiment = kiment & MessageText & "|"
+                                    FileCopy(honnan, TargetFile)
+                                    kiment = kiment & TargetFile & "|"
                                 End If
 
                             Case 2
                                 mostigennem = False
-                                szabademasolni(MessageText)
+                                szabademasolni(TargetFile)
                                 If mostigennem Then
-                                    FileCopy(MessageText, honnan)
+                                    FileCopy(TargetFile, honnan)
                                     kiment = kiment & honnan & "|"
                                 End If
 
@@ -171,18 +170,18 @@ Partial Public Class Form1
                         Exit Sub
                     Else
                         mostigennem = False
-                        szabademasolni(MessageText)
+                        szabademasolni(TargetFile)
                         If mostigennem Then
-                            FileCopy(honnan, MessageText)
-                            kiment = kiment & MessageText & "|"
+                            FileCopy(honnan, TargetFile)
+                            kiment = kiment & TargetFile & "|"
                         End If
                     End If
                 Else
                     mostigennem = False
-                    szabademasolni(MessageText)
+                    szabademasolni(TargetFile)
                     If mostigennem Then
-                        FileCopy(honnan, MessageText)
-                        kiment = kiment & MessageText & "|"
+                        FileCopy(honnan, TargetFile)
+                        kiment = kiment & TargetFile & "|"
                     End If
                 End If
             End If
@@ -202,7 +201,7 @@ Partial Public Class Form1
 
         ' Only the file name is kept, so the upload lands directly in almappa whatever local
         ' folder it came from.
-        MessageText = "/" & bhonnan
+        TargetFile = "/" & bhonnan
 
         If My.Computer.FileSystem.FileExists(honnan) Then
             If Len(honnan) > 90 Then
@@ -212,12 +211,12 @@ Partial Public Class Form1
             End If
 
             If mindene Then
-                feltolt(honnan, "ftp://" & tebo3teftp & ":" & tebo4teftp & "@" & tebo2teftp & almappa & MessageText)
+                feltolt(honnan, "ftp://" & tebo3teftp & ":" & tebo4teftp & "@" & tebo2teftp & almappa & TargetFile)
             Else
                 mostigennem = False
                 szabademasolni(honnan)
                 If mostigennem Then
-                    feltolt(honnan, "ftp://" & tebo3teftp & ":" & tebo4teftp & "@" & tebo2teftp & almappa & MessageText)
+                    feltolt(honnan, "ftp://" & tebo3teftp & ":" & tebo4teftp & "@" & tebo2teftp & almappa & TargetFile)
                 Else
                     Exit Sub
                 End If
@@ -237,7 +236,7 @@ Partial Public Class Form1
             bhonnan = bhonnan.Substring(InStr(bhonnan, "\"))
         End While
 
-        MessageText = "/" & bhonnan
+        TargetFile = "/" & bhonnan
 
         If My.Computer.FileSystem.FileExists(honnan) Then
             If Len(honnan) > 90 Then
@@ -247,12 +246,12 @@ Partial Public Class Form1
             End If
 
             If mindene Then
-                sftp.Upload(honnan, almappa & MessageText)
+                sftp.Upload(honnan, almappa & TargetFile)
             Else
                 mostigennem = False
                 szabademasolni(honnan)
                 If mostigennem Then
-                    sftp.Upload(honnan, almappa & MessageText)
+                    sftp.Upload(honnan, almappa & TargetFile)
                 Else
                     Exit Sub
                 End If

@@ -184,7 +184,7 @@ Partial Public Class Form1
     Private _sourcePath, _targetPath As String
     Private filenum As Double
     Private mindene As Boolean
-    Private buffer1, MessageText As String
+    Private buffer1, TargetFile As String
     Private buffer2 As String
     Private QueryText As String
     Private SubtotalTwo As Double
