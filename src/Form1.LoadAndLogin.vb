@@ -306,7 +306,7 @@ ujraindul:
         FtpHost = ReadFieldToken()
         FtpPassword = ReadFieldToken()
         FtpUser = ReadFieldToken()
-        alma = ReadFieldToken()
+        szervermappa = ReadFieldToken()
 
         On Error GoTo hibas1
 
@@ -317,7 +317,7 @@ ujraindul:
         Dim oneLine2 As String
         Dim filename2$
 
-        My.Computer.Network.DownloadFile(("ftp://" + FtpUser + ":" + FtpPassword + "@" + FtpHost + alma + "/" + FileName + ".skr"), honnanindul & "\" & FileName & ".skr", "", "", False, 100000, True)
+        My.Computer.Network.DownloadFile(("ftp://" + FtpUser + ":" + FtpPassword + "@" + FtpHost + szervermappa + "/" + FileName + ".skr"), honnanindul & "\" & FileName & ".skr", "", "", False, 100000, True)
 
         filePath = honnanindul & "\" & FileName & ".skr"
         FileNum = FreeFile()
@@ -381,7 +381,7 @@ hibas1:
         FtpHost = ReadFieldToken()
         FtpPassword = ReadFieldToken()
         FtpUser = ReadFieldToken()
-        alma = ReadFieldToken()
+        szervermappa = ReadFieldToken()
 
         On Error GoTo hiba
         Dim FileNum As String
@@ -391,7 +391,7 @@ hibas1:
         Dim oneLine2 As String
         Dim filename2$
 
-        sleltolt(FtpHost, FtpUser, FtpPassword, alma + "/" + FileName + ".skr", honnanindul & "\" & FileName & ".skr")
+        sleltolt(FtpHost, FtpUser, FtpPassword, szervermappa + "/" + FileName + ".skr", honnanindul & "\" & FileName & ".skr")
 
         filePath = honnanindul & "\" & FileName & ".skr"
         FileNum = FreeFile()

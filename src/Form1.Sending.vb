@@ -48,7 +48,7 @@ Partial Public Class Form1
     ''' Uploads a packed file to the file exchange of the logged-in user.
     ''' </summary>
     Private Sub feltoltfile(ByVal zip As String)
-        cserefeltolt(zip, utolsoresz(zip), Protocol, FtpHost, FtpPassword, FtpUser, alma)
+        cserefeltolt(zip, utolsoresz(zip), Protocol, FtpHost, FtpPassword, FtpUser, szervermappa)
         My.Computer.FileSystem.DeleteFile(zip)
     End Sub
 
@@ -56,7 +56,7 @@ Partial Public Class Form1
     ''' Uploads a packed file on the open SFTP session of becsomagol1.
     ''' </summary>
     Private Sub feltoltfiles(ByVal zip As String, ByVal sftp As Jscape.Sftp.Sftp)
-        sftp.Upload(zip, alma & "/" & utolsoresz(zip))
+        sftp.Upload(zip, szervermappa & "/" & utolsoresz(zip))
         My.Computer.FileSystem.DeleteFile(zip)
     End Sub
 
@@ -88,13 +88,13 @@ Partial Public Class Form1
             FileOpen(fnum, helyi, OpenMode.Output)
             PrintLine(fnum, fajlkuld.ListBox1.Items.Count)
             FileClose(fnum)
-            cserefeltolt(helyi, nev & ".zip.skr", Protocol, FtpHost, FtpPassword, FtpUser, alma)
+            cserefeltolt(helyi, nev & ".zip.skr", Protocol, FtpHost, FtpPassword, FtpUser, szervermappa)
         Loop
         For Each cimzett In fajlkuld.ListBox1.Items
             Dim regi As String = ""
             If kapottletolt(cimzett, helyi) Then regi = My.Computer.FileSystem.ReadAllText(helyi)
             My.Computer.FileSystem.WriteAllText(helyi, regi & sorok, False)
-            cserefeltolt(helyi, cimzett & ".kapott.skr", Protocol, FtpHost, FtpPassword, FtpUser, alma)
+            cserefeltolt(helyi, cimzett & ".kapott.skr", Protocol, FtpHost, FtpPassword, FtpUser, szervermappa)
         Next
         My.Computer.FileSystem.DeleteFile(helyi)
         Exit Sub
@@ -107,7 +107,7 @@ hiba:
     ''' </summary>
     Private Function kapottletolt(ByVal kinek As String, ByVal helyi As String) As Boolean
         Try
-            csereletolt(kinek & ".kapott.skr", helyi, Protocol, FtpHost, FtpPassword, FtpUser, alma)
+            csereletolt(kinek & ".kapott.skr", helyi, Protocol, FtpHost, FtpPassword, FtpUser, szervermappa)
             Return My.Computer.FileSystem.FileExists(helyi)
         Catch ex As Exception
             Return False
@@ -125,7 +125,7 @@ hiba:
         Dim helyi As String = honnanindul & "\kapott.skr"
         If Not kapottletolt(felhasznalonev, helyi) Then Exit Sub
         On Error Resume Next
-        cseretorol(felhasznalonev & ".kapott.skr", Protocol, FtpHost, FtpPassword, FtpUser, alma)
+        cseretorol(felhasznalonev & ".kapott.skr", Protocol, FtpHost, FtpPassword, FtpUser, szervermappa)
         On Error GoTo 0
         Dim sor As String
         For Each sor In My.Computer.FileSystem.ReadAllText(helyi).Split(New String() {vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
@@ -183,9 +183,9 @@ hiba:
                     If FtpHost = "" Then
                         My.Computer.Network.DownloadFile("ftp://" & "ftpuser:<password>" & "@ftp.uw.hu" & "/Szinkronizalas/" & bwaleli1(se) & ".zip", zip, "", "", False, 100000, True)
                     ElseIf Protocol = "FTP" Then
-                        csereletolt(bwaleli1(se) & ".zip", zip, Protocol, FtpHost, FtpPassword, FtpUser, alma)
+                        csereletolt(bwaleli1(se) & ".zip", zip, Protocol, FtpHost, FtpPassword, FtpUser, szervermappa)
                     Else
-                        sleltolttorolis(FtpHost, FtpUser, FtpPassword, alma & "/" & bwaleli1(se) & ".zip", zip)
+                        sleltolttorolis(FtpHost, FtpUser, FtpPassword, szervermappa & "/" & bwaleli1(se) & ".zip", zip)
                     End If
                     Shell(Chr(34) & honnanindul & "\7za" & Chr(34) & " x " & Chr(34) & zip & Chr(34) & " -o" & Chr(34) & hova & Chr(34) & " -r -y", AppWinStyle.Hide, True)
                     My.Computer.FileSystem.DeleteFile(zip)

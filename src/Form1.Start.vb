@@ -527,7 +527,7 @@ Partial Public Class Form1
         If FtpHost = "" Then
             PrintLine(ut, felhasznalonev & "<>" & Password & "<>" & "normal" & "<>")
         Else
-            PrintLine(ut, felhasznalonev & "<>" & Password & "<>" & Protocol & "<>" & FtpHost & "<>" & FtpPassword & "<>" & FtpUser & "<>" & alma & "<>")
+            PrintLine(ut, felhasznalonev & "<>" & Password & "<>" & Protocol & "<>" & FtpHost & "<>" & FtpPassword & "<>" & FtpUser & "<>" & szervermappa & "<>")
         End If
 
         FileClose(ut)

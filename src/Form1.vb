@@ -158,7 +158,7 @@ Partial Public Class Form1
     Public ablakmeretx As Double
     Public Protocol As String
     Public ablakmerety As Double
-    Public alma As String
+    Public szervermappa As String
     Private almappa As String
     Public eredmeny1 As Integer
     ''' <summary>

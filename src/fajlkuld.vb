@@ -87,7 +87,7 @@ Public Class fajlkuld
     End Sub
 
     Public Sub bbb()
-        ftplista("ftp://" & Form1.FtpHost & Form1.alma & "/", Form1.FtpUser, Form1.FtpPassword)
+        ftplista("ftp://" & Form1.FtpHost & Form1.szervermappa & "/", Form1.FtpUser, Form1.FtpPassword)
     End Sub
 
     Public Sub ccc()
@@ -95,7 +95,7 @@ Public Class fajlkuld
             Dim sftp As New Jscape.Sftp.Sftp(New Jscape.Ssh.SshParameters(Form1.FtpHost, Form1.FtpUser, Form1.FtpPassword))
             sftp.LicenseKey = Form1.jscape
             sftp.Connect()
-            felvesz(sftp.GetNameListing(Form1.alma & "/"))
+            felvesz(sftp.GetNameListing(Form1.szervermappa & "/"))
             sftp.Disconnect()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)

@@ -14,7 +14,7 @@ Public Class jelszo
             Exit Sub
         End If
         Try
-            Form1.jelszofeltolt(Form1.felhasznalonev, TextBox2.Text, Form1.Protocol, Form1.FtpHost, Form1.FtpPassword, Form1.FtpUser, Form1.alma)
+            Form1.jelszofeltolt(Form1.felhasznalonev, TextBox2.Text, Form1.Protocol, Form1.FtpHost, Form1.FtpPassword, Form1.FtpUser, Form1.szervermappa)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
             Exit Sub

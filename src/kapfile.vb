@@ -58,7 +58,7 @@ Public Class kapfile
         t5 = Form1.FtpPassword
         t4 = Form1.FtpHost
         miii = Form1.Protocol
-        am = Form1.alma
+        am = Form1.szervermappa
         f1 = Form1
         FtpDownloadWorker.RunWorkerAsync()
 
@@ -152,7 +152,7 @@ hiba:
         t5 = Form1.FtpPassword
         t4 = Form1.FtpHost
         miii = Form1.Protocol
-        am = Form1.alma
+        am = Form1.szervermappa
         f1 = Form1
         LocalCopyWorker.RunWorkerAsync()
 
@@ -473,7 +473,7 @@ hiba:
         t5 = Form1.FtpPassword
         t4 = Form1.FtpHost
         miii = Form1.Protocol
-        am = Form1.alma
+        am = Form1.szervermappa
         f1 = Form1
         LocalCopyWorker.RunWorkerAsync()
 

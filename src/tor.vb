@@ -15,7 +15,7 @@ Public Class tor
         End If
         If MsgBox("Biztosan törli a(z) " & Form1.felhasznalonev & " felhasználót?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
         Try
-            Form1.cseretorol(Form1.felhasznalonev & ".skr", Form1.Protocol, Form1.FtpHost, Form1.FtpPassword, Form1.FtpUser, Form1.alma)
+            Form1.cseretorol(Form1.felhasznalonev & ".skr", Form1.Protocol, Form1.FtpHost, Form1.FtpPassword, Form1.FtpUser, Form1.szervermappa)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
             Exit Sub
