@@ -158,7 +158,7 @@ Partial Public Class Form1
             End If
         Else
             MsgBox("Csatlakozzon az internethez!", MsgBoxStyle.Critical)
-            star6 = 1
+            StartRetryTicks = 1
         End If
     End Sub
 
@@ -178,7 +178,7 @@ Partial Public Class Form1
             Else
                 Me.Text = "Szinkronizálás  -  Nincs bejelentkezve"
             End If
-            If star6 = 0 Then START.Enabled = False
+            If StartRetryTicks = 0 Then START.Enabled = False
         End If
 
         If star(2) = "s" Then
@@ -190,14 +190,14 @@ Partial Public Class Form1
             star(5) = ""
             BejelentkezésToolStripMenuItem_Click(Nothing, Nothing)
         End If
-        If star6 > 0 Then
-            star6 = star6 + 1
-            If star6 > 1000 Then
+        If StartRetryTicks > 0 Then
+            StartRetryTicks = StartRetryTicks + 1
+            If StartRetryTicks > 1000 Then
                 If My.Computer.Network.IsAvailable Then
-                    star6 = 0
+                    StartRetryTicks = 0
                     STARTING.RunWorkerAsync()
                 Else
-                    star6 = 1
+                    StartRetryTicks = 1
                 End If
             End If
         End If

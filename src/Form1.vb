@@ -148,7 +148,7 @@ Partial Public Class Form1
     ''' </summary>
     Private IconResetTicks, UpdateCheckTicks, ExtensionCount As Double
     Private t3szabad As Boolean
-    Private star6 As Integer
+    Private StartRetryTicks As Integer
     ''' <summary>
     ''' All three are String and stay Nothing until assigned.
     ''' </summary>
