@@ -664,8 +664,8 @@ Upload:
             mindene = True
         Else
             mindene = False
-            LastValue = Filters(idi)
-            Do Until LastValue = ""
+            RemainingExtensions = Filters(idi)
+            Do Until RemainingExtensions = ""
                 vege(k) = bt1()
                 k = k + 1
             Loop

@@ -54,10 +54,10 @@ Partial Public Class Form1
                 While BaseCount <> sza()
                     If elemekch(BaseCount) = True Then
                         ' An entry with ";" yields several extensions. Each bt1() call adds one,
-                        ' and the loop ends only once LastValue is empty, so bt1 must use it up.
+                        ' and the loop ends only once RemainingExtensions is empty, so bt1 must use it up.
                         If InStr(elemek(BaseCount), ";") <> 0 Then
-                            LastValue = elemek(BaseCount)
-                            While LastValue <> ""
+                            RemainingExtensions = elemek(BaseCount)
+                            While RemainingExtensions <> ""
                                 ' Slots are filled from l5 + NewValue. For example, a first entry
                                 ' giving 3 parts fills slots 0 to 2. NewValue then drops from 3 to
                                 ' 2 and l5 rises to 1, so the next entry lands in slot 3.

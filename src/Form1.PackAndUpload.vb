@@ -63,11 +63,11 @@ Partial Public Class Form1
                     Do While BaseCount <> sza()
                         If elemekch(BaseCount) = True Then
                             ' An entry containing ";" yields several extensions through bt1. The
-                            ' loop ends only when LastValue becomes empty, and nothing else inside
-                            ' it changes LastValue.
+                            ' loop ends only when RemainingExtensions becomes empty, and nothing else inside
+                            ' it changes RemainingExtensions.
                             If InStr(elemek(BaseCount), ";") <> 0 Then
-                                LastValue = elemek(BaseCount)
-                                Do While LastValue <> ""
+                                RemainingExtensions = elemek(BaseCount)
+                                Do While RemainingExtensions <> ""
                                     vege(cc + NewValue) = bt1()
                                     NewValue = NewValue + 1
                                 Loop
@@ -499,8 +499,8 @@ Partial Public Class Form1
                     Do While BaseCount <> sza()
                         If elemekch(BaseCount) = True Then
                             If InStr(elemek(BaseCount), ";") <> 0 Then
-                                LastValue = elemek(BaseCount)
-                                Do While LastValue <> ""
+                                RemainingExtensions = elemek(BaseCount)
+                                Do While RemainingExtensions <> ""
                                     vege(cc + NewValue) = bt1()
                                     NewValue = NewValue + 1
                                 Loop
@@ -716,8 +716,8 @@ VEGE:
                     Do While BaseCount <> sza()
                         If elemekch(BaseCount) = True Then
                             If InStr(elemek(BaseCount), ";") <> 0 Then
-                                LastValue = elemek(BaseCount)
-                                Do While LastValue <> ""
+                                RemainingExtensions = elemek(BaseCount)
+                                Do While RemainingExtensions <> ""
                                     vege(cc + NewValue) = bt1()
                                     NewValue = NewValue + 1
                                 Loop
@@ -1070,8 +1070,8 @@ VEGE:
                     Do While BaseCount <> sza()
                         If elemekch(BaseCount) = True Then
                             If InStr(elemek(BaseCount), ";") <> 0 Then
-                                LastValue = elemek(BaseCount)
-                                Do While LastValue <> ""
+                                RemainingExtensions = elemek(BaseCount)
+                                Do While RemainingExtensions <> ""
                                     vege(cc + NewValue) = bt1()
                                     NewValue = NewValue + 1
                                 Loop

@@ -32,14 +32,14 @@ Partial Public Class Form1
     End Function
 
     ''' <summary>
-    ''' Takes the first extension of LastValue, the text before its first ";" without the leading
-    ''' "*.", and leaves the rest in LastValue. "*.tex;*.bib;" gives "tex", then "bib". A last
+    ''' Takes the first extension of RemainingExtensions, the text before its first ";" without the leading
+    ''' "*.", and leaves the rest in RemainingExtensions. "*.tex;*.bib;" gives "tex", then "bib". A last
     ''' extension typed without its ";" ("*.doc;*.xls") is read as if it had one.
     ''' </summary>
     Private Function bt1() As String
-        If InStr(LastValue, ";") = 0 Then LastValue = LastValue & ";"
-        bt1 = LastValue.Substring(0, InStr(LastValue, ";") - 1).Substring(2)
-        LastValue = LastValue.Substring(InStr(LastValue, ";"))
+        If InStr(RemainingExtensions, ";") = 0 Then RemainingExtensions = RemainingExtensions & ";"
+        bt1 = RemainingExtensions.Substring(0, InStr(RemainingExtensions, ";") - 1).Substring(2)
+        RemainingExtensions = RemainingExtensions.Substring(InStr(RemainingExtensions, ";"))
     End Function
 
     ''' <summary>
@@ -73,10 +73,10 @@ Partial Public Class Form1
                 Do While BaseCount <> sza()
                     If elemekch(BaseCount) = True Then
                         If InStr(elemek(BaseCount), ";") <> 0 Then
-                            LastValue = elemek(BaseCount)
-                            ' This loop ends only when bt1() leaves LastValue empty, since nothing
+                            RemainingExtensions = elemek(BaseCount)
+                            ' This loop ends only when bt1() leaves RemainingExtensions empty, since nothing
                             ' else in the loop changes it.
-                            Do Until LastValue = ""
+                            Do Until RemainingExtensions = ""
                                 vege(jj + NewValue) = bt1()
                                 NewValue += 1
                             Loop
@@ -267,8 +267,8 @@ Partial Public Class Form1
             Do While BaseCount <> sza()
                 If elemekch(BaseCount) = True Then
                     If InStr(elemek(BaseCount), ";") <> 0 Then
-                        LastValue = elemek(BaseCount)
-                        Do Until LastValue = ""
+                        RemainingExtensions = elemek(BaseCount)
+                        Do Until RemainingExtensions = ""
                             vege(jj + NewValue) = bt1()
                             NewValue += 1
                         Loop
@@ -480,8 +480,8 @@ Partial Public Class Form1
             Do While BaseCount <> sza()
                 If elemekch(BaseCount) = True Then
                     If InStr(elemek(BaseCount), ";") <> 0 Then
-                        LastValue = elemek(BaseCount)
-                        Do Until LastValue = ""
+                        RemainingExtensions = elemek(BaseCount)
+                        Do Until RemainingExtensions = ""
                             vege(jj + NewValue) = bt1()
                             NewValue += 1
                         Loop

@@ -167,7 +167,7 @@ Partial Public Class Form1
     ''' </summary>
     Private FileList As ReadOnlyCollection(Of String)
     Private AnyExtension As Boolean
-    Private LastValue As String
+    Private RemainingExtensions As String
     Private NewValue As Double
     ''' <summary>
     ''' Both are Boolean and start False.
