@@ -591,10 +591,10 @@ Upload:
             Timer3Ticks = 5000
             CheckForUpdates()
         End If
-        UpdateCheckTicks += 1
-        If UpdateCheckTicks > 24000 Then
+        UpdateRecheckTicks += 1
+        If UpdateRecheckTicks > 24000 Then
             CheckForUpdates()
-            UpdateCheckTicks = 0
+            UpdateRecheckTicks = 0
         End If
         IconResetTicks += 1
         If IconResetTicks > 8000 Then

@@ -253,7 +253,7 @@ hiba:
             Me.Update()
             On Error GoTo hiba
 
-            UpdateCheckTicks = 0
+            UpdateRecheckTicks = 0
             If My.Computer.Network.IsAvailable Then
                 letolt("http://updates.example/Szinkronizalas/version.txt", honnanindul & "\version1.txt")
                 buffer1 = ""

@@ -146,7 +146,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' All three names are Double and start at 0.
     ''' </summary>
-    Private IconResetTicks, UpdateCheckTicks, ExtensionCount As Double
+    Private IconResetTicks, UpdateRecheckTicks, ExtensionCount As Double
     Private t3szabad As Boolean
     Private StartRetryTicks As Integer
     ''' <summary>
