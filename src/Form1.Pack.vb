@@ -54,10 +54,10 @@ Partial Public Class Form1
                 While BaseCount <> sza()
                     If elemekch(BaseCount) = True Then
                         ' An entry with ";" yields several extensions. Each bt1() call adds one,
-                        ' and the loop ends only once LastValue is empty, so bt1 must use it up.
+                        ' and the loop ends only once RemainingExtensions is empty, so bt1 must use it up.
                         If InStr(elemek(BaseCount), ";") <> 0 Then
-                            LastValue = elemek(BaseCount)
-                            While LastValue <> ""
+                            RemainingExtensions = elemek(BaseCount)
+                            While RemainingExtensions <> ""
                                 ' Slots are filled from l5 + NewValue. For example, a first entry
                                 ' giving 3 parts fills slots 0 to 2. NewValue then drops from 3 to
                                 ' 2 and l5 rises to 1, so the next entry lands in slot 3.
@@ -75,9 +75,9 @@ Partial Public Class Form1
                     End If
                     BaseCount += 1
                 End While
-                ' ElapsedSeconds holds how many extensions were written, and the duplicate pass
+                ' ExtensionCount holds how many extensions were written, and the duplicate pass
                 ' below keeps it in step.
-                ElapsedSeconds = l5 + NewValue
+                ExtensionCount = l5 + NewValue
             End If
             ' Removes a repeated extension so the same "*.ext" pattern isn't passed to 7za twice.
             ' Each entry is compared only with the entries before it.
@@ -94,7 +94,7 @@ Partial Public Class Form1
                     l2 += 1
                 End While
                 If isDuplicate = True Then
-                    ElapsedSeconds -= 1
+                    ExtensionCount -= 1
                     l2 = l1
                     ' Shifts every later entry one slot left over the repeat, carrying the empty
                     ' terminator along.

@@ -32,14 +32,14 @@ Partial Public Class Form1
     End Function
 
     ''' <summary>
-    ''' Takes the first extension of LastValue, the text before its first ";" without the leading
-    ''' "*.", and leaves the rest in LastValue. "*.tex;*.bib;" gives "tex", then "bib". A last
+    ''' Takes the first extension of RemainingExtensions, the text before its first ";" without the leading
+    ''' "*.", and leaves the rest in RemainingExtensions. "*.tex;*.bib;" gives "tex", then "bib". A last
     ''' extension typed without its ";" ("*.doc;*.xls") is read as if it had one.
     ''' </summary>
     Private Function bt1() As String
-        If InStr(LastValue, ";") = 0 Then LastValue = LastValue & ";"
-        bt1 = LastValue.Substring(0, InStr(LastValue, ";") - 1).Substring(2)
-        LastValue = LastValue.Substring(InStr(LastValue, ";"))
+        If InStr(RemainingExtensions, ";") = 0 Then RemainingExtensions = RemainingExtensions & ";"
+        bt1 = RemainingExtensions.Substring(0, InStr(RemainingExtensions, ";") - 1).Substring(2)
+        RemainingExtensions = RemainingExtensions.Substring(InStr(RemainingExtensions, ";"))
     End Function
 
     ''' <summary>
@@ -73,10 +73,10 @@ Partial Public Class Form1
                 Do While BaseCount <> sza()
                     If elemekch(BaseCount) = True Then
                         If InStr(elemek(BaseCount), ";") <> 0 Then
-                            LastValue = elemek(BaseCount)
-                            ' This loop ends only when bt1() leaves LastValue empty, since nothing
+                            RemainingExtensions = elemek(BaseCount)
+                            ' This loop ends only when bt1() leaves RemainingExtensions empty, since nothing
                             ' else in the loop changes it.
-                            Do Until LastValue = ""
+                            Do Until RemainingExtensions = ""
                                 vege(jj + NewValue) = bt1()
                                 NewValue += 1
                             Loop
@@ -94,8 +94,8 @@ Partial Public Class Form1
                     End If
                     BaseCount += 1
                 Loop
-                ' ElapsedSeconds holds the number of entries written to vege, not a time.
-                ElapsedSeconds = jj + NewValue
+                ' ExtensionCount holds the number of entries written to vege.
+                ExtensionCount = jj + NewValue
             End If
             Dim ee As Double = 0
             ' vege ends at its first empty slot, so the array must always hold one within its
@@ -112,7 +112,7 @@ Partial Public Class Form1
                     ii += 1
                 Loop
                 If isDuplicate = True Then
-                    ElapsedSeconds -= 1
+                    ExtensionCount -= 1
                     ii = ee
                     Do Until vege(ii) = ""
                         vege(ii) = vege(ii + 1)
@@ -267,8 +267,8 @@ Partial Public Class Form1
             Do While BaseCount <> sza()
                 If elemekch(BaseCount) = True Then
                     If InStr(elemek(BaseCount), ";") <> 0 Then
-                        LastValue = elemek(BaseCount)
-                        Do Until LastValue = ""
+                        RemainingExtensions = elemek(BaseCount)
+                        Do Until RemainingExtensions = ""
                             vege(jj + NewValue) = bt1()
                             NewValue += 1
                         Loop
@@ -281,7 +281,7 @@ Partial Public Class Form1
                 End If
                 BaseCount += 1
             Loop
-            ElapsedSeconds = jj + NewValue
+            ExtensionCount = jj + NewValue
         End If
 
         Dim ee As Double = 0
@@ -296,7 +296,7 @@ Partial Public Class Form1
                 ii += 1
             Loop
             If isDuplicate = True Then
-                ElapsedSeconds -= 1
+                ExtensionCount -= 1
                 ii = ee
                 Do Until vege(ii) = ""
                     vege(ii) = vege(ii + 1)
@@ -480,8 +480,8 @@ Partial Public Class Form1
             Do While BaseCount <> sza()
                 If elemekch(BaseCount) = True Then
                     If InStr(elemek(BaseCount), ";") <> 0 Then
-                        LastValue = elemek(BaseCount)
-                        Do Until LastValue = ""
+                        RemainingExtensions = elemek(BaseCount)
+                        Do Until RemainingExtensions = ""
                             vege(jj + NewValue) = bt1()
                             NewValue += 1
                         Loop
@@ -494,7 +494,7 @@ Partial Public Class Form1
                 End If
                 BaseCount += 1
             Loop
-            ElapsedSeconds = jj + NewValue
+            ExtensionCount = jj + NewValue
         End If
 
         Dim ee As Double = 0
@@ -509,7 +509,7 @@ Partial Public Class Form1
                 ii += 1
             Loop
             If isDuplicate = True Then
-                ElapsedSeconds -= 1
+                ExtensionCount -= 1
                 ii = ee
                 Do Until vege(ii) = ""
                     vege(ii) = vege(ii + 1)

@@ -142,17 +142,13 @@ Partial Public Class Form1
     Friend WithEvents SegmentWorker As System.ComponentModel.BackgroundWorker
 
     Public FadeLevel As Double
-    ''' <summary>
-    ''' Both names are String.
-    ''' </summary>
-    Private currentFileName, ConnectionCommand As String
+    Private RemainingPaths As String
     ''' <summary>
     ''' All three names are Double and start at 0.
     ''' </summary>
-    Private WorkDuration, ThresholdFour, ElapsedSeconds As Double
+    Private IconResetTicks, UpdateRecheckTicks, ExtensionCount As Double
     Private t3szabad As Boolean
-    Private startItems() As String
-    Private star6 As Integer
+    Private StartRetryTicks As Integer
     ''' <summary>
     ''' All three are String and stay Nothing until assigned.
     ''' </summary>
@@ -162,7 +158,7 @@ Partial Public Class Form1
     Public ablakmeretx As Double
     Public Protocol As String
     Public ablakmerety As Double
-    Public alma As String
+    Public szervermappa As String
     Private almappa As String
     Public eredmeny1 As Integer
     ''' <summary>
@@ -170,16 +166,16 @@ Partial Public Class Form1
     ''' assigning a new collection to the field.
     ''' </summary>
     Private FileList As ReadOnlyCollection(Of String)
-    Private IsPaused As Boolean
-    Private LastValue As String
+    Private AnyExtension As Boolean
+    Private RemainingExtensions As String
     Private NewValue As Double
     ''' <summary>
     ''' Both are Boolean and start False.
     ''' </summary>
     Public mindigeeee, mindigeeee1 As Boolean
-    Private SecondCommand As String
+    Private NextPath As String
     Public mittoltfel As String
-    Private SecondsElapsed As Double
+    Private ShiftIndex As Double
     Private hiba As Boolean
     Private buffer As String
     Dim SubtotalOne As Double
@@ -188,7 +184,7 @@ Partial Public Class Form1
     Private _sourcePath, _targetPath As String
     Private filenum As Double
     Private mindene As Boolean
-    Private buffer1, MessageText As String
+    Private buffer1, TargetFile As String
     Private buffer2 As String
     Private QueryText As String
     Private SubtotalTwo As Double

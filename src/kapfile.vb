@@ -58,7 +58,7 @@ Public Class kapfile
         ftpjelszo = Form1.FtpPassword
         ftpkiszolgalo = Form1.FtpHost
         protokoll = Form1.Protocol
-        ftpmappa = Form1.alma
+        ftpmappa = Form1.szervermappa
         f1 = Form1
         FtpDownloadWorker.RunWorkerAsync()
 
@@ -152,7 +152,7 @@ hiba:
         ftpjelszo = Form1.FtpPassword
         ftpkiszolgalo = Form1.FtpHost
         protokoll = Form1.Protocol
-        ftpmappa = Form1.alma
+        ftpmappa = Form1.szervermappa
         f1 = Form1
         LocalCopyWorker.RunWorkerAsync()
 
@@ -473,7 +473,7 @@ hiba:
         ftpjelszo = Form1.FtpPassword
         ftpkiszolgalo = Form1.FtpHost
         protokoll = Form1.Protocol
-        ftpmappa = Form1.alma
+        ftpmappa = Form1.szervermappa
         f1 = Form1
         LocalCopyWorker.RunWorkerAsync()
 
