@@ -232,7 +232,7 @@ Partial Public Class Form1
         Me.Opacity = FadeLevel
         megjelenit.Enabled = True
         Me.Update()
-        Milliseconds = True
+        UpdatePromptClosed = True
         NotifyIcon1.Icon = Me.Icon
         NotifyIcon1.Visible = True
         NotifyIcon1.Text = "Szinkronizálás"

@@ -277,9 +277,9 @@ hiba:
                     FileClose(filenum)
                     Dim szam2 As Double = CDbl(buffer1)
                     If szam2 < szam Then
-                        Milliseconds = 0
+                        UpdatePromptClosed = 0
                         If MsgBox("A Szinkronizálás nevű programnak megjelent egy új verziója. Le kívánja tölteni?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                            Milliseconds = 1
+                            UpdatePromptClosed = 1
                             If My.Computer.FileSystem.FileExists(honnanindul & "\Szinkronizalas.lnk") Then letolt("https://updates.example/Szinkronizalas/Szinkronizalas.lnk", honnanindul & "\Szinkronizalas.lnk")
                             SaveConfig(honnanindul & "\szinkronizal.skr")
                             letolt("http://updates.example/Szinkronizalas/version.txt", honnanindul & "\version.txt")
@@ -287,13 +287,13 @@ hiba:
                             Shell(Convert.ToChar(34) & honnanindul & "\Update.exe" & Convert.ToChar(34), AppWinStyle.NormalFocus)
                             End
                         End If
-                        Milliseconds = 1
+                        UpdatePromptClosed = 1
                         t3szabad = 0
                     End If
                 Else
-                    Milliseconds = 0
+                    UpdatePromptClosed = 0
                     If MsgBox("A Szinkronizálás nevű programnak megjelent egy új verziója. Le kívánja tölteni?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                        Milliseconds = 1
+                        UpdatePromptClosed = 1
                         If My.Computer.FileSystem.FileExists(honnanindul & "\Szinkronizalas.lnk") Then letolt("https://updates.example/Szinkronizalas/Szinkronizalas.lnk", honnanindul & "\Szinkronizalas.lnk")
                         SaveConfig(honnanindul & "\szinkronizal.skr")
                         letolt("http://updates.example/Szinkronizalas/version.txt", honnanindul & "\version.txt")
@@ -301,7 +301,7 @@ hiba:
                         Shell(Convert.ToChar(34) & honnanindul & "\Update.exe" & Convert.ToChar(34), AppWinStyle.NormalFocus)
                         End
                     End If
-                    Milliseconds = 1
+                    UpdatePromptClosed = 1
                     t3szabad = 0
                 End If
             End If

@@ -240,7 +240,7 @@ Partial Public Class Form1
     Private OtherText As String
     Private HoverPanel As String
     Private csekolhate As Boolean
-    Private Milliseconds As Boolean
+    Private UpdatePromptClosed As Boolean
     Public tebo2teftp As String
     Public tebo2tesftp As String
     Public tebo3teftp As String
