@@ -6,7 +6,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
 
-    Dim OffsetValue#
+    Dim LastRunHour#
 
 
     Private Sub UpdateLastRun(ByVal idi)

@@ -213,14 +213,14 @@ Partial Public Class Form1
                 s = s.Substring(1)
             Loop
             s = s.Substring(1)
-            Year = sbuf
+            LastRunYear = sbuf
             sbuf = ""
             Do Until s.Substring(0, 1) = "."
                 sbuf = sbuf & s.Substring(0, 1)
                 s = s.Substring(1)
             Loop
             s = s.Substring(1)
-            Month = sbuf
+            LastRunMonth = sbuf
             sbuf = ""
             Do Until s.Substring(0, 1) = "."
                 sbuf = sbuf & s.Substring(0, 1)
@@ -229,15 +229,15 @@ Partial Public Class Form1
             s = s.Substring(1)
             ' The second skip drops the space after the third dot, before the hour.
             s = s.Substring(1)
-            Day = sbuf
+            LastRunDay = sbuf
             sbuf = ""
             Do Until s.Substring(0, 1) = ":"
                 sbuf = sbuf & s.Substring(0, 1)
                 s = s.Substring(1)
             Loop
             s = s.Substring(1)
-            OffsetValue = sbuf
-            PageValue = s
+            LastRunHour = sbuf
+            LastRunMinute = s
             '-----------------------------------------------
             Select Case idozit(idi)
                 Case "Naponta"
@@ -389,14 +389,14 @@ Partial Public Class Form1
                 s = s.Substring(1)
             Loop
             s = s.Substring(1)
-            ExpiryYear = sbuf
+            DueYear = sbuf
             sbuf = ""
             Do Until s.Substring(0, 1) = "."
                 sbuf = sbuf & s.Substring(0, 1)
                 s = s.Substring(1)
             Loop
             s = s.Substring(1)
-            ExpiryMonth = sbuf
+            DueMonth = sbuf
             sbuf = ""
             Do Until s.Substring(0, 1) = "."
                 sbuf = sbuf & s.Substring(0, 1)
@@ -404,9 +404,9 @@ Partial Public Class Form1
             Loop
             s = s.Substring(1)
             s = s.Substring(1)
-            ExpiryDay = sbuf
+            DueDay = sbuf
             '-------------------------------
-            If (ExpiryYear <> Year) Or (ExpiryMonth <> Month) Or (ExpiryDay <> Day) Then
+            If (DueYear <> LastRunYear) Or (DueMonth <> LastRunMonth) Or (DueDay <> LastRunDay) Then
                 BeginInvoke(New MethodInvoker(Sub() megjelenit.Enabled = False))
                 ' Runs before the prompt, so it happens whether or not the user accepts the
                 ' catch-up backup.

@@ -208,13 +208,13 @@ Partial Public Class Form1
     ''' <summary>
     ''' As Double covers all eight names, and each starts at 0.
     ''' </summary>
-    Private Year As Double
-    Private Month As Double
-    Private Day As Double
-    Private PageValue As Double
-    Private ExpiryYear As Double
-    Private ExpiryMonth As Double
-    Private ExpiryDay As Double
+    Private LastRunYear As Double
+    Private LastRunMonth As Double
+    Private LastRunDay As Double
+    Private LastRunMinute As Double
+    Private DueYear As Double
+    Private DueMonth As Double
+    Private DueDay As Double
     Public mire As Double
     Public megjelen As Integer
     Public csomagolboo As Boolean
