@@ -567,28 +567,28 @@ Upload:
         Form7.Show()
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        ' The form hides on the first tick after timer2enabled is set.
-        If timer2enabled Then
+        ' The form hides on the first tick after HideOnNextTick is set.
+        If HideOnNextTick Then
             Me.Hide()
-            timer2enabled = False
+            HideOnNextTick = False
         End If
         If SyncWorker1.IsBusy = False And SyncWorker2.IsBusy = False And SyncWorker3.IsBusy = False And SyncWorker4.IsBusy = False And SyncWorker5.IsBusy = False And PackWorker.IsBusy = False And SyncWorker7.IsBusy = False And SyncWorkerEight.IsBusy = False And SyncWorkerNine.IsBusy = False Then
             If BWale.IsBusy = False And Form9.CopyWorker.IsBusy = False And Form9.ScanWorker.IsBusy = False And kapfile.FtpDownloadWorker.IsBusy = False And kapfile.ArchiveExtractWorker.IsBusy = False And Worker10.IsBusy = False And STARTING.IsBusy = False Then
                 ' This counter advances only while every worker is idle, so timer1ellen runs after
                 ' 200 consecutive idle ticks.
-                tttimer1 += 1
-                If tttimer1 >= 200 Then
-                    tttimer1 = 0
+                IdleTicks += 1
+                If IdleTicks >= 200 Then
+                    IdleTicks = 0
                     timer1ellen()
                 End If
             End If
         End If
-        If Timer3Ticks < 2500 Then
-            Timer3Ticks += 1
+        If UpdateCheckTicks < 2500 Then
+            UpdateCheckTicks += 1
         End If
         ' Jumping to 5000 stops the counter for good, so this update check runs only once.
-        If Timer3Ticks = 2500 Then
-            Timer3Ticks = 5000
+        If UpdateCheckTicks = 2500 Then
+            UpdateCheckTicks = 5000
             CheckForUpdates()
         End If
         ThresholdFour += 1

@@ -211,7 +211,7 @@ Partial Public Class Form1
         tebo6tesftp = NextToken()
         ' Only ever turns the flag on; an unchecked menu item leaves its previous value.
         If EraseToolStripMenuItem.Checked = True Then
-            timer2enabled = True
+            HideOnNextTick = True
 
         End If
         ' Runs only after every array is filled, because the list views draw from them.

@@ -219,9 +219,9 @@ Partial Public Class Form1
     Public megjelen As Integer
     Public csomagolboo As Boolean
     Private FinishText, kiment, AddTarget As String
-    Private timer2enabled As Boolean
+    Private HideOnNextTick As Boolean
 
-    Private tttimer1, Timer3Ticks As Double
+    Private IdleTicks, UpdateCheckTicks As Double
     Public felhasznalonev As String
     Public fajlkuldment As String 'legyen-e fájlküldési ellenőrzés
     Private PathLink As String
