@@ -188,17 +188,17 @@ Partial Public Class Form1
         If mithajt(42) = "VVV" Then
             ProgressTimer.Enabled = False
             mithajt(42) = ""
-            ' Build a comma-separated list of the selected kapfile entries.
-            For se As Integer = 1 To JumpIndex
-                If FileSelected(se) Then KeepFlagsTwo = KeepFlagsTwo & kapfile.filek1(se) & ", "
+            ' Build a comma-separated list of the kapfile entries downloaded automatically.
+            For se As Integer = 1 To IncomingCount
+                If AutoDownloaded(se) Then AutoDownloadedNames = AutoDownloadedNames & kapfile.filek1(se) & ", "
             Next
-            If KeepFlagsTwo <> "" Then
+            If AutoDownloadedNames <> "" Then
                 ' Drop the trailing ", ". Example: "a.txt, b.txt, " becomes "a.txt, b.txt".
-                KeepFlagsTwo = KeepFlagsTwo.Substring(0, Len(KeepFlagsTwo) - 2)
+                AutoDownloadedNames = AutoDownloadedNames.Substring(0, Len(AutoDownloadedNames) - 2)
             End If
-            ' The downloaded-files notice appears only when something was selected and jelez is
+            ' The downloaded-files notice appears only when something was downloaded and jelez is
             ' below 3.
-            If KeepFlagsTwo <> "" And jelez < 3 Then
+            If AutoDownloadedNames <> "" And jelez < 3 Then
                 ' ablakmeretx = 0 means the maximized size of bejelentkez has not been measured
                 ' yet. The form is maximized invisibly at opacity 0 to read that size once.
                 If ablakmeretx = 0 Then
@@ -214,27 +214,27 @@ Partial Public Class Form1
                     bejelentkez.Dispose()
                 End If
                 merre = 1
-                HeightValue = 0
+                NoticeHeight = 0
                 ' lf starts at zero size and an off-screen position, so nothing shows before LFEL
                 ' takes over.
                 lf.Height = 0
                 lf.Width = 0
                 FadeLevel = 0
-                LoaderWidth = 0
+                NoticeWidth = 0
                 lf.Top = 10000
                 lf.Left = 10000
-                lf.Label1.Text = "A szinkronizálás a következő fájlokat töltötte le: " & KeepFlagsTwo
+                lf.Label1.Text = "A szinkronizálás a következő fájlokat töltötte le: " & AutoDownloadedNames
                 lf.Show()
                 lf.Focus()
                 LFEL.Enabled = True
                 AnimationTimer.Enabled = False
             End If
             ' Each removal shifts later entries down by one, so II counts the removals made so
-            ' far. Example: with items 2 and 4 selected, Remove(2) runs first, then Remove(4 - 1),
+            ' far. Example: with items 2 and 4 downloaded, Remove(2) runs first, then Remove(4 - 1),
             ' because the old item 4 now sits at position 3.
             Dim II As Integer = 0
-            For se As Integer = 1 To JumpIndex
-                If FileSelected(se) Then
+            For se As Integer = 1 To IncomingCount
+                If AutoDownloaded(se) Then
                     kapfile.filek1.Remove(se - II)
                     kapfile.filek2.Remove(se - II)
                     kapfile.filek3.Remove(se - II)

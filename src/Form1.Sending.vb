@@ -138,10 +138,10 @@ hiba:
         Next
         My.Computer.FileSystem.DeleteFile(helyi)
         If kapfile.filek1.Count = 0 Then Exit Sub
-        JumpIndex = kapfile.filek1.Count
-        KeepFlagsTwo = ""
-        For se As Integer = 1 To JumpIndex
-            FileSelected(se) = False
+        IncomingCount = kapfile.filek1.Count
+        AutoDownloadedNames = ""
+        For se As Integer = 1 To IncomingCount
+            AutoDownloaded(se) = False
             bwaleli1(se) = kapfile.filek1(se)
             bwalehely(se) = kapfile.filek4(se)
             bwalefel(se) = kapfile.filek2(se)
@@ -158,7 +158,7 @@ hiba:
     ''' when its sender filter is on. A file already at the target is kept when FirstIndex is 2.
     ''' </summary>
     Private Sub BWale_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BWale.DoWork
-        For se As Integer = 1 To JumpIndex
+        For se As Integer = 1 To IncomingCount
             Dim hova As String = ""
             Dim i As Integer = 1
             Do Until autle(i) = ""
@@ -189,7 +189,7 @@ hiba:
                     End If
                     Shell(Chr(34) & honnanindul & "\7za" & Chr(34) & " x " & Chr(34) & zip & Chr(34) & " -o" & Chr(34) & hova & Chr(34) & " -r -y", AppWinStyle.Hide, True)
                     My.Computer.FileSystem.DeleteFile(zip)
-                    FileSelected(se) = True
+                    AutoDownloaded(se) = True
                 Catch ex As Exception
                 End Try
             End If
@@ -215,10 +215,10 @@ hiba:
     ''' </summary>
     Private Sub LFEL_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LFEL.Tick
         If merre = 1 Then
-            LoaderWidth = 250
-            If HeightValue < 100 Then HeightValue = HeightValue + 5
+            NoticeWidth = 250
+            If NoticeHeight < 100 Then NoticeHeight = NoticeHeight + 5
             If FadeLevel < 1 Then FadeLevel = FadeLevel + 0.05
-            If HeightValue >= 100 And FadeLevel >= 1 Then
+            If NoticeHeight >= 100 And FadeLevel >= 1 Then
                 LFEL.Enabled = False
                 AnimationTimer.Enabled = True
             End If
@@ -230,10 +230,10 @@ hiba:
                 Exit Sub
             End If
         End If
-        lf.Width = LoaderWidth
-        lf.Height = HeightValue
-        lf.Left = ablakmeretx - LoaderWidth
-        lf.Top = ablakmerety - HeightValue
+        lf.Width = NoticeWidth
+        lf.Height = NoticeHeight
+        lf.Left = ablakmeretx - NoticeWidth
+        lf.Top = ablakmerety - NoticeHeight
         lf.Opacity = FadeLevel
     End Sub
 

@@ -36,7 +36,7 @@ Partial Public Class Form1
     Public PathItems(1000) As String, pich(1000) As Boolean
     Dim mithajt(100) As String, LogLines As New Collection(Of String)
     Public autle(1000) As String, autlehely(1000) As String, autlech(1000) As Boolean
-    Dim FileSelected(1000) As Boolean
+    Dim AutoDownloaded(1000) As Boolean
     Dim FileCollection As New Collection, FileCollectionTwo As New Collection
     Public becslist(1000) As String, becslistch(1000) As Boolean, becsmi(1000) As String
     Public autlefelh(1000) As String, AutoCopySourcesChanged(1000) As Boolean

@@ -227,12 +227,12 @@ Partial Public Class Form1
     Private PathLink As String
     Public CheckFrequency, gyakoritimer As Double
     Private BufferOne, buf As String
-    Public HeightValue, LoaderWidth As Double
+    Public NoticeHeight, NoticeWidth As Double
     Public merre As Integer
     Public jelez As Integer
     Private TimerSixText, TimerFiveText, TimerFourText As String
-    Private JumpIndex As Double
-    Private KeepFlagsTwo As String
+    Private IncomingCount As Double
+    Private AutoDownloadedNames As String
     Private FirstIndex As Integer
     Private ConfigLine As String
     Private FileName As String

@@ -313,10 +313,10 @@ hiba:
                     bejelentkez.Dispose()
                 End If
                 Form1.merre = 1
-                Form1.HeightValue = 0
+                Form1.NoticeHeight = 0
                 lf.Height = 0
                 lf.Width = 0
-                Form1.LoaderWidth = 0
+                Form1.NoticeWidth = 0
                 Form1.FadeLevel = 0
                 lf.Top = 10000
                 lf.Left = 10000
