@@ -30,7 +30,7 @@ Partial Public Class Form1
         Next
         fajlkuldmentesit()
         jelez = NextToken()
-        FirstIndex = NextToken()
+        OverwriteMode = NextToken()
         Dim slot As Double
         count = NextToken()
         For slot = 1 To count

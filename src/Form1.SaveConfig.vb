@@ -5,7 +5,7 @@ Partial Public Class Form1
         Dim i As Double
         ' The whole configuration is one line of "<>"-separated fields. Field order and the count
         ' fields are the file format, so any change here must match the reader.
-        buffer = fajlkuldment & jelez & "<>" & FirstIndex & "<>"
+        buffer = fajlkuldment & jelez & "<>" & OverwriteMode & "<>"
         i = 1
         ' Counts entries up to the first empty slot. The array needs an empty slot after the last
         ' entry or the index runs past its end. With autle(1) empty the count is 0.

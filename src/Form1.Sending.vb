@@ -155,7 +155,7 @@ hiba:
     ''' <summary>
     ''' Downloads by itself each incoming file that an automatic rule takes: a file rule (autle) by
     ''' its name, an "every file" rule (minden) by its source folder, each only from its senders
-    ''' when its sender filter is on. A file already at the target is kept when FirstIndex is 2.
+    ''' when its sender filter is on. A file already at the target is kept when OverwriteMode is 2.
     ''' </summary>
     Private Sub BWale_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BWale.DoWork
         For se As Integer = 1 To IncomingCount
@@ -176,7 +176,7 @@ hiba:
                 i = i + 1
             Loop
             If hova <> "" Then
-                If FirstIndex = 2 And (My.Computer.FileSystem.FileExists(hova & "\" & bwaleli1(se)) Or My.Computer.FileSystem.DirectoryExists(hova & "\" & bwaleli1(se))) Then Continue For
+                If OverwriteMode = 2 And (My.Computer.FileSystem.FileExists(hova & "\" & bwaleli1(se)) Or My.Computer.FileSystem.DirectoryExists(hova & "\" & bwaleli1(se))) Then Continue For
                 Try
                     If My.Computer.FileSystem.DirectoryExists(hova) = False Then MkDir(hova)
                     Dim zip As String = hova & "\" & bwaleli1(se) & ".zip"

@@ -13,13 +13,13 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ToolStripMenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem16.Click, ÍrjaFelülACélhelyenLévőtToolStripMenuItem.Click
-        FirstIndex = 1
+        OverwriteMode = 1
         firesit()
 
     End Sub
 
     Private Sub ToolStripMenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem19.Click, NeÍrjaFelülACélhelyenLévőtToolStripMenuItem.Click
-        FirstIndex = 2
+        OverwriteMode = 2
         firesit()
     End Sub
 

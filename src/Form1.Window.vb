@@ -148,13 +148,13 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Ticks the "Automatikus fájl letöltése esetén" item of FirstIndex on both menus: 1 overwrite,
+    ''' Ticks the "Automatikus fájl letöltése esetén" item of OverwriteMode on both menus: 1 overwrite,
     ''' 2 keep what is at the target.
     ''' </summary>
     Private Sub firesit()
-        ÍrjaFelülACélhelyenLévőtToolStripMenuItem.Checked = (FirstIndex = 1)
-        ToolStripMenuItem16.Checked = (FirstIndex = 1)
-        NeÍrjaFelülACélhelyenLévőtToolStripMenuItem.Checked = (FirstIndex = 2)
-        ToolStripMenuItem19.Checked = (FirstIndex = 2)
+        ÍrjaFelülACélhelyenLévőtToolStripMenuItem.Checked = (OverwriteMode = 1)
+        ToolStripMenuItem16.Checked = (OverwriteMode = 1)
+        NeÍrjaFelülACélhelyenLévőtToolStripMenuItem.Checked = (OverwriteMode = 2)
+        ToolStripMenuItem19.Checked = (OverwriteMode = 2)
     End Sub
 End Class

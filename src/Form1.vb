@@ -233,7 +233,7 @@ Partial Public Class Form1
     Private TimerSixText, TimerFiveText, TimerFourText As String
     Private IncomingCount As Double
     Private AutoDownloadedNames As String
-    Private FirstIndex As Integer
+    Private OverwriteMode As Integer
     Private ConfigLine As String
     Private FileName As String
     Public Password As String

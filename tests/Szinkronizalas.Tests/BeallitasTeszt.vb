@@ -9,7 +9,7 @@ Public Class BeallitasTeszt
 
     ''' <summary>
     ''' A settings file with every field set, in the order SaveConfig writes them: recipients,
-    ''' jelez, FirstIndex, autle, minden, CheckFrequency, archive format, megjelen, TextBox1,
+    ''' jelez, OverwriteMode, autle, minden, CheckFrequency, archive format, megjelen, TextBox1,
     ''' balot, jobbot, overwrite confirmation, Elrejt (off), FTP, elemek, CheckBox2, FileNames,
     ''' PathItems, Ids (16 fields), becslist, the szink/szinkprogram/becsmi/idtart sections,
     ''' autostart (off), FTP folder, SFTP.
