@@ -79,10 +79,10 @@ Partial Public Class Form1
             elemek(slot) = ""
             slot = slot + 1
         Loop
-        SubtotalTwo = NextToken()
-        ' Runs SubtotalTwo times, and not at all for a count of 0. A negative count never meets
+        EntryCount = NextToken()
+        ' Runs EntryCount times, and not at all for a count of 0. A negative count never meets
         ' the exit test and indexes upward until the array bound throws.
-        Do Until SubtotalOne = SubtotalTwo + 1
+        Do Until SubtotalOne = EntryCount + 1
             elemek(SubtotalOne) = NextToken()
             elemekch(SubtotalOne) = NextToken()
             SubtotalOne = SubtotalOne + 1
@@ -96,8 +96,8 @@ Partial Public Class Form1
         Loop
         SubtotalOne = 1
 
-        SubtotalTwo = NextToken()
-        Do Until SubtotalOne = SubtotalTwo + 1
+        EntryCount = NextToken()
+        Do Until SubtotalOne = EntryCount + 1
             FileNames(SubtotalOne) = NextToken()
             fich(SubtotalOne) = NextToken()
             SubtotalOne = SubtotalOne + 1
@@ -109,8 +109,8 @@ Partial Public Class Form1
         Loop
         SubtotalOne = 1
 
-        SubtotalTwo = NextToken()
-        Do Until SubtotalOne = SubtotalTwo + 1
+        EntryCount = NextToken()
+        Do Until SubtotalOne = EntryCount + 1
             PathItems(SubtotalOne) = NextToken()
             pich(SubtotalOne) = NextToken()
             SubtotalOne = SubtotalOne + 1
@@ -122,8 +122,8 @@ Partial Public Class Form1
         Loop
         SubtotalOne = 1
 
-        SubtotalTwo = NextToken()
-        Do Until SubtotalOne = SubtotalTwo + 1
+        EntryCount = NextToken()
+        Do Until SubtotalOne = EntryCount + 1
             Ids(SubtotalOne) = NextToken()
             utora(SubtotalOne) = NextToken()
             idozit(SubtotalOne) = NextToken()
@@ -149,8 +149,8 @@ Partial Public Class Form1
         Loop
         SubtotalOne = 1
 
-        SubtotalTwo = NextToken()
-        Do Until SubtotalOne = SubtotalTwo + 1
+        EntryCount = NextToken()
+        Do Until SubtotalOne = EntryCount + 1
             becslist(SubtotalOne) = NextToken()
             becslistch(SubtotalOne) = NextToken()
             SubtotalOne = SubtotalOne + 1

@@ -191,7 +191,7 @@ Partial Public Class Form1
     Private buffer1, MessageText As String
     Private buffer2 As String
     Private QueryText As String
-    Private SubtotalTwo As Double
+    Private EntryCount As Double
     Private PreviousHash As String
     ''' <summary>
     ''' Unassigned String fields are Nothing. The VB = operator treats Nothing as equal to "", but
