@@ -251,52 +251,52 @@ Partial Public Class Form1
 
     Private Function NextToken()
 
-        QueryText = ""
+        TokenText = ""
         ' InStr is 1-based, so for "ab<>cd<>" it returns 3: the token is the first 2 characters,
         ' "ab", and Substring(4) leaves "cd<>". If no "<>" remains, InStr gives 0 and Substring(0,
         ' -1) throws.
-        QueryText = buffer1.Substring(0, InStr((buffer1), "<>") - 1)
+        TokenText = buffer1.Substring(0, InStr((buffer1), "<>") - 1)
         buffer1 = buffer1.Substring(InStr((buffer1), "<>") + 1)
-        Return QueryText
+        Return TokenText
     End Function
     Private Function ReadFieldToken()
-        QueryText = ""
+        TokenText = ""
         ' Copies one character at a time up to "<>" and skips the two delimiter characters. With
         ' no delimiter left, Substring(0, 2) throws on the short remainder.
         Do Until ConfigLine.Substring(0, 2) = "<>"
-            QueryText = QueryText + ConfigLine.Substring(0, 1)
+            TokenText = TokenText + ConfigLine.Substring(0, 1)
             ConfigLine = ConfigLine.Substring(1)
         Loop
         ConfigLine = ConfigLine.Substring(2)
-        Return QueryText
+        Return TokenText
     End Function
     Private Function ReadPlkToken()
-        QueryText = ""
+        TokenText = ""
         Do Until PathLink.Substring(0, 2) = "<>"
-            QueryText = QueryText + PathLink.Substring(0, 1)
+            TokenText = TokenText + PathLink.Substring(0, 1)
             PathLink = PathLink.Substring(1)
         Loop
         PathLink = PathLink.Substring(2)
-        Return QueryText
+        Return TokenText
     End Function
     Private Function ReadPipeToken()
-        QueryText = ""
+        TokenText = ""
         ' Same scan as the "<>" readers, but the separator is a single "|".
         Do Until BufferOne.Substring(0, 1) = "|"
-            QueryText = QueryText + BufferOne.Substring(0, 1)
+            TokenText = TokenText + BufferOne.Substring(0, 1)
             BufferOne = BufferOne.Substring(1)
         Loop
         BufferOne = BufferOne.Substring(1)
-        Return QueryText
+        Return TokenText
     End Function
     Private Function ReadBufToken()
-        QueryText = ""
+        TokenText = ""
         Do Until buf.Substring(0, 2) = "<>"
-            QueryText = QueryText + buf.Substring(0, 1)
+            TokenText = TokenText + buf.Substring(0, 1)
             buf = buf.Substring(1)
         Loop
         buf = buf.Substring(2)
-        Return QueryText
+        Return TokenText
     End Function
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         AddTarget = "FELADAT"

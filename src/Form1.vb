@@ -190,7 +190,7 @@ Partial Public Class Form1
     Private mindene As Boolean
     Private buffer1, MessageText As String
     Private buffer2 As String
-    Private QueryText As String
+    Private TokenText As String
     Private EntryCount As Double
     Private PreviousHash As String
     ''' <summary>
