@@ -10,7 +10,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Builds a zip archive of each selected source with the bundled 7za and uploads each archive
     ''' right after it is built. aaaa enables the pass over the changed file and path lists, and
-    ''' bbbb enables the pass over LogLines. cccc turns on the extension filter for the LogLines
+    ''' bbbb enables the pass over SendPaths. cccc turns on the extension filter for the SendPaths
     ''' pass only; the first pass takes its filter from CheckBox2. The parameters are untyped, so
     ''' the If tests on them convert the passed value to Boolean at run time.
     ''' </summary>
@@ -472,7 +472,7 @@ Partial Public Class Form1
 
                 End If
             End If
-            ' LogLines pass. Its filter depends only on cccc, not on CheckBox2.
+            ' SendPaths pass. Its filter depends only on cccc, not on CheckBox2.
             If bbbb = True Then
                 Dim dd As New Collection
                 Dim ee As Double
@@ -543,11 +543,11 @@ Partial Public Class Form1
                 Loop
 
                 If mindene Then
-                    ' LogLines is read from index 0, while the Collection that receives the lines
+                    ' SendPaths is read from index 0, while the Collection that receives the lines
                     ' is 1-based. Each line gets a trailing "¤" so the same splitter can be used.
                     ' A line that already contains "¤" is therefore split into several paths.
-                    For aa = 0 To LogLines.Count - 1
-                        dd.Add(LogLines(aa) + "¤")
+                    For aa = 0 To SendPaths.Count - 1
+                        dd.Add(SendPaths(aa) + "¤")
                     Next
                     For aa = 1 To dd.Count
                         masol = dd(aa)
@@ -600,8 +600,8 @@ Partial Public Class Form1
 
                 Else
 
-                    For aa = 0 To LogLines.Count - 1
-                        dd.Add(LogLines(aa) + "¤")
+                    For aa = 0 To SendPaths.Count - 1
+                        dd.Add(SendPaths(aa) + "¤")
                     Next
                     For aa = 1 To dd.Count
                         masol = dd(aa)
@@ -1046,7 +1046,7 @@ VEGE:
 
                 End If
             End If
-            ' LogLines pass for this branch. cccc decides whether the extension filter applies.
+            ' SendPaths pass for this branch. cccc decides whether the extension filter applies.
             If bbbb = True Then
                 Dim dd As New Collection
                 lista22 = ""
@@ -1112,8 +1112,8 @@ VEGE:
                 Loop
                 If mindene Then
                     ' Each line gets a trailing "¤" so the same splitter applies.
-                    For aa = 0 To LogLines.Count - 1
-                        dd.Add(LogLines(aa) + "¤")
+                    For aa = 0 To SendPaths.Count - 1
+                        dd.Add(SendPaths(aa) + "¤")
                     Next
                     For aa = 1 To dd.Count
                         masol = dd(aa)
@@ -1164,8 +1164,8 @@ VEGE:
                         Loop
                     Next
                 Else
-                    For aa = 0 To LogLines.Count - 1
-                        dd.Add(LogLines(aa) + "¤")
+                    For aa = 0 To SendPaths.Count - 1
+                        dd.Add(SendPaths(aa) + "¤")
                     Next
                     For aa = 1 To dd.Count
                         masol = dd(aa)

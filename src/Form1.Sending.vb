@@ -7,14 +7,14 @@ Partial Public Class Form1
     ''' becsomagol1 on SyncWorker7; the progress pump finishes with SynchronizeFiles.
     ''' </summary>
     Public Sub kuldes(ByVal feladatok As Boolean, ByVal fajlok As Boolean, ByVal szures As Boolean)
-        LogLines.Clear()
+        SendPaths.Clear()
         For Each elem As String In fajlkuld.ListBox2.Items
-            LogLines.Add(elem)
+            SendPaths.Add(elem)
         Next
         mittoltfel = ""
         ' The bar steps once per packed item (slot 21) and once at the end (slot 20).
         Dim db As Integer = 1
-        If fajlok Then db = db + LogLines.Count
+        If fajlok Then db = db + SendPaths.Count
         Dim i As Integer = 1
         Do Until Not feladatok Or FileNames(i) = ""
             If fich(i) Then db = db + Split(szink(i), "¤").Length - 1

@@ -34,7 +34,7 @@ Partial Public Class Form1
     Public FileNames(1000) As String, fich(1000) As Boolean
     Public Ids(1000) As String, idtart(1000) As String
     Public PathItems(1000) As String, pich(1000) As Boolean
-    Dim mithajt(100) As String, LogLines As New Collection(Of String)
+    Dim mithajt(100) As String, SendPaths As New Collection(Of String)
     Public autle(1000) As String, autlehely(1000) As String, autlech(1000) As Boolean
     Dim AutoDownloaded(1000) As Boolean
     Dim FileCollection As New Collection, FileCollectionTwo As New Collection
