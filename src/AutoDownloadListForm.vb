@@ -22,7 +22,7 @@ Public Class AutoDownloadListForm
         Loop
         CheckBox1.Checked = Form1.autlech(i)
         Label1.Text = "Letöltés helye: " + Form1.autlehely(i)
-        CheckBox2.Checked = Form1.AutoCopySourcesChanged(i)
+        CheckBox2.Checked = Form1.AutoSenderFilterOn(i)
         ListBox2.Items.Clear()
         ' The sender list is stored with a separator after every name. For example, "anna|bela|"
         ' shows as "anna" and "bela". An empty string means no names.
@@ -57,7 +57,7 @@ Public Class AutoDownloadListForm
         ' off.
         Form1.autlehely(i) = "C:"
         Form1.autlefelh(i) = ""
-        Form1.AutoCopySourcesChanged(i) = False
+        Form1.AutoSenderFilterOn(i) = False
         TextBox1.Text = ""
         ' Selecting the first item makes its settings load into the controls below.
         If ListBox1.SelectedIndex = -1 Then
@@ -81,7 +81,7 @@ Public Class AutoDownloadListForm
             Form1.autlech(i) = Form1.autlech(i + 1)
             Form1.autlehely(i) = Form1.autlehely(i + 1)
             Form1.autlefelh(i) = Form1.autlefelh(i + 1)
-            Form1.AutoCopySourcesChanged(i) = Form1.AutoCopySourcesChanged(i + 1)
+            Form1.AutoSenderFilterOn(i) = Form1.AutoSenderFilterOn(i + 1)
             i = i + 1
         Loop
         If ListBox1.Items.Count > 1 Then
@@ -388,7 +388,7 @@ err:
         Do Until Form1.autle(i) = "" OrElse ListBox1.SelectedItem = Form1.autle(i)
             i = i + 1
         Loop
-        Form1.AutoCopySourcesChanged(i) = CheckBox2.Checked
+        Form1.AutoSenderFilterOn(i) = CheckBox2.Checked
     End Sub
 
     Private Sub CheckBox4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox4.CheckedChanged

@@ -38,7 +38,7 @@ Partial Public Class Form1
             autlehely(slot) = NextToken()
             autlech(slot) = NextToken()
             autlefelh(slot) = NextToken()
-            AutoCopySourcesChanged(slot) = NextToken()
+            AutoSenderFilterOn(slot) = NextToken()
         Next
         count = NextToken()
         For slot = 1 To count

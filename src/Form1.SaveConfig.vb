@@ -17,7 +17,7 @@ Partial Public Class Form1
         i = 1
         Do Until autle(i) = ""
             ' These lists are written only up to the first empty entry, right after their count.
-            buffer = buffer & autle(i) & "<>" & autlehely(i) & "<>" & autlech(i) & "<>" & autlefelh(i) & "<>" & AutoCopySourcesChanged(i) & "<>"
+            buffer = buffer & autle(i) & "<>" & autlehely(i) & "<>" & autlech(i) & "<>" & autlefelh(i) & "<>" & AutoSenderFilterOn(i) & "<>"
             i = i + 1
         Loop
         i = 1

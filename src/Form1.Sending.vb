@@ -162,7 +162,7 @@ hiba:
             Dim hova As String = ""
             Dim i As Integer = 1
             Do Until autle(i) = ""
-                If autle(i) = bwaleli1(se) And (Not AutoCopySourcesChanged(i) Or InStr("|" & autlefelh(i), "|" & bwalefel(se) & "|") <> 0) Then
+                If autle(i) = bwaleli1(se) And (Not AutoSenderFilterOn(i) Or InStr("|" & autlefelh(i), "|" & bwalefel(se) & "|") <> 0) Then
                     hova = IIf(autlech(i), forrasmappa(bwalehely(se)), autlehely(i))
                     Exit Do
                 End If

@@ -39,7 +39,7 @@ Partial Public Class Form1
     Dim AutoDownloaded(1000) As Boolean
     Dim FileCollection As New Collection, FileCollectionTwo As New Collection
     Public becslist(1000) As String, becslistch(1000) As Boolean, becsmi(1000) As String
-    Public autlefelh(1000) As String, AutoCopySourcesChanged(1000) As Boolean
+    Public autlefelh(1000) As String, AutoSenderFilterOn(1000) As Boolean
     Public minden(1000) As String, mindenfel(1000) As String, mindenfelc(1000) As Boolean, mindenhely(1000) As String, mindenforras(1000) As Boolean
     Dim bwalehova(1000) As Integer, bwalek(1000) As Integer, bwaleli1(1000) As String
 #End Region
