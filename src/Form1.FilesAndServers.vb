@@ -557,8 +557,8 @@ Upload:
         Dim f As Integer
         f = 1
         Form7.ListBox2.Items.Clear()
-        Do Until Ids(f) = ""
-            Form7.ListBox2.Items.Add(Ids(f))
+        Do Until ScheduleNames(f) = ""
+            Form7.ListBox2.Items.Add(ScheduleNames(f))
             f += 1
         Loop
         If Form7.ListBox2.Items.Count > 0 Then
@@ -618,7 +618,7 @@ Upload:
         Dim napok() As String = {"Vasárnaponként", "Hétfőnként", "Keddenként", "Szerdánként", "Csütörtökönként", "Péntekenként", "Szombatonként"}
         Dim most As Date = Date.UtcNow
         Dim i As Integer = 1
-        Do Until Ids(i) = ""
+        Do Until ScheduleNames(i) = ""
             If RareEnabled(i) And (idozit(i) = "Naponta" Or idozit(i) = napok(most.DayOfWeek)) Then
                 If (most.Hour > Hours(i) Or (most.Hour = Hours(i) And most.Minute >= perc(i))) And InStr(lastmentdate(i), most.ToString("yyyy.MM.dd.")) <> 1 Then
                     lastmentdate(i) = most.ToString("yyyy.MM.dd. H:mm")
@@ -674,7 +674,7 @@ Upload:
             Array.Clear(vege, k, vege.Length - k)
             ElapsedSeconds = k
         End If
-        mithajt(1) = "L2|Feladat: " & Ids(idi)
+        mithajt(1) = "L2|Feladat: " & ScheduleNames(idi)
         masol = idtart(idi)
         Do While Len(masol) <> 0
             masol1 = masol.Substring(0, InStr(masol, "¤") - 1)

@@ -116,15 +116,15 @@ Partial Public Class Form1
             SubtotalOne = SubtotalOne + 1
         Loop
         slot = 1
-        Do Until Ids(slot) = ""
-            Ids(slot) = ""
+        Do Until ScheduleNames(slot) = ""
+            ScheduleNames(slot) = ""
             slot = slot + 1
         Loop
         SubtotalOne = 1
 
         EntryCount = NextToken()
         Do Until SubtotalOne = EntryCount + 1
-            Ids(SubtotalOne) = NextToken()
+            ScheduleNames(SubtotalOne) = NextToken()
             utora(SubtotalOne) = NextToken()
             idozit(SubtotalOne) = NextToken()
             utana(SubtotalOne) = NextToken()

@@ -74,14 +74,14 @@ Partial Public Class Form1
             buffer = buffer & PathItems(SubtotalOne) & "<>" & pich(SubtotalOne) & "<>"
         Next
         i = 1
-        Do Until Ids(i) = ""
+        Do Until ScheduleNames(i) = ""
             i = i + 1
         Loop
         i = i - 1
         buffer = buffer & i & "<>"
         ' Each counted task takes 16 fields.
         For SubtotalOne = 1 To i Step 1
-            buffer = buffer & Ids(SubtotalOne) & "<>" & utora(SubtotalOne) & "<>" & idozit(SubtotalOne) & "<>" & utana(SubtotalOne) & "<>" & Hours(SubtotalOne) & "<>" & perc(SubtotalOne) & "<>" & lastment(SubtotalOne) & "<>" & hovamentritka(SubtotalOne) & "<>" & Filters(SubtotalOne) & "<>" & lastmentdate(SubtotalOne) & "<>" & feladat(SubtotalOne) & "<>" & hovamentgyakori(SubtotalOne) & "<>" & FrequencyCounts(SubtotalOne) & "<>" & FrequentActions(SubtotalOne) & "<>" & RareEnabled(SubtotalOne) & "<>" & FrequentEnabled(SubtotalOne) & "<>"
+            buffer = buffer & ScheduleNames(SubtotalOne) & "<>" & utora(SubtotalOne) & "<>" & idozit(SubtotalOne) & "<>" & utana(SubtotalOne) & "<>" & Hours(SubtotalOne) & "<>" & perc(SubtotalOne) & "<>" & lastment(SubtotalOne) & "<>" & hovamentritka(SubtotalOne) & "<>" & Filters(SubtotalOne) & "<>" & lastmentdate(SubtotalOne) & "<>" & feladat(SubtotalOne) & "<>" & hovamentgyakori(SubtotalOne) & "<>" & FrequencyCounts(SubtotalOne) & "<>" & FrequentActions(SubtotalOne) & "<>" & RareEnabled(SubtotalOne) & "<>" & FrequentEnabled(SubtotalOne) & "<>"
         Next
         i = 1
         Do Until becslist(i) = ""
@@ -119,7 +119,7 @@ Partial Public Class Form1
         Next
         buffer = buffer & "_"
         For SubtotalOne = 1 To 1000 Step 1
-            If Ids(SubtotalOne) <> "" Then
+            If ScheduleNames(SubtotalOne) <> "" Then
                 buffer = buffer & idtart(SubtotalOne) & "<>"
             Else
                 Exit For

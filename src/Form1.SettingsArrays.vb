@@ -32,7 +32,7 @@ Partial Public Class Form1
     Public lastmentdate(1000) As String, balot(100) As String, jobbot(100) As String
     Public elemek(1000) As String, elemekch(1000) As Boolean
     Public FileNames(1000) As String, fich(1000) As Boolean
-    Public Ids(1000) As String, idtart(1000) As String
+    Public ScheduleNames(1000) As String, idtart(1000) As String
     Public PathItems(1000) As String, pich(1000) As Boolean
     Dim mithajt(100) As String, SendPaths As New Collection(Of String)
     Public autle(1000) As String, autlehely(1000) As String, autlech(1000) As Boolean

@@ -114,7 +114,7 @@ Partial Public Class Form1
         ' The start's end is told before the catch-up backups begin, so it can't unlock their run.
         mithajt(0) = "VEG"
         Dim i As Integer = 1
-        Do Until Ids(i) = ""
+        Do Until ScheduleNames(i) = ""
             If RareEnabled(i) Then
                 If utana(i) Then
 

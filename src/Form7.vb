@@ -91,8 +91,8 @@ Public Class Form7
         el = 1
         ' Takes the first empty id slot from 1 up. The new name is appended to ListBox2, so slots
         ' must have no gaps for the list index to keep matching.
-        Do While Form1.Ids(el) <> "" : el = el + 1 : Loop
-        Form1.Ids(el) = TextBox5.Text : ListBox2.Items.Add(TextBox5.Text) : ListBox2.SelectedItem = TextBox5.Text
+        Do While Form1.ScheduleNames(el) <> "" : el = el + 1 : Loop
+        Form1.ScheduleNames(el) = TextBox5.Text : ListBox2.Items.Add(TextBox5.Text) : ListBox2.SelectedItem = TextBox5.Text
         TextBox5.Text = "" : Panel6.Visible = False : TextBox5.Text = ""
     End Sub
 
@@ -255,12 +255,12 @@ Err:    MsgBox("A program nem tudja megjeleníteni a kívánt helyet.", MsgBoxSt
         Do While b = False
             ' The search starts at the selected task's slot and stops at the first id equal to the
             ' selected name, which is that slot's.
-            If Form1.Ids(el) = ListBox2.SelectedItem Then : b = True : Else : el = el + 1 : End If
+            If Form1.ScheduleNames(el) = ListBox2.SelectedItem Then : b = True : Else : el = el + 1 : End If
         Loop
-        Form1.Ids(el) = TextBox1.Text : TextBox1.Text = Form1.Ids(el)
+        Form1.ScheduleNames(el) = TextBox1.Text : TextBox1.Text = Form1.ScheduleNames(el)
         el = 1
         ListBox2.Items.Clear()
-        Do While Form1.Ids(el) <> "" : ListBox2.Items.Add(Form1.Ids(el)) : el = el + 1 : Loop
+        Do While Form1.ScheduleNames(el) <> "" : ListBox2.Items.Add(Form1.ScheduleNames(el)) : el = el + 1 : Loop
         If ListBox2.Items.Count > 0 Then : ListBox2.SelectedIndex = 0 : End If
     End Sub
 
@@ -276,7 +276,7 @@ Err:    MsgBox("A program nem tudja megjeleníteni a kívánt helyet.", MsgBoxSt
             ' keep their position relative to ListBox2. Any new per-task array has to be shifted
             ' here too.
             For i = ListBox2.SelectedIndex + 1 To 98
-                Form1.Ids(i) = Form1.Ids(i + 1)
+                Form1.ScheduleNames(i) = Form1.ScheduleNames(i + 1)
                 Form1.idtart(i) = Form1.idtart(i + 1)
                 Form1.idozit(i) = Form1.idozit(i + 1)
                 Form1.Hours(i) = Form1.Hours(i + 1)
@@ -296,7 +296,7 @@ Err:    MsgBox("A program nem tudja megjeleníteni a kívánt helyet.", MsgBoxSt
             Next i
             Dim el As Integer = 1
             ListBox2.Items.Clear()
-            Do While Form1.Ids(el) <> "" : ListBox2.Items.Add(Form1.Ids(el)) : el = el + 1 : Loop
+            Do While Form1.ScheduleNames(el) <> "" : ListBox2.Items.Add(Form1.ScheduleNames(el)) : el = el + 1 : Loop
             If ListBox2.Items.Count > 0 Then : ListBox2.SelectedIndex = 0 : End If
         End If
     End Sub
