@@ -627,9 +627,9 @@ Upload:
                 End If
             End If
             If FrequentEnabled(i) Then
-                Dim perc1 As Double = FrequencyCounts(i)
-                If FrequentActions(i) = "Óránként" Then perc1 = perc1 * 60
-                If FrequentActions(i) = "Naponta" Then perc1 = perc1 * 1440
+                Dim perc1 As Double = FrequentIntervals(i)
+                If FrequentUnits(i) = "Óránként" Then perc1 = perc1 * 60
+                If FrequentUnits(i) = "Naponta" Then perc1 = perc1 * 1440
                 If lastment(i) = "" OrElse most.Subtract(CDate(lastment(i))).TotalMinutes >= perc1 Then
                     lastment(i) = most.ToString
                     RunSyncWorker(i, False)

@@ -136,8 +136,8 @@ Partial Public Class Form1
             lastmentdate(SubtotalOne) = NextToken()
             feladat(SubtotalOne) = NextToken()
             hovamentgyakori(SubtotalOne) = NextToken()
-            FrequencyCounts(SubtotalOne) = NextToken()
-            FrequentActions(SubtotalOne) = NextToken()
+            FrequentIntervals(SubtotalOne) = NextToken()
+            FrequentUnits(SubtotalOne) = NextToken()
             RareEnabled(SubtotalOne) = NextToken()
             FrequentEnabled(SubtotalOne) = NextToken()
             SubtotalOne = SubtotalOne + 1

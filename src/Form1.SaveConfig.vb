@@ -81,7 +81,7 @@ Partial Public Class Form1
         buffer = buffer & i & "<>"
         ' Each counted task takes 16 fields.
         For SubtotalOne = 1 To i Step 1
-            buffer = buffer & ScheduleNames(SubtotalOne) & "<>" & utora(SubtotalOne) & "<>" & idozit(SubtotalOne) & "<>" & utana(SubtotalOne) & "<>" & Hours(SubtotalOne) & "<>" & perc(SubtotalOne) & "<>" & lastment(SubtotalOne) & "<>" & hovamentritka(SubtotalOne) & "<>" & Filters(SubtotalOne) & "<>" & lastmentdate(SubtotalOne) & "<>" & feladat(SubtotalOne) & "<>" & hovamentgyakori(SubtotalOne) & "<>" & FrequencyCounts(SubtotalOne) & "<>" & FrequentActions(SubtotalOne) & "<>" & RareEnabled(SubtotalOne) & "<>" & FrequentEnabled(SubtotalOne) & "<>"
+            buffer = buffer & ScheduleNames(SubtotalOne) & "<>" & utora(SubtotalOne) & "<>" & idozit(SubtotalOne) & "<>" & utana(SubtotalOne) & "<>" & Hours(SubtotalOne) & "<>" & perc(SubtotalOne) & "<>" & lastment(SubtotalOne) & "<>" & hovamentritka(SubtotalOne) & "<>" & Filters(SubtotalOne) & "<>" & lastmentdate(SubtotalOne) & "<>" & feladat(SubtotalOne) & "<>" & hovamentgyakori(SubtotalOne) & "<>" & FrequentIntervals(SubtotalOne) & "<>" & FrequentUnits(SubtotalOne) & "<>" & RareEnabled(SubtotalOne) & "<>" & FrequentEnabled(SubtotalOne) & "<>"
         Next
         i = 1
         Do Until becslist(i) = ""

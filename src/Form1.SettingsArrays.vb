@@ -23,8 +23,8 @@ Partial Public Class Form1
     Public hovamentgyakori(100) As String, utperc(100) As Integer
     Dim vege(1000) As String
     Public FrequentEnabled(100) As Boolean, RareEnabled(100) As Boolean
-    Public FrequentActions(100) As String
-    Public FrequencyCounts(100) As Integer, utora(100) As Integer, idozit(100) As String, perc(100) As Double, Hours(100) As Double
+    Public FrequentUnits(100) As String
+    Public FrequentIntervals(100) As Integer, utora(100) As Integer, idozit(100) As String, perc(100) As Double, Hours(100) As Double
     Public utana(100) As Boolean
     Public lastment(100) As String
     Public hovamentritka(100) As String

@@ -32,10 +32,10 @@ Public Class Form7
         idbe.Label5.Text = "Mentés helye: " & Form1.hovamentritka(idbe.mi)
         idbe.Label1.Text = "Mentés helye: " & Form1.hovamentgyakori(idbe.mi)
 
-        If Form1.FrequencyCounts(idbe.mi) = 0 Then : Form1.FrequencyCounts(idbe.mi) = 1 : End If
-        idbe.NumericUpDown1.Value = Form1.FrequencyCounts(idbe.mi)
-        If Form1.FrequentActions(idbe.mi) = "" Then : Form1.FrequentActions(idbe.mi) = "Óránként" : End If
-        idbe.ComboBox6.Text = Form1.FrequentActions(idbe.mi)
+        If Form1.FrequentIntervals(idbe.mi) = 0 Then : Form1.FrequentIntervals(idbe.mi) = 1 : End If
+        idbe.NumericUpDown1.Value = Form1.FrequentIntervals(idbe.mi)
+        If Form1.FrequentUnits(idbe.mi) = "" Then : Form1.FrequentUnits(idbe.mi) = "Óránként" : End If
+        idbe.ComboBox6.Text = Form1.FrequentUnits(idbe.mi)
 
         idbe.CheckBox2.Checked = Form1.RareEnabled(idbe.mi)
         idbe.CheckBox3.Checked = Form1.FrequentEnabled(idbe.mi)
@@ -288,8 +288,8 @@ Err:    MsgBox("A program nem tudja megjeleníteni a kívánt helyet.", MsgBoxSt
                 Form1.RareEnabled(i) = Form1.RareEnabled(i + 1)
                 Form1.hovamentgyakori(i) = Form1.hovamentgyakori(i + 1)
                 Form1.hovamentritka(i) = Form1.hovamentritka(i + 1)
-                Form1.FrequencyCounts(i) = Form1.FrequencyCounts(i + 1)
-                Form1.FrequentActions(i) = Form1.FrequentActions(i + 1)
+                Form1.FrequentIntervals(i) = Form1.FrequentIntervals(i + 1)
+                Form1.FrequentUnits(i) = Form1.FrequentUnits(i + 1)
                 Form1.Filters(i) = Form1.Filters(i + 1)
                 Form1.feladat(i) = Form1.feladat(i + 1)
                 Form1.utora(i) = Form1.utora(i + 1)

@@ -39,8 +39,8 @@ Public Class idbe
         Form1.utana(mi) = CheckBox1.Checked
         Form1.RareEnabled(mi) = CheckBox2.Checked
         Form1.FrequentEnabled(mi) = CheckBox3.Checked
-        Form1.FrequencyCounts(mi) = NumericUpDown1.Value
-        Form1.FrequentActions(mi) = ComboBox6.Text
+        Form1.FrequentIntervals(mi) = NumericUpDown1.Value
+        Form1.FrequentUnits(mi) = ComboBox6.Text
         If ritkment <> "" Then Form1.hovamentritka(mi) = ritkment
         If gyakment <> "" Then Form1.hovamentgyakori(mi) = gyakment
         Form1.Filters(mi) = Label6.Text
