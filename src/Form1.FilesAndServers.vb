@@ -647,7 +647,7 @@ Upload:
     Private Sub RunSyncWorker(ByVal idi As Integer, ByVal ritka As Boolean)
         Do While SegmentWorker.IsBusy
         Loop
-        BackupWorkspace = ritka
+        NextRunRare = ritka
         BeginInvoke(New MethodInvoker(Sub() ProgressTimer.Enabled = True))
         SegmentWorker.RunWorkerAsync(idi)
     End Sub

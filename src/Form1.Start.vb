@@ -552,7 +552,7 @@ Partial Public Class Form1
         mindigeeee = True
         eredmeny = 1
         mithajt(89) = "zzz"
-        mitmasol = BackupWorkspace
+        mitmasol = NextRunRare
         SyncWorker5.RunWorkerAsync(e.Argument)
     End Sub
 

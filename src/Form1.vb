@@ -251,7 +251,7 @@ Partial Public Class Form1
     Public tebo6tesftp As String
     Private becskerdes As Boolean
     Private mitmasol As Boolean
-    Private BackupWorkspace As String
+    Private NextRunRare As String
     Private rakos As Integer
     Public jscape As String
     Public honnanindul As String
