@@ -263,11 +263,11 @@ Partial Public Class Form1
         TokenText = ""
         ' Copies one character at a time up to "<>" and skips the two delimiter characters. With
         ' no delimiter left, Substring(0, 2) throws on the short remainder.
-        Do Until ConfigLine.Substring(0, 2) = "<>"
-            TokenText = TokenText + ConfigLine.Substring(0, 1)
-            ConfigLine = ConfigLine.Substring(1)
+        Do Until LoginLine.Substring(0, 2) = "<>"
+            TokenText = TokenText + LoginLine.Substring(0, 1)
+            LoginLine = LoginLine.Substring(1)
         Loop
-        ConfigLine = ConfigLine.Substring(2)
+        LoginLine = LoginLine.Substring(2)
         Return TokenText
     End Function
     Private Function ReadPlkToken()

@@ -139,12 +139,12 @@ Partial Public Class Form1
     ''' On success felhasznalonev holds the user.
     ''' </summary>
     Public Sub bejelentkezes(ByVal miegy As String)
-        ConfigLine = miegy
+        LoginLine = miegy
         FileName = ReadFieldToken()
         Password = ReadFieldToken()
-        OtherText = ConfigLine
+        LoginLineRest = LoginLine
         If My.Computer.Network.IsAvailable Then
-            If OtherText = "normal<>" Then
+            If LoginLineRest = "normal<>" Then
                 FtpHost = ""
                 Protocol = ""
                 LoginViaDefaultFtp()

@@ -234,10 +234,10 @@ Partial Public Class Form1
     Private IncomingCount As Double
     Private AutoDownloadedNames As String
     Private OverwriteMode As Integer
-    Private ConfigLine As String
+    Private LoginLine As String
     Private FileName As String
     Public Password As String
-    Private OtherText As String
+    Private LoginLineRest As String
     Private HoverPanel As String
     Private csekolhate As Boolean
     Private UpdatePromptClosed As Boolean
