@@ -60,7 +60,7 @@ hiba:
 
     Private Sub fajlkuldmutat()
         Dim z As Double
-        PathLink = fajlkuldment
+        RecipientListText = fajlkuldment
         ' The first token is the item count, read from the same format that fajlkuldmentesit
         ' writes.
         Dim a As Double = CDbl(ReadPlkToken())
@@ -72,7 +72,7 @@ hiba:
     End Sub
     Sub beallitmutat()
         Dim z As Double
-        PathLink = fajlkuldment
+        RecipientListText = fajlkuldment
         Dim a As Double = CDbl(ReadPlkToken())
         fajlkuld.ListBox1.Items.Clear()
         For z = 0 To a - 1

@@ -272,11 +272,11 @@ Partial Public Class Form1
     End Function
     Private Function ReadPlkToken()
         TokenText = ""
-        Do Until PathLink.Substring(0, 2) = "<>"
-            TokenText = TokenText + PathLink.Substring(0, 1)
-            PathLink = PathLink.Substring(1)
+        Do Until RecipientListText.Substring(0, 2) = "<>"
+            TokenText = TokenText + RecipientListText.Substring(0, 1)
+            RecipientListText = RecipientListText.Substring(1)
         Loop
-        PathLink = PathLink.Substring(2)
+        RecipientListText = RecipientListText.Substring(2)
         Return TokenText
     End Function
     Private Function ReadPipeToken()

@@ -224,7 +224,7 @@ Partial Public Class Form1
     Private IdleTicks, UpdateCheckTicks As Double
     Public felhasznalonev As String
     Public fajlkuldment As String 'legyen-e fájlküldési ellenőrzés
-    Private PathLink As String
+    Private RecipientListText As String
     Public CheckFrequency, gyakoritimer As Double
     Private BufferOne, buf As String
     Public NoticeHeight, NoticeWidth As Double
