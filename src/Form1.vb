@@ -223,7 +223,7 @@ Partial Public Class Form1
 
     Private IdleTicks, UpdateCheckTicks As Double
     Public felhasznalonev As String
-    Public fajlkuldment As String 'legyen-e fájlküldési ellenőrzés
+    Public fajlkuldment As String 'a fájlküldés címzettjei: "darab<>név<>..."
     Private RecipientListText As String
     Public CheckFrequency, gyakoritimer As Double
     Private BufferOne, buf As String
