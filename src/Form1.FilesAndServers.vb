@@ -98,17 +98,17 @@ Tovabb:
     End Sub
     Private Sub mappa(ByVal wa)
         On Error Resume Next
-        MarkerText = wa
+        ParentFolder = wa
         ' Trims characters until a backslash ends the text, then drops that backslash to leave the
         ' parent folder. Example: "C:\a\b\c.txt" gives "C:\a\b". wa must contain a backslash.
-        Do Until MarkerText.Substring(Len(MarkerText) - 1) = "\"
-            MarkerText = MarkerText.Substring(0, Len(MarkerText) - 1)
+        Do Until ParentFolder.Substring(Len(ParentFolder) - 1) = "\"
+            ParentFolder = ParentFolder.Substring(0, Len(ParentFolder) - 1)
         Loop
-        MarkerText = MarkerText.Substring(0, Len(MarkerText) - 1)
+        ParentFolder = ParentFolder.Substring(0, Len(ParentFolder) - 1)
         ' This checks for a file, not a folder, so MkDir also runs for an existing folder. On
         ' Error Resume Next absorbs the resulting error.
-        If Not My.Computer.FileSystem.FileExists(MarkerText) Then
-            MkDir(MarkerText)
+        If Not My.Computer.FileSystem.FileExists(ParentFolder) Then
+            MkDir(ParentFolder)
         End If
     End Sub
 

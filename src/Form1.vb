@@ -201,7 +201,7 @@ Partial Public Class Form1
     Private talalte As Boolean
     Private FtpPath, FtpPathTwo As String
     Private Counter As Double
-    Private MarkerText As String
+    Private ParentFolder As String
     Private _sourceTime, _targetTime As String
     Private _sourceSeconds, _targetSeconds As Double
     Private _sourcePart, _targetPart As String
