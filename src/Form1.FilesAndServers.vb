@@ -325,12 +325,12 @@ e4:
         Button15.Enabled = HasAnyEstimateChanged()
         ' Must come after Button4 is set. FTP needs Button4 plus all three FTP fields non-empty;
         ' the SFTP check below is the same.
-        If Button4.Enabled = True And tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then
+        If Button4.Enabled = True And BackupFtpHost <> "" And BackupFtpUser <> "" And BackupFtpPassword <> "" Then
             Button7.Enabled = True
         Else
             Button7.Enabled = False
         End If
-        If Button4.Enabled = True And tebo2tesftp <> "" And tebo3tesftp <> "" And tebo4tesftp <> "" Then
+        If Button4.Enabled = True And BackupSftpHost <> "" And BackupSftpUser <> "" And BackupSftpPassword <> "" Then
             Button14.Enabled = True
         Else
             Button14.Enabled = False

@@ -212,12 +212,12 @@ Partial Public Class Form1
             End If
 
             If mindene Then
-                feltolt(honnan, "ftp://" & tebo3teftp & ":" & tebo4teftp & "@" & tebo2teftp & almappa & MessageText)
+                feltolt(honnan, "ftp://" & BackupFtpUser & ":" & BackupFtpPassword & "@" & BackupFtpHost & almappa & MessageText)
             Else
                 mostigennem = False
                 szabademasolni(honnan)
                 If mostigennem Then
-                    feltolt(honnan, "ftp://" & tebo3teftp & ":" & tebo4teftp & "@" & tebo2teftp & almappa & MessageText)
+                    feltolt(honnan, "ftp://" & BackupFtpUser & ":" & BackupFtpPassword & "@" & BackupFtpHost & almappa & MessageText)
                 Else
                     Exit Sub
                 End If
@@ -495,15 +495,15 @@ Partial Public Class Form1
             tavolimappa = ttt.Substring(0, InStrRev(ttt, "/"))
             Do While k > 0
                 Try
-                    Dim keres As Net.FtpWebRequest = CType(Net.WebRequest.Create("ftp://" & tebo2teftp & almappa & "/" & ttt.Substring(0, k - 1)), Net.FtpWebRequest)
+                    Dim keres As Net.FtpWebRequest = CType(Net.WebRequest.Create("ftp://" & BackupFtpHost & almappa & "/" & ttt.Substring(0, k - 1)), Net.FtpWebRequest)
                     keres.Method = Net.WebRequestMethods.Ftp.MakeDirectory
-                    keres.Credentials = New Net.NetworkCredential(tebo3teftp, tebo4teftp)
+                    keres.Credentials = New Net.NetworkCredential(BackupFtpUser, BackupFtpPassword)
                     keres.GetResponse().Close()
                 Catch
                 End Try
                 k = InStr(k + 1, ttt, "/")
             Loop
-            feltolt(rrr, "ftp://" & tebo3teftp & ":" & tebo4teftp & "@" & tebo2teftp & almappa & "/" & ttt)
+            feltolt(rrr, "ftp://" & BackupFtpUser & ":" & BackupFtpPassword & "@" & BackupFtpHost & almappa & "/" & ttt)
             ' Appends "PVAL" while the bar is below its maximum and "PVA0" once the maximum is
             ' reached. mithajt(4) is appended to, so earlier entries are kept, while mithajt(6) is
             ' overwritten.

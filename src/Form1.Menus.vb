@@ -144,14 +144,14 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ftpment()
-        ment(tebo6teftp, SyncWorkerEight)
+        ment(BackupFtpFolder, SyncWorkerEight)
     End Sub
 
     ''' <summary>
-    ''' The SFTP twin of ftpment: uploads to the tebo*tesftp server on SyncWorkerNine.
+    ''' The SFTP twin of ftpment: uploads to the BackupSftp* server on SyncWorkerNine.
     ''' </summary>
     Private Sub sftpment()
-        ment(tebo6tesftp, SyncWorkerNine)
+        ment(BackupSftpFolder, SyncWorkerNine)
     End Sub
 
     ''' <summary>
@@ -197,8 +197,8 @@ Partial Public Class Form1
     Private Sub SzinkronizálásToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SzinkronizálásToolStripMenuItem.Click
         SzinkronizálásToolStripMenuItem1.Enabled = Button13.Enabled
         MásolásToolStripMenuItem.Enabled = Button4.Enabled
-        If Button4.Enabled = True And tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then FTPToolStripMenuItem.Enabled = True Else FTPToolStripMenuItem.Enabled = False
-        If Button4.Enabled = True And tebo2tesftp <> "" And tebo3tesftp <> "" And tebo4tesftp <> "" Then SFTPMentésToolStripMenuItem.Enabled = True Else SFTPMentésToolStripMenuItem.Enabled = False
+        If Button4.Enabled = True And BackupFtpHost <> "" And BackupFtpUser <> "" And BackupFtpPassword <> "" Then FTPToolStripMenuItem.Enabled = True Else FTPToolStripMenuItem.Enabled = False
+        If Button4.Enabled = True And BackupSftpHost <> "" And BackupSftpUser <> "" And BackupSftpPassword <> "" Then SFTPMentésToolStripMenuItem.Enabled = True Else SFTPMentésToolStripMenuItem.Enabled = False
         IdőzítésToolStripMenuItem.Enabled = Button12.Enabled
         BecsomagolásToolStripMenuItem1.Enabled = Button3.Enabled
         KicsomagolásToolStripMenuItem1.Enabled = HasAnyEstimateChanged()
@@ -207,8 +207,8 @@ Partial Public Class Form1
     Private Sub SzinkronizálásToolStripMenuItem_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SzinkronizálásToolStripMenuItem.MouseMove
         SzinkronizálásToolStripMenuItem1.Enabled = Button13.Enabled
         MásolásToolStripMenuItem.Enabled = Button4.Enabled
-        If Button4.Enabled = True And tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then FTPToolStripMenuItem.Enabled = True Else FTPToolStripMenuItem.Enabled = False
-        If Button4.Enabled = True And tebo2tesftp <> "" And tebo3tesftp <> "" And tebo4tesftp <> "" Then SFTPMentésToolStripMenuItem.Enabled = True Else SFTPMentésToolStripMenuItem.Enabled = False
+        If Button4.Enabled = True And BackupFtpHost <> "" And BackupFtpUser <> "" And BackupFtpPassword <> "" Then FTPToolStripMenuItem.Enabled = True Else FTPToolStripMenuItem.Enabled = False
+        If Button4.Enabled = True And BackupSftpHost <> "" And BackupSftpUser <> "" And BackupSftpPassword <> "" Then SFTPMentésToolStripMenuItem.Enabled = True Else SFTPMentésToolStripMenuItem.Enabled = False
         IdőzítésToolStripMenuItem.Enabled = Button12.Enabled
         BecsomagolásToolStripMenuItem1.Enabled = Button3.Enabled
         KicsomagolásToolStripMenuItem1.Enabled = HasAnyEstimateChanged()

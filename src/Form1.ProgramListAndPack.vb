@@ -229,7 +229,7 @@ Partial Public Class Form1
     Private Sub ShowFtpLocation()
         ' Any failure starting explorer shows the message instead of throwing.
         On Error GoTo Errorfelirat
-        Dim ep As String = "explorer /n, /e, ftp://" & tebo3teftp & ":" & tebo4teftp & "@" & tebo2teftp
+        Dim ep As String = "explorer /n, /e, ftp://" & BackupFtpUser & ":" & BackupFtpPassword & "@" & BackupFtpHost
         Shell(ep, AppWinStyle.MaximizedFocus)
         Exit Sub
 Errorfelirat:

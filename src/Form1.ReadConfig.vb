@@ -68,9 +68,9 @@ Partial Public Class Form1
         FullUpdateItem.Checked = NextToken()
         ModeTwoMenuItem.Checked = NextToken()
         EraseToolStripMenuItem.Checked = NextToken()
-        tebo2teftp = NextToken()
-        tebo3teftp = NextToken()
-        tebo4teftp = NextToken()
+        BackupFtpHost = NextToken()
+        BackupFtpUser = NextToken()
+        BackupFtpPassword = NextToken()
         SubtotalOne = 1
         slot = 1
         ' Clearing stops at the first empty slot. Entries after a gap survive, so each list must
@@ -204,11 +204,11 @@ Partial Public Class Form1
         buffer1 = buffer1.Substring(1)
 
         CheckBox1.Checked = NextToken()
-        tebo6teftp = NextToken()
-        tebo2tesftp = NextToken()
-        tebo3tesftp = NextToken()
-        tebo4tesftp = NextToken()
-        tebo6tesftp = NextToken()
+        BackupFtpFolder = NextToken()
+        BackupSftpHost = NextToken()
+        BackupSftpUser = NextToken()
+        BackupSftpPassword = NextToken()
+        BackupSftpFolder = NextToken()
         ' Only ever turns the flag on; an unchecked menu item leaves its previous value.
         If EraseToolStripMenuItem.Checked = True Then
             HideOnNextTick = True

@@ -41,9 +41,9 @@ Partial Public Class Form1
             buffer = buffer & jobbot(i) & "<>"
         Next
         buffer = buffer & FullUpdateItem.Checked & "<>" & ModeTwoMenuItem.Checked & "<>" & EraseToolStripMenuItem.Checked & "<>"
-        buffer = buffer & tebo2teftp & "<>"
-        buffer = buffer & tebo3teftp & "<>"
-        buffer = buffer & tebo4teftp & "<>"
+        buffer = buffer & BackupFtpHost & "<>"
+        buffer = buffer & BackupFtpUser & "<>"
+        buffer = buffer & BackupFtpPassword & "<>"
         i = 1
         Do Until elemek(i) = ""
             i = i + 1
@@ -127,8 +127,8 @@ Partial Public Class Form1
         Next
         buffer = buffer & "_"
         buffer = buffer & CheckBox1.Checked & "<>"
-        buffer = buffer & tebo6teftp & "<>"
-        buffer = buffer & tebo2tesftp & "<>" & tebo3tesftp & "<>" & tebo4tesftp & "<>" & tebo6tesftp & "<>"
+        buffer = buffer & BackupFtpFolder & "<>"
+        buffer = buffer & BackupSftpHost & "<>" & BackupSftpUser & "<>" & BackupSftpPassword & "<>" & BackupSftpFolder & "<>"
         filename = hova
         filenum = FreeFile()
         ' Output mode replaces any existing file. PrintLine adds a trailing newline.

@@ -270,7 +270,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub MűveletekToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MűveletekToolStripMenuItem.Click
-        If tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then
+        If BackupFtpHost <> "" And BackupFtpUser <> "" And BackupFtpPassword <> "" Then
             FTPHelyMegjelenítéseToolStripMenuItem.Enabled = True
         Else
             FTPHelyMegjelenítéseToolStripMenuItem.Enabled = False
@@ -287,7 +287,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub MűveletekToolStripMenuItem_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MűveletekToolStripMenuItem.MouseMove
-        If tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then
+        If BackupFtpHost <> "" And BackupFtpUser <> "" And BackupFtpPassword <> "" Then
             FTPHelyMegjelenítéseToolStripMenuItem.Enabled = True
         Else
             FTPHelyMegjelenítéseToolStripMenuItem.Enabled = False

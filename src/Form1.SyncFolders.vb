@@ -460,7 +460,7 @@ Partial Public Class Form1
         On Error GoTo hibak
         ' The values are passed in the SshParameters constructor's order: host, user name,
         ' password.
-        Dim param As SshParameters = New SshParameters(tebo2tesftp, tebo3tesftp, tebo4tesftp)
+        Dim param As SshParameters = New SshParameters(BackupSftpHost, BackupSftpUser, BackupSftpPassword)
         Dim sftp As Jscape.Sftp.Sftp = New Jscape.Sftp.Sftp(param)
         ' The license key is set before Connect is called.
         sftp.LicenseKey = jscape

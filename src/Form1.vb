@@ -241,14 +241,14 @@ Partial Public Class Form1
     Private HoverPanel As String
     Private csekolhate As Boolean
     Private UpdatePromptClosed As Boolean
-    Public tebo2teftp As String
-    Public tebo2tesftp As String
-    Public tebo3teftp As String
-    Public tebo3tesftp As String
-    Public tebo4teftp As String
-    Public tebo4tesftp As String
-    Public tebo6teftp As String
-    Public tebo6tesftp As String
+    Public BackupFtpHost As String
+    Public BackupSftpHost As String
+    Public BackupFtpUser As String
+    Public BackupSftpUser As String
+    Public BackupFtpPassword As String
+    Public BackupSftpPassword As String
+    Public BackupFtpFolder As String
+    Public BackupSftpFolder As String
     Private becskerdes As Boolean
     Private mitmasol As Boolean
     Private NextRunRare As String

@@ -93,7 +93,7 @@ Public Class BeallitasTeszt
     Public Sub MentesEsVisszaolvasasMezorolMezore()
         Dim f = Indit(Teljes)
         Assert.True(Run(Function() f.HetzMenuItem.Checked And Not f.ZipMenuItem.Checked And f.ModeTwoMenuItem.Checked And Not f.FullUpdateItem.Checked And Not f.EraseToolStripMenuItem.Checked And Not f.CheckBox1.Checked And f.CheckBox2.Checked))
-        Assert.Equal("2|7|2|i3szoveg|/tmp/i3bal|/tmp/i3jobb|i3host|i3mappa|i3sftpmappa", Run(Function() f.jelez & "|" & f.CheckFrequency & "|" & f.megjelen & "|" & f.TextBox1.Text & "|" & f.balot(1) & "|" & f.jobbot(1) & "|" & f.tebo2teftp & "|" & f.tebo6teftp & "|" & f.tebo6tesftp))
+        Assert.Equal("2|7|2|i3szoveg|/tmp/i3bal|/tmp/i3jobb|i3host|i3mappa|i3sftpmappa", Run(Function() f.jelez & "|" & f.CheckFrequency & "|" & f.megjelen & "|" & f.TextBox1.Text & "|" & f.balot(1) & "|" & f.jobbot(1) & "|" & f.BackupFtpHost & "|" & f.BackupFtpFolder & "|" & f.BackupSftpFolder))
         Assert.Equal("i3minta.zip|i3m|i3idozites|Naponta|30|2026.01.02. 10:30|Óránként|i3becs", Run(Function() f.autle(1) & "|" & f.minden(1) & "|" & f.ScheduleNames(1) & "|" & f.idozit(1) & "|" & f.perc(1) & "|" & f.lastmentdate(1) & "|" & f.FrequentUnits(1) & "|" & f.becslist(1)))
         Assert.Equal("/tmp/i3forras¤|/tmp/i3prog¤|/tmp/i3becs.zip|/tmp/i3idt¤", Run(Function() f.szink(1) & "|" & f.szinkprogram(1) & "|" & f.becsmi(1) & "|" & f.idtart(1)))
 
