@@ -530,7 +530,7 @@ Upload:
         HasAnyFileChanged = False
         Dim f As Double
         f = 1
-        Do Until FileNames(f) = ""
+        Do Until TaskNames(f) = ""
             If fich(f) = True Then HasAnyFileChanged = True
             f += 1
         Loop

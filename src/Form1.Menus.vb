@@ -349,7 +349,7 @@ hiba:
 
     Private Sub szamolgat1()
         Dim i As Double = 1
-        While FileNames(i) <> ""
+        While TaskNames(i) <> ""
             i = i + 1
         End While
         i = i + 2
@@ -388,9 +388,9 @@ hiba:
 
     Sub irog1()
         csekolhate = 0
-        If FileNames(VerticalScrollBar2.Value + 1) <> "" Then
+        If TaskNames(VerticalScrollBar2.Value + 1) <> "" Then
             FlagCheckBox1.Visible = True
-            FlagCheckBox1.Text = FileNames(VerticalScrollBar2.Value + 1)
+            FlagCheckBox1.Text = TaskNames(VerticalScrollBar2.Value + 1)
             FtLinkLabel1.Visible = True
             SzLinkLabel1.Visible = True
             FlagCheckBox1.Checked = fich(VerticalScrollBar2.Value + 1)
@@ -398,9 +398,9 @@ hiba:
             FtLinkLabel1.Visible = False
             SzLinkLabel1.Visible = False
         End If
-        If FileNames(VerticalScrollBar2.Value + 2) <> "" Then
+        If TaskNames(VerticalScrollBar2.Value + 2) <> "" Then
             FlagCheckBox2.Visible = True
-            FlagCheckBox2.Text = FileNames(VerticalScrollBar2.Value + 2)
+            FlagCheckBox2.Text = TaskNames(VerticalScrollBar2.Value + 2)
             FlagCheckBox2.Checked = fich(VerticalScrollBar2.Value + 2)
             FtLinkLabel2.Visible = True
             SzLinkLabel2.Visible = True
@@ -408,9 +408,9 @@ hiba:
             FtLinkLabel2.Visible = False
             SzLinkLabel2.Visible = False
         End If
-        If FileNames(VerticalScrollBar2.Value + 3) <> "" Then
+        If TaskNames(VerticalScrollBar2.Value + 3) <> "" Then
             FlagCheckBox3.Visible = True
-            FlagCheckBox3.Text = FileNames(VerticalScrollBar2.Value + 3)
+            FlagCheckBox3.Text = TaskNames(VerticalScrollBar2.Value + 3)
             FlagCheckBox3.Checked = fich(VerticalScrollBar2.Value + 3)
             FtLinkLabel3.Visible = True
             SzLinkLabel3.Visible = True
@@ -418,9 +418,9 @@ hiba:
             FtLinkLabel3.Visible = False
             SzLinkLabel3.Visible = False
         End If
-        If FileNames(VerticalScrollBar2.Value + 4) <> "" Then
+        If TaskNames(VerticalScrollBar2.Value + 4) <> "" Then
             FlagCheckBox4.Visible = True
-            FlagCheckBox4.Text = FileNames(VerticalScrollBar2.Value + 4)
+            FlagCheckBox4.Text = TaskNames(VerticalScrollBar2.Value + 4)
             FlagCheckBox4.Checked = fich(VerticalScrollBar2.Value + 4)
             FtLinkLabel4.Visible = True
             SzLinkLabel4.Visible = True
@@ -428,9 +428,9 @@ hiba:
             FtLinkLabel4.Visible = False
             SzLinkLabel4.Visible = False
         End If
-        If FileNames(VerticalScrollBar2.Value + 5) <> "" Then
+        If TaskNames(VerticalScrollBar2.Value + 5) <> "" Then
             FlagCheckBox5.Visible = True
-            FlagCheckBox5.Text = FileNames(VerticalScrollBar2.Value + 5)
+            FlagCheckBox5.Text = TaskNames(VerticalScrollBar2.Value + 5)
             FlagCheckBox5.Checked = fich(VerticalScrollBar2.Value + 5)
             FtLinkLabel5.Visible = True
             SzLinkLabel5.Visible = True
@@ -438,9 +438,9 @@ hiba:
             FtLinkLabel5.Visible = False
             SzLinkLabel5.Visible = False
         End If
-        If FileNames(VerticalScrollBar2.Value + 6) <> "" Then
+        If TaskNames(VerticalScrollBar2.Value + 6) <> "" Then
             FlagCheckBox6.Visible = True
-            FlagCheckBox6.Text = FileNames(VerticalScrollBar2.Value + 6)
+            FlagCheckBox6.Text = TaskNames(VerticalScrollBar2.Value + 6)
             FlagCheckBox6.Checked = fich(VerticalScrollBar2.Value + 6)
             FtLinkLabel6.Visible = True
             SzLinkLabel6.Visible = True
@@ -448,9 +448,9 @@ hiba:
             FtLinkLabel6.Visible = False
             SzLinkLabel6.Visible = False
         End If
-        If FileNames(VerticalScrollBar2.Value + 7) <> "" Then
+        If TaskNames(VerticalScrollBar2.Value + 7) <> "" Then
             FlagCheckBox7.Visible = True
-            FlagCheckBox7.Text = FileNames(VerticalScrollBar2.Value + 7)
+            FlagCheckBox7.Text = TaskNames(VerticalScrollBar2.Value + 7)
             FlagCheckBox7.Checked = fich(VerticalScrollBar2.Value + 7)
             FtLinkLabel7.Visible = True
             SzLinkLabel7.Visible = True
@@ -458,9 +458,9 @@ hiba:
             FtLinkLabel7.Visible = False
             SzLinkLabel7.Visible = False
         End If
-        If FileNames(VerticalScrollBar2.Value + 8) <> "" Then
+        If TaskNames(VerticalScrollBar2.Value + 8) <> "" Then
             FlagCheckBox8.Visible = True
-            FlagCheckBox8.Text = FileNames(VerticalScrollBar2.Value + 8)
+            FlagCheckBox8.Text = TaskNames(VerticalScrollBar2.Value + 8)
             FlagCheckBox8.Checked = fich(VerticalScrollBar2.Value + 8)
             FtLinkLabel8.Visible = True
             SzLinkLabel8.Visible = True
@@ -468,9 +468,9 @@ hiba:
             FtLinkLabel8.Visible = False
             SzLinkLabel8.Visible = False
         End If
-        If FileNames(VerticalScrollBar2.Value + 9) <> "" Then
+        If TaskNames(VerticalScrollBar2.Value + 9) <> "" Then
             FlagCheckBox9.Visible = True
-            FlagCheckBox9.Text = FileNames(VerticalScrollBar2.Value + 9)
+            FlagCheckBox9.Text = TaskNames(VerticalScrollBar2.Value + 9)
             FlagCheckBox9.Checked = fich(VerticalScrollBar2.Value + 9)
             FtLinkLabel9.Visible = True
             SzLinkLabel9.Visible = True
@@ -478,9 +478,9 @@ hiba:
             FtLinkLabel9.Visible = False
             SzLinkLabel9.Visible = False
         End If
-        If FileNames(VerticalScrollBar2.Value + 10) <> "" Then
+        If TaskNames(VerticalScrollBar2.Value + 10) <> "" Then
             FlagCheckBox10.Visible = True
-            FlagCheckBox10.Text = FileNames(VerticalScrollBar2.Value + 10)
+            FlagCheckBox10.Text = TaskNames(VerticalScrollBar2.Value + 10)
             FlagCheckBox10.Checked = fich(VerticalScrollBar2.Value + 10)
             FtLinkLabel10.Visible = True
             SzLinkLabel10.Visible = True
@@ -488,9 +488,9 @@ hiba:
             FtLinkLabel10.Visible = False
             SzLinkLabel10.Visible = False
         End If
-        If FileNames(VerticalScrollBar2.Value + 11) <> "" Then
+        If TaskNames(VerticalScrollBar2.Value + 11) <> "" Then
             FlagCheckBox11.Visible = True
-            FlagCheckBox11.Text = FileNames(VerticalScrollBar2.Value + 11)
+            FlagCheckBox11.Text = TaskNames(VerticalScrollBar2.Value + 11)
             FlagCheckBox11.Checked = fich(VerticalScrollBar2.Value + 11)
             FtLinkLabel11.Visible = True
             SzLinkLabel11.Visible = True

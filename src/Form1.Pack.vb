@@ -113,10 +113,10 @@ Partial Public Class Form1
             ' types.
             If mindene = True Then
                 ' Data folders are gathered only when HasAnyFileChanged() reports a change.
-                ' FileNames is 1-based and ends at its first empty entry.
+                ' TaskNames is 1-based and ends at its first empty entry.
                 If HasAnyFileChanged() = True Then
                     l1 = 1
-                    While FileNames(l1) <> ""
+                    While TaskNames(l1) <> ""
                         If fich(l1) = True Then
                             collszink.Add(szink(l1))
                             collszinkterm.Add(l1)
@@ -322,7 +322,7 @@ Partial Public Class Form1
                 ' the others, the whole folder is packed, and only if szabademasolni allows it.
                 If HasAnyFileChanged() = True Then
                     l1 = 1
-                    While FileNames(l1) <> ""
+                    While TaskNames(l1) <> ""
                         If fich(l1) = True Then
                             collszink.Add(szink(l1))
                             collszinkterm.Add(l1)

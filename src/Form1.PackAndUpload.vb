@@ -125,11 +125,11 @@ Partial Public Class Form1
                 Loop
                 'elso
                 If mindene Then
-                    ' Only entries flagged in fich are collected. FileNames is read from index 1
+                    ' Only entries flagged in fich are collected. TaskNames is read from index 1
                     ' and ends at its first empty name.
                     If HasAnyFileChanged() = True Then
                         aa = 1
-                        Do While FileNames(aa) <> ""
+                        Do While TaskNames(aa) <> ""
                             If fich(aa) = True Then
                                 ff1 = szink(aa)
                                 ff2.Add(ff1)
@@ -290,7 +290,7 @@ Partial Public Class Form1
                     ' mostigennem, and a folder is archived with only the extensions in vege.
                     If HasAnyFileChanged() = True Then
                         aa = 1
-                        Do While FileNames(aa) <> ""
+                        Do While TaskNames(aa) <> ""
                             If fich(aa) = True Then
                                 ff1 = szink(aa)
                                 ff2.Add(ff1)
@@ -759,7 +759,7 @@ VEGE:
                 If mindene Then
                     If HasAnyFileChanged() = True Then
                         aa = 1
-                        Do While FileNames(aa) <> ""
+                        Do While TaskNames(aa) <> ""
                             If fich(aa) = True Then
                                 ff1.Add(szink(aa))
                                 ff2.Add(aa)
@@ -881,7 +881,7 @@ VEGE:
                 Else
                     If HasAnyFileChanged() = True Then
                         aa = 1
-                        Do While FileNames(aa) <> ""
+                        Do While TaskNames(aa) <> ""
                             If fich(aa) = True Then
                                 ff1.Add(szink(aa))
                                 ff2.Add(aa)

@@ -286,15 +286,15 @@ Errorfelirewfat:
         If fajlkuld.ListBox1.Items.Count > 0 Then fajlkuld.ListBox1.SelectedIndex = 0
     End Sub
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
-        ' FELADAT adds to FileNames and redraws with irog1. PROGRAM adds to PathItems with irog2.
+        ' FELADAT adds to TaskNames and redraws with irog1. PROGRAM adds to PathItems with irog2.
         ' BECS adds to becslist with irog3. TextBox5_KeyUp repeats this logic for Enter, so the
         ' two must be kept in step.
         If AddTarget = "FELADAT" Then
             Dim m As Double = 1
-            While FileNames(m) <> ""
+            While TaskNames(m) <> ""
                 m = m + 1
             End While
-            FileNames(m) = TextBox5.Text
+            TaskNames(m) = TextBox5.Text
             fich(m) = True
             TextBox5.Text = ""
             Call irog1()
@@ -336,10 +336,10 @@ Errorfelirewfat:
         If e.KeyValue = Keys.Enter Then
             If AddTarget = "FELADAT" Then
                 Dim m As Double = 1
-                While FileNames(m) <> ""
+                While TaskNames(m) <> ""
                     m = m + 1
                 End While
-                FileNames(m) = TextBox5.Text
+                TaskNames(m) = TextBox5.Text
                 fich(m) = True
                 TextBox5.Text = ""
                 Call irog1()

@@ -90,15 +90,15 @@ Partial Public Class Form1
         CheckBox2.Checked = NextToken()
         SubtotalOne = 0
         slot = 1
-        Do Until FileNames(slot) = ""
-            FileNames(slot) = ""
+        Do Until TaskNames(slot) = ""
+            TaskNames(slot) = ""
             slot = slot + 1
         Loop
         SubtotalOne = 1
 
         EntryCount = NextToken()
         Do Until SubtotalOne = EntryCount + 1
-            FileNames(SubtotalOne) = NextToken()
+            TaskNames(SubtotalOne) = NextToken()
             fich(SubtotalOne) = NextToken()
             SubtotalOne = SubtotalOne + 1
         Loop
@@ -326,9 +326,9 @@ Partial Public Class Form1
             ConnectionCommand = ConnectionCommand.Substring(1)
             Form2.ListBox1.Items.Add(SecondCommand)
         Loop
-        Form2.Text = "Szinkronizálás - " + FileNames(index)
-        Form2.TextBox1.Text = FileNames(index)
-        Form2.nev = FileNames(index)
+        Form2.Text = "Szinkronizálás - " + TaskNames(index)
+        Form2.TextBox1.Text = TaskNames(index)
+        Form2.nev = TaskNames(index)
         Form2.Show()
         ' Setting SelectedIndex on an empty list would throw, so it is set only when the list has
         ' items.
@@ -398,7 +398,7 @@ Partial Public Class Form1
             Do Until SecondsElapsed = 500
 
                 szink(SecondsElapsed) = szink(SecondsElapsed + 1)
-                FileNames(SecondsElapsed) = FileNames(SecondsElapsed + 1)
+                TaskNames(SecondsElapsed) = TaskNames(SecondsElapsed + 1)
                 fich(SecondsElapsed) = fich(SecondsElapsed + 1)
                 SecondsElapsed = SecondsElapsed + 1
             Loop

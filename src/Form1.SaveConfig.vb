@@ -56,13 +56,13 @@ Partial Public Class Form1
         Next
         buffer = buffer & CheckBox2.Checked & "<>"
         i = 1
-        Do Until FileNames(i) = ""
+        Do Until TaskNames(i) = ""
             i = i + 1
         Loop
         i = i - 1
         buffer = buffer & i & "<>"
         For SubtotalOne = 1 To i Step 1
-            buffer = buffer & FileNames(SubtotalOne) & "<>" & fich(SubtotalOne) & "<>"
+            buffer = buffer & TaskNames(SubtotalOne) & "<>" & fich(SubtotalOne) & "<>"
         Next
         i = 1
         Do Until PathItems(i) = ""
@@ -95,7 +95,7 @@ Partial Public Class Form1
         ' These four sections follow their parent list only while it is non-empty, and each ends
         ' with "_" rather than a count.
         For SubtotalOne = 1 To 1000 Step 1
-            If FileNames(SubtotalOne) <> "" Then
+            If TaskNames(SubtotalOne) <> "" Then
                 buffer = buffer & szink(SubtotalOne) & "<>"
             Else
                 Exit For

@@ -16,7 +16,7 @@ Partial Public Class Form1
         Dim db As Integer = 1
         If fajlok Then db = db + SendPaths.Count
         Dim i As Integer = 1
-        Do Until Not feladatok Or FileNames(i) = ""
+        Do Until Not feladatok Or TaskNames(i) = ""
             If fich(i) Then db = db + Split(szink(i), "¤").Length - 1
             i = i + 1
         Loop

@@ -31,7 +31,7 @@ Partial Public Class Form1
     Public feladat(100) As String, Filters(100) As String
     Public lastmentdate(1000) As String, balot(100) As String, jobbot(100) As String
     Public elemek(1000) As String, elemekch(1000) As Boolean
-    Public FileNames(1000) As String, fich(1000) As Boolean
+    Public TaskNames(1000) As String, fich(1000) As Boolean
     Public ScheduleNames(1000) As String, idtart(1000) As String
     Public PathItems(1000) As String, pich(1000) As Boolean
     Dim mithajt(100) As String, SendPaths As New Collection(Of String)

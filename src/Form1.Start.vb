@@ -309,8 +309,8 @@ Partial Public Class Form1
         atnevez.Button1.Enabled = False
         atnevez.mit = "FELADAT"
         Dim i As Integer = 1
-        Do Until FileNames(i) = ""
-            atnevez.ListBox1.Items.Add(FileNames(i))
+        Do Until TaskNames(i) = ""
+            atnevez.ListBox1.Items.Add(TaskNames(i))
             i = i + 1
         Loop
         If atnevez.ListBox1.Items.Count > 0 Then

@@ -125,11 +125,11 @@ Partial Public Class Form1
             Loop
             Dim ff As New Microsoft.VisualBasic.Collection
             Dim gg As New Microsoft.VisualBasic.Collection
-            ' The file jobs run only when HasAnyFileChanged() reports a change. FileNames, fich
+            ' The file jobs run only when HasAnyFileChanged() reports a change. TaskNames, fich
             ' and szink are parallel arrays that end at the first empty name.
             If HasAnyFileChanged() = True Then
                 ee = 1
-                Do Until FileNames(ee) = ""
+                Do Until TaskNames(ee) = ""
                     If fich(ee) = True Then
                         ff.Add(szink(ee))
                         ' gg keeps each job's original index so its name can be shown. Both
@@ -141,7 +141,7 @@ Partial Public Class Form1
                 For ee = 1 To ff.Count
                     mithajt(4) = mithajt(4) & "PVA0"
                     mithajt(5) = mithajt(5) & "PVA0"
-                    mithajt(1) = "L2|Feladat: " & CStr(FileNames(gg.Item(ee)))
+                    mithajt(1) = "L2|Feladat: " & CStr(TaskNames(gg.Item(ee)))
                     ' Each szink entry is a list of paths, each one ending in "¤". The last path
                     ' also needs the "¤", otherwise the inner loop reaches an empty string and
                     ' Substring throws. For example, "C:\a¤D:\b¤" gives Counter = 2.
@@ -313,7 +313,7 @@ Partial Public Class Form1
         mithajt(6) = "UPD"
         If HasAnyFileChanged() = True Then
             ee = 1
-            Do Until FileNames(ee) = ""
+            Do Until TaskNames(ee) = ""
                 If fich(ee) = True Then
                     ff.Add(szink(ee))
                     gg.Add(ee)
@@ -323,7 +323,7 @@ Partial Public Class Form1
             For ee = 1 To ff.Count
                 mithajt(4) = mithajt(4) & "PVA0"
                 mithajt(5) = mithajt(5) & "PVA0"
-                mithajt(1) = "L2|Feladat: " & CStr(FileNames(gg.Item(ee)))
+                mithajt(1) = "L2|Feladat: " & CStr(TaskNames(gg.Item(ee)))
                 mithajt(6) = "UPD"
                 masol = CStr(ff.Item(ee))
                 Counter = 0
@@ -526,7 +526,7 @@ Partial Public Class Form1
         mithajt(6) = "UPD"
         If HasAnyFileChanged() = True Then
             ee = 1
-            Do Until FileNames(ee) = ""
+            Do Until TaskNames(ee) = ""
                 If fich(ee) = True Then
                     ff.Add(szink(ee))
                     gg.Add(ee)
@@ -536,7 +536,7 @@ Partial Public Class Form1
             For ee = 1 To ff.Count
                 mithajt(4) = mithajt(4) & "PVA0"
                 mithajt(5) = mithajt(5) & "PVA0"
-                mithajt(1) = "L2|Feladat: " & CStr(FileNames(gg.Item(ee)))
+                mithajt(1) = "L2|Feladat: " & CStr(TaskNames(gg.Item(ee)))
                 mithajt(6) = "UPD"
                 masol = CStr(ff.Item(ee))
                 Counter = 0

@@ -15,7 +15,7 @@ Public Class Form2
         Select Case melyik
             Case "FELADAT"
                 Form1.szink(Form1.mire) = s
-                Form1.FileNames(Form1.mire) = nev
+                Form1.TaskNames(Form1.mire) = nev
                 Form1.irog1()
             Case "PROGRAM"
                 Form1.szinkprogram(Form1.mire) = s

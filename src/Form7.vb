@@ -303,7 +303,7 @@ Err:    MsgBox("A program nem tudja megjeleníteni a kívánt helyet.", MsgBoxSt
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim f As Integer = 1
-        While Form1.FileNames(f) <> ""
+        While Form1.TaskNames(f) <> ""
             If Form1.fich(f) = True Then
                 ' szink and szinkprogram are appended as they are, so they must already be
                 ' "¤"-terminated. fi and pi are read from slot 1 up to the first empty entry.

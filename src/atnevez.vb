@@ -1,5 +1,5 @@
 ''' <summary>
-''' Renames an entry of one of Form1's lists: mit is "FELADAT" (tasks, FileNames), "PROGRAM"
+''' Renames an entry of one of Form1's lists: mit is "FELADAT" (tasks, TaskNames), "PROGRAM"
 ''' (program backups, PathItems) or "BECS" (unpack entries, becslist). ListBox1 holds the names in
 ''' slot order from 1, so list index k is slot k + 1.
 ''' </summary>
@@ -23,7 +23,7 @@ Public Class atnevez
         Dim i As Integer = ListBox1.SelectedIndex
         Select Case mit
             Case "FELADAT"
-                Form1.FileNames(i + 1) = TextBox1.Text
+                Form1.TaskNames(i + 1) = TextBox1.Text
                 Form1.irog1()
             Case "PROGRAM"
                 Form1.PathItems(i + 1) = TextBox1.Text

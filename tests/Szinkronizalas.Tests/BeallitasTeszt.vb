@@ -10,7 +10,7 @@ Public Class BeallitasTeszt
     ''' <summary>
     ''' A settings file with every field set, in the order SaveConfig writes them: recipients,
     ''' jelez, OverwriteMode, autle, minden, CheckFrequency, archive format, megjelen, TextBox1,
-    ''' balot, jobbot, overwrite confirmation, Elrejt (off), FTP, elemek, CheckBox2, FileNames,
+    ''' balot, jobbot, overwrite confirmation, Elrejt (off), FTP, elemek, CheckBox2, TaskNames,
     ''' PathItems, ScheduleNames (16 fields), becslist, the szink/szinkprogram/becsmi/idtart sections,
     ''' autostart (off), FTP folder, SFTP.
     ''' </summary>
@@ -203,7 +203,7 @@ Public Class BeallitasTeszt
         Assert.NotNull(Answer("Biztos benne", DialogResult.Yes))
         Assert.True(WaitFor(Function() f.FirstCheckBox.Text = "Outlook Express"))
         Assert.Contains("<>4<>Outlook Express<>False<>Outlook<>False<>Mozilla Firefox<>False<>Internet Explorer<>False<>", File.ReadAllText(Beallitasok))
-        Assert.Equal("i3feladat", Run(Function() f.FileNames(1)))
+        Assert.Equal("i3feladat", Run(Function() f.TaskNames(1)))
         Assert.Empty(Errors)
     End Sub
 

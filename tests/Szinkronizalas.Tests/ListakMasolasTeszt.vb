@@ -145,7 +145,7 @@ Public Class ListakMasolasTeszt
                   Hiv(f.TextBox5, "ProcessDialogKey", Keys.Enter)
                   Hiv(f.TextBox5, "OnKeyUp", New KeyEventArgs(Keys.Enter))
               End Sub)
-        Assert.True(WaitFor(Function() f.FileNames(13) = "i5 uj feladat" AndAlso Not f.Panel6.Visible, 5))
+        Assert.True(WaitFor(Function() f.TaskNames(13) = "i5 uj feladat" AndAlso Not f.Panel6.Visible, 5))
         For Each t In {New Tuple(Of Button, String)(f.Button2, "i5 uj program"), New Tuple(Of Button, String)(f.Button17, "i5 uj becs")}
             Run(Sub()
                     t.Item1.PerformClick()
@@ -190,11 +190,11 @@ Public Class ListakMasolasTeszt
         ' Delete asks first: No keeps the entry, Yes removes it and closes the gap.
         Later(Sub() Kattint(f.FtLinkLabel1))
         Assert.NotNull(Answer("Biztos benne, törli ezt az elemet?", DialogResult.No))
-        Assert.Equal("i5 feladat 3", Run(Function() f.FileNames(3)))
+        Assert.Equal("i5 feladat 3", Run(Function() f.TaskNames(3)))
         Later(Sub() Kattint(f.FtLinkLabel1))
         Assert.NotNull(Answer("Biztos benne, törli ezt az elemet?", DialogResult.Yes))
-        Assert.True(WaitFor(Function() f.FileNames(3) = "i5 feladat 4"))
-        Assert.Equal("i5 uj feladat", Run(Function() f.FileNames(12)))
+        Assert.True(WaitFor(Function() f.TaskNames(3) = "i5 feladat 4"))
+        Assert.Equal("i5 uj feladat", Run(Function() f.TaskNames(12)))
         Assert.True(WaitFor(Function() f.Enabled))
         Assert.Empty(Errors)
     End Sub
@@ -244,7 +244,7 @@ Public Class ListakMasolasTeszt
             Assert.True(WaitFor(Function() Not a.Modal AndAlso f.Enabled))
         Next
         Assert.Equal("i5 uj FELADAT", Run(Function() f.FlagCheckBox2.Text))
-        Assert.Equal("i5 f1", Run(Function() f.FileNames(1)))
+        Assert.Equal("i5 f1", Run(Function() f.TaskNames(1)))
         Assert.Equal("i5 uj PROGRAM", Run(Function() f.FirstCheckBox.Text))
         Assert.Equal("i5 uj BECS", Run(Function() f.OptionCheckBox1.Text))
         Assert.Empty(Errors)
