@@ -583,12 +583,12 @@ Upload:
                 End If
             End If
         End If
-        If UpdateCheckTicks < 2500 Then
-            UpdateCheckTicks += 1
+        If FirstUpdateCheckTicks < 2500 Then
+            FirstUpdateCheckTicks += 1
         End If
         ' Jumping to 5000 stops the counter for good, so this update check runs only once.
-        If UpdateCheckTicks = 2500 Then
-            UpdateCheckTicks = 5000
+        If FirstUpdateCheckTicks = 2500 Then
+            FirstUpdateCheckTicks = 5000
             CheckForUpdates()
         End If
         ThresholdFour += 1

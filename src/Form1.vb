@@ -221,7 +221,7 @@ Partial Public Class Form1
     Private FinishText, kiment, AddTarget As String
     Private HideOnNextTick As Boolean
 
-    Private IdleTicks, UpdateCheckTicks As Double
+    Private IdleTicks, FirstUpdateCheckTicks As Double
     Public felhasznalonev As String
     Public fajlkuldment As String 'a fájlküldés címzettjei: "darab<>név<>..."
     Private RecipientListText As String
