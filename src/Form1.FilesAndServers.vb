@@ -98,17 +98,17 @@ Tovabb:
     End Sub
     Private Sub mappa(ByVal ut)
         On Error Resume Next
-        MarkerText = ut
+        ParentFolder = ut
         ' Trims characters until a backslash ends the text, then drops that backslash to leave the
         ' parent folder. Example: "C:\a\b\c.txt" gives "C:\a\b". ut must contain a backslash.
-        Do Until MarkerText.Substring(Len(MarkerText) - 1) = "\"
-            MarkerText = MarkerText.Substring(0, Len(MarkerText) - 1)
+        Do Until ParentFolder.Substring(Len(ParentFolder) - 1) = "\"
+            ParentFolder = ParentFolder.Substring(0, Len(ParentFolder) - 1)
         Loop
-        MarkerText = MarkerText.Substring(0, Len(MarkerText) - 1)
+        ParentFolder = ParentFolder.Substring(0, Len(ParentFolder) - 1)
         ' This checks for a file, not a folder, so MkDir also runs for an existing folder. On
         ' Error Resume Next absorbs the resulting error.
-        If Not My.Computer.FileSystem.FileExists(MarkerText) Then
-            MkDir(MarkerText)
+        If Not My.Computer.FileSystem.FileExists(ParentFolder) Then
+            MkDir(ParentFolder)
         End If
     End Sub
 
@@ -325,12 +325,12 @@ e4:
         Button15.Enabled = HasAnyArchiveChecked()
         ' Must come after Button4 is set. FTP needs Button4 plus all three FTP fields non-empty;
         ' the SFTP check below is the same.
-        If Button4.Enabled = True And tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then
+        If Button4.Enabled = True And BackupFtpHost <> "" And BackupFtpUser <> "" And BackupFtpPassword <> "" Then
             Button7.Enabled = True
         Else
             Button7.Enabled = False
         End If
-        If Button4.Enabled = True And tebo2tesftp <> "" And tebo3tesftp <> "" And tebo4tesftp <> "" Then
+        If Button4.Enabled = True And BackupSftpHost <> "" And BackupSftpUser <> "" And BackupSftpPassword <> "" Then
             Button14.Enabled = True
         Else
             Button14.Enabled = False
@@ -530,7 +530,7 @@ Upload:
         HasAnyFileChecked = False
         Dim f As Double
         f = 1
-        Do Until FileNames(f) = ""
+        Do Until TaskNames(f) = ""
             If fich(f) = True Then HasAnyFileChecked = True
             f += 1
         Loop
@@ -557,8 +557,8 @@ Upload:
         Dim f As Integer
         f = 1
         Form7.ListBox2.Items.Clear()
-        Do Until Ids(f) = ""
-            Form7.ListBox2.Items.Add(Ids(f))
+        Do Until ScheduleNames(f) = ""
+            Form7.ListBox2.Items.Add(ScheduleNames(f))
             f += 1
         Loop
         If Form7.ListBox2.Items.Count > 0 Then
@@ -567,28 +567,28 @@ Upload:
         Form7.Show()
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        ' The form hides on the first tick after timer2enabled is set.
-        If timer2enabled Then
+        ' The form hides on the first tick after HideOnNextTick is set.
+        If HideOnNextTick Then
             Me.Hide()
-            timer2enabled = False
+            HideOnNextTick = False
         End If
         If SyncWorker1.IsBusy = False And SyncWorker2.IsBusy = False And SyncWorker3.IsBusy = False And SyncWorker4.IsBusy = False And SyncWorker5.IsBusy = False And PackWorker.IsBusy = False And SyncWorker7.IsBusy = False And SyncWorkerEight.IsBusy = False And SyncWorkerNine.IsBusy = False Then
             If BWale.IsBusy = False And Form9.CopyWorker.IsBusy = False And Form9.ScanWorker.IsBusy = False And kapfile.FtpDownloadWorker.IsBusy = False And kapfile.ArchiveExtractWorker.IsBusy = False And Worker10.IsBusy = False And STARTING.IsBusy = False Then
                 ' This counter advances only while every worker is idle, so timer1ellen runs after
                 ' 200 consecutive idle ticks.
-                tttimer1 += 1
-                If tttimer1 >= 200 Then
-                    tttimer1 = 0
+                IdleTicks += 1
+                If IdleTicks >= 200 Then
+                    IdleTicks = 0
                     timer1ellen()
                 End If
             End If
         End If
-        If Timer3Ticks < 2500 Then
-            Timer3Ticks += 1
+        If FirstUpdateCheckTicks < 2500 Then
+            FirstUpdateCheckTicks += 1
         End If
         ' Jumping to 5000 stops the counter for good, so this update check runs only once.
-        If Timer3Ticks = 2500 Then
-            Timer3Ticks = 5000
+        If FirstUpdateCheckTicks = 2500 Then
+            FirstUpdateCheckTicks = 5000
             CheckForUpdates()
         End If
         UpdateRecheckTicks += 1
@@ -618,7 +618,7 @@ Upload:
         Dim napok() As String = {"Vasárnaponként", "Hétfőnként", "Keddenként", "Szerdánként", "Csütörtökönként", "Péntekenként", "Szombatonként"}
         Dim most As Date = Date.UtcNow
         Dim i As Integer = 1
-        Do Until Ids(i) = ""
+        Do Until ScheduleNames(i) = ""
             If RareEnabled(i) And (idozit(i) = "Naponta" Or idozit(i) = napok(most.DayOfWeek)) Then
                 If (most.Hour > Hours(i) Or (most.Hour = Hours(i) And most.Minute >= perc(i))) And InStr(lastmentdate(i), most.ToString("yyyy.MM.dd.")) <> 1 Then
                     lastmentdate(i) = most.ToString("yyyy.MM.dd. H:mm")
@@ -627,9 +627,9 @@ Upload:
                 End If
             End If
             If FrequentEnabled(i) Then
-                Dim perc1 As Double = FrequencyCounts(i)
-                If FrequentActions(i) = "Óránként" Then perc1 = perc1 * 60
-                If FrequentActions(i) = "Naponta" Then perc1 = perc1 * 1440
+                Dim perc1 As Double = FrequentIntervals(i)
+                If FrequentUnits(i) = "Óránként" Then perc1 = perc1 * 60
+                If FrequentUnits(i) = "Naponta" Then perc1 = perc1 * 1440
                 If lastment(i) = "" OrElse most.Subtract(CDate(lastment(i))).TotalMinutes >= perc1 Then
                     lastment(i) = most.ToString
                     RunSyncWorker(i, False)
@@ -647,7 +647,7 @@ Upload:
     Private Sub RunSyncWorker(ByVal idi As Integer, ByVal ritka As Boolean)
         Do While SegmentWorker.IsBusy
         Loop
-        BackupWorkspace = ritka
+        NextRunRare = ritka
         BeginInvoke(New MethodInvoker(Sub() ProgressTimer.Enabled = True))
         SegmentWorker.RunWorkerAsync(idi)
     End Sub
@@ -674,7 +674,7 @@ Upload:
             Array.Clear(vege, k, vege.Length - k)
             ExtensionCount = k
         End If
-        mithajt(1) = "L2|Feladat: " & Ids(idi)
+        mithajt(1) = "L2|Feladat: " & ScheduleNames(idi)
         masol = idtart(idi)
         Do While Len(masol) <> 0
             masol1 = masol.Substring(0, InStr(masol, "¤") - 1)

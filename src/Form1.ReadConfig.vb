@@ -30,7 +30,7 @@ Partial Public Class Form1
         Next
         fajlkuldmentesit()
         jelez = NextToken()
-        FirstIndex = NextToken()
+        OverwriteMode = NextToken()
         Dim slot As Double
         count = NextToken()
         For slot = 1 To count
@@ -38,7 +38,7 @@ Partial Public Class Form1
             autlehely(slot) = NextToken()
             autlech(slot) = NextToken()
             autlefelh(slot) = NextToken()
-            AutoCopySourcesChanged(slot) = NextToken()
+            AutoSenderFilterOn(slot) = NextToken()
         Next
         count = NextToken()
         For slot = 1 To count
@@ -68,9 +68,9 @@ Partial Public Class Form1
         FullUpdateItem.Checked = NextToken()
         ModeTwoMenuItem.Checked = NextToken()
         EraseToolStripMenuItem.Checked = NextToken()
-        tebo2teftp = NextToken()
-        tebo3teftp = NextToken()
-        tebo4teftp = NextToken()
+        BackupFtpHost = NextToken()
+        BackupFtpUser = NextToken()
+        BackupFtpPassword = NextToken()
         SubtotalOne = 1
         slot = 1
         ' Clearing stops at the first empty slot. Entries after a gap survive, so each list must
@@ -79,10 +79,10 @@ Partial Public Class Form1
             elemek(slot) = ""
             slot = slot + 1
         Loop
-        SubtotalTwo = NextToken()
-        ' Runs SubtotalTwo times, and not at all for a count of 0. A negative count never meets
+        EntryCount = NextToken()
+        ' Runs EntryCount times, and not at all for a count of 0. A negative count never meets
         ' the exit test and indexes upward until the array bound throws.
-        Do Until SubtotalOne = SubtotalTwo + 1
+        Do Until SubtotalOne = EntryCount + 1
             elemek(SubtotalOne) = NextToken()
             elemekch(SubtotalOne) = NextToken()
             SubtotalOne = SubtotalOne + 1
@@ -90,15 +90,15 @@ Partial Public Class Form1
         CheckBox2.Checked = NextToken()
         SubtotalOne = 0
         slot = 1
-        Do Until FileNames(slot) = ""
-            FileNames(slot) = ""
+        Do Until TaskNames(slot) = ""
+            TaskNames(slot) = ""
             slot = slot + 1
         Loop
         SubtotalOne = 1
 
-        SubtotalTwo = NextToken()
-        Do Until SubtotalOne = SubtotalTwo + 1
-            FileNames(SubtotalOne) = NextToken()
+        EntryCount = NextToken()
+        Do Until SubtotalOne = EntryCount + 1
+            TaskNames(SubtotalOne) = NextToken()
             fich(SubtotalOne) = NextToken()
             SubtotalOne = SubtotalOne + 1
         Loop
@@ -109,22 +109,22 @@ Partial Public Class Form1
         Loop
         SubtotalOne = 1
 
-        SubtotalTwo = NextToken()
-        Do Until SubtotalOne = SubtotalTwo + 1
+        EntryCount = NextToken()
+        Do Until SubtotalOne = EntryCount + 1
             PathItems(SubtotalOne) = NextToken()
             pich(SubtotalOne) = NextToken()
             SubtotalOne = SubtotalOne + 1
         Loop
         slot = 1
-        Do Until Ids(slot) = ""
-            Ids(slot) = ""
+        Do Until ScheduleNames(slot) = ""
+            ScheduleNames(slot) = ""
             slot = slot + 1
         Loop
         SubtotalOne = 1
 
-        SubtotalTwo = NextToken()
-        Do Until SubtotalOne = SubtotalTwo + 1
-            Ids(SubtotalOne) = NextToken()
+        EntryCount = NextToken()
+        Do Until SubtotalOne = EntryCount + 1
+            ScheduleNames(SubtotalOne) = NextToken()
             utora(SubtotalOne) = NextToken()
             idozit(SubtotalOne) = NextToken()
             utana(SubtotalOne) = NextToken()
@@ -136,8 +136,8 @@ Partial Public Class Form1
             lastmentdate(SubtotalOne) = NextToken()
             feladat(SubtotalOne) = NextToken()
             hovamentgyakori(SubtotalOne) = NextToken()
-            FrequencyCounts(SubtotalOne) = NextToken()
-            FrequentActions(SubtotalOne) = NextToken()
+            FrequentIntervals(SubtotalOne) = NextToken()
+            FrequentUnits(SubtotalOne) = NextToken()
             RareEnabled(SubtotalOne) = NextToken()
             FrequentEnabled(SubtotalOne) = NextToken()
             SubtotalOne = SubtotalOne + 1
@@ -149,8 +149,8 @@ Partial Public Class Form1
         Loop
         SubtotalOne = 1
 
-        SubtotalTwo = NextToken()
-        Do Until SubtotalOne = SubtotalTwo + 1
+        EntryCount = NextToken()
+        Do Until SubtotalOne = EntryCount + 1
             becslist(SubtotalOne) = NextToken()
             becslistch(SubtotalOne) = NextToken()
             SubtotalOne = SubtotalOne + 1
@@ -204,14 +204,14 @@ Partial Public Class Form1
         buffer1 = buffer1.Substring(1)
 
         CheckBox1.Checked = NextToken()
-        tebo6teftp = NextToken()
-        tebo2tesftp = NextToken()
-        tebo3tesftp = NextToken()
-        tebo4tesftp = NextToken()
-        tebo6tesftp = NextToken()
+        BackupFtpFolder = NextToken()
+        BackupSftpHost = NextToken()
+        BackupSftpUser = NextToken()
+        BackupSftpPassword = NextToken()
+        BackupSftpFolder = NextToken()
         ' Only ever turns the flag on; an unchecked menu item leaves its previous value.
         If EraseToolStripMenuItem.Checked = True Then
-            timer2enabled = True
+            HideOnNextTick = True
 
         End If
         ' Runs only after every array is filled, because the list views draw from them.
@@ -251,52 +251,52 @@ Partial Public Class Form1
 
     Private Function NextToken()
 
-        QueryText = ""
+        TokenText = ""
         ' InStr is 1-based, so for "ab<>cd<>" it returns 3: the token is the first 2 characters,
         ' "ab", and Substring(4) leaves "cd<>". If no "<>" remains, InStr gives 0 and Substring(0,
         ' -1) throws.
-        QueryText = buffer1.Substring(0, InStr((buffer1), "<>") - 1)
+        TokenText = buffer1.Substring(0, InStr((buffer1), "<>") - 1)
         buffer1 = buffer1.Substring(InStr((buffer1), "<>") + 1)
-        Return QueryText
+        Return TokenText
     End Function
     Private Function ReadFieldToken()
-        QueryText = ""
+        TokenText = ""
         ' Copies one character at a time up to "<>" and skips the two delimiter characters. With
         ' no delimiter left, Substring(0, 2) throws on the short remainder.
-        Do Until ConfigLine.Substring(0, 2) = "<>"
-            QueryText = QueryText + ConfigLine.Substring(0, 1)
-            ConfigLine = ConfigLine.Substring(1)
+        Do Until LoginLine.Substring(0, 2) = "<>"
+            TokenText = TokenText + LoginLine.Substring(0, 1)
+            LoginLine = LoginLine.Substring(1)
         Loop
-        ConfigLine = ConfigLine.Substring(2)
-        Return QueryText
+        LoginLine = LoginLine.Substring(2)
+        Return TokenText
     End Function
     Private Function ReadPlkToken()
-        QueryText = ""
-        Do Until PathLink.Substring(0, 2) = "<>"
-            QueryText = QueryText + PathLink.Substring(0, 1)
-            PathLink = PathLink.Substring(1)
+        TokenText = ""
+        Do Until RecipientListText.Substring(0, 2) = "<>"
+            TokenText = TokenText + RecipientListText.Substring(0, 1)
+            RecipientListText = RecipientListText.Substring(1)
         Loop
-        PathLink = PathLink.Substring(2)
-        Return QueryText
+        RecipientListText = RecipientListText.Substring(2)
+        Return TokenText
     End Function
     Private Function ReadPipeToken()
-        QueryText = ""
+        TokenText = ""
         ' Same scan as the "<>" readers, but the separator is a single "|".
         Do Until BufferOne.Substring(0, 1) = "|"
-            QueryText = QueryText + BufferOne.Substring(0, 1)
+            TokenText = TokenText + BufferOne.Substring(0, 1)
             BufferOne = BufferOne.Substring(1)
         Loop
         BufferOne = BufferOne.Substring(1)
-        Return QueryText
+        Return TokenText
     End Function
     Private Function ReadBufToken()
-        QueryText = ""
+        TokenText = ""
         Do Until buf.Substring(0, 2) = "<>"
-            QueryText = QueryText + buf.Substring(0, 1)
+            TokenText = TokenText + buf.Substring(0, 1)
             buf = buf.Substring(1)
         Loop
         buf = buf.Substring(2)
-        Return QueryText
+        Return TokenText
     End Function
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         AddTarget = "FELADAT"
@@ -326,9 +326,9 @@ Partial Public Class Form1
             RemainingPaths = RemainingPaths.Substring(1)
             Form2.ListBox1.Items.Add(NextPath)
         Loop
-        Form2.Text = "Szinkronizálás - " + FileNames(index)
-        Form2.TextBox1.Text = FileNames(index)
-        Form2.nev = FileNames(index)
+        Form2.Text = "Szinkronizálás - " + TaskNames(index)
+        Form2.TextBox1.Text = TaskNames(index)
+        Form2.nev = TaskNames(index)
         Form2.Show()
         ' Setting SelectedIndex on an empty list would throw, so it is set only when the list has
         ' items.
@@ -398,7 +398,7 @@ Partial Public Class Form1
             Do Until ShiftIndex = 500
 
                 szink(ShiftIndex) = szink(ShiftIndex + 1)
-                FileNames(ShiftIndex) = FileNames(ShiftIndex + 1)
+                TaskNames(ShiftIndex) = TaskNames(ShiftIndex + 1)
                 fich(ShiftIndex) = fich(ShiftIndex + 1)
                 ShiftIndex = ShiftIndex + 1
             Loop

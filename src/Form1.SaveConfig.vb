@@ -5,7 +5,7 @@ Partial Public Class Form1
         Dim i As Double
         ' The whole configuration is one line of "<>"-separated fields. Field order and the count
         ' fields are the file format, so any change here must match the reader.
-        buffer = fajlkuldment & jelez & "<>" & FirstIndex & "<>"
+        buffer = fajlkuldment & jelez & "<>" & OverwriteMode & "<>"
         i = 1
         ' Counts entries up to the first empty slot. The array needs an empty slot after the last
         ' entry or the index runs past its end. With autle(1) empty the count is 0.
@@ -17,7 +17,7 @@ Partial Public Class Form1
         i = 1
         Do Until autle(i) = ""
             ' These lists are written only up to the first empty entry, right after their count.
-            buffer = buffer & autle(i) & "<>" & autlehely(i) & "<>" & autlech(i) & "<>" & autlefelh(i) & "<>" & AutoCopySourcesChanged(i) & "<>"
+            buffer = buffer & autle(i) & "<>" & autlehely(i) & "<>" & autlech(i) & "<>" & autlefelh(i) & "<>" & AutoSenderFilterOn(i) & "<>"
             i = i + 1
         Loop
         i = 1
@@ -41,9 +41,9 @@ Partial Public Class Form1
             buffer = buffer & jobbot(i) & "<>"
         Next
         buffer = buffer & FullUpdateItem.Checked & "<>" & ModeTwoMenuItem.Checked & "<>" & EraseToolStripMenuItem.Checked & "<>"
-        buffer = buffer & tebo2teftp & "<>"
-        buffer = buffer & tebo3teftp & "<>"
-        buffer = buffer & tebo4teftp & "<>"
+        buffer = buffer & BackupFtpHost & "<>"
+        buffer = buffer & BackupFtpUser & "<>"
+        buffer = buffer & BackupFtpPassword & "<>"
         i = 1
         Do Until elemek(i) = ""
             i = i + 1
@@ -56,13 +56,13 @@ Partial Public Class Form1
         Next
         buffer = buffer & CheckBox2.Checked & "<>"
         i = 1
-        Do Until FileNames(i) = ""
+        Do Until TaskNames(i) = ""
             i = i + 1
         Loop
         i = i - 1
         buffer = buffer & i & "<>"
         For SubtotalOne = 1 To i Step 1
-            buffer = buffer & FileNames(SubtotalOne) & "<>" & fich(SubtotalOne) & "<>"
+            buffer = buffer & TaskNames(SubtotalOne) & "<>" & fich(SubtotalOne) & "<>"
         Next
         i = 1
         Do Until PathItems(i) = ""
@@ -74,14 +74,14 @@ Partial Public Class Form1
             buffer = buffer & PathItems(SubtotalOne) & "<>" & pich(SubtotalOne) & "<>"
         Next
         i = 1
-        Do Until Ids(i) = ""
+        Do Until ScheduleNames(i) = ""
             i = i + 1
         Loop
         i = i - 1
         buffer = buffer & i & "<>"
         ' Each counted task takes 16 fields.
         For SubtotalOne = 1 To i Step 1
-            buffer = buffer & Ids(SubtotalOne) & "<>" & utora(SubtotalOne) & "<>" & idozit(SubtotalOne) & "<>" & utana(SubtotalOne) & "<>" & Hours(SubtotalOne) & "<>" & perc(SubtotalOne) & "<>" & lastment(SubtotalOne) & "<>" & hovamentritka(SubtotalOne) & "<>" & Filters(SubtotalOne) & "<>" & lastmentdate(SubtotalOne) & "<>" & feladat(SubtotalOne) & "<>" & hovamentgyakori(SubtotalOne) & "<>" & FrequencyCounts(SubtotalOne) & "<>" & FrequentActions(SubtotalOne) & "<>" & RareEnabled(SubtotalOne) & "<>" & FrequentEnabled(SubtotalOne) & "<>"
+            buffer = buffer & ScheduleNames(SubtotalOne) & "<>" & utora(SubtotalOne) & "<>" & idozit(SubtotalOne) & "<>" & utana(SubtotalOne) & "<>" & Hours(SubtotalOne) & "<>" & perc(SubtotalOne) & "<>" & lastment(SubtotalOne) & "<>" & hovamentritka(SubtotalOne) & "<>" & Filters(SubtotalOne) & "<>" & lastmentdate(SubtotalOne) & "<>" & feladat(SubtotalOne) & "<>" & hovamentgyakori(SubtotalOne) & "<>" & FrequentIntervals(SubtotalOne) & "<>" & FrequentUnits(SubtotalOne) & "<>" & RareEnabled(SubtotalOne) & "<>" & FrequentEnabled(SubtotalOne) & "<>"
         Next
         i = 1
         Do Until becslist(i) = ""
@@ -95,7 +95,7 @@ Partial Public Class Form1
         ' These four sections follow their parent list only while it is non-empty, and each ends
         ' with "_" rather than a count.
         For SubtotalOne = 1 To 1000 Step 1
-            If FileNames(SubtotalOne) <> "" Then
+            If TaskNames(SubtotalOne) <> "" Then
                 buffer = buffer & szink(SubtotalOne) & "<>"
             Else
                 Exit For
@@ -119,7 +119,7 @@ Partial Public Class Form1
         Next
         buffer = buffer & "_"
         For SubtotalOne = 1 To 1000 Step 1
-            If Ids(SubtotalOne) <> "" Then
+            If ScheduleNames(SubtotalOne) <> "" Then
                 buffer = buffer & idtart(SubtotalOne) & "<>"
             Else
                 Exit For
@@ -127,8 +127,8 @@ Partial Public Class Form1
         Next
         buffer = buffer & "_"
         buffer = buffer & CheckBox1.Checked & "<>"
-        buffer = buffer & tebo6teftp & "<>"
-        buffer = buffer & tebo2tesftp & "<>" & tebo3tesftp & "<>" & tebo4tesftp & "<>" & tebo6tesftp & "<>"
+        buffer = buffer & BackupFtpFolder & "<>"
+        buffer = buffer & BackupSftpHost & "<>" & BackupSftpUser & "<>" & BackupSftpPassword & "<>" & BackupSftpFolder & "<>"
         filename = hova
         filenum = FreeFile()
         ' Output mode replaces any existing file. PrintLine adds a trailing newline.
@@ -213,14 +213,14 @@ Partial Public Class Form1
                 s = s.Substring(1)
             Loop
             s = s.Substring(1)
-            Year = sbuf
+            LastRunYear = sbuf
             sbuf = ""
             Do Until s.Substring(0, 1) = "."
                 sbuf = sbuf & s.Substring(0, 1)
                 s = s.Substring(1)
             Loop
             s = s.Substring(1)
-            Month = sbuf
+            LastRunMonth = sbuf
             sbuf = ""
             Do Until s.Substring(0, 1) = "."
                 sbuf = sbuf & s.Substring(0, 1)
@@ -229,15 +229,15 @@ Partial Public Class Form1
             s = s.Substring(1)
             ' The second skip drops the space after the third dot, before the hour.
             s = s.Substring(1)
-            Day = sbuf
+            LastRunDay = sbuf
             sbuf = ""
             Do Until s.Substring(0, 1) = ":"
                 sbuf = sbuf & s.Substring(0, 1)
                 s = s.Substring(1)
             Loop
             s = s.Substring(1)
-            OffsetValue = sbuf
-            PageValue = s
+            LastRunHour = sbuf
+            LastRunMinute = s
             '-----------------------------------------------
             Select Case idozit(idi)
                 Case "Naponta"
@@ -389,14 +389,14 @@ Partial Public Class Form1
                 s = s.Substring(1)
             Loop
             s = s.Substring(1)
-            ExpiryYear = sbuf
+            DueYear = sbuf
             sbuf = ""
             Do Until s.Substring(0, 1) = "."
                 sbuf = sbuf & s.Substring(0, 1)
                 s = s.Substring(1)
             Loop
             s = s.Substring(1)
-            ExpiryMonth = sbuf
+            DueMonth = sbuf
             sbuf = ""
             Do Until s.Substring(0, 1) = "."
                 sbuf = sbuf & s.Substring(0, 1)
@@ -404,9 +404,9 @@ Partial Public Class Form1
             Loop
             s = s.Substring(1)
             s = s.Substring(1)
-            ExpiryDay = sbuf
+            DueDay = sbuf
             '-------------------------------
-            If (ExpiryYear <> Year) Or (ExpiryMonth <> Month) Or (ExpiryDay <> Day) Then
+            If (DueYear <> LastRunYear) Or (DueMonth <> LastRunMonth) Or (DueDay <> LastRunDay) Then
                 BeginInvoke(New MethodInvoker(Sub() megjelenit.Enabled = False))
                 ' Runs before the prompt, so it happens whether or not the user accepts the
                 ' catch-up backup.

@@ -7,16 +7,16 @@ Partial Public Class Form1
     ''' becsomagol1 on SyncWorker7; the progress pump finishes with kuldesrogzit.
     ''' </summary>
     Public Sub kuldes(ByVal feladatok As Boolean, ByVal fajlok As Boolean, ByVal szures As Boolean)
-        LogLines.Clear()
+        SendPaths.Clear()
         For Each elem As String In fajlkuld.ListBox2.Items
-            LogLines.Add(elem)
+            SendPaths.Add(elem)
         Next
         mittoltfel = ""
         ' The bar steps once per packed item (slot 21) and once at the end (slot 20).
         Dim db As Integer = 1
-        If fajlok Then db = db + LogLines.Count
+        If fajlok Then db = db + SendPaths.Count
         Dim i As Integer = 1
-        Do Until Not feladatok Or FileNames(i) = ""
+        Do Until Not feladatok Or TaskNames(i) = ""
             If fich(i) Then db = db + Split(szink(i), "¤").Length - 1
             i = i + 1
         Loop
@@ -138,10 +138,10 @@ hiba:
         Next
         My.Computer.FileSystem.DeleteFile(helyi)
         If kapfile.filek1.Count = 0 Then Exit Sub
-        JumpIndex = kapfile.filek1.Count
-        KeepFlagsTwo = ""
-        For se As Integer = 1 To JumpIndex
-            FileSelected(se) = False
+        IncomingCount = kapfile.filek1.Count
+        AutoDownloadedNames = ""
+        For se As Integer = 1 To IncomingCount
+            AutoDownloaded(se) = False
             bwaleli1(se) = kapfile.filek1(se)
             bwalehely(se) = kapfile.filek4(se)
             bwalefel(se) = kapfile.filek2(se)
@@ -155,14 +155,14 @@ hiba:
     ''' <summary>
     ''' Downloads by itself each incoming file that an automatic rule takes: a file rule (autle) by
     ''' its name, an "every file" rule (minden) by its source folder, each only from its senders
-    ''' when its sender filter is on. A file already at the target is kept when FirstIndex is 2.
+    ''' when its sender filter is on. A file already at the target is kept when OverwriteMode is 2.
     ''' </summary>
     Private Sub BWale_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BWale.DoWork
-        For se As Integer = 1 To JumpIndex
+        For se As Integer = 1 To IncomingCount
             Dim hova As String = ""
             Dim i As Integer = 1
             Do Until autle(i) = ""
-                If autle(i) = bwaleli1(se) And (Not AutoCopySourcesChanged(i) Or InStr("|" & autlefelh(i), "|" & bwalefel(se) & "|") <> 0) Then
+                If autle(i) = bwaleli1(se) And (Not AutoSenderFilterOn(i) Or InStr("|" & autlefelh(i), "|" & bwalefel(se) & "|") <> 0) Then
                     hova = IIf(autlech(i), forrasmappa(bwalehely(se)), autlehely(i))
                     Exit Do
                 End If
@@ -176,7 +176,7 @@ hiba:
                 i = i + 1
             Loop
             If hova <> "" Then
-                If FirstIndex = 2 And (My.Computer.FileSystem.FileExists(hova & "\" & bwaleli1(se)) Or My.Computer.FileSystem.DirectoryExists(hova & "\" & bwaleli1(se))) Then Continue For
+                If OverwriteMode = 2 And (My.Computer.FileSystem.FileExists(hova & "\" & bwaleli1(se)) Or My.Computer.FileSystem.DirectoryExists(hova & "\" & bwaleli1(se))) Then Continue For
                 Try
                     If My.Computer.FileSystem.DirectoryExists(hova) = False Then MkDir(hova)
                     Dim zip As String = hova & "\" & bwaleli1(se) & ".zip"
@@ -189,7 +189,7 @@ hiba:
                     End If
                     Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " x " & ControlChars.Quote & zip & ControlChars.Quote & " -o" & ControlChars.Quote & hova & ControlChars.Quote & " -r -y", AppWinStyle.Hide, True)
                     My.Computer.FileSystem.DeleteFile(zip)
-                    FileSelected(se) = True
+                    AutoDownloaded(se) = True
                 Catch ex As Exception
                 End Try
             End If
@@ -215,10 +215,10 @@ hiba:
     ''' </summary>
     Private Sub LFEL_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LFEL.Tick
         If merre = 1 Then
-            LoaderWidth = 250
-            If HeightValue < 100 Then HeightValue = HeightValue + 5
+            NoticeWidth = 250
+            If NoticeHeight < 100 Then NoticeHeight = NoticeHeight + 5
             If FadeLevel < 1 Then FadeLevel = FadeLevel + 0.05
-            If HeightValue >= 100 And FadeLevel >= 1 Then
+            If NoticeHeight >= 100 And FadeLevel >= 1 Then
                 LFEL.Enabled = False
                 AnimationTimer.Enabled = True
             End If
@@ -230,10 +230,10 @@ hiba:
                 Exit Sub
             End If
         End If
-        lf.Width = LoaderWidth
-        lf.Height = HeightValue
-        lf.Left = ablakmeretx - LoaderWidth
-        lf.Top = ablakmerety - HeightValue
+        lf.Width = NoticeWidth
+        lf.Height = NoticeHeight
+        lf.Left = ablakmeretx - NoticeWidth
+        lf.Top = ablakmerety - NoticeHeight
         lf.Opacity = FadeLevel
     End Sub
 

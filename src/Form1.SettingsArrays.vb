@@ -23,23 +23,23 @@ Partial Public Class Form1
     Public hovamentgyakori(100) As String, utperc(100) As Integer
     Dim vege(1000) As String
     Public FrequentEnabled(100) As Boolean, RareEnabled(100) As Boolean
-    Public FrequentActions(100) As String
-    Public FrequencyCounts(100) As Integer, utora(100) As Integer, idozit(100) As String, perc(100) As Double, Hours(100) As Double
+    Public FrequentUnits(100) As String
+    Public FrequentIntervals(100) As Integer, utora(100) As Integer, idozit(100) As String, perc(100) As Double, Hours(100) As Double
     Public utana(100) As Boolean
     Public lastment(100) As String
     Public hovamentritka(100) As String
     Public feladat(100) As String, Filters(100) As String
     Public lastmentdate(1000) As String, balot(100) As String, jobbot(100) As String
     Public elemek(1000) As String, elemekch(1000) As Boolean
-    Public FileNames(1000) As String, fich(1000) As Boolean
-    Public Ids(1000) As String, idtart(1000) As String
+    Public TaskNames(1000) As String, fich(1000) As Boolean
+    Public ScheduleNames(1000) As String, idtart(1000) As String
     Public PathItems(1000) As String, pich(1000) As Boolean
-    Dim mithajt(100) As String, LogLines As New Collection(Of String)
+    Dim mithajt(100) As String, SendPaths As New Collection(Of String)
     Public autle(1000) As String, autlehely(1000) As String, autlech(1000) As Boolean
-    Dim FileSelected(1000) As Boolean
+    Dim AutoDownloaded(1000) As Boolean
     Dim FileCollection As New Collection, FileCollectionTwo As New Collection
     Public becslist(1000) As String, becslistch(1000) As Boolean, becsmi(1000) As String
-    Public autlefelh(1000) As String, AutoCopySourcesChanged(1000) As Boolean
+    Public autlefelh(1000) As String, AutoSenderFilterOn(1000) As Boolean
     Public minden(1000) As String, mindenfel(1000) As String, mindenfelc(1000) As Boolean, mindenhely(1000) As String, mindenforras(1000) As Boolean
     Dim bwalehova(1000) As Integer, bwalek(1000) As Integer, bwaleli1(1000) As String
 #End Region

@@ -13,13 +13,13 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ToolStripMenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem16.Click, ÍrjaFelülACélhelyenLévőtToolStripMenuItem.Click
-        FirstIndex = 1
+        OverwriteMode = 1
         firesit()
 
     End Sub
 
     Private Sub ToolStripMenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem19.Click, NeÍrjaFelülACélhelyenLévőtToolStripMenuItem.Click
-        FirstIndex = 2
+        OverwriteMode = 2
         firesit()
     End Sub
 
@@ -114,7 +114,7 @@ Partial Public Class Form1
         ' The start's end is told before the catch-up backups begin, so it can't unlock their run.
         mithajt(0) = "VEG"
         Dim i As Integer = 1
-        Do Until Ids(i) = ""
+        Do Until ScheduleNames(i) = ""
             If RareEnabled(i) Then
                 If utana(i) Then
 
@@ -139,12 +139,12 @@ Partial Public Class Form1
     ''' On success felhasznalonev holds the user.
     ''' </summary>
     Public Sub bejelentkezes(ByVal sor As String)
-        ConfigLine = sor
+        LoginLine = sor
         FileName = ReadFieldToken()
         Password = ReadFieldToken()
-        OtherText = ConfigLine
+        LoginLineRest = LoginLine
         If My.Computer.Network.IsAvailable Then
-            If OtherText = "normal<>" Then
+            If LoginLineRest = "normal<>" Then
                 FtpHost = ""
                 Protocol = ""
                 LoginViaDefaultFtp()
@@ -270,7 +270,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub MűveletekToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MűveletekToolStripMenuItem.Click
-        If tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then
+        If BackupFtpHost <> "" And BackupFtpUser <> "" And BackupFtpPassword <> "" Then
             FTPHelyMegjelenítéseToolStripMenuItem.Enabled = True
         Else
             FTPHelyMegjelenítéseToolStripMenuItem.Enabled = False
@@ -287,7 +287,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub MűveletekToolStripMenuItem_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MűveletekToolStripMenuItem.MouseMove
-        If tebo2teftp <> "" And tebo3teftp <> "" And tebo4teftp <> "" Then
+        If BackupFtpHost <> "" And BackupFtpUser <> "" And BackupFtpPassword <> "" Then
             FTPHelyMegjelenítéseToolStripMenuItem.Enabled = True
         Else
             FTPHelyMegjelenítéseToolStripMenuItem.Enabled = False
@@ -309,8 +309,8 @@ Partial Public Class Form1
         atnevez.Button1.Enabled = False
         atnevez.mit = "FELADAT"
         Dim i As Integer = 1
-        Do Until FileNames(i) = ""
-            atnevez.ListBox1.Items.Add(FileNames(i))
+        Do Until TaskNames(i) = ""
+            atnevez.ListBox1.Items.Add(TaskNames(i))
             i = i + 1
         Loop
         If atnevez.ListBox1.Items.Count > 0 Then
@@ -552,7 +552,7 @@ Partial Public Class Form1
         mindigeeee = True
         eredmeny = 1
         mithajt(89) = "zzz"
-        mitmasol = BackupWorkspace
+        mitmasol = NextRunRare
         SyncWorker5.RunWorkerAsync(e.Argument)
     End Sub
 

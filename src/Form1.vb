@@ -186,8 +186,8 @@ Partial Public Class Form1
     Private mindene As Boolean
     Private buffer1, TargetFile As String
     Private buffer2 As String
-    Private QueryText As String
-    Private SubtotalTwo As Double
+    Private TokenText As String
+    Private EntryCount As Double
     Private PreviousHash As String
     ''' <summary>
     ''' Unassigned String fields are Nothing. The VB = operator treats Nothing as equal to "", but
@@ -197,57 +197,57 @@ Partial Public Class Form1
     Private talalte As Boolean
     Private FtpPath, FtpPathTwo As String
     Private Counter As Double
-    Private MarkerText As String
+    Private ParentFolder As String
     Private _sourceTime, _targetTime As String
     Private _sourceSeconds, _targetSeconds As Double
     Private _sourcePart, _targetPart As String
     ''' <summary>
     ''' As Double covers all eight names, and each starts at 0.
     ''' </summary>
-    Private Year As Double
-    Private Month As Double
-    Private Day As Double
-    Private PageValue As Double
-    Private ExpiryYear As Double
-    Private ExpiryMonth As Double
-    Private ExpiryDay As Double
+    Private LastRunYear As Double
+    Private LastRunMonth As Double
+    Private LastRunDay As Double
+    Private LastRunMinute As Double
+    Private DueYear As Double
+    Private DueMonth As Double
+    Private DueDay As Double
     Public mire As Double
     Public megjelen As Integer
     Public csomagolboo As Boolean
     Private FinishText, kiment, AddTarget As String
-    Private timer2enabled As Boolean
+    Private HideOnNextTick As Boolean
 
-    Private tttimer1, Timer3Ticks As Double
+    Private IdleTicks, FirstUpdateCheckTicks As Double
     Public felhasznalonev As String
-    Public fajlkuldment As String 'legyen-e fájlküldési ellenőrzés
-    Private PathLink As String
+    Public fajlkuldment As String 'a fájlküldés címzettjei: "darab<>név<>..."
+    Private RecipientListText As String
     Public CheckFrequency, gyakoritimer As Double
     Private BufferOne, buf As String
-    Public HeightValue, LoaderWidth As Double
+    Public NoticeHeight, NoticeWidth As Double
     Public merre As Integer
     Public jelez As Integer
     Private TimerSixText, TimerFiveText, TimerFourText As String
-    Private JumpIndex As Double
-    Private KeepFlagsTwo As String
-    Private FirstIndex As Integer
-    Private ConfigLine As String
+    Private IncomingCount As Double
+    Private AutoDownloadedNames As String
+    Private OverwriteMode As Integer
+    Private LoginLine As String
     Private FileName As String
     Public Password As String
-    Private OtherText As String
+    Private LoginLineRest As String
     Private HoverPanel As String
     Private csekolhate As Boolean
-    Private Milliseconds As Boolean
-    Public tebo2teftp As String
-    Public tebo2tesftp As String
-    Public tebo3teftp As String
-    Public tebo3tesftp As String
-    Public tebo4teftp As String
-    Public tebo4tesftp As String
-    Public tebo6teftp As String
-    Public tebo6tesftp As String
+    Private UpdatePromptClosed As Boolean
+    Public BackupFtpHost As String
+    Public BackupSftpHost As String
+    Public BackupFtpUser As String
+    Public BackupSftpUser As String
+    Public BackupFtpPassword As String
+    Public BackupSftpPassword As String
+    Public BackupFtpFolder As String
+    Public BackupSftpFolder As String
     Private becskerdes As Boolean
     Private mitmasol As Boolean
-    Private BackupWorkspace As String
+    Private NextRunRare As String
     Private rakos As Integer
     Public jscape As String
     Public honnanindul As String

@@ -32,10 +32,10 @@ Public Class Form7
         idbe.Label5.Text = "Mentés helye: " & Form1.hovamentritka(idbe.mi)
         idbe.Label1.Text = "Mentés helye: " & Form1.hovamentgyakori(idbe.mi)
 
-        If Form1.FrequencyCounts(idbe.mi) = 0 Then : Form1.FrequencyCounts(idbe.mi) = 1 : End If
-        idbe.NumericUpDown1.Value = Form1.FrequencyCounts(idbe.mi)
-        If Form1.FrequentActions(idbe.mi) = "" Then : Form1.FrequentActions(idbe.mi) = "Óránként" : End If
-        idbe.ComboBox6.Text = Form1.FrequentActions(idbe.mi)
+        If Form1.FrequentIntervals(idbe.mi) = 0 Then : Form1.FrequentIntervals(idbe.mi) = 1 : End If
+        idbe.NumericUpDown1.Value = Form1.FrequentIntervals(idbe.mi)
+        If Form1.FrequentUnits(idbe.mi) = "" Then : Form1.FrequentUnits(idbe.mi) = "Óránként" : End If
+        idbe.ComboBox6.Text = Form1.FrequentUnits(idbe.mi)
 
         idbe.CheckBox2.Checked = Form1.RareEnabled(idbe.mi)
         idbe.CheckBox3.Checked = Form1.FrequentEnabled(idbe.mi)
@@ -91,8 +91,8 @@ Public Class Form7
         el = 1
         ' Takes the first empty id slot from 1 up. The new name is appended to ListBox2, so slots
         ' must have no gaps for the list index to keep matching.
-        Do While Form1.Ids(el) <> "" : el = el + 1 : Loop
-        Form1.Ids(el) = TextBox5.Text : ListBox2.Items.Add(TextBox5.Text) : ListBox2.SelectedItem = TextBox5.Text
+        Do While Form1.ScheduleNames(el) <> "" : el = el + 1 : Loop
+        Form1.ScheduleNames(el) = TextBox5.Text : ListBox2.Items.Add(TextBox5.Text) : ListBox2.SelectedItem = TextBox5.Text
         TextBox5.Text = "" : Panel6.Visible = False : TextBox5.Text = ""
     End Sub
 
@@ -253,12 +253,12 @@ Err:    MsgBox("A program nem tudja megjeleníteni a kívánt helyet.", MsgBoxSt
         Do While b = False
             ' The search starts at the selected task's slot and stops at the first id equal to the
             ' selected name, which is that slot's.
-            If Form1.Ids(el) = ListBox2.SelectedItem Then : b = True : Else : el = el + 1 : End If
+            If Form1.ScheduleNames(el) = ListBox2.SelectedItem Then : b = True : Else : el = el + 1 : End If
         Loop
-        Form1.Ids(el) = TextBox1.Text : TextBox1.Text = Form1.Ids(el)
+        Form1.ScheduleNames(el) = TextBox1.Text : TextBox1.Text = Form1.ScheduleNames(el)
         el = 1
         ListBox2.Items.Clear()
-        Do While Form1.Ids(el) <> "" : ListBox2.Items.Add(Form1.Ids(el)) : el = el + 1 : Loop
+        Do While Form1.ScheduleNames(el) <> "" : ListBox2.Items.Add(Form1.ScheduleNames(el)) : el = el + 1 : Loop
         If ListBox2.Items.Count > 0 Then : ListBox2.SelectedIndex = 0 : End If
     End Sub
 
@@ -274,7 +274,7 @@ Err:    MsgBox("A program nem tudja megjeleníteni a kívánt helyet.", MsgBoxSt
             ' keep their position relative to ListBox2. Any new per-task array has to be shifted
             ' here too.
             For i = ListBox2.SelectedIndex + 1 To 98
-                Form1.Ids(i) = Form1.Ids(i + 1)
+                Form1.ScheduleNames(i) = Form1.ScheduleNames(i + 1)
                 Form1.idtart(i) = Form1.idtart(i + 1)
                 Form1.idozit(i) = Form1.idozit(i + 1)
                 Form1.Hours(i) = Form1.Hours(i + 1)
@@ -286,25 +286,25 @@ Err:    MsgBox("A program nem tudja megjeleníteni a kívánt helyet.", MsgBoxSt
                 Form1.RareEnabled(i) = Form1.RareEnabled(i + 1)
                 Form1.hovamentgyakori(i) = Form1.hovamentgyakori(i + 1)
                 Form1.hovamentritka(i) = Form1.hovamentritka(i + 1)
-                Form1.FrequencyCounts(i) = Form1.FrequencyCounts(i + 1)
-                Form1.FrequentActions(i) = Form1.FrequentActions(i + 1)
+                Form1.FrequentIntervals(i) = Form1.FrequentIntervals(i + 1)
+                Form1.FrequentUnits(i) = Form1.FrequentUnits(i + 1)
                 Form1.Filters(i) = Form1.Filters(i + 1)
                 Form1.feladat(i) = Form1.feladat(i + 1)
                 Form1.utora(i) = Form1.utora(i + 1)
             Next i
             Dim el As Integer = 1
             ListBox2.Items.Clear()
-            Do While Form1.Ids(el) <> "" : ListBox2.Items.Add(Form1.Ids(el)) : el = el + 1 : Loop
+            Do While Form1.ScheduleNames(el) <> "" : ListBox2.Items.Add(Form1.ScheduleNames(el)) : el = el + 1 : Loop
             If ListBox2.Items.Count > 0 Then : ListBox2.SelectedIndex = 0 : End If
         End If
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim f As Integer = 1
-        While Form1.FileNames(f) <> ""
+        While Form1.TaskNames(f) <> ""
             If Form1.fich(f) = True Then
                 ' szink and szinkprogram are appended as they are, so they must already be
-                ' "¤"-terminated. FileNames and PathItems are read from slot 1 up to the first
+                ' "¤"-terminated. TaskNames and PathItems are read from slot 1 up to the first
                 ' empty entry.
                 Form1.idtart(ListBox2.SelectedIndex + 1) = Form1.idtart(ListBox2.SelectedIndex + 1) & Form1.szink(f)
             End If
