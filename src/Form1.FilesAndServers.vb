@@ -573,7 +573,7 @@ Upload:
             HideOnNextTick = False
         End If
         If SyncWorker1.IsBusy = False And SyncWorker2.IsBusy = False And SyncWorker3.IsBusy = False And SyncWorker4.IsBusy = False And SyncWorker5.IsBusy = False And PackWorker.IsBusy = False And SyncWorker7.IsBusy = False And SyncWorkerEight.IsBusy = False And SyncWorkerNine.IsBusy = False Then
-            If BWale.IsBusy = False And Form9.CopyWorker.IsBusy = False And Form9.ScanWorker.IsBusy = False And kapfile.FtpDownloadWorker.IsBusy = False And kapfile.ArchiveExtractWorker.IsBusy = False And Worker10.IsBusy = False And STARTING.IsBusy = False Then
+            If BWale.IsBusy = False And Form9.CompareWorker.IsBusy = False And Form9.CopyWorker.IsBusy = False And kapfile.FtpDownloadWorker.IsBusy = False And kapfile.ArchiveExtractWorker.IsBusy = False And Worker10.IsBusy = False And STARTING.IsBusy = False Then
                 ' This counter advances only while every worker is idle, so timer1ellen runs after
                 ' 200 consecutive idle ticks.
                 IdleTicks += 1
@@ -602,7 +602,7 @@ Upload:
             ' every worker is idle at that tick.
             IconResetTicks -= 8000
             If SyncWorker1.IsBusy = False And SyncWorker2.IsBusy = False And SyncWorker3.IsBusy = False And SyncWorker4.IsBusy = False And SyncWorker5.IsBusy = False And PackWorker.IsBusy = False And SyncWorker7.IsBusy = False And SyncWorkerEight.IsBusy = False And SyncWorkerNine.IsBusy = False Then
-                If BWale.IsBusy = False And Form9.CopyWorker.IsBusy = False And Form9.ScanWorker.IsBusy = False And kapfile.FtpDownloadWorker.IsBusy = False And kapfile.ArchiveExtractWorker.IsBusy = False And Worker10.IsBusy = False And STARTING.IsBusy = False Then
+                If BWale.IsBusy = False And Form9.CompareWorker.IsBusy = False And Form9.CopyWorker.IsBusy = False And kapfile.FtpDownloadWorker.IsBusy = False And kapfile.ArchiveExtractWorker.IsBusy = False And Worker10.IsBusy = False And STARTING.IsBusy = False Then
                     Icon = My.Resources.PD50
                 End If
             End If

@@ -564,7 +564,7 @@ Luk:
 
         ProgressTimer.Enabled = True
 
-        ' Input is disabled so the tables and folder choices cannot change while ScanWorker runs.
+        ' Input is disabled so the tables and folder choices cannot change while CopyWorker runs.
         GroupBox1.Enabled = False
         GroupBox2.Enabled = False
         GroupBox3.Enabled = False
@@ -577,6 +577,6 @@ Luk:
         ' should only be read from that thread.
         li2selit = ListBox2.SelectedItem
         li1selit = ListBox1.SelectedItem
-        ScanWorker.RunWorkerAsync()
+        CopyWorker.RunWorkerAsync()
     End Sub
 End Class

@@ -140,9 +140,9 @@ Partial Class Form9
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip
         Me.folyamat = New System.Windows.Forms.ToolStripStatusLabel
         Me.FolderBrowserDialog1 = New System.Windows.Forms.FolderBrowserDialog
-        Me.CopyWorker = New System.ComponentModel.BackgroundWorker
+        Me.CompareWorker = New System.ComponentModel.BackgroundWorker
         Me.ProgressTimer = New System.Windows.Forms.Timer(Me.components)
-        Me.ScanWorker = New System.ComponentModel.BackgroundWorker
+        Me.CopyWorker = New System.ComponentModel.BackgroundWorker
         Me.Panel1.SuspendLayout()
         Me.Panel2.SuspendLayout()
         Me.Panel3.SuspendLayout()

@@ -124,15 +124,15 @@ Partial Public Class Form9
         _extensionEntryEnd = Form1.sza
 
         _extensionFilterOn = Form1.CheckBox2.Checked
-        CopyWorker.RunWorkerAsync()
+        CompareWorker.RunWorkerAsync()
     End Sub
 
 
-    Private Sub CopyWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles CopyWorker.DoWork
+    Private Sub CompareWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles CompareWorker.DoWork
         osszhas()
     End Sub
 
-    Private Sub ScanWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles ScanWorker.DoWork
+    Private Sub CopyWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles CopyWorker.DoWork
         masolas()
     End Sub
 

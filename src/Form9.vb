@@ -90,13 +90,13 @@ Partial Public Class Form9
     ''' DoWork runs off the UI thread, so controls must only be touched from ProgressChanged or
     ''' RunWorkerCompleted, which are raised on the thread that started the worker.
     ''' </summary>
-    Friend WithEvents CopyWorker As System.ComponentModel.BackgroundWorker
+    Friend WithEvents CompareWorker As System.ComponentModel.BackgroundWorker
     ''' <summary>
     ''' A Windows Forms timer raises Tick on the UI thread, so its handler may update controls
     ''' directly, but a long handler blocks the window.
     ''' </summary>
     Friend WithEvents ProgressTimer As System.Windows.Forms.Timer
-    Friend WithEvents ScanWorker As System.ComponentModel.BackgroundWorker
+    Friend WithEvents CopyWorker As System.ComponentModel.BackgroundWorker
 
     ''' <summary>
     ''' Dim at class level declares Private fields. Being a Double, whole-number counts stay exact
