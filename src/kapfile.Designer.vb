@@ -43,7 +43,7 @@ Partial Class kapfile
         Me.ArchiveExtractWorker = New System.ComponentModel.BackgroundWorker
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.Label7 = New System.Windows.Forms.Label
-        Me.LocalCopyWorker = New System.ComponentModel.BackgroundWorker
+        Me.RejectWorker = New System.ComponentModel.BackgroundWorker
         Me.Panel1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -199,7 +199,7 @@ Partial Class kapfile
         Me.Label7.Text = "A letöltés folyamatban... Kérem várjon."
         Me.Label7.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'LocalCopyWorker
+        'RejectWorker
         '
         '
         'kapfile
@@ -252,5 +252,5 @@ Partial Class kapfile
     Friend WithEvents ArchiveExtractWorker As System.ComponentModel.BackgroundWorker
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents Label7 As System.Windows.Forms.Label
-    Friend WithEvents LocalCopyWorker As System.ComponentModel.BackgroundWorker
+    Friend WithEvents RejectWorker As System.ComponentModel.BackgroundWorker
 End Class

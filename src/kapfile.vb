@@ -134,7 +134,7 @@ hiba:
     End Sub
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         ' A rejection still running ends first: the worker and its file list are shared.
-        Do While LocalCopyWorker.IsBusy
+        Do While RejectWorker.IsBusy
             Application.DoEvents()
         Loop
         Dim n As Integer
@@ -154,7 +154,7 @@ hiba:
         protokoll = Form1.Protocol
         ftpmappa = Form1.szervermappa
         f1 = Form1
-        LocalCopyWorker.RunWorkerAsync()
+        RejectWorker.RunWorkerAsync()
 
         kijeloltektorol()
 
@@ -420,7 +420,7 @@ hiba:
         If allapot = "KIBONT" Then allapot = ""
     End Sub
 
-    Private Sub LocalCopyWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles LocalCopyWorker.DoWork
+    Private Sub RejectWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles RejectWorker.DoWork
         On Error GoTo hiba
         ' Nothing is downloaded here: the counter of a rejected file is fetched into the program's folder.
         hova = f1.honnanindul
@@ -448,7 +448,7 @@ hiba:
         If ListBox1.Items.Count = 0 Then Exit Sub
         ' While a download runs (Panel1 shows) its files and lists are in use: the window stays.
         If Panel1.Visible Then e.Cancel = True : Exit Sub
-        Do While LocalCopyWorker.IsBusy
+        Do While RejectWorker.IsBusy
             Application.DoEvents()
         Loop
         Dim i As Integer
@@ -475,7 +475,7 @@ hiba:
         protokoll = Form1.Protocol
         ftpmappa = Form1.szervermappa
         f1 = Form1
-        LocalCopyWorker.RunWorkerAsync()
+        RejectWorker.RunWorkerAsync()
 
         kijeloltektorol()
 

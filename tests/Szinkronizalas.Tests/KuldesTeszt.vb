@@ -387,7 +387,7 @@ Public Class KuldesTeszt
                 kf.Button3.PerformClick()
                 kf.Close()
             End Sub)
-        Assert.True(WaitFor(Function() Not kf.Visible And f.Enabled And Not kf.LocalCopyWorker.IsBusy), Nyitott())
+        Assert.True(WaitFor(Function() Not kf.Visible And f.Enabled And Not kf.RejectWorker.IsBusy), Nyitott())
         Assert.Null(Szerveren(Sftp, "i8a.txt.zip.skr"))
         Assert.Null(Szerveren(Sftp, "i8a.txt.zip"))
         Assert.True(WaitFor(Function() Szerveren(Sftp, "i8e.txt.zip") Is Nothing))
