@@ -88,9 +88,9 @@ Partial Public Class Form1
                 ' choice; otherwise the source overwrites the target.
                 If mindene = True Then
                     If FileDateTime(honnan) < FileDateTime(TargetFile) Then
-                        ' When mindigeeee is True the dialog is not shown and whatever eredmeny
+                        ' When mindig is True the dialog is not shown and whatever eredmeny
                         ' already holds is applied, so one answer covers all later files.
-                        If mindigeeee = False Then
+                        If mindig = False Then
                             Form5.Label2.Text = "(" & honnan & ")"
                             ' form5m is True for the "target is newer" prompt; masolasw sets it
                             ' False for the "target is older" prompt.
@@ -128,7 +128,7 @@ Partial Public Class Form1
             If mindene = False Then
                 If My.Computer.FileSystem.FileExists(TargetFile) = True Then
                     If FileDateTime(honnan) < FileDateTime(TargetFile) Then
-                        If mindigeeee = False Then
+                        If mindig = False Then
                             ' If szabademasolni leaves mostigennem False the file is skipped
                             ' before any prompt is shown.
                             mostigennem = False
@@ -142,7 +142,7 @@ Partial Public Class Form1
                             End If
                         End If
                         ' Each chosen copy is gated by szabademasolni again, including when
-                        ' mindigeeee suppressed the dialog.
+                        ' mindig suppressed the dialog.
                         Select Case eredmeny
                             Case 1
                                 mostigennem = False
@@ -282,7 +282,7 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Like masolas, but an older target also triggers a prompt. Newer targets are answered through
-    ''' eredmeny (mindigeeee) and older ones through eredmeny1 (mindigeeee1), so each case keeps its
+    ''' eredmeny (mindig) and older ones through eredmeny1 (mindig1), so each case keeps its
     ''' own remembered answer.
     ''' </summary>
     Private Sub masolasw(ByVal honnan As String, ByVal hova As String)
@@ -351,7 +351,7 @@ Partial Public Class Form1
 
                 If mindene = True Then
                     If FileDateTime(honnan) < FileDateTime(TargetFile) Then
-                        If mindigeeee = False Then
+                        If mindig = False Then
                             Form5.Label2.Text = "(" & honnan & ")"
                             form5m = True
                             Form5.Label1.Text = "A célhelyen újabb fájlt találtam, mint a forráshelyen. Mit tegyek?"
@@ -372,7 +372,7 @@ Partial Public Class Form1
                         ' Reached only after the five-second check, so "older" here means more
                         ' than five seconds older or on a different date text.
                         If FileDateTime(honnan) > FileDateTime(TargetFile) Then
-                            If mindigeeee1 = False Then
+                            If mindig1 = False Then
                                 Form5.Label2.Text = "(" & honnan & ")"
                                 form5m = False
                                 Form5.Label1.Text = "A célhelyen régebbi fájlt találtam, mint a forráshelyen. Mit tegyek?"
@@ -408,7 +408,7 @@ Partial Public Class Form1
             If mindene = False Then
                 If My.Computer.FileSystem.FileExists(TargetFile) = True Then
                     If FileDateTime(honnan) < FileDateTime(TargetFile) Then
-                        If mindigeeee = False Then
+                        If mindig = False Then
                             mostigennem = False
                             szabademasolni(TargetFile)
                             If mostigennem = True Then
@@ -441,7 +441,7 @@ Partial Public Class Form1
                         ' Same order as the newer case: szabademasolni gates the prompt, then
                         ' gates each chosen copy again.
                         If FileDateTime(honnan) > FileDateTime(TargetFile) Then
-                            If mindigeeee1 = False Then
+                            If mindig1 = False Then
                                 mostigennem = False
                                 szabademasolni(TargetFile)
                                 If mostigennem = True Then

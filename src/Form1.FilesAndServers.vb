@@ -58,14 +58,14 @@ Partial Public Class Form1
                     If _sourceSeconds - _targetSeconds < 5 And _sourceSeconds - _targetSeconds > -5 Then GoTo Tovabb
                 End If
                 If FileDateTime(sourcePath) > FileDateTime(targetPath) Then
-                    If mindigeeee1 = False Then
+                    If mindig1 = False Then
                         Form5.Label2.Text = "(" & sourcePath & ")"
                         Form5.Label1.Text = "A célhelyen régebbi fájlt találtam, mint a forráshelyen. Mit tegyek?"
                         form5m = False
                         Form5.ShowDialog()
                     End If
                     ' eredmeny1 comes from the Form5 dialog, or from the last answer when
-                    ' mindigeeee1 skips it. 1 copies source over target, 2 copies target back over
+                    ' mindig1 skips it. 1 copies source over target, 2 copies target back over
                     ' source, and 3 leaves before the progress tokens are added. Any other value
                     ' copies nothing but still adds progress.
                     Select Case eredmeny1

@@ -88,9 +88,9 @@ Partial Public Class Form1
 
                 If mindene Then
                     If FileDateTime(honnan) > FileDateTime(TargetFile) Then
-                        ' When mindigeeee1 is True the dialog is skipped and the previous eredmeny1
+                        ' When mindig1 is True the dialog is skipped and the previous eredmeny1
                         ' answer is applied again.
-                        If mindigeeee1 = False Then
+                        If mindig1 = False Then
                             Form5.Label2.Text = "(" & honnan & ")"
                             form5m = False
                             Form5.Label1.Text = "A célhelyen régebbi fájlt találtam, mint a forráshelyen. Mit tegyek?"
@@ -132,7 +132,7 @@ Partial Public Class Form1
             If mindene = False Then
                 If My.Computer.FileSystem.FileExists(TargetFile) Then
                     If FileDateTime(honnan) > FileDateTime(TargetFile) Then
-                        If mindigeeee1 = False Then
+                        If mindig1 = False Then
                             mostigennem = False
                             ' The dialog is shown only for files that pass the vege check.
                             szabademasolni(TargetFile)

@@ -241,7 +241,7 @@ Partial Public Class Form1
         On Error GoTo indul
         betolt(honnanindul + "\szinkronizal.skr")
 
-        mindigeeee = False
+        mindig = False
         ProgressTimer.Enabled = True
         STARTING.RunWorkerAsync()
 
@@ -285,7 +285,7 @@ ujraconnect:
         betolt(honnanindul + "\szinkronizal.skr")
 
 
-        mindigeeee = False
+        mindig = False
         ProgressTimer.Enabled = True
         STARTING.RunWorkerAsync()
         If felhasznalonev <> "" Then

@@ -158,7 +158,7 @@ Partial Public Class Form1
     ''' Locks the window and starts the backup worker that uploads into the folder mappa.
     ''' </summary>
     Private Sub ment(ByVal mappa As String, ByVal munkas As System.ComponentModel.BackgroundWorker)
-        mindigeeee = False
+        mindig = False
         ' An earlier run's failure (hiba) and extension list (vege) must not stop or thin this one.
         hiba = False
         Array.Clear(vege, 0, vege.Length)

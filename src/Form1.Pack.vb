@@ -157,14 +157,14 @@ Partial Public Class Form1
                                 End While
                                 ujfile = filename & "\" & folderName
                                 ' If more than one format is checked, the last checked one wins.
-                                ' If none is checked, FinishText keeps its earlier value. The same
+                                ' If none is checked, ArchiveFormat keeps its earlier value. The same
                                 ' text is both the file extension and the 7za -t type.
-                                If ZipMenuItem.Checked = True Then FinishText = "zip"
-                                If HetzMenuItem.Checked = True Then FinishText = "7z"
-                                If GzipMenuItem.Checked = True Then FinishText = "gzip"
-                                If Bzip2MenuItem.Checked = True Then FinishText = "bzip2"
-                                If TarMenuItem.Checked = True Then FinishText = "tar"
-                                ujfile = ujfile & "." & FinishText
+                                If ZipMenuItem.Checked = True Then ArchiveFormat = "zip"
+                                If HetzMenuItem.Checked = True Then ArchiveFormat = "7z"
+                                If GzipMenuItem.Checked = True Then ArchiveFormat = "gzip"
+                                If Bzip2MenuItem.Checked = True Then ArchiveFormat = "bzip2"
+                                If TarMenuItem.Checked = True Then ArchiveFormat = "tar"
+                                ujfile = ujfile & "." & ArchiveFormat
                                 ujfile = egyedinev(ujfile, keszek)
                                 ' With becskerdes set, the user is asked once per folder whose
                                 ' archive exists. No skips the folder and leaves that archive in place.
@@ -178,7 +178,7 @@ Partial Public Class Form1
                                         ' Builds for example "<honnanindul>\7za" a -ssw -tzip
                                         ' "D:\Backup\Docs.zip" "C:\Data\Docs". The -ssw switch
                                         ' lets 7za also pack files that are open for writing.
-                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                         ' Wait is False, so folders are packed in parallel and
                                         ' nothing here sees the 7za exit code.
                                         Shell(archive, AppWinStyle.Hide, False)
@@ -187,7 +187,7 @@ Partial Public Class Form1
                                     If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                         My.Computer.FileSystem.DeleteFile(ujfile)
                                     End If
-                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
+                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                     Shell(archive, AppWinStyle.Hide, False)
                                 End If
                             Else
@@ -197,26 +197,26 @@ Partial Public Class Form1
                                     folderName = folderName.Substring(InStr(folderName, "\"))
                                 End While
                                 ujfile = filename & "\" & folderName
-                                If ZipMenuItem.Checked = True Then FinishText = "zip"
-                                If HetzMenuItem.Checked = True Then FinishText = "7z"
-                                If GzipMenuItem.Checked = True Then FinishText = "gzip"
-                                If Bzip2MenuItem.Checked = True Then FinishText = "bzip2"
-                                If TarMenuItem.Checked = True Then FinishText = "tar"
-                                ujfile = ujfile & "." & FinishText
+                                If ZipMenuItem.Checked = True Then ArchiveFormat = "zip"
+                                If HetzMenuItem.Checked = True Then ArchiveFormat = "7z"
+                                If GzipMenuItem.Checked = True Then ArchiveFormat = "gzip"
+                                If Bzip2MenuItem.Checked = True Then ArchiveFormat = "bzip2"
+                                If TarMenuItem.Checked = True Then ArchiveFormat = "tar"
+                                ujfile = ujfile & "." & ArchiveFormat
                                 ujfile = egyedinev(ujfile, keszek)
                                 If becskerdes = True And My.Computer.FileSystem.FileExists(ujfile) Then
                                     If MsgBox("A célhelyen már van ilyen fájl. Felülírjam?", MsgBoxStyle.YesNo) = vbYes Then
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                             My.Computer.FileSystem.DeleteFile(ujfile)
                                         End If
-                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                         Shell(archive, AppWinStyle.Hide, False)
                                     End If
                                 Else
                                     If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                         My.Computer.FileSystem.DeleteFile(ujfile)
                                     End If
-                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
+                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                     Shell(archive, AppWinStyle.Hide, False)
                                 End If
                             End If
@@ -262,26 +262,26 @@ Partial Public Class Form1
                                     folderName = folderName.Substring(InStr(folderName, "\"))
                                 End While
                                 ujfile = filename & "\" & folderName
-                                If ZipMenuItem.Checked = True Then FinishText = "zip"
-                                If HetzMenuItem.Checked = True Then FinishText = "7z"
-                                If GzipMenuItem.Checked = True Then FinishText = "gzip"
-                                If Bzip2MenuItem.Checked = True Then FinishText = "bzip2"
-                                If TarMenuItem.Checked = True Then FinishText = "tar"
-                                ujfile = ujfile & "." & FinishText
+                                If ZipMenuItem.Checked = True Then ArchiveFormat = "zip"
+                                If HetzMenuItem.Checked = True Then ArchiveFormat = "7z"
+                                If GzipMenuItem.Checked = True Then ArchiveFormat = "gzip"
+                                If Bzip2MenuItem.Checked = True Then ArchiveFormat = "bzip2"
+                                If TarMenuItem.Checked = True Then ArchiveFormat = "tar"
+                                ujfile = ujfile & "." & ArchiveFormat
                                 ujfile = egyedinev(ujfile, keszek)
                                 If becskerdes = True And My.Computer.FileSystem.FileExists(ujfile) Then
                                     If MsgBox("A célhelyen már van ilyen fájl. Felülírjam?", MsgBoxStyle.YesNo) = vbYes Then
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                             My.Computer.FileSystem.DeleteFile(ujfile)
                                         End If
-                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                         Shell(archive, AppWinStyle.Hide, False)
                                     End If
                                 Else
                                     If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                         My.Computer.FileSystem.DeleteFile(ujfile)
                                     End If
-                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
+                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                     Shell(archive, AppWinStyle.Hide, False)
                                 End If
                             Else
@@ -291,26 +291,26 @@ Partial Public Class Form1
                                     folderName = folderName.Substring(InStr(folderName, "\"))
                                 End While
                                 ujfile = filename & "\" & folderName
-                                If ZipMenuItem.Checked = True Then FinishText = "zip"
-                                If HetzMenuItem.Checked = True Then FinishText = "7z"
-                                If GzipMenuItem.Checked = True Then FinishText = "gzip"
-                                If Bzip2MenuItem.Checked = True Then FinishText = "bzip2"
-                                If TarMenuItem.Checked = True Then FinishText = "tar"
-                                ujfile = ujfile & "." & FinishText
+                                If ZipMenuItem.Checked = True Then ArchiveFormat = "zip"
+                                If HetzMenuItem.Checked = True Then ArchiveFormat = "7z"
+                                If GzipMenuItem.Checked = True Then ArchiveFormat = "gzip"
+                                If Bzip2MenuItem.Checked = True Then ArchiveFormat = "bzip2"
+                                If TarMenuItem.Checked = True Then ArchiveFormat = "tar"
+                                ujfile = ujfile & "." & ArchiveFormat
                                 ujfile = egyedinev(ujfile, keszek)
                                 If becskerdes = True And My.Computer.FileSystem.FileExists(ujfile) Then
                                     If MsgBox("A célhelyen már van ilyen fájl. Felülírjam?", MsgBoxStyle.YesNo) = vbYes Then
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                             My.Computer.FileSystem.DeleteFile(ujfile)
                                         End If
-                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                         Shell(archive, AppWinStyle.Hide, False)
                                     End If
                                 Else
                                     If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                         My.Computer.FileSystem.DeleteFile(ujfile)
                                     End If
-                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
+                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                     Shell(archive, AppWinStyle.Hide, False)
                                 End If
                             End If
@@ -355,12 +355,12 @@ Partial Public Class Form1
                                     folderName = folderName.Substring(InStr(folderName, "\"))
                                 End While
                                 ujfile = filename & "\" & folderName
-                                If ZipMenuItem.Checked = True Then FinishText = "zip"
-                                If HetzMenuItem.Checked = True Then FinishText = "7z"
-                                If GzipMenuItem.Checked = True Then FinishText = "gzip"
-                                If Bzip2MenuItem.Checked = True Then FinishText = "bzip2"
-                                If TarMenuItem.Checked = True Then FinishText = "tar"
-                                ujfile = ujfile & "." & FinishText
+                                If ZipMenuItem.Checked = True Then ArchiveFormat = "zip"
+                                If HetzMenuItem.Checked = True Then ArchiveFormat = "7z"
+                                If GzipMenuItem.Checked = True Then ArchiveFormat = "gzip"
+                                If Bzip2MenuItem.Checked = True Then ArchiveFormat = "bzip2"
+                                If TarMenuItem.Checked = True Then ArchiveFormat = "tar"
+                                ujfile = ujfile & "." & ArchiveFormat
                                 ' mostigennem is reset before each folder so an earlier folder's
                                 ' answer can't carry over. If szabademasolni leaves it False, the
                                 ' folder is skipped with no prompt.
@@ -373,14 +373,14 @@ Partial Public Class Form1
                                             If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                                 My.Computer.FileSystem.DeleteFile(ujfile)
                                             End If
-                                            archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
+                                            archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                             Shell(archive, AppWinStyle.Hide, False)
                                         End If
                                     Else
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                             My.Computer.FileSystem.DeleteFile(ujfile)
                                         End If
-                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                         Shell(archive, AppWinStyle.Hide, False)
                                     End If
                                 End If
@@ -391,12 +391,12 @@ Partial Public Class Form1
                                     folderName = folderName.Substring(InStr(folderName, "\"))
                                 End While
                                 ujfile = filename & "\" & folderName
-                                If ZipMenuItem.Checked = True Then FinishText = "zip"
-                                If HetzMenuItem.Checked = True Then FinishText = "7z"
-                                If GzipMenuItem.Checked = True Then FinishText = "gzip"
-                                If Bzip2MenuItem.Checked = True Then FinishText = "bzip2"
-                                If TarMenuItem.Checked = True Then FinishText = "tar"
-                                ujfile = ujfile & "." & FinishText
+                                If ZipMenuItem.Checked = True Then ArchiveFormat = "zip"
+                                If HetzMenuItem.Checked = True Then ArchiveFormat = "7z"
+                                If GzipMenuItem.Checked = True Then ArchiveFormat = "gzip"
+                                If Bzip2MenuItem.Checked = True Then ArchiveFormat = "bzip2"
+                                If TarMenuItem.Checked = True Then ArchiveFormat = "tar"
+                                ujfile = ujfile & "." & ArchiveFormat
                                 ujfile = egyedinev(ujfile, keszek)
                                 ' This branch is reached when the folder exists, and it packs only
                                 ' the chosen file types.
@@ -430,7 +430,7 @@ Partial Public Class Form1
                                         ' With -r, 7za applies the patterns in subfolders as well,
                                         ' so matching files at any depth under the folder are
                                         ' packed.
-                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " -r " & patterns
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " -r " & patterns
                                         Shell(archive, AppWinStyle.Hide, False)
                                     End If
                                 Else
@@ -452,7 +452,7 @@ Partial Public Class Form1
                                     End While
                                     ' Same rule: vege must not be empty here.
                                     patterns = patterns.Substring(0, Len(patterns) - 1)
-                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " -r " & patterns
+                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " -r " & patterns
                                     Shell(archive, AppWinStyle.Hide, False)
                                 End If
                             End If
@@ -495,12 +495,12 @@ Partial Public Class Form1
                                     folderName = folderName.Substring(InStr(folderName, "\"))
                                 End While
                                 ujfile = filename & "\" & folderName
-                                If ZipMenuItem.Checked = True Then FinishText = "zip"
-                                If HetzMenuItem.Checked = True Then FinishText = "7z"
-                                If GzipMenuItem.Checked = True Then FinishText = "gzip"
-                                If Bzip2MenuItem.Checked = True Then FinishText = "bzip2"
-                                If TarMenuItem.Checked = True Then FinishText = "tar"
-                                ujfile = ujfile & "." & FinishText
+                                If ZipMenuItem.Checked = True Then ArchiveFormat = "zip"
+                                If HetzMenuItem.Checked = True Then ArchiveFormat = "7z"
+                                If GzipMenuItem.Checked = True Then ArchiveFormat = "gzip"
+                                If Bzip2MenuItem.Checked = True Then ArchiveFormat = "bzip2"
+                                If TarMenuItem.Checked = True Then ArchiveFormat = "tar"
+                                ujfile = ujfile & "." & ArchiveFormat
                                 mostigennem = False
                                 ' Same reset-and-check of mostigennem as for data folders.
                                 szabademasolni(masol1)
@@ -511,14 +511,14 @@ Partial Public Class Form1
                                             If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                                 My.Computer.FileSystem.DeleteFile(ujfile)
                                             End If
-                                            archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
+                                            archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                             Shell(archive, AppWinStyle.Hide, False)
                                         End If
                                     Else
                                         If My.Computer.FileSystem.FileExists(ujfile) = True Then
                                             My.Computer.FileSystem.DeleteFile(ujfile)
                                         End If
-                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote
                                         Shell(archive, AppWinStyle.Hide, False)
                                     End If
                                 End If
@@ -529,12 +529,12 @@ Partial Public Class Form1
                                     folderName = folderName.Substring(InStr(folderName, "\"))
                                 End While
                                 ujfile = filename & "\" & folderName
-                                If ZipMenuItem.Checked = True Then FinishText = "zip"
-                                If HetzMenuItem.Checked = True Then FinishText = "7z"
-                                If GzipMenuItem.Checked = True Then FinishText = "gzip"
-                                If Bzip2MenuItem.Checked = True Then FinishText = "bzip2"
-                                If TarMenuItem.Checked = True Then FinishText = "tar"
-                                ujfile = ujfile & "." & FinishText
+                                If ZipMenuItem.Checked = True Then ArchiveFormat = "zip"
+                                If HetzMenuItem.Checked = True Then ArchiveFormat = "7z"
+                                If GzipMenuItem.Checked = True Then ArchiveFormat = "gzip"
+                                If Bzip2MenuItem.Checked = True Then ArchiveFormat = "bzip2"
+                                If TarMenuItem.Checked = True Then ArchiveFormat = "tar"
+                                ujfile = ujfile & "." & ArchiveFormat
                                 ujfile = egyedinev(ujfile, keszek)
                                 If becskerdes = True And My.Computer.FileSystem.FileExists(ujfile) Then
                                     If MsgBox("A célhelyen már van ilyen fájl. Felülírjam?", MsgBoxStyle.YesNo) = vbYes Then
@@ -555,7 +555,7 @@ Partial Public Class Form1
                                             l3 += 1
                                         End While
                                         patterns = patterns.Substring(0, Len(patterns) - 1)
-                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " -r " & patterns
+                                        archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " -r " & patterns
                                         Shell(archive, AppWinStyle.Hide, False)
                                     End If
                                 Else
@@ -576,7 +576,7 @@ Partial Public Class Form1
                                         l3 += 1
                                     End While
                                     patterns = patterns.Substring(0, Len(patterns) - 1)
-                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " -r " & patterns
+                                    archive = ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & ujfile & ControlChars.Quote & " -r " & patterns
                                     Shell(archive, AppWinStyle.Hide, False)
                                 End If
                             End If

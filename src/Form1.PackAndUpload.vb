@@ -173,8 +173,8 @@ Partial Public Class Form1
                                         zzz = zzz.Substring(InStr(zzz, "\"))
                                     Loop
                                     szinkstring = honnanindul + "\" + zzz
-                                    FinishText = "zip"
-                                    szinkstring = szinkstring + "." + FinishText
+                                    ArchiveFormat = "zip"
+                                    szinkstring = szinkstring + "." + ArchiveFormat
                                     ' 7za's "a" command adds to an existing archive rather than
                                     ' replacing it. Without this delete, content from an earlier
                                     ' run, or from another source with the same last path segment,
@@ -190,7 +190,7 @@ Partial Public Class Form1
                                     ' it. -ssw lets 7za read files that another program still has
                                     ' open for writing. The quotes built from character 34 keep
                                     ' paths with spaces as single arguments.
-                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
 
                                     ' Each archived source path is appended with a "|" separator,
                                     ' and this happens before the upload call.
@@ -204,13 +204,13 @@ Partial Public Class Form1
                                         zzz = zzz.Substring(InStr(zzz, "\"))
                                     Loop
                                     szinkstring = honnanindul + "\" + zzz
-                                    FinishText = "zip"
-                                    szinkstring = szinkstring + "." + FinishText
+                                    ArchiveFormat = "zip"
+                                    szinkstring = szinkstring + "." + ArchiveFormat
                                     If My.Computer.FileSystem.FileExists(szinkstring) = True Then
                                         My.Computer.FileSystem.DeleteFile(szinkstring)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
 
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfiles(szinkstring, sftp1)
@@ -253,13 +253,13 @@ Partial Public Class Form1
                                         zzz = zzz.Substring(InStr(zzz, "\"))
                                     Loop
                                     szinkstring = honnanindul + "\" + zzz
-                                    FinishText = "zip"
-                                    szinkstring = szinkstring + "." + FinishText
+                                    ArchiveFormat = "zip"
+                                    szinkstring = szinkstring + "." + ArchiveFormat
                                     If My.Computer.FileSystem.FileExists(szinkstring) = True Then
                                         My.Computer.FileSystem.DeleteFile(szinkstring)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
 
                                     feltoltfiles(szinkstring, sftp1)
@@ -269,13 +269,13 @@ Partial Public Class Form1
                                         zzz = zzz.Substring(InStr(zzz, "\"))
                                     Loop
                                     szinkstring = honnanindul + "\" + zzz
-                                    FinishText = "zip"
-                                    szinkstring = szinkstring + "." + FinishText
+                                    ArchiveFormat = "zip"
+                                    szinkstring = szinkstring + "." + ArchiveFormat
                                     If My.Computer.FileSystem.FileExists(szinkstring) = True Then
                                         My.Computer.FileSystem.DeleteFile(szinkstring)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
 
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfiles(szinkstring, sftp1)
@@ -320,8 +320,8 @@ Partial Public Class Form1
                                         zzz = zzz.Substring(InStr(zzz, "\"))
                                     Loop
                                     szinkstring = honnanindul + "\" + zzz
-                                    FinishText = "zip"
-                                    szinkstring = szinkstring + "." + FinishText
+                                    ArchiveFormat = "zip"
+                                    szinkstring = szinkstring + "." + ArchiveFormat
 
                                     ' Reset before every check, so a True left by the previous
                                     ' entry cannot let this one through.
@@ -335,7 +335,7 @@ Partial Public Class Form1
                                             My.Computer.FileSystem.DeleteFile(szinkstring)
                                         End If
                                         mithajt(21) = "FP"
-                                        Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
+                                        Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                         mittoltfel = mittoltfel + masol1 + "|"
                                         feltoltfiles(szinkstring, sftp1)
                                     End If
@@ -345,8 +345,8 @@ Partial Public Class Form1
                                         zzz = zzz.Substring(InStr(zzz, "\"))
                                     Loop
                                     szinkstring = honnanindul + "\" + zzz
-                                    FinishText = "zip"
-                                    szinkstring = szinkstring + "." + FinishText
+                                    ArchiveFormat = "zip"
+                                    szinkstring = szinkstring + "." + ArchiveFormat
                                     If My.Computer.FileSystem.FileExists(szinkstring) = True Then
                                         My.Computer.FileSystem.DeleteFile(szinkstring)
                                     End If
@@ -379,7 +379,7 @@ Partial Public Class Form1
                                     lista22 = lista22.Substring(0, Len(lista22) - 1)
                                     ' -r makes 7za match the patterns in subfolders too, so files
                                     ' of these types at any depth under the folder are packed.
-                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " -r " & lista22, AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " -r " & lista22, AppWinStyle.Hide, True)
 
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfiles(szinkstring, sftp1)
@@ -419,8 +419,8 @@ Partial Public Class Form1
                                         zzz = zzz.Substring(InStr(zzz, "\"))
                                     Loop
                                     szinkstring = honnanindul + "\" + zzz
-                                    FinishText = "zip"
-                                    szinkstring = szinkstring + "." + FinishText
+                                    ArchiveFormat = "zip"
+                                    szinkstring = szinkstring + "." + ArchiveFormat
 
                                     ' Same per-entry reset as in the file pass.
                                     mostigennem = False
@@ -430,7 +430,7 @@ Partial Public Class Form1
                                         If My.Computer.FileSystem.FileExists(szinkstring) = True Then
                                             My.Computer.FileSystem.DeleteFile(szinkstring)
                                         End If
-                                        Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
+                                        Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                         mittoltfel = mittoltfel + masol1 + "|"
                                         feltoltfiles(szinkstring, sftp1)
                                     End If
@@ -440,8 +440,8 @@ Partial Public Class Form1
                                         zzz = zzz.Substring(InStr(zzz, "\"))
                                     Loop
                                     szinkstring = honnanindul + "\" + zzz
-                                    FinishText = "zip"
-                                    szinkstring = szinkstring + "." + FinishText
+                                    ArchiveFormat = "zip"
+                                    szinkstring = szinkstring + "." + ArchiveFormat
                                     If My.Computer.FileSystem.FileExists(szinkstring) = True Then
                                         My.Computer.FileSystem.DeleteFile(szinkstring)
                                     End If
@@ -459,7 +459,7 @@ Partial Public Class Form1
                                         dd = dd + 1
                                     Loop
                                     lista22 = lista22.Substring(0, Len(lista22) - 1)
-                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " -r " & lista22, AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " -r " & lista22, AppWinStyle.Hide, True)
 
 
                                     mittoltfel = mittoltfel + masol1 + "|"
@@ -570,13 +570,13 @@ Partial Public Class Form1
                                     lista22 = lista22.Substring(InStr(lista22, "\"))
                                 Loop
                                 szinkstring = honnanindul + "\" + lista22
-                                FinishText = "zip"
-                                szinkstring = szinkstring + "." + FinishText
+                                ArchiveFormat = "zip"
+                                szinkstring = szinkstring + "." + ArchiveFormat
                                 If My.Computer.FileSystem.FileExists(szinkstring) = True Then
                                     My.Computer.FileSystem.DeleteFile(szinkstring)
                                 End If
                                 mithajt(21) = "FP"
-                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
+                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                 mittoltfel = mittoltfel + masol1 + "|"
                                 feltoltfiles(szinkstring, sftp1)
                             Else
@@ -585,13 +585,13 @@ Partial Public Class Form1
                                     lista22 = lista22.Substring(InStr(lista22, "\"))
                                 Loop
                                 szinkstring = honnanindul + "\" + lista22
-                                FinishText = "zip"
-                                szinkstring = szinkstring + "." + FinishText
+                                ArchiveFormat = "zip"
+                                szinkstring = szinkstring + "." + ArchiveFormat
                                 If My.Computer.FileSystem.FileExists(szinkstring) = True Then
                                     My.Computer.FileSystem.DeleteFile(szinkstring)
                                 End If
                                 mithajt(21) = "FP"
-                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
+                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                 mittoltfel = mittoltfel + masol1 + "|"
                                 feltoltfiles(szinkstring, sftp1)
                             End If
@@ -626,8 +626,8 @@ Partial Public Class Form1
                                     lista22 = lista22.Substring(InStr(lista22, "\"))
                                 Loop
                                 szinkstring = honnanindul + "\" + lista22
-                                FinishText = "zip"
-                                szinkstring = szinkstring + "." + FinishText
+                                ArchiveFormat = "zip"
+                                szinkstring = szinkstring + "." + ArchiveFormat
 
                                 ' Same per-entry reset as in the first pass.
                                 mostigennem = False
@@ -637,7 +637,7 @@ Partial Public Class Form1
                                     If My.Computer.FileSystem.FileExists(szinkstring) = True Then
                                         My.Computer.FileSystem.DeleteFile(szinkstring)
                                     End If
-                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfiles(szinkstring, sftp1)
                                 End If
@@ -647,8 +647,8 @@ Partial Public Class Form1
                                     lista22 = lista22.Substring(InStr(lista22, "\"))
                                 Loop
                                 szinkstring = honnanindul + "\" + lista22
-                                FinishText = "zip"
-                                szinkstring = szinkstring + "." + FinishText
+                                ArchiveFormat = "zip"
+                                szinkstring = szinkstring + "." + ArchiveFormat
                                 If My.Computer.FileSystem.FileExists(szinkstring) = True Then
                                     My.Computer.FileSystem.DeleteFile(szinkstring)
                                 End If
@@ -668,7 +668,7 @@ Partial Public Class Form1
                                     ff = ff + 1
                                 Loop
                                 lista22 = lista22.Substring(0, Len(lista22) - 1)
-                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " -r " & lista22, AppWinStyle.Hide, True)
+                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " -r " & lista22, AppWinStyle.Hide, True)
 
                                 mittoltfel = mittoltfel + masol1 + "|"
                                 feltoltfiles(szinkstring, sftp1)
@@ -789,13 +789,13 @@ VEGE:
                                     ' In this branch the archive path is kept in zzz rather than
                                     ' in szinkstring.
                                     Dim zzz As String = honnanindul + "\" + lista22
-                                    FinishText = "zip"
-                                    zzz = zzz + "." + FinishText
+                                    ArchiveFormat = "zip"
+                                    zzz = zzz + "." + ArchiveFormat
                                     If My.Computer.FileSystem.FileExists(zzz) = True Then
                                         My.Computer.FileSystem.DeleteFile(zzz)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     ' Uploaded right after 7za returns and before the next path is
                                     ' archived.
@@ -806,13 +806,13 @@ VEGE:
                                         lista22 = lista22.Substring(InStr(lista22, "\"))
                                     Loop
                                     Dim zzz As String = honnanindul + "\" + lista22
-                                    FinishText = "zip"
-                                    zzz = zzz + "." + FinishText
+                                    ArchiveFormat = "zip"
+                                    zzz = zzz + "." + ArchiveFormat
                                     If My.Computer.FileSystem.FileExists(zzz) = True Then
                                         My.Computer.FileSystem.DeleteFile(zzz)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfile(zzz)
                                 End If
@@ -850,13 +850,13 @@ VEGE:
                                         lista22 = lista22.Substring(InStr(lista22, "\"))
                                     Loop
                                     Dim zzz As String = honnanindul + "\" + lista22
-                                    FinishText = "zip"
-                                    zzz = zzz + "." + FinishText
+                                    ArchiveFormat = "zip"
+                                    zzz = zzz + "." + ArchiveFormat
                                     If My.Computer.FileSystem.FileExists(zzz) = True Then
                                         My.Computer.FileSystem.DeleteFile(zzz)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfile(zzz)
                                 Else
@@ -865,13 +865,13 @@ VEGE:
                                         lista22 = lista22.Substring(InStr(lista22, "\"))
                                     Loop
                                     Dim zzz As String = honnanindul + "\" + lista22
-                                    FinishText = "zip"
-                                    zzz = zzz + "." + FinishText
+                                    ArchiveFormat = "zip"
+                                    zzz = zzz + "." + ArchiveFormat
                                     If My.Computer.FileSystem.FileExists(zzz) = True Then
                                         My.Computer.FileSystem.DeleteFile(zzz)
                                     End If
                                     mithajt(21) = "FP"
-                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfile(zzz)
                                 End If
@@ -908,9 +908,9 @@ VEGE:
                                     Do While InStr(lista22, "\") <> 0
                                         lista22 = lista22.Substring(InStr(lista22, "\"))
                                     Loop
-                                    FinishText = "zip"
+                                    ArchiveFormat = "zip"
                                     Dim zzz As String = honnanindul + "\" + lista22
-                                    zzz = zzz + "." + FinishText
+                                    zzz = zzz + "." + ArchiveFormat
                                     ' Reset for each entry so an earlier result cannot carry over.
                                     mostigennem = False
                                     szabademasolni(masol1)
@@ -919,7 +919,7 @@ VEGE:
                                             My.Computer.FileSystem.DeleteFile(zzz)
                                         End If
                                         mithajt(21) = "FP"
-                                        Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
+                                        Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                         mittoltfel = mittoltfel + masol1 + "|"
                                         feltoltfile(zzz)
                                     End If
@@ -930,8 +930,8 @@ VEGE:
                                         lista22 = lista22.Substring(InStr(lista22, "\"))
                                     Loop
                                     Dim zzz As String = honnanindul + "\" + lista22
-                                    FinishText = "zip"
-                                    zzz = zzz + "." + FinishText
+                                    ArchiveFormat = "zip"
+                                    zzz = zzz + "." + ArchiveFormat
                                     If My.Computer.FileSystem.FileExists(zzz) = True Then
                                         My.Computer.FileSystem.DeleteFile(zzz)
                                     End If
@@ -957,7 +957,7 @@ VEGE:
                                     ' Trims the trailing space. An empty vege makes this fail and
                                     ' ends the run in the error handler.
                                     lista223 = lista223.Substring(0, Len(lista223) - 1)
-                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " -r " & lista223, AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & zzz & ControlChars.Quote & " -r " & lista223, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfile(zzz)
                                 End If
@@ -995,9 +995,9 @@ VEGE:
                                     Do While InStr(lista22, "\") <> 0
                                         lista22 = lista22.Substring(InStr(lista22, "\"))
                                     Loop
-                                    FinishText = "zip"
+                                    ArchiveFormat = "zip"
                                     Dim zzz As String = honnanindul + "\" + lista22
-                                    zzz = zzz + "." + FinishText
+                                    zzz = zzz + "." + ArchiveFormat
                                     mostigennem = False
                                     szabademasolni(masol1)
                                     If mostigennem Then
@@ -1005,7 +1005,7 @@ VEGE:
                                         If My.Computer.FileSystem.FileExists(zzz) = True Then
                                             My.Computer.FileSystem.DeleteFile(zzz)
                                         End If
-                                        Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
+                                        Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & zzz & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                         mittoltfel = mittoltfel + masol1 + "|"
                                         feltoltfile(zzz)
                                     End If
@@ -1015,8 +1015,8 @@ VEGE:
                                         lista22 = lista22.Substring(InStr(lista22, "\"))
                                     Loop
                                     Dim zzz As String = honnanindul + "\" + lista22
-                                    FinishText = "zip"
-                                    zzz = zzz + "." + FinishText
+                                    ArchiveFormat = "zip"
+                                    zzz = zzz + "." + ArchiveFormat
                                     If My.Computer.FileSystem.FileExists(zzz) = True Then
                                         My.Computer.FileSystem.DeleteFile(zzz)
                                     End If
@@ -1035,7 +1035,7 @@ VEGE:
                                         ff = ff + 1
                                     Loop
                                     lista223 = lista223.Substring(0, Len(lista223) - 1)
-                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & zzz & ControlChars.Quote & " -r " & lista223, AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & zzz & ControlChars.Quote & " -r " & lista223, AppWinStyle.Hide, True)
 
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfile(zzz)
@@ -1136,13 +1136,13 @@ VEGE:
                                     lista22 = lista22.Substring(InStr(lista22, "\"))
                                 Loop
                                 szinkstring = honnanindul + "\" + lista22
-                                FinishText = "zip"
-                                szinkstring = szinkstring + "." + FinishText
+                                ArchiveFormat = "zip"
+                                szinkstring = szinkstring + "." + ArchiveFormat
                                 If My.Computer.FileSystem.FileExists(szinkstring) = True Then
                                     My.Computer.FileSystem.DeleteFile(szinkstring)
                                 End If
                                 mithajt(21) = "FP"
-                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
+                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                 mittoltfel = mittoltfel + masol1 + "|"
                                 feltoltfile(szinkstring)
                             Else
@@ -1151,13 +1151,13 @@ VEGE:
                                     lista22 = lista22.Substring(InStr(lista22, "\"))
                                 Loop
                                 szinkstring = honnanindul + "\" + lista22
-                                FinishText = "zip"
-                                szinkstring = szinkstring + "." + FinishText
+                                ArchiveFormat = "zip"
+                                szinkstring = szinkstring + "." + ArchiveFormat
                                 If My.Computer.FileSystem.FileExists(szinkstring) = True Then
                                     My.Computer.FileSystem.DeleteFile(szinkstring)
                                 End If
                                 mithajt(21) = "FP"
-                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
+                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                 mittoltfel = mittoltfel + masol1 + "|"
                                 feltoltfile(szinkstring)
                             End If
@@ -1188,8 +1188,8 @@ VEGE:
                                     lista22 = lista22.Substring(InStr(lista22, "\"))
                                 Loop
                                 szinkstring = honnanindul + "\" + lista22
-                                FinishText = "zip"
-                                szinkstring = szinkstring + "." + FinishText
+                                ArchiveFormat = "zip"
+                                szinkstring = szinkstring + "." + ArchiveFormat
 
                                 mostigennem = False
                                 ' Only a file that szabademasolni accepts gets its old archive
@@ -1200,7 +1200,7 @@ VEGE:
                                     If My.Computer.FileSystem.FileExists(szinkstring) = True Then
                                         My.Computer.FileSystem.DeleteFile(szinkstring)
                                     End If
-                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
+                                    Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " " & ControlChars.Quote & masol1 & ControlChars.Quote, AppWinStyle.Hide, True)
                                     mittoltfel = mittoltfel + masol1 + "|"
                                     feltoltfile(szinkstring)
                                 End If
@@ -1210,8 +1210,8 @@ VEGE:
                                     lista22 = lista22.Substring(InStr(lista22, "\"))
                                 Loop
                                 szinkstring = honnanindul + "\" + lista22
-                                FinishText = "zip"
-                                szinkstring = szinkstring + "." + FinishText
+                                ArchiveFormat = "zip"
+                                szinkstring = szinkstring + "." + ArchiveFormat
                                 If My.Computer.FileSystem.FileExists(szinkstring) = True Then
                                     My.Computer.FileSystem.DeleteFile(szinkstring)
                                 End If
@@ -1232,7 +1232,7 @@ VEGE:
                                     ff = ff + 1
                                 Loop
                                 lista223 = lista223.Substring(0, Len(lista223) - 1)
-                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & FinishText & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " -r " & lista223, AppWinStyle.Hide, True)
+                                Shell(ControlChars.Quote & honnanindul & "\7za" & ControlChars.Quote & " a -ssw -t" & ArchiveFormat & " " & ControlChars.Quote & szinkstring & ControlChars.Quote & " -r " & lista223, AppWinStyle.Hide, True)
 
                                 mittoltfel = mittoltfel + masol1 + "|"
                                 feltoltfile(szinkstring)

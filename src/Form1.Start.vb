@@ -549,7 +549,7 @@ Partial Public Class Form1
     Private Sub bwseg_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles SegmentWorker.DoWork
         Do Until SyncWorker5.IsBusy = False
         Loop
-        mindigeeee = True
+        mindig = True
         eredmeny = 1
         mithajt(89) = "zzz"
         mitmasol = NextRunRare

@@ -78,7 +78,7 @@ Partial Public Class Form1
                 ' Reaching this point means the date parts differ or the times are at least 5
                 ' seconds apart. The full timestamps then decide the direction.
                 If FileDateTime(sourcePath) < FileDateTime(targetPath) Then
-                    If mindigeeee = False Then
+                    If mindig = False Then
                         Form5.Label2.Text = "(" & sourcePath & ")"
                         Form5.Label1.Text = "A célhelyen újabb fájlt találtam, mint a forráshelyen. Mit tegyek?"
                         ' form5m is True for the newer-target prompt and False for the
@@ -86,7 +86,7 @@ Partial Public Class Form1
                         form5m = True
                         Form5.ShowDialog()
                     End If
-                    ' When mindigeeee is True, no dialog is shown and the eredmeny value left from
+                    ' When mindig is True, no dialog is shown and the eredmeny value left from
                     ' an earlier file decides this one.
                     Select Case eredmeny
                         Case 1
@@ -259,7 +259,7 @@ Tovabb:
                     If _targetSeconds - _sourceSeconds < 5 And _targetSeconds - _sourceSeconds > -5 Then GoTo Tovabb
                 End If
                 If FileDateTime(sourcePath) < FileDateTime(targetPath) Then
-                    If mindigeeee = False Then
+                    If mindig = False Then
                         Form5.Label2.Text = "(" & sourcePath & ")"
                         Form5.Label1.Text = "A célhelyen újabb fájlt találtam, mint a forráshelyen. Mit tegyek?"
                         form5m = True
@@ -280,13 +280,13 @@ Tovabb:
                 Else
                     If FileDateTime(sourcePath) > FileDateTime(targetPath) Then
 
-                        If mindigeeee1 = False Then
+                        If mindig1 = False Then
                             Form5.Label2.Text = "(" & sourcePath & ")"
                             Form5.Label1.Text = "A célhelyen régebbi fájlt találtam, mint a forráshelyen. Mit tegyek?"
                             form5m = False
                             Form5.ShowDialog()
                         End If
-                        ' Older-target files use the separate pair mindigeeee1 and eredmeny1, so
+                        ' Older-target files use the separate pair mindig1 and eredmeny1, so
                         ' each direction keeps its own remembered answer.
                         Select Case eredmeny1
                             Case 1

@@ -172,7 +172,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Both are Boolean and start False.
     ''' </summary>
-    Public mindigeeee, mindigeeee1 As Boolean
+    Public mindig, mindig1 As Boolean
     Private NextPath As String
     Public mittoltfel As String
     Private ShiftIndex As Double
@@ -214,7 +214,7 @@ Partial Public Class Form1
     Public mire As Double
     Public megjelen As Integer
     Public csomagolboo As Boolean
-    Private FinishText, kiment, AddTarget As String
+    Private ArchiveFormat, kiment, AddTarget As String
     Private HideOnNextTick As Boolean
 
     Private IdleTicks, FirstUpdateCheckTicks As Double

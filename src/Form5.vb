@@ -3,7 +3,7 @@
 ''' and on their threads "Form1" would be a new, empty instance, so the answer goes to the running
 ''' Form1 found among the open forms. 1 copies the source over the target, 2 copies the target
 ''' back, 3 skips the file. form5m tells which question it is: True for a newer target (eredmeny,
-''' "always" in mindigeeee), False for an older one (eredmeny1, mindigeeee1).
+''' "always" in mindig), False for an older one (eredmeny1, mindig1).
 ''' </summary>
 Public Class Form5
 
@@ -26,10 +26,10 @@ Public Class Form5
         Dim fo As Form1 = CType(Application.OpenForms("Form1"), Form1)
         If fo.form5m Then
             fo.eredmeny = mit
-            fo.mindigeeee = CheckBox1.Checked
+            fo.mindig = CheckBox1.Checked
         Else
             fo.eredmeny1 = mit
-            fo.mindigeeee1 = CheckBox1.Checked
+            fo.mindig1 = CheckBox1.Checked
         End If
         CheckBox1.Checked = False
         Me.Close()
