@@ -1,12 +1,4 @@
 Imports System
-Imports jcsl.crypto.ciphers.block
-Imports jcsl.crypto.algorithms
-Imports jcsl.crypto.exceptions
-Imports jcsl.crypto.modes
-Imports jcsl.encoders
-Imports jcsl.io
-Imports jcsl.crypto.digests
-Imports jcsl.crypto.macs
 
 Partial Public Class Form9
     Inherits System.Windows.Forms.Form
