@@ -10,7 +10,7 @@ Partial Public Class Form1
 
         ' With this option on and the form visible, the close is cancelled and the eltuntet timer
         ' fades the form out from full opacity.
-        If EraseToolStripMenuItem.Checked = True Then
+        If ElrejtToolStripMenuItem.Checked = True Then
             If Me.Visible = True Then
                 e.Cancel = True
                 FadeLevel = 1

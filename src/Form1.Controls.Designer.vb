@@ -19,16 +19,16 @@ Partial Class Form1
     Friend WithEvents KilépésToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents BeállításokToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EraseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ElrejtToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents autostart As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents VisszaállításAlapállapotbaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FűToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MódosításokMentéseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BeállításokToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ExtraToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents IndexToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ModifyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ValidateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ElrejtToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents autostart1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MódosításokMentéseToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VisszaállításAlapállapotbaToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SzinkronizálásToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SzinkronizálásToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MásolásToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -37,11 +37,11 @@ Partial Class Form1
     Friend WithEvents SúgóToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
     Friend WithEvents FelülírásMegerősítéseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FullUpdateItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ModeTwoMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HaACélhelyenÚjabbFájlVanToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HaACélhelyenRégebbiFájlVanToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FelülírásMegerősítéseToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents HistoryClearToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents HistoryRestoreToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HaACélhelyenÚjabbFájlVanToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HaACélhelyenRégebbiFájlVanToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents OlvassElToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents NévjegyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Panel1 As System.Windows.Forms.Panel

@@ -157,18 +157,18 @@ Partial Class Form1
         Me.ToolStripMenuItem22 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem18 = New System.Windows.Forms.ToolStripMenuItem
         Me.BeállításokToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ExtraToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ElrejtToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
         Me.FelülírásMegerősítéseToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
-        Me.HistoryClearToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.HistoryRestoreToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.HaACélhelyenÚjabbFájlVanToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
+        Me.HaACélhelyenRégebbiFájlVanToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem6 = New System.Windows.Forms.ToolStripMenuItem
-        Me.IndexToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ModifyToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.autostart1 = New System.Windows.Forms.ToolStripMenuItem
+        Me.MódosításokMentéseToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem7 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem10 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem11 = New System.Windows.Forms.ToolStripMenuItem
@@ -181,7 +181,7 @@ Partial Class Form1
         Me.JelszóMódosításaToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem8 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem20 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ValidateToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.VisszaállításAlapállapotbaToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem21 = New System.Windows.Forms.ToolStripMenuItem
         Me.KilépésToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
@@ -207,8 +207,8 @@ Partial Class Form1
         Me.KilépésToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem
         Me.BeállításokToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.FelülírásMegerősítéseToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.FullUpdateItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ModeTwoMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.HaACélhelyenÚjabbFájlVanToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.HaACélhelyenRégebbiFájlVanToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.BecsomagolásToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ZipMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.HetzMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -229,7 +229,7 @@ Partial Class Form1
         Me.VisszaállításAlapállapotbaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.AutoLoginMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.autostart = New System.Windows.Forms.ToolStripMenuItem
-        Me.EraseToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ElrejtToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.letoltkapottfile = New System.Windows.Forms.ToolStripMenuItem
         Me.MódosításokMentéseToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.BejelentkezésiAdatokMentéseToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -2204,35 +2204,35 @@ Partial Class Form1
         '
         'BeállításokToolStripMenuItem1
         '
-        Me.BeállításokToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExtraToolStripMenuItem, Me.FelülírásMegerősítéseToolStripMenuItem1, Me.ToolStripMenuItem1, Me.IndexToolStripMenuItem, Me.ModifyToolStripMenuItem, Me.ToolStripMenuItem7, Me.ToolStripMenuItem10, Me.ToolStripMenuItem11, Me.ToolStripMenuItem15, Me.JelszóMódosításaToolStripMenuItem1, Me.ToolStripMenuItem8, Me.ToolStripMenuItem20, Me.ValidateToolStripMenuItem, Me.ToolStripMenuItem21})
+        Me.BeállításokToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ElrejtToolStripMenuItem1, Me.FelülírásMegerősítéseToolStripMenuItem1, Me.ToolStripMenuItem1, Me.autostart1, Me.MódosításokMentéseToolStripMenuItem1, Me.ToolStripMenuItem7, Me.ToolStripMenuItem10, Me.ToolStripMenuItem11, Me.ToolStripMenuItem15, Me.JelszóMódosításaToolStripMenuItem1, Me.ToolStripMenuItem8, Me.ToolStripMenuItem20, Me.VisszaállításAlapállapotbaToolStripMenuItem1, Me.ToolStripMenuItem21})
         Me.BeállításokToolStripMenuItem1.Name = "BeállításokToolStripMenuItem1"
         Me.BeállításokToolStripMenuItem1.Size = New System.Drawing.Size(180, 22)
         Me.BeállításokToolStripMenuItem1.Text = "Beállítások"
         '
-        'ExtraToolStripMenuItem
+        'ElrejtToolStripMenuItem1
         '
-        Me.ExtraToolStripMenuItem.Name = "hi1"
-        Me.ExtraToolStripMenuItem.Size = New System.Drawing.Size(256, 22)
-        Me.ExtraToolStripMenuItem.Text = "Elrejt"
+        Me.ElrejtToolStripMenuItem1.Name = "hi1"
+        Me.ElrejtToolStripMenuItem1.Size = New System.Drawing.Size(256, 22)
+        Me.ElrejtToolStripMenuItem1.Text = "Elrejt"
         '
         'FelülírásMegerősítéseToolStripMenuItem1
         '
-        Me.FelülírásMegerősítéseToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HistoryClearToolStripMenuItem, Me.HistoryRestoreToolStripMenuItem})
+        Me.FelülírásMegerősítéseToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HaACélhelyenÚjabbFájlVanToolStripMenuItem1, Me.HaACélhelyenRégebbiFájlVanToolStripMenuItem1})
         Me.FelülírásMegerősítéseToolStripMenuItem1.Name = "FelülírásMegerősítéseToolStripMenuItem1"
         Me.FelülírásMegerősítéseToolStripMenuItem1.Size = New System.Drawing.Size(256, 22)
         Me.FelülírásMegerősítéseToolStripMenuItem1.Text = "Felülírás megerősítése"
         '
-        'HistoryClearToolStripMenuItem
+        'HaACélhelyenÚjabbFájlVanToolStripMenuItem1
         '
-        Me.HistoryClearToolStripMenuItem.Name = "hcu"
-        Me.HistoryClearToolStripMenuItem.Size = New System.Drawing.Size(222, 22)
-        Me.HistoryClearToolStripMenuItem.Text = "Ha a célhelyen újabb fájl van"
+        Me.HaACélhelyenÚjabbFájlVanToolStripMenuItem1.Name = "hcu"
+        Me.HaACélhelyenÚjabbFájlVanToolStripMenuItem1.Size = New System.Drawing.Size(222, 22)
+        Me.HaACélhelyenÚjabbFájlVanToolStripMenuItem1.Text = "Ha a célhelyen újabb fájl van"
         '
-        'HistoryRestoreToolStripMenuItem
+        'HaACélhelyenRégebbiFájlVanToolStripMenuItem1
         '
-        Me.HistoryRestoreToolStripMenuItem.Name = "hcr"
-        Me.HistoryRestoreToolStripMenuItem.Size = New System.Drawing.Size(222, 22)
-        Me.HistoryRestoreToolStripMenuItem.Text = "Ha a célhelyen régebbi fájl van"
+        Me.HaACélhelyenRégebbiFájlVanToolStripMenuItem1.Name = "hcr"
+        Me.HaACélhelyenRégebbiFájlVanToolStripMenuItem1.Size = New System.Drawing.Size(222, 22)
+        Me.HaACélhelyenRégebbiFájlVanToolStripMenuItem1.Text = "Ha a célhelyen régebbi fájl van"
         '
         'ToolStripMenuItem1
         '
@@ -2273,17 +2273,17 @@ Partial Class Form1
         Me.ToolStripMenuItem6.Size = New System.Drawing.Size(99, 22)
         Me.ToolStripMenuItem6.Text = "tar"
         '
-        'IndexToolStripMenuItem
+        'autostart1
         '
-        Me.IndexToolStripMenuItem.Name = "aind"
-        Me.IndexToolStripMenuItem.Size = New System.Drawing.Size(256, 22)
-        Me.IndexToolStripMenuItem.Text = "Automatikus indítás a Windows-zal"
+        Me.autostart1.Name = "aind"
+        Me.autostart1.Size = New System.Drawing.Size(256, 22)
+        Me.autostart1.Text = "Automatikus indítás a Windows-zal"
         '
-        'ModifyToolStripMenuItem
+        'MódosításokMentéseToolStripMenuItem1
         '
-        Me.ModifyToolStripMenuItem.Name = "modm"
-        Me.ModifyToolStripMenuItem.Size = New System.Drawing.Size(256, 22)
-        Me.ModifyToolStripMenuItem.Text = "Módosítások mentése"
+        Me.MódosításokMentéseToolStripMenuItem1.Name = "modm"
+        Me.MódosításokMentéseToolStripMenuItem1.Size = New System.Drawing.Size(256, 22)
+        Me.MódosításokMentéseToolStripMenuItem1.Text = "Módosítások mentése"
         '
         'ToolStripMenuItem7
         '
@@ -2359,11 +2359,11 @@ Partial Class Form1
         Me.ToolStripMenuItem20.Size = New System.Drawing.Size(256, 22)
         Me.ToolStripMenuItem20.Text = "Felhasználó törlése"
         '
-        'ValidateToolStripMenuItem
+        'VisszaállításAlapállapotbaToolStripMenuItem1
         '
-        Me.ValidateToolStripMenuItem.Name = "val"
-        Me.ValidateToolStripMenuItem.Size = New System.Drawing.Size(256, 22)
-        Me.ValidateToolStripMenuItem.Text = "Visszaállítás alapállapotba"
+        Me.VisszaállításAlapállapotbaToolStripMenuItem1.Name = "val"
+        Me.VisszaállításAlapállapotbaToolStripMenuItem1.Size = New System.Drawing.Size(256, 22)
+        Me.VisszaállításAlapállapotbaToolStripMenuItem1.Text = "Visszaállítás alapállapotba"
         '
         'ToolStripMenuItem21
         '
@@ -2511,29 +2511,29 @@ Partial Class Form1
         '
         'BeállításokToolStripMenuItem
         '
-        Me.BeállításokToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FelülírásMegerősítéseToolStripMenuItem, Me.BecsomagolásToolStripMenuItem, Me.FájlLetöltésToolStripMenuItem, Me.AutomatikusanLetöltendőFájlokListájaToolStripMenuItem, Me.AutomatikusFájlLetöltéseEseténToolStripMenuItem, Me.Jelmod, Me.ÚjFelhasználóToolStripMenuItem, Me.FELTOR, Me.VisszaállításAlapállapotbaToolStripMenuItem, Me.AutoLoginMenuItem, Me.autostart, Me.EraseToolStripMenuItem, Me.letoltkapottfile, Me.MódosításokMentéseToolStripMenuItem, Me.BejelentkezésiAdatokMentéseToolStripMenuItem, Me.BejelentkezésiAdatokTörléseToolStripMenuItem})
+        Me.BeállításokToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FelülírásMegerősítéseToolStripMenuItem, Me.BecsomagolásToolStripMenuItem, Me.FájlLetöltésToolStripMenuItem, Me.AutomatikusanLetöltendőFájlokListájaToolStripMenuItem, Me.AutomatikusFájlLetöltéseEseténToolStripMenuItem, Me.Jelmod, Me.ÚjFelhasználóToolStripMenuItem, Me.FELTOR, Me.VisszaállításAlapállapotbaToolStripMenuItem, Me.AutoLoginMenuItem, Me.autostart, Me.ElrejtToolStripMenuItem, Me.letoltkapottfile, Me.MódosításokMentéseToolStripMenuItem, Me.BejelentkezésiAdatokMentéseToolStripMenuItem, Me.BejelentkezésiAdatokTörléseToolStripMenuItem})
         Me.BeállításokToolStripMenuItem.Name = "BeállításokToolStripMenuItem"
         Me.BeállításokToolStripMenuItem.Size = New System.Drawing.Size(69, 20)
         Me.BeállításokToolStripMenuItem.Text = "Beállítások"
         '
         'FelülírásMegerősítéseToolStripMenuItem
         '
-        Me.FelülírásMegerősítéseToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FullUpdateItem, Me.ModeTwoMenuItem})
+        Me.FelülírásMegerősítéseToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HaACélhelyenÚjabbFájlVanToolStripMenuItem, Me.HaACélhelyenRégebbiFájlVanToolStripMenuItem})
         Me.FelülírásMegerősítéseToolStripMenuItem.Name = "FelülírásMegerősítéseToolStripMenuItem"
         Me.FelülírásMegerősítéseToolStripMenuItem.Size = New System.Drawing.Size(256, 22)
         Me.FelülírásMegerősítéseToolStripMenuItem.Text = "Felülírás megerősítése"
         '
-        'FullUpdateItem
+        'HaACélhelyenÚjabbFájlVanToolStripMenuItem
         '
-        Me.FullUpdateItem.Name = "uf"
-        Me.FullUpdateItem.Size = New System.Drawing.Size(222, 22)
-        Me.FullUpdateItem.Text = "Ha a célhelyen újabb fájl van"
+        Me.HaACélhelyenÚjabbFájlVanToolStripMenuItem.Name = "uf"
+        Me.HaACélhelyenÚjabbFájlVanToolStripMenuItem.Size = New System.Drawing.Size(222, 22)
+        Me.HaACélhelyenÚjabbFájlVanToolStripMenuItem.Text = "Ha a célhelyen újabb fájl van"
         '
-        'ModeTwoMenuItem
+        'HaACélhelyenRégebbiFájlVanToolStripMenuItem
         '
-        Me.ModeTwoMenuItem.Name = "rf"
-        Me.ModeTwoMenuItem.Size = New System.Drawing.Size(222, 22)
-        Me.ModeTwoMenuItem.Text = "Ha a célhelyen régebbi fájl van"
+        Me.HaACélhelyenRégebbiFájlVanToolStripMenuItem.Name = "rf"
+        Me.HaACélhelyenRégebbiFájlVanToolStripMenuItem.Size = New System.Drawing.Size(222, 22)
+        Me.HaACélhelyenRégebbiFájlVanToolStripMenuItem.Text = "Ha a célhelyen régebbi fájl van"
         '
         'BecsomagolásToolStripMenuItem
         '
@@ -2660,11 +2660,11 @@ Partial Class Form1
         Me.autostart.Size = New System.Drawing.Size(256, 22)
         Me.autostart.Text = "Automatikus indítás a Windows-zal"
         '
-        'EraseToolStripMenuItem
+        'ElrejtToolStripMenuItem
         '
-        Me.EraseToolStripMenuItem.Name = "hi"
-        Me.EraseToolStripMenuItem.Size = New System.Drawing.Size(256, 22)
-        Me.EraseToolStripMenuItem.Text = "Elrejt"
+        Me.ElrejtToolStripMenuItem.Name = "hi"
+        Me.ElrejtToolStripMenuItem.Size = New System.Drawing.Size(256, 22)
+        Me.ElrejtToolStripMenuItem.Text = "Elrejt"
         '
         'letoltkapottfile
         '

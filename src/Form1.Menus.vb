@@ -55,28 +55,28 @@ Partial Public Class Form1
 
 #End Region
 
-    Private Sub hi1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtraToolStripMenuItem.Click, EraseToolStripMenuItem.Click
-        If EraseToolStripMenuItem.Checked = True Then ExtraToolStripMenuItem.Checked = False : EraseToolStripMenuItem.Checked = False Else ExtraToolStripMenuItem.Checked = True : EraseToolStripMenuItem.Checked = True
+    Private Sub hi1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElrejtToolStripMenuItem1.Click, ElrejtToolStripMenuItem.Click
+        If ElrejtToolStripMenuItem.Checked = True Then ElrejtToolStripMenuItem1.Checked = False : ElrejtToolStripMenuItem.Checked = False Else ElrejtToolStripMenuItem1.Checked = True : ElrejtToolStripMenuItem.Checked = True
     End Sub
 
     Private Sub BeállításokToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BeállításokToolStripMenuItem1.Click
         ToolStripMenuItem7.Checked = AutoLoginMenuItem.Checked
-        ExtraToolStripMenuItem.Checked = EraseToolStripMenuItem.Checked
-        IndexToolStripMenuItem.Checked = CheckBox1.Checked
-        HistoryClearToolStripMenuItem.Checked = FullUpdateItem.Checked
-        HistoryRestoreToolStripMenuItem.Checked = ModeTwoMenuItem.Checked
+        ElrejtToolStripMenuItem1.Checked = ElrejtToolStripMenuItem.Checked
+        autostart1.Checked = CheckBox1.Checked
+        HaACélhelyenÚjabbFájlVanToolStripMenuItem1.Checked = HaACélhelyenÚjabbFájlVanToolStripMenuItem.Checked
+        HaACélhelyenRégebbiFájlVanToolStripMenuItem1.Checked = HaACélhelyenRégebbiFájlVanToolStripMenuItem.Checked
     End Sub
 
-    Private Sub aind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndexToolStripMenuItem.Click, autostart.Click
+    Private Sub aind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles autostart1.Click, autostart.Click
         If CheckBox1.Checked = True Then CheckBox1.Checked = False Else CheckBox1.Checked = True
 
     End Sub
 
-    Private Sub modm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModifyToolStripMenuItem.Click
+    Private Sub modm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MódosításokMentéseToolStripMenuItem1.Click
         SaveConfig(honnanindul & "\szinkronizal.skr")
     End Sub
 
-    Private Sub val_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ValidateToolStripMenuItem.Click
+    Private Sub val_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VisszaállításAlapállapotbaToolStripMenuItem1.Click
         Dim valasz As Boolean
         valasz = MsgBox("Biztos benne, hogy visszaállítja mentéseit?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes
         If valasz = True Then
@@ -108,10 +108,10 @@ Partial Public Class Form1
 
     Private Sub BeállításokToolStripMenuItem1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles BeállításokToolStripMenuItem1.MouseMove
         ToolStripMenuItem7.Checked = AutoLoginMenuItem.Checked
-        ExtraToolStripMenuItem.Checked = EraseToolStripMenuItem.Checked
-        IndexToolStripMenuItem.Checked = CheckBox1.Checked
-        HistoryClearToolStripMenuItem.Checked = FullUpdateItem.Checked
-        HistoryRestoreToolStripMenuItem.Checked = ModeTwoMenuItem.Checked
+        ElrejtToolStripMenuItem1.Checked = ElrejtToolStripMenuItem.Checked
+        autostart1.Checked = CheckBox1.Checked
+        HaACélhelyenÚjabbFájlVanToolStripMenuItem1.Checked = HaACélhelyenÚjabbFájlVanToolStripMenuItem.Checked
+        HaACélhelyenRégebbiFájlVanToolStripMenuItem1.Checked = HaACélhelyenRégebbiFájlVanToolStripMenuItem.Checked
     End Sub
 
     Private Sub BeállításokToolStripMenuItem_MouseMove(ByVal sender As Object, ByVal e As System.EventArgs) Handles BeállításokToolStripMenuItem.MouseMove, BeállításokToolStripMenuItem.Click
@@ -222,20 +222,20 @@ hiba:
         MsgBox("A Biztonsági Másoló indítása során hiba lépett fel.", MsgBoxStyle.Critical)
     End Sub
 
-    Private Sub uf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FullUpdateItem.Click
-        If FullUpdateItem.Checked = True Then FullUpdateItem.Checked = False Else FullUpdateItem.Checked = True
+    Private Sub uf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HaACélhelyenÚjabbFájlVanToolStripMenuItem.Click
+        If HaACélhelyenÚjabbFájlVanToolStripMenuItem.Checked = True Then HaACélhelyenÚjabbFájlVanToolStripMenuItem.Checked = False Else HaACélhelyenÚjabbFájlVanToolStripMenuItem.Checked = True
     End Sub
 
-    Private Sub rf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModeTwoMenuItem.Click
-        If ModeTwoMenuItem.Checked = True Then ModeTwoMenuItem.Checked = False Else ModeTwoMenuItem.Checked = True
+    Private Sub rf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HaACélhelyenRégebbiFájlVanToolStripMenuItem.Click
+        If HaACélhelyenRégebbiFájlVanToolStripMenuItem.Checked = True Then HaACélhelyenRégebbiFájlVanToolStripMenuItem.Checked = False Else HaACélhelyenRégebbiFájlVanToolStripMenuItem.Checked = True
     End Sub
 
-    Private Sub hcu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HistoryClearToolStripMenuItem.Click
-        If FullUpdateItem.Checked = True Then FullUpdateItem.Checked = False : HistoryClearToolStripMenuItem.Checked = False Else FullUpdateItem.Checked = True : HistoryClearToolStripMenuItem.Checked = True
+    Private Sub hcu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HaACélhelyenÚjabbFájlVanToolStripMenuItem1.Click
+        If HaACélhelyenÚjabbFájlVanToolStripMenuItem.Checked = True Then HaACélhelyenÚjabbFájlVanToolStripMenuItem.Checked = False : HaACélhelyenÚjabbFájlVanToolStripMenuItem1.Checked = False Else HaACélhelyenÚjabbFájlVanToolStripMenuItem.Checked = True : HaACélhelyenÚjabbFájlVanToolStripMenuItem1.Checked = True
     End Sub
 
-    Private Sub hcr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HistoryRestoreToolStripMenuItem.Click
-        If ModeTwoMenuItem.Checked = True Then ModeTwoMenuItem.Checked = False : HistoryRestoreToolStripMenuItem.Checked = False Else ModeTwoMenuItem.Checked = True : HistoryRestoreToolStripMenuItem.Checked = True
+    Private Sub hcr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HaACélhelyenRégebbiFájlVanToolStripMenuItem1.Click
+        If HaACélhelyenRégebbiFájlVanToolStripMenuItem.Checked = True Then HaACélhelyenRégebbiFájlVanToolStripMenuItem.Checked = False : HaACélhelyenRégebbiFájlVanToolStripMenuItem1.Checked = False Else HaACélhelyenRégebbiFájlVanToolStripMenuItem.Checked = True : HaACélhelyenRégebbiFájlVanToolStripMenuItem1.Checked = True
     End Sub
 
     Private Sub NévjegyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NévjegyToolStripMenuItem.Click

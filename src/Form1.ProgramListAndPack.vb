@@ -175,7 +175,7 @@ Partial Public Class Form1
                 ContextMenuStrip1.Enabled = False
                 ' The flag is taken on the UI thread before RunWorkerAsync, so it stays fixed for
                 ' the whole run.
-                If FullUpdateItem.Checked = True Or ModeTwoMenuItem.Checked = True Then
+                If HaACélhelyenÚjabbFájlVanToolStripMenuItem.Checked = True Or HaACélhelyenRégebbiFájlVanToolStripMenuItem.Checked = True Then
                     becskerdes = True
                 Else
                     becskerdes = False

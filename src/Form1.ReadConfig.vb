@@ -65,9 +65,9 @@ Partial Public Class Form1
         For slot = 1 To 7
             jobbot(slot) = NextToken()
         Next
-        FullUpdateItem.Checked = NextToken()
-        ModeTwoMenuItem.Checked = NextToken()
-        EraseToolStripMenuItem.Checked = NextToken()
+        HaACélhelyenÚjabbFájlVanToolStripMenuItem.Checked = NextToken()
+        HaACélhelyenRégebbiFájlVanToolStripMenuItem.Checked = NextToken()
+        ElrejtToolStripMenuItem.Checked = NextToken()
         BackupFtpHost = NextToken()
         BackupFtpUser = NextToken()
         BackupFtpPassword = NextToken()
@@ -210,7 +210,7 @@ Partial Public Class Form1
         BackupSftpPassword = NextToken()
         BackupSftpFolder = NextToken()
         ' Only ever turns the flag on; an unchecked menu item leaves its previous value.
-        If EraseToolStripMenuItem.Checked = True Then
+        If ElrejtToolStripMenuItem.Checked = True Then
             HideOnNextTick = True
 
         End If

@@ -40,7 +40,7 @@ Partial Public Class Form1
         For i = 1 To 7 Step 1
             buffer = buffer & jobbot(i) & "<>"
         Next
-        buffer = buffer & FullUpdateItem.Checked & "<>" & ModeTwoMenuItem.Checked & "<>" & EraseToolStripMenuItem.Checked & "<>"
+        buffer = buffer & HaACélhelyenÚjabbFájlVanToolStripMenuItem.Checked & "<>" & HaACélhelyenRégebbiFájlVanToolStripMenuItem.Checked & "<>" & ElrejtToolStripMenuItem.Checked & "<>"
         buffer = buffer & BackupFtpHost & "<>"
         buffer = buffer & BackupFtpUser & "<>"
         buffer = buffer & BackupFtpPassword & "<>"

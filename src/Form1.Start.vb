@@ -239,7 +239,7 @@ Partial Public Class Form1
                 GroupBox5.Enabled = False
                 Timer2.Enabled = False
                 ContextMenuStrip1.Enabled = False
-                If FullUpdateItem.Checked Or ModeTwoMenuItem.Checked Then
+                If HaACélhelyenÚjabbFájlVanToolStripMenuItem.Checked Or HaACélhelyenRégebbiFájlVanToolStripMenuItem.Checked Then
                     becskerdes = True
                 Else
                     becskerdes = False

@@ -35,7 +35,7 @@ Partial Public Class Form1
         End If
         kulcs.Close()
         autostart.Checked = CheckBox1.Checked
-        IndexToolStripMenuItem.Checked = CheckBox1.Checked
+        autostart1.Checked = CheckBox1.Checked
     End Sub
 
     ''' <summary>

@@ -92,14 +92,14 @@ Public Class BeallitasTeszt
     <Fact>
     Public Sub MentesEsVisszaolvasasMezorolMezore()
         Dim f = Indit(Teljes)
-        Assert.True(Run(Function() f.HetzMenuItem.Checked And Not f.ZipMenuItem.Checked And f.ModeTwoMenuItem.Checked And Not f.FullUpdateItem.Checked And Not f.EraseToolStripMenuItem.Checked And Not f.CheckBox1.Checked And f.CheckBox2.Checked))
+        Assert.True(Run(Function() f.HetzMenuItem.Checked And Not f.ZipMenuItem.Checked And f.HaACélhelyenRégebbiFájlVanToolStripMenuItem.Checked And Not f.HaACélhelyenÚjabbFájlVanToolStripMenuItem.Checked And Not f.ElrejtToolStripMenuItem.Checked And Not f.CheckBox1.Checked And f.CheckBox2.Checked))
         Assert.Equal("2|7|2|i3szoveg|/tmp/i3bal|/tmp/i3jobb|i3host|i3mappa|i3sftpmappa", Run(Function() f.jelez & "|" & f.CheckFrequency & "|" & f.megjelen & "|" & f.TextBox1.Text & "|" & f.balot(1) & "|" & f.jobbot(1) & "|" & f.BackupFtpHost & "|" & f.BackupFtpFolder & "|" & f.BackupSftpFolder))
         Assert.Equal("i3minta.zip|i3m|i3idozites|Naponta|30|2026.01.02. 10:30|Óránként|i3becs", Run(Function() f.autle(1) & "|" & f.minden(1) & "|" & f.ScheduleNames(1) & "|" & f.idozit(1) & "|" & f.perc(1) & "|" & f.lastmentdate(1) & "|" & f.FrequentUnits(1) & "|" & f.becslist(1)))
         Assert.Equal("/tmp/i3forras¤|/tmp/i3prog¤|/tmp/i3becs.zip|/tmp/i3idt¤", Run(Function() f.szink(1) & "|" & f.szinkprogram(1) & "|" & f.becsmi(1) & "|" & f.idtart(1)))
 
         ' Main menu and tray "Módosítások mentése" write back exactly what was read.
         Assert.Equal(Teljes, Mentett(f.MódosításokMentéseToolStripMenuItem))
-        Assert.Equal(Teljes, Mentett(f.ModifyToolStripMenuItem))
+        Assert.Equal(Teljes, Mentett(f.MódosításokMentéseToolStripMenuItem1))
 
         Assert.Empty(Errors)
     End Sub
@@ -116,7 +116,7 @@ Public Class BeallitasTeszt
         Dim alap = File.ReadAllText(Beallitasok).TrimEnd()
         Assert.Contains("<>1<>1. feladat<>True<>4<>Outlook Express<>False<>Outlook<>False<>", alap)
         Assert.EndsWith("\Favorites¤<>___True<><><><><><>", alap)
-        Assert.True(Run(Function() f.ZipMenuItem.Checked And f.EraseToolStripMenuItem.Checked And f.CheckFrequency = 1 And f.TextBox1.Text = ""))
+        Assert.True(Run(Function() f.ZipMenuItem.Checked And f.ElrejtToolStripMenuItem.Checked And f.CheckFrequency = 1 And f.TextBox1.Text = ""))
         Assert.Empty(Errors)
     End Sub
 
@@ -137,10 +137,10 @@ Public Class BeallitasTeszt
         Assert.True(WaitFor(Function() f.Visible And f.Opacity = 1))
 
         ' The main "Elrejt" toggles at the first click, and its tray twin follows.
-        Run(Sub() f.EraseToolStripMenuItem.PerformClick())
-        Assert.False(Run(Function() f.EraseToolStripMenuItem.Checked Or f.ExtraToolStripMenuItem.Checked))
-        Run(Sub() f.ExtraToolStripMenuItem.PerformClick())
-        Assert.True(Run(Function() f.EraseToolStripMenuItem.Checked And f.ExtraToolStripMenuItem.Checked))
+        Run(Sub() f.ElrejtToolStripMenuItem.PerformClick())
+        Assert.False(Run(Function() f.ElrejtToolStripMenuItem.Checked Or f.ElrejtToolStripMenuItem1.Checked))
+        Run(Sub() f.ElrejtToolStripMenuItem1.PerformClick())
+        Assert.True(Run(Function() f.ElrejtToolStripMenuItem.Checked And f.ElrejtToolStripMenuItem1.Checked))
         Assert.Empty(Errors)
     End Sub
 
@@ -148,30 +148,30 @@ Public Class BeallitasTeszt
     Public Sub KapcsolokLepesbenEsMentve()
         Dim f = Indit(Teljes)
         Run(Sub()
-                f.FullUpdateItem.PerformClick()
+                f.HaACélhelyenÚjabbFájlVanToolStripMenuItem.PerformClick()
                 f.TarMenuItem.PerformClick()
                 f.BeállításokToolStripMenuItem1.PerformClick()
                 ' The mouse over the tray's "Becsomagolás".
                 GetType(ToolStripItem).GetMethod("OnMouseMove", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ToolStripMenuItem1, {New MouseEventArgs(MouseButtons.None, 0, 1, 1, 0)})
             End Sub)
         ' The tray shows what the main menu set, and the other way round.
-        Assert.True(Run(Function() f.HistoryClearToolStripMenuItem.Checked And f.HistoryRestoreToolStripMenuItem.Checked And f.ToolStripMenuItem6.Checked And Not f.ToolStripMenuItem3.Checked))
+        Assert.True(Run(Function() f.HaACélhelyenÚjabbFájlVanToolStripMenuItem1.Checked And f.HaACélhelyenRégebbiFájlVanToolStripMenuItem1.Checked And f.ToolStripMenuItem6.Checked And Not f.ToolStripMenuItem3.Checked))
         Run(Sub()
-                f.HistoryRestoreToolStripMenuItem.PerformClick()
+                f.HaACélhelyenRégebbiFájlVanToolStripMenuItem1.PerformClick()
                 f.ToolStripMenuItem4.PerformClick()
             End Sub)
-        Assert.True(Run(Function() Not f.ModeTwoMenuItem.Checked And f.GzipMenuItem.Checked And Not f.TarMenuItem.Checked))
+        Assert.True(Run(Function() Not f.HaACélhelyenRégebbiFájlVanToolStripMenuItem.Checked And f.GzipMenuItem.Checked And Not f.TarMenuItem.Checked))
         ' Not logged in: the tray's "Automatikus bejelentkezés" is off, whatever autostart is.
         Run(Sub()
                 f.autostart.PerformClick()
                 f.BeállításokToolStripMenuItem1.PerformClick()
             End Sub)
-        Assert.True(Run(Function() f.IndexToolStripMenuItem.Checked And Not f.ToolStripMenuItem7.Checked))
+        Assert.True(Run(Function() f.autostart1.Checked And Not f.ToolStripMenuItem7.Checked))
 
         Dim fajl = Mentett(f.MódosításokMentéseToolStripMenuItem)
         Assert.Contains("<>False<>False<>True<>False<>False<>", fajl)
         f = Indit(fajl)
-        Assert.True(Run(Function() f.FullUpdateItem.Checked And Not f.ModeTwoMenuItem.Checked And f.GzipMenuItem.Checked And f.CheckBox1.Checked))
+        Assert.True(Run(Function() f.HaACélhelyenÚjabbFájlVanToolStripMenuItem.Checked And Not f.HaACélhelyenRégebbiFájlVanToolStripMenuItem.Checked And f.GzipMenuItem.Checked And f.CheckBox1.Checked))
         Assert.Empty(Errors)
     End Sub
 
@@ -182,8 +182,8 @@ Public Class BeallitasTeszt
         Assert.Null(bejegyzes())
         Run(Sub() f.autostart.PerformClick())
         Assert.Equal(Application.ExecutablePath, bejegyzes())
-        Assert.True(Run(Function() f.CheckBox1.Checked And f.autostart.Checked And f.IndexToolStripMenuItem.Checked))
-        Run(Sub() f.IndexToolStripMenuItem.PerformClick())
+        Assert.True(Run(Function() f.CheckBox1.Checked And f.autostart.Checked And f.autostart1.Checked))
+        Run(Sub() f.autostart1.PerformClick())
         Assert.Null(bejegyzes())
         Assert.False(Run(Function() f.CheckBox1.Checked Or f.autostart.Checked))
         Assert.Empty(Errors)
@@ -199,7 +199,7 @@ Public Class BeallitasTeszt
         File.Delete(Beallitasok)
         ' With the program list scrolled down, the defaults are shown from the first.
         Run(Sub() f.ItemScrollBar.Value = 3)
-        Later(Sub() f.ValidateToolStripMenuItem.PerformClick())
+        Later(Sub() f.VisszaállításAlapállapotbaToolStripMenuItem1.PerformClick())
         Assert.NotNull(Answer("Biztos benne", DialogResult.Yes))
         Assert.True(WaitFor(Function() f.FirstCheckBox.Text = "Outlook Express"))
         Assert.Contains("<>4<>Outlook Express<>False<>Outlook<>False<>Mozilla Firefox<>False<>Internet Explorer<>False<>", File.ReadAllText(Beallitasok))

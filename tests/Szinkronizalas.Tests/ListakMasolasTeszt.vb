@@ -387,12 +387,12 @@ Public Class ListakMasolasTeszt
         Dim f = Indit(Beallitas({}, False, {"i5 ket|True|" & d & "/src/u1.txt|" & d & "/src/r1.txt|" & d & "/src/u2.txt|" & d & "/src/r2.txt|" & d & "/src/m"}, {}, {}, False, False))
         ' The two settings switch on and off from their menu items.
         Run(Sub()
-                f.FullUpdateItem.PerformClick()
-                f.ModeTwoMenuItem.PerformClick()
-                f.ModeTwoMenuItem.PerformClick()
+                f.HaACélhelyenÚjabbFájlVanToolStripMenuItem.PerformClick()
+                f.HaACélhelyenRégebbiFájlVanToolStripMenuItem.PerformClick()
+                f.HaACélhelyenRégebbiFájlVanToolStripMenuItem.PerformClick()
             End Sub)
-        Assert.True(Run(Function() f.FullUpdateItem.Checked AndAlso Not f.ModeTwoMenuItem.Checked))
-        Run(Sub() f.ModeTwoMenuItem.PerformClick())
+        Assert.True(Run(Function() f.HaACélhelyenÚjabbFájlVanToolStripMenuItem.Checked AndAlso Not f.HaACélhelyenRégebbiFájlVanToolStripMenuItem.Checked))
+        Run(Sub() f.HaACélhelyenRégebbiFájlVanToolStripMenuItem.PerformClick())
         ' Both on (snkw): "always" on the newer question answers every newer target, and leaves
         ' the older question to be asked, whose own "always" answers the other older ones.
         Later(Sub() f.Button4.PerformClick())
@@ -413,8 +413,8 @@ Public Class ListakMasolasTeszt
         ' Both off (snke): nothing is asked, a newer target is overwritten too.
         ido({"u1"}, 1)
         Run(Sub()
-                f.FullUpdateItem.PerformClick()
-                f.ModeTwoMenuItem.PerformClick()
+                f.HaACélhelyenÚjabbFájlVanToolStripMenuItem.PerformClick()
+                f.HaACélhelyenRégebbiFájlVanToolStripMenuItem.PerformClick()
             End Sub)
         Later(Sub() f.Button4.PerformClick())
         MappaValaszt(d & "/cel")
